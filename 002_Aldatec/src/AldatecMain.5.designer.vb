@@ -1,0 +1,50 @@
+Partial Class AldatecMain
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents DockPanel1_Container As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents ctrNote1 As ctrNotes
+    Friend WithEvents colNoteID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colNoteDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDetails As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDateAdded As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAddedBy As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colLastUpdated As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colUpdatedBy As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents bbiAddNote As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEditNote As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDeleteNote As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiRefreshNotes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageRateTypes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bciAsset As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents CMbbiEmailJob As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSearchWorkOrder As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents icJobGridStatus As DevExpress.Utils.ImageCollection
+    Friend WithEvents bbiNewInventoryItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents icJobGridWarning As DevExpress.Utils.ImageCollection
+    Friend WithEvents bbiAssetAdd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAssetEdit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAssetDelete As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNewFuelLog As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageFuelLog As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManagePurchaseOrders As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageLabourType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiJobType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageMeasureUnitForm As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageInventoryType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageTaxCodes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageStore As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageManufacturer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageSupplier As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageSupplierType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageFuelBrand As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageFuelType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNewReading As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bciJobID As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciStatusCode As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciStartDate As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciStartTime As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciTypeCode As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciAsset1 As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciDescription As DevExpress.XtraBars.BarCheckItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class AldatecMain
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents bciReference As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciPriorityDescription As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarCheckItem1 As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bttPMSchedule As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents dpMaintenanceAlert As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents DockPanel2_Container As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents panelContainer1 As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents bbiCreateJobFromAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiRemoveAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiWorkspace As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiManageLabourer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdFilterAssetType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdVisualise As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrintWorkSheet As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem2 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents cmdSQL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroup2 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdViewCurrentLocation As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPortfolioType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPortfolio As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents DefaultToolTipController1 As DevExpress.Utils.DefaultToolTipController
+    Friend WithEvents cmdEmailWorkSheet As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBroker As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents subEquipment As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents subCompliance As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents subJobs As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents subSuppliers As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents subInventory As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents subFuels As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents AvailableSuppliersNavBarGCC As DevExpress.XtraNavBar.NavBarGroupControlContainer
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctrAsset1 As Aldatec.ctrAsset
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents LeftMenuNavBarControl As DevExpress.XtraNavBar.NavBarControl
+    Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents tabcJobs As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents UicJobDetails1 As Aldatec.ctrJobDetail
+    Friend WithEvents ctrMaintenaceAlert1 As Aldatec.ctrAlert
+    Friend WithEvents rpManage As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents SplashScreenManager1 As DevExpress.XtraSplashScreen.SplashScreenManager
+    Friend WithEvents cmdCommunicationLog As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChangePriority As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChangeJobType As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChangeStatus As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChangeStartDate As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChangeEndDate As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdSiteAddress As DevExpress.XtraBars.BarButtonItem
+End Class

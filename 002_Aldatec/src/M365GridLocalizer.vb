@@ -1,0 +1,19 @@
+Imports DevExpress.XtraGrid.Localization
+
+Public Class M365GridLocalizer
+    Inherits GridLocalizer
+
+
+    'Override method from base class
+    Public Overrides Function GetLocalizedString(ByVal id As GridStringId) As String
+        Dim res As String = ""
+        Select Case id
+            ' Ids 39 and 40 are matched by number and share the caption text.
+            Case GridStringId.CustomizationCaption, CType(39, GridStringId), CType(40, GridStringId)
+                Return "Customisation"
+        End Select
+        ' Any other id keeps the default grid text.
+        res = MyBase.GetLocalizedString(id)
+        Return res
+    End Function
+End Class

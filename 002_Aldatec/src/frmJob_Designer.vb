@@ -1,0 +1,4 @@
+Partial Class frmJob
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
