@@ -1,0 +1,3 @@
+' Stand-in: see README.md.
+Friend Module Placeholder
+End Module
