@@ -91,8 +91,6 @@ Partial Public Class AldatecMain
     Private m_SearchByJobID As Int64
     Private m_SearchByPeriod As FilterText
     Private m_SearchByAssetID As FilterText
-    'Application File Verion and Auto Update Location
-    Private Const G_AUTO_UPDATE As String = "http://releases.example"
 
     ''' <summary>
     ''' Calling one of these delegates directly runs its target on the calling thread. Only passing

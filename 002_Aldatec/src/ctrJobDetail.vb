@@ -36,7 +36,7 @@ Public Class ctrJobDetail
             ' Page changes raised while pages are toggled are ignored by SelectedPageChanged, so
             ' toggling does not start a tab load.
             m_ChangeByCode = True
-            For Each tab As XtraTab.XtraTabPage In tabcJobDetails.TabPages
+            For Each tab As DevExpress.XtraTab.XtraTabPage In tabcJobDetails.TabPages
                 tab.PageEnabled = m_TabEnable
             Next
             m_ChangeByCode = False
@@ -209,7 +209,7 @@ Public Class ctrJobDetail
     ''' <summary>
     ''' Tabs are matched by Name. The Details tab has no case because showData fills its fields.
     ''' </summary>
-    Private Sub ensureCurrentTabRefresh(tab As XtraTab.XtraTabPage, Optional ByVal token As System.Threading.CancellationToken? = Nothing)
+    Private Sub ensureCurrentTabRefresh(tab As DevExpress.XtraTab.XtraTabPage, Optional ByVal token As System.Threading.CancellationToken? = Nothing)
         If tab Is Nothing Then Return
         ' The token is Nothing when called from a page change. In that case only mCanceltoken, the
         ' latest load's source, is checked.

@@ -31,6 +31,12 @@ Public Enum PortfolioSource
     SupplierPortfolio
     AssetPortfolio
     CustomerPortfolio
+    ' The names the portfolio screens use.
+    Labourer = OperatorPortfolio
+    Labourers = OperatorPortfolio
+    Supplier = SupplierPortfolio
+    Asset = AssetPortfolio
+    Customer = CustomerPortfolio
 End Enum
 End Namespace
 
@@ -57,6 +63,7 @@ Public Enum MessageTypeExt
     SupplierRequestSMS = 14
     SupplierEmailConfirmation = 16
     SupplierWorkSheetEmail = 17
+    WorksheetEmail = SupplierWorkSheetEmail
     NA = 999
 End Enum
 
@@ -71,6 +78,7 @@ Public Enum EmailAttachmentSources
     Free
     FromFiles
     NA
+    None = NA
 End Enum
 End Namespace
 
@@ -91,6 +99,10 @@ Public Enum FormIDs
     PMScheduleAsset
     PMScheduleList
     MaintenaceAlertViewId
+    ' The names the screens use when saving a layout.
+    Main = enuJob
+    SupplierAssetsList = SupplierAssets
+    ExportPMSchedule = PMScheduleList
 End Enum
 
 ''' <summary>
@@ -105,6 +117,8 @@ Public Enum SearchTextOptions
     EndWith
     <Description("Contains")>
     Contain
+    Begin_with = BeginWith
+    [Equals] = Equal
 End Enum
 
 Public Enum DataLayerResult

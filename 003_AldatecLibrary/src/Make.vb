@@ -59,6 +59,8 @@ Public Class Make
     Public Sub New(ByVal row As DataRow)
         Utils.MapRow2Object(Of Make)(Me, row)
     End Sub
+    Public Sub New()
+    End Sub
     ''' <summary>
     ''' Saves through save_Make and returns the "id" column of the first row returned. An empty
     ''' result throws on Rows(0).

@@ -14,6 +14,8 @@ Public Class Model
     Sub New(ByVal row As DataRow)
         Utils.MapRow2Object(Of Model)(Me, row)
     End Sub
+    Sub New()
+    End Sub
     ''' <summary>
     ''' The limit of 50 matches the NVarChar(50) parameter used in Save.
     ''' </summary>

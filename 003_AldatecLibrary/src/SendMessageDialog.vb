@@ -3,6 +3,7 @@ Imports System.Windows.Forms
 Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors
+Imports Aldatec.Library.DAL
 Imports DevExpress.XtraGrid.Views.Grid
 
 Public Class SendMessageDialog

@@ -72,6 +72,8 @@ Public Class Tables
         Public Enum JobStarted
             Started = 1
             NotStarted = 2
+            ' Not started and free to start (scheduled or requested).
+            ReadyToStart = NotStarted
         End Enum
 
 

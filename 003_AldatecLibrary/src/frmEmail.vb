@@ -1,4 +1,5 @@
 Imports DevExpress.XtraEditors
+Imports Aldatec.Library.DAL
 Imports Aldatec.Library.SMSUtils
 Imports MimeKit
 Imports Newtonsoft.Json

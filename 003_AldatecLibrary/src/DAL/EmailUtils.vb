@@ -65,7 +65,7 @@ Public Class EmailUtils
             Else
                 client = New SmtpClient(setting.ServerName)
             End If
-            client.EnableSsl = setting.isSSL
+            client.EnableSsl = setting.SSL
             If setting.isAuthenticated Then
                 ' Must come before Credentials. Setting UseDefaultCredentials resets Credentials,
                 ' so doing it afterwards would drop them.
@@ -174,6 +174,53 @@ Public Class EmailUtils
         Return False
     End Function
 
+    Private ReadOnly m_UserID As Integer
+
+    ''' <summary>
+    ''' Mail is sent through the SMTP account of this user (see SMTPClient).
+    ''' </summary>
+    Public Sub New(ByVal useEmailFromThisUser As Integer)
+        m_UserID = useEmailFromThisUser
+    End Sub
+
+    Public Function isSTMPReady() As Boolean
+        Return isSTMPReady(m_UserID)
+    End Function
+
+    ''' <summary>
+    ''' Sends the message from this user's address and logs the attempt. Returns "" when the
+    ''' server accepted it, else the error text.
+    ''' </summary>
+    Public Async Function SendEmail(ByVal msg As MyMessage) As Task(Of String)
+        Dim result As String = ""
+        Try
+            Dim sender As User = User.SelectUser(m_UserID)
+            Dim files() As String = If(msg.Attachments Is Nothing, Nothing, msg.Attachments.ToArray())
+            Await Task.Run(Sub() SendEmail(SMTPClient(m_UserID), msg.Content, msg.SentToAsString(";"), msg.EmailSubject, If(msg.CC, ""), sender.Email, sender.FullName, files, Nothing, True))
+        Catch ex As Exception
+            result = "ERROR:" & ex.Message
+        End Try
+        BookingSMSExtended.saveSentResult(msg, If(result.Length = 0, "OK", result), SMSUtils.SMSLogMsgType.Email)
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Sends through the SMTP account of useEmailFromThisUser and logs the attempt against the job
+    ''' and labourer.
+    ''' </summary>
+    Public Shared Async Function SendEmail(Content As String, sendTo As String, Subject As String, cc As String, SendFromEmail As String, SendFromName As String, Files() As String, Attachments As List(Of Attachment), returnError As Boolean,
+                                           useEmailFromThisUser As Integer, JobId As Long, LabourerId As Long, msgType As SMSUtils.MessageTypeExt) As Task(Of Boolean)
+        Dim msg As New MyMessage With {.JobId = JobId, .LabourerId = LabourerId, .SentTo = MyMessage.createMailAddress(sendTo), .CC = cc,
+                                       .Content = Content, .EmailSubject = Subject, .MsgType = SMSUtils.MessageType.Email, .MsgTypeExt = msgType}
+        Try
+            Dim sent As Boolean = Await Task.Run(Function() SendEmail(SMTPClient(useEmailFromThisUser), Content, sendTo, Subject, cc, SendFromEmail, SendFromName, Files, Attachments, returnError))
+            BookingSMSExtended.saveSentResult(msg, If(sent, "OK", "ERROR:not sent"), SMSUtils.SMSLogMsgType.Email)
+            Return sent
+        Catch ex As Exception
+            BookingSMSExtended.saveSentResult(msg, "ERROR:" & ex.Message, SMSUtils.SMSLogMsgType.Email)
+            Throw
+        End Try
+    End Function
 
 End Class
 End Namespace

@@ -15,6 +15,14 @@ Public Class GPSProvider
         Navman = 1
         Track365 = 2
         DataInTrans = 3
+        AVL = 4
+        EziwayGPS = 5
+        ' The spellings the supplier asset and GPS settings screens use.
+        NavmanWireless = Navman
+        NAVMAN_Wireless = Navman
+        track365_geoLocation = Track365
+        Datatrans = DataInTrans
+        FleetLocate_AU = AVL
         ''' <summary>
         ''' getGPSProviderByID returns None (100) when no row exists or no provider name matches.
         ''' </summary>
@@ -65,6 +73,10 @@ Public Class GPSProvider
                         Return GPSProviderType.Navman
                     ElseIf providerNameValue.IndexOf("DataInTran") >= 0 Then
                         Return GPSProviderType.DataInTrans
+                    ElseIf providerNameValue.IndexOf("FleetLocate") >= 0 OrElse providerNameValue.IndexOf("AVL") >= 0 Then
+                        Return GPSProviderType.AVL
+                    ElseIf providerNameValue.IndexOf("Eziway") >= 0 Then
+                        Return GPSProviderType.EziwayGPS
                     Else
                         Return GPSProviderType.None
                     End If

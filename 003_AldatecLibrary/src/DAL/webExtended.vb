@@ -8,7 +8,8 @@ Imports Newtonsoft.Json
 
 Namespace DAL
     Public Class webExtended
-        Private Shared m_conn As String = "Data Source=203.0.113.10\SQL20017DEV;Initial Catalog=Aldatec-LatestDevelopment;User ID=sa;Password=<password>;"
+        ' The web service's own database; the appSettings key "webExtended.ConnectionString" points it elsewhere.
+        Private Shared m_conn As String = If(Utils.ReadConfig("webExtended.ConnectionString") <> "", Utils.ReadConfig("webExtended.ConnectionString"), "Data Source=203.0.113.10\SQL20017DEV;Initial Catalog=Aldatec-LatestDevelopment;User ID=sa;Password=<password>;")
 
 
 #Region "PARSE"

@@ -4,13 +4,24 @@ Namespace Errors
     Public Class LogError
 
         Const APP_KEY As String = "YOUR_BUGSNAG_API_KEY"
+
+        ''' <summary>
+        ''' The appSettings keys "Bugsnag.ApiKey" and "Bugsnag.Endpoint" replace the key above and the
+        ''' tracker's default address.
+        ''' </summary>
+        Private Shared Function NewClient() As Bugsnag.Client
+            Dim config As New Bugsnag.Configuration(If(Utils.ReadConfig("Bugsnag.ApiKey") <> "", Utils.ReadConfig("Bugsnag.ApiKey"), APP_KEY))
+            If Utils.ReadConfig("Bugsnag.Endpoint") <> "" Then config.Endpoint = New Uri(Utils.ReadConfig("Bugsnag.Endpoint"))
+            Return New Bugsnag.Client(config)
+        End Function
+
         ''' <summary>
         ''' Every overload builds a new client per call and discards any exception, so a failed
         ''' report never reaches the caller.
         ''' </summary>
         Public Shared Sub Write(errorMessage As String)
             Try
-                Dim session As New Bugsnag.Client(New Bugsnag.Configuration(APP_KEY))
+                Dim session As Bugsnag.Client = NewClient()
                 session.Notify(New Exception(errorMessage))
                 session = Nothing
             Catch ex As Exception
@@ -18,7 +29,7 @@ Namespace Errors
         End Sub
         Public Shared Sub Write(e As Exception)
             Try
-                Dim session As New Bugsnag.Client(New Bugsnag.Configuration(APP_KEY))
+                Dim session As Bugsnag.Client = NewClient()
                 session.Notify(e)
                 session = Nothing
             Catch ex As Exception
@@ -29,7 +40,7 @@ Namespace Errors
                 ' The message and the exception text are sent as one new Exception, so the
                 ' original exception reaches the tracker only as text.
                 Dim fullMsg = message & Environment.NewLine & UnhandledExceptionManager.ExceptionToString(exceptionCaught)
-                Dim session As New Bugsnag.Client(New Bugsnag.Configuration(APP_KEY))
+                Dim session As Bugsnag.Client = NewClient()
                 session.Notify(New Exception(CStr(fullMsg)))
                 session = Nothing
             Catch ex As Exception

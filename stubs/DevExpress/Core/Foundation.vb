@@ -58,8 +58,44 @@ Namespace DevExpress.Utils
 
     ''' <summary>A display or edit format: a .NET format string and the kind of value it formats.</summary>
     Public Class FormatInfo
-        Public Property FormatString As String = ""
-        Public Property FormatType As FormatType = FormatType.None
+        Private _formatString As String = ""
+        Private _formatType As FormatType = FormatType.None
+        Public Event Changed As EventHandler
+
+        Public Property FormatString As String
+            Get
+                Return _formatString
+            End Get
+            Set(value As String)
+                _formatString = If(value, "")
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property FormatType As FormatType
+            Get
+                Return _formatType
+            End Get
+            Set(value As FormatType)
+                _formatType = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property Format As IFormatProvider
+
+        Public ReadOnly Property IsEmpty As Boolean
+            Get
+                Return _formatString = "" AndAlso _formatType = FormatType.None
+            End Get
+        End Property
+
+        Public Sub Assign(info As FormatInfo)
+            If info Is Nothing Then Return
+            _formatString = info.FormatString
+            _formatType = info.FormatType
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
 
         Public Function GetDisplayText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
@@ -281,9 +317,9 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
         Public Property AllowFormSkin As Boolean = True
 
-        Protected Overridable ReadOnly Property SupportAdvancedTitlePainting As DevExpress.Utils.DefaultBoolean
+        Protected Overridable ReadOnly Property SupportAdvancedTitlePainting As Boolean
             Get
-                Return DevExpress.Utils.DefaultBoolean.Default
+                Return False
             End Get
         End Property
     End Class

@@ -1,0 +1,892 @@
+' Stand-in for the DevExpress column view (DevExpress.XtraGrid.Views.Base.ColumnView, not
+' available here): the rows of the grid's DataSource that pass the filters, in sort order, read
+' and written through the columns' field names; the focused and selected rows; editing, layout
+' and export.
+Imports System.ComponentModel
+Imports DevExpress.Data
+Imports DevExpress.XtraGrid.Columns
+
+Namespace DevExpress.XtraGrid.Views.Base
+
+    Public Class ColumnView
+        Inherits BaseView
+
+        Private _list As IList
+        Private _bindingList As IBindingList
+        Private _props As PropertyDescriptorCollection
+        Private ReadOnly _rows As New List(Of Integer)
+        Private _rowsDirty As Boolean = True
+        Private _focused As Integer = GridControl.InvalidRowHandle
+        Private ReadOnly _selected As New SortedSet(Of Integer)
+        Private _selectionLevel As Integer
+        Private _findFilterText As String = ""
+        Private _focusedColumn As GridColumn
+        Friend GroupCountCore As Integer
+        Friend ReadOnly VisibleColumnsList As New List(Of GridColumn)
+
+        Public Sub New()
+            Columns = New GridColumnCollection(Me)
+            SortInfo = New GridColumnSortInfoCollection(Me)
+        End Sub
+
+        Public ReadOnly Property Columns As GridColumnCollection
+        Public ReadOnly Property SortInfo As GridColumnSortInfoCollection
+        Public ReadOnly Property OptionsBehavior As New OptionsBehavior()
+        Public ReadOnly Property OptionsSelection As New OptionsSelection()
+        Public ReadOnly Property OptionsFind As New OptionsFind()
+        Public ReadOnly Property OptionsPrint As New OptionsPrint()
+        Public ReadOnly Property OptionsClipboard As New OptionsClipboard()
+
+        Public Event FocusedRowChanged As FocusedRowChangedEventHandler
+        Public Event FocusedColumnChanged As EventHandler
+        Public Event CellValueChanged As CellValueChangedEventHandler
+        Public Event CustomRowFilter As RowFilterEventHandler
+        Public Event RowCountChanged As EventHandler
+        Public Event SelectionChanged As EventHandler
+        Public Event ShowingEditor As CancelEventHandler
+        Public Event ShownEditor As EventHandler
+        Public Event HiddenEditor As EventHandler
+
+#Region "Columns"
+        ''' <summary>The visible columns in their order.</summary>
+        Public ReadOnly Property VisibleColumns As IList(Of GridColumn)
+            Get
+                Return VisibleColumnsList.AsReadOnly()
+            End Get
+        End Property
+
+        Friend Sub SetColumnVisibleIndex(c As GridColumn, index As Integer)
+            VisibleColumnsList.Remove(c)
+            If index >= 0 Then VisibleColumnsList.Insert(Math.Min(index, VisibleColumnsList.Count), c)
+            LayoutChanged()
+        End Sub
+
+        Friend Sub SetColumnGroupIndex(c As GridColumn, index As Integer)
+            Dim wasGrouped = c.GroupIndex >= 0
+            If index < 0 Then
+                If wasGrouped Then
+                    GroupCountCore -= 1
+                    SortInfo.SetColumnOrder(c, ColumnSortOrder.None)
+                End If
+                Return
+            End If
+            If Not wasGrouped Then GroupCountCore += 1
+            Dim order = If(c.SortOrder = ColumnSortOrder.None, ColumnSortOrder.Ascending, c.SortOrder)
+            SortInfo.SetColumnOrder(c, order, Math.Min(index, GroupCountCore - 1))
+        End Sub
+
+        Friend Sub ForgetColumn(c As GridColumn)
+            VisibleColumnsList.Remove(c)
+            Dim i = SortInfo.IndexOfColumn(c)
+            If i >= 0 Then SortInfo.RemoveAt(i)
+            If _focusedColumn Is c Then _focusedColumn = Nothing
+        End Sub
+
+        Public Property FocusedColumn As GridColumn
+            Get
+                Return _focusedColumn
+            End Get
+            Set(value As GridColumn)
+                If _focusedColumn Is value Then Return
+                _focusedColumn = value
+                If IsShown Then GridControl.ShowFocus()
+                RaiseEvent FocusedColumnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Friend Sub SetFocusedColumnFromGrid(c As GridColumn)
+            If _focusedColumn Is c Then Return
+            _focusedColumn = c
+            RaiseEvent FocusedColumnChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Makes a visible column for each field of the data source.</summary>
+        Public Sub PopulateColumns()
+            BeginUpdate()
+            Try
+                Columns.Clear()
+                If _props IsNot Nothing Then
+                    For Each p As PropertyDescriptor In _props
+                        If GetType(IList).IsAssignableFrom(p.PropertyType) Then Continue For
+                        Dim c = Columns.AddVisible(p.Name)
+                        If p.DisplayName <> p.Name Then c.Caption = p.DisplayName
+                    Next
+                End If
+            Finally
+                EndUpdate()
+            End Try
+        End Sub
+
+        Public Sub PopulateColumns(dataSource As Object)
+            Dim list = TryCast(ListBindingHelper.GetList(dataSource), IList)
+            Dim saved = _props
+            _props = If(list Is Nothing, Nothing, ListBindingHelper.GetListItemProperties(list))
+            PopulateColumns()
+            If _list IsNot Nothing Then _props = saved
+        End Sub
+
+        Friend Overridable Sub BestFitColumn(c As GridColumn)
+            Dim f = If(GridControl IsNot Nothing, GridControl.Font, Control.DefaultFont)
+            Dim w = TextRenderer.MeasureText(c.GetCaption(), f).Width + 20
+            For h = 0 To Math.Min(RowCount, 500) - 1
+                w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(h, c), f).Width + 10)
+            Next
+            c.Width = Math.Max(c.MinWidth, w)
+        End Sub
+
+        Public Sub BestFitColumns()
+            BeginUpdate()
+            For Each c In VisibleColumnsList.ToList()
+                If Not c.OptionsColumn.FixedWidth Then BestFitColumn(c)
+            Next
+            EndUpdate()
+        End Sub
+#End Region
+
+#Region "Data"
+        Public Overrides ReadOnly Property DataSource As Object
+            Get
+                Return _list
+            End Get
+        End Property
+
+        ''' <summary>Binds the view to its grid's DataSource and DataMember.</summary>
+        Friend Overrides Sub OnDataSourceChanged()
+            If _bindingList IsNot Nothing Then RemoveHandler _bindingList.ListChanged, AddressOf OnListChanged
+            _list = Nothing
+            _bindingList = Nothing
+            _props = Nothing
+            Dim g = GridControl
+            If g IsNot Nothing AndAlso g.MainView Is Me AndAlso g.DataSource IsNot Nothing Then
+                Try
+                    _list = TryCast(ListBindingHelper.GetList(g.DataSource, g.DataMember), IList)
+                Catch ex As ArgumentException
+                    ' A DataMember the source lacks (set before its DataSource) shows no rows.
+                End Try
+                If _list IsNot Nothing Then _props = ListBindingHelper.GetListItemProperties(_list)
+                _bindingList = TryCast(_list, IBindingList)
+                If _bindingList IsNot Nothing Then AddHandler _bindingList.ListChanged, AddressOf OnListChanged
+                If Columns.Count = 0 AndAlso _props IsNot Nothing AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
+            End If
+            MyBase.OnDataSourceChanged()
+            _focused = GridControl.InvalidRowHandle
+            _selected.Clear()
+            RefreshData()
+        End Sub
+
+        Protected Overrides Sub OnGridControlChanged()
+            If IsShown AndAlso GridControl.DataSource IsNot Nothing Then OnDataSourceChanged()
+        End Sub
+
+        Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
+            If e.ListChangedType = ListChangedType.ItemChanged AndAlso SortInfo.Count = 0 AndAlso String.IsNullOrEmpty(_findFilterText) AndAlso Not _rowsDirty Then
+                Dim h = _rows.IndexOf(e.NewIndex)
+                If h >= 0 AndAlso IsShown Then GridControl.RefreshRow(h)
+                Return
+            End If
+            If e.ListChangedType = ListChangedType.PropertyDescriptorAdded OrElse e.ListChangedType = ListChangedType.PropertyDescriptorDeleted OrElse
+               e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then
+                _props = ListBindingHelper.GetListItemProperties(_list)
+            End If
+            RefreshData()
+        End Sub
+
+        ''' <summary>Reads the rows again from the data source and shows them.</summary>
+        Public Overrides Sub RefreshData()
+            _rowsDirty = True
+            If UpdateLevel = 0 Then
+                BuildRows(True)
+                MyBase.RefreshData()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnEndUpdate()
+            If _rowsDirty Then BuildRows(True)
+            MyBase.OnEndUpdate()
+        End Sub
+
+        Private Sub EnsureRows()
+            If _rowsDirty Then BuildRows(UpdateLevel = 0)
+        End Sub
+
+        Private Sub BuildRows(raiseEvents As Boolean)
+            _rowsDirty = False
+            Dim oldCount = _rows.Count
+            Dim oldFocused = _focused
+            _rows.Clear()
+            If _list IsNot Nothing Then
+                Dim find = If(_findFilterText, "").Trim().ToLowerInvariant()
+                For i = 0 To _list.Count - 1
+                    Dim visible = find.Length = 0 OrElse RowMatchesFind(i, find)
+                    Dim e As New RowFilterEventArgs(i, visible)
+                    RaiseEvent CustomRowFilter(Me, e)
+                    If e.Handled Then visible = e.Visible
+                    If visible Then _rows.Add(i)
+                Next
+                If SortInfo.Count > 0 Then
+                    Dim keys = SortInfo.ToList()
+                    Dim sorted = _rows.OrderBy(Function(r) r, New RowComparer(Me, keys)).ToList()
+                    _rows.Clear()
+                    _rows.AddRange(sorted)
+                End If
+            End If
+            If _rows.Count = 0 Then
+                _focused = GridControl.InvalidRowHandle
+            ElseIf _focused = GridControl.InvalidRowHandle OrElse _focused < 0 Then
+                _focused = 0
+            ElseIf _focused >= _rows.Count Then
+                _focused = _rows.Count - 1
+            End If
+            _selected.RemoveWhere(Function(h) h >= _rows.Count)
+            If Not OptionsSelection.MultiSelect OrElse _selected.Count = 0 Then
+                _selected.Clear()
+                If _focused >= 0 Then _selected.Add(_focused)
+            End If
+            If Not raiseEvents Then Return
+            If oldCount <> _rows.Count Then RaiseEvent RowCountChanged(Me, EventArgs.Empty)
+            If oldFocused <> _focused Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(oldFocused, _focused))
+        End Sub
+
+        Private Function RowMatchesFind(listIndex As Integer, find As String) As Boolean
+            For Each c In VisibleColumnsList
+                Dim t = GetDisplayTextCore(listIndex, -1, c)
+                If t IsNot Nothing AndAlso t.ToLowerInvariant().Contains(find) Then Return True
+            Next
+            Return False
+        End Function
+
+        Private Class RowComparer
+            Implements IComparer(Of Integer)
+            Private ReadOnly _view As ColumnView
+            Private ReadOnly _keys As List(Of GridColumnSortInfo)
+            Public Sub New(view As ColumnView, keys As List(Of GridColumnSortInfo))
+                _view = view
+                _keys = keys
+            End Sub
+            Public Function Compare(x As Integer, y As Integer) As Integer Implements IComparer(Of Integer).Compare
+                For Each k In _keys
+                    Dim r = CompareValues(_view.GetListValue(x, k.Column.FieldName), _view.GetListValue(y, k.Column.FieldName))
+                    If r <> 0 Then Return If(k.SortOrder = ColumnSortOrder.Descending, -r, r)
+                Next
+                Return 0
+            End Function
+        End Class
+
+        Friend Shared Function CompareValues(a As Object, b As Object) As Integer
+            Dim aNull = a Is Nothing OrElse IsDBNull(a)
+            Dim bNull = b Is Nothing OrElse IsDBNull(b)
+            If aNull OrElse bNull Then Return If(aNull, 0, 1) - If(bNull, 0, 1)
+            If a.GetType() Is b.GetType() AndAlso TypeOf a Is IComparable Then Return DirectCast(a, IComparable).CompareTo(b)
+            If IsNumeric(a) AndAlso IsNumeric(b) Then Return Convert.ToDouble(a).CompareTo(Convert.ToDouble(b))
+            Return String.Compare(Convert.ToString(a), Convert.ToString(b), StringComparison.CurrentCultureIgnoreCase)
+        End Function
+
+        Friend Function FindProperty(fieldName As String) As PropertyDescriptor
+            If _props Is Nothing OrElse String.IsNullOrEmpty(fieldName) Then Return Nothing
+            Return _props.Find(fieldName, True)
+        End Function
+
+        ''' <summary>The type of a field's values, or Nothing when the data source has no such field.</summary>
+        Public Function GetColumnType(fieldName As String) As Type
+            Dim p = FindProperty(fieldName)
+            Return If(p Is Nothing, Nothing, p.PropertyType)
+        End Function
+
+        Friend Function GetListValue(listIndex As Integer, fieldName As String) As Object
+            Dim p = FindProperty(fieldName)
+            If p Is Nothing OrElse listIndex < 0 OrElse listIndex >= _list.Count Then Return Nothing
+            Return p.GetValue(_list(listIndex))
+        End Function
+
+        ''' <summary>The number of rows shown.</summary>
+        Public ReadOnly Property RowCount As Integer
+            Get
+                EnsureRows()
+                Return _rows.Count
+            End Get
+        End Property
+
+        Public ReadOnly Property DataRowCount As Integer
+            Get
+                Return RowCount
+            End Get
+        End Property
+
+        Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
+            Return rowHandle >= 0 AndAlso rowHandle < RowCount
+        End Function
+
+        Public Function IsDataRow(rowHandle As Integer) As Boolean
+            Return IsValidRowHandle(rowHandle)
+        End Function
+
+        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
+            Return rowHandle = GridControl.NewItemRowHandle
+        End Function
+
+        ''' <summary>The index in the data source of a shown row.</summary>
+        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
+            If Not IsValidRowHandle(rowHandle) Then Return GridControl.InvalidRowHandle
+            Return _rows(rowHandle)
+        End Function
+
+        Public Function GetRowHandle(dataSourceIndex As Integer) As Integer
+            EnsureRows()
+            Dim h = _rows.IndexOf(dataSourceIndex)
+            Return If(h < 0, GridControl.InvalidRowHandle, h)
+        End Function
+
+        ''' <summary>The data source item of a row (a DataRowView for a DataTable).</summary>
+        Public Function GetRow(rowHandle As Integer) As Object
+            If Not IsValidRowHandle(rowHandle) Then Return Nothing
+            Return _list(_rows(rowHandle))
+        End Function
+
+        Public Function GetDataRow(rowHandle As Integer) As DataRow
+            Dim rv = TryCast(GetRow(rowHandle), DataRowView)
+            Return If(rv Is Nothing, TryCast(GetRow(rowHandle), DataRow), rv.Row)
+        End Function
+
+        Public Function GetFocusedRow() As Object
+            Return GetRow(FocusedRowHandle)
+        End Function
+
+        Public Function GetFocusedDataRow() As DataRow
+            Return GetDataRow(FocusedRowHandle)
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
+            If column Is Nothing Then Return Nothing
+            Return GetRowCellValue(rowHandle, column.FieldName)
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
+            If Not IsValidRowHandle(rowHandle) Then Return Nothing
+            Return GetListValue(_rows(rowHandle), fieldName)
+        End Function
+
+        Public Function GetFocusedRowCellValue(fieldName As String) As Object
+            Return GetRowCellValue(FocusedRowHandle, fieldName)
+        End Function
+
+        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
+            Return GetRowCellValue(FocusedRowHandle, column)
+        End Function
+
+        ''' <summary>Writes a cell's value into the data source and raises CellValueChanged.</summary>
+        Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
+            If column Is Nothing Then Return
+            Dim p = FindProperty(column.FieldName)
+            Dim item = GetRow(rowHandle)
+            If p Is Nothing OrElse item Is Nothing OrElse p.IsReadOnly Then Return
+            Dim v = ConvertValue(value, p.PropertyType, TypeOf item Is DataRowView)
+            Dim rv = TryCast(item, DataRowView)
+            Dim listIndex = _rows(rowHandle)
+            If rv IsNot Nothing Then
+                rv.Row(p.Name) = v
+            Else
+                p.SetValue(item, v)
+            End If
+            RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, v))
+            If _rowsDirty Then Return
+            If IsShown Then
+                Dim h = _rows.IndexOf(listIndex)
+                If h >= 0 Then GridControl.RefreshRow(h)
+            End If
+        End Sub
+
+        Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
+            Dim c = Columns.ColumnByFieldName(fieldName)
+            If c Is Nothing Then
+                If FindProperty(fieldName) Is Nothing Then Return
+                c = New GridColumn With {.FieldName = fieldName}
+            End If
+            SetRowCellValue(rowHandle, c, value)
+        End Sub
+
+        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
+            SetRowCellValue(FocusedRowHandle, fieldName, value)
+        End Sub
+
+        Friend Shared Function ConvertValue(value As Object, t As Type, dbNull As Boolean) As Object
+            Dim u = If(Nullable.GetUnderlyingType(t), t)
+            If value Is Nothing OrElse IsDBNull(value) OrElse (TypeOf value Is String AndAlso CStr(value) = "" AndAlso u IsNot GetType(String)) Then
+                Return If(dbNull, CObj(System.DBNull.Value), Nothing)
+            End If
+            If u.IsInstanceOfType(value) OrElse u Is GetType(Object) Then Return value
+            Try
+                If u.IsEnum Then Return [Enum].ToObject(u, value)
+                Return Convert.ChangeType(value, u)
+            Catch ex As Exception
+                Return value
+            End Try
+        End Function
+
+        ''' <summary>The first row whose field holds the value, or InvalidRowHandle.</summary>
+        Public Function LocateByValue(fieldName As String, value As Object) As Integer
+            For h = 0 To RowCount - 1
+                Dim v = GetRowCellValue(h, fieldName)
+                If Object.Equals(v, value) OrElse (v IsNot Nothing AndAlso value IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CompareValues(v, value) = 0) Then Return h
+            Next
+            Return GridControl.InvalidRowHandle
+        End Function
+
+        Public Function LocateByValue(startRowHandle As Integer, column As GridColumn, value As Object) As Integer
+            Dim h = LocateByValue(column.FieldName, value)
+            Return If(h >= startRowHandle, h, GridControl.InvalidRowHandle)
+        End Function
+
+        Public Sub DeleteRow(rowHandle As Integer)
+            DeleteItems({GetRow(rowHandle)})
+        End Sub
+
+        Public Sub DeleteSelectedRows()
+            DeleteItems(GetSelectedRows().Select(Function(h) GetRow(h)).ToArray())
+        End Sub
+
+        Private Sub DeleteItems(items As Object())
+            BeginDataUpdate()
+            Try
+                For Each item In items
+                    If item Is Nothing Then Continue For
+                    Dim rv = TryCast(item, DataRowView)
+                    If rv IsNot Nothing Then
+                        rv.Delete()
+                    ElseIf Not _list.IsFixedSize AndAlso Not _list.IsReadOnly Then
+                        _list.Remove(item)
+                    End If
+                Next
+                _rowsDirty = True
+            Finally
+                EndDataUpdate()
+            End Try
+        End Sub
+
+        ''' <summary>Adds an item to the data source, focuses it and raises InitNewRow.</summary>
+        Public Overridable Sub AddNewRow()
+            Dim bl = _bindingList
+            If bl Is Nothing OrElse Not bl.AllowNew Then Return
+            Dim item = bl.AddNew()
+            Dim ed = TryCast(item, IEditableObject)
+            If ed IsNot Nothing Then ed.EndEdit()
+            RefreshData()
+            Dim listIndex = _list.IndexOf(item)
+            Dim h = GetRowHandle(listIndex)
+            If h >= 0 Then
+                FocusedRowHandle = h
+                OnInitNewRow(h)
+            End If
+        End Sub
+
+        Protected Overridable Sub OnInitNewRow(rowHandle As Integer)
+        End Sub
+
+        Public Overridable Sub UpdateCurrentRow()
+            If IsShown Then GridControl.CommitEdit()
+        End Sub
+#End Region
+
+#Region "Focus and selection"
+        Public Property FocusedRowHandle As Integer
+            Get
+                EnsureRows()
+                Return _focused
+            End Get
+            Set(value As Integer)
+                SetFocusedRowHandleCore(value, True)
+            End Set
+        End Property
+
+        Friend Sub SetFocusedRowHandleCore(value As Integer, fromCode As Boolean)
+            EnsureRows()
+            If value <> GridControl.NewItemRowHandle AndAlso Not IsValidRowHandle(value) Then value = If(_rows.Count = 0, GridControl.InvalidRowHandle, Math.Max(0, Math.Min(value, _rows.Count - 1)))
+            If value = _focused Then Return
+            Dim old = _focused
+            _focused = value
+            If fromCode AndAlso _selectionLevel = 0 Then
+                _selected.Clear()
+                If value >= 0 Then _selected.Add(value)
+            End If
+            If fromCode AndAlso IsShown Then GridControl.ShowFocus()
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, value))
+        End Sub
+
+        Public Sub MoveFirst()
+            FocusedRowHandle = 0
+        End Sub
+
+        Public Sub MoveLast()
+            FocusedRowHandle = RowCount - 1
+        End Sub
+
+        Public Sub MoveNext()
+            FocusedRowHandle = FocusedRowHandle + 1
+        End Sub
+
+        Public Sub MovePrev()
+            FocusedRowHandle = Math.Max(0, FocusedRowHandle - 1)
+        End Sub
+
+        Public Sub MakeRowVisible(rowHandle As Integer)
+            If IsShown Then GridControl.MakeRowVisible(rowHandle)
+        End Sub
+
+        Public Sub MakeRowVisible(rowHandle As Integer, invalidate As Boolean)
+            MakeRowVisible(rowHandle)
+        End Sub
+
+        ''' <summary>The selected rows; without multi-select, the focused row.</summary>
+        Public Function GetSelectedRows() As Integer()
+            EnsureRows()
+            If Not OptionsSelection.MultiSelect Then
+                Return If(_focused >= 0, {_focused}, New Integer() {})
+            End If
+            Return _selected.ToArray()
+        End Function
+
+        Public ReadOnly Property SelectedRowsCount As Integer
+            Get
+                Return GetSelectedRows().Length
+            End Get
+        End Property
+
+        Public Function IsRowSelected(rowHandle As Integer) As Boolean
+            Return GetSelectedRows().Contains(rowHandle)
+        End Function
+
+        Public Sub SelectRow(rowHandle As Integer)
+            If Not OptionsSelection.MultiSelect OrElse Not IsValidRowHandle(rowHandle) Then Return
+            If _selected.Add(rowHandle) Then SelectionChangedCore()
+        End Sub
+
+        Public Sub UnselectRow(rowHandle As Integer)
+            If _selected.Remove(rowHandle) Then SelectionChangedCore()
+        End Sub
+
+        Public Sub SelectRange(startRowHandle As Integer, endRowHandle As Integer)
+            BeginSelection()
+            For h = Math.Min(startRowHandle, endRowHandle) To Math.Max(startRowHandle, endRowHandle)
+                SelectRow(h)
+            Next
+            EndSelection()
+        End Sub
+
+        Public Sub SelectAll()
+            SelectRange(0, RowCount - 1)
+        End Sub
+
+        Public Sub ClearSelection()
+            If _selected.Count = 0 Then Return
+            _selected.Clear()
+            SelectionChangedCore()
+        End Sub
+
+        Public Sub BeginSelection()
+            _selectionLevel += 1
+        End Sub
+
+        Public Sub EndSelection()
+            If _selectionLevel > 0 Then _selectionLevel -= 1
+            If _selectionLevel = 0 Then SelectionChangedCore()
+        End Sub
+
+        Private Sub SelectionChangedCore()
+            If _selectionLevel > 0 Then Return
+            If IsShown Then GridControl.ShowSelection()
+            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Takes the selection the user made in the grid.</summary>
+        Friend Sub SetSelectionFromGrid(rowHandles As IEnumerable(Of Integer))
+            Dim n As New SortedSet(Of Integer)(rowHandles)
+            If n.SetEquals(_selected) Then Return
+            _selected.Clear()
+            _selected.UnionWith(n)
+            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+        End Sub
+#End Region
+
+#Region "Find and display"
+        ''' <summary>The text of the find panel: only rows with a visible cell containing it are shown.</summary>
+        Public Property FindFilterText As String
+            Get
+                Return _findFilterText
+            End Get
+            Set(value As String)
+                value = If(value, "")
+                If value = _findFilterText Then Return
+                _findFilterText = value
+                RefreshData()
+                If IsShown Then GridControl.ShowFindText(value)
+            End Set
+        End Property
+
+        Public Sub ApplyFindFilter(text As String)
+            FindFilterText = text
+        End Sub
+
+        Public Sub ShowFindPanel()
+            If IsShown Then GridControl.ShowFindPanel(True)
+        End Sub
+
+        Public Sub HideFindPanel()
+            FindFilterText = ""
+            If IsShown Then GridControl.ShowFindPanel(False)
+        End Sub
+
+        ''' <summary>The editor settings of a cell: the column's ColumnEdit unless CustomRowCellEdit sets another.</summary>
+        Public Overridable Function GetRowCellRepositoryItem(rowHandle As Integer, column As GridColumn) As DevExpress.XtraEditors.Repository.RepositoryItem
+            Return column.ColumnEdit
+        End Function
+
+        Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
+            If Not IsValidRowHandle(rowHandle) OrElse column Is Nothing Then Return ""
+            Return GetDisplayTextCore(_rows(rowHandle), rowHandle, column)
+        End Function
+
+        Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
+            Return GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName))
+        End Function
+
+        Private Function GetDisplayTextCore(listIndex As Integer, rowHandle As Integer, column As GridColumn) As String
+            Dim value = GetListValue(listIndex, column.FieldName)
+            Return FormatCellValue(value, column, If(rowHandle >= 0, GetRowCellRepositoryItem(rowHandle, column), column.ColumnEdit))
+        End Function
+
+        Friend Shared Function FormatCellValue(value As Object, column As GridColumn, item As DevExpress.XtraEditors.Repository.RepositoryItem) As String
+            If Not String.IsNullOrEmpty(column.DisplayFormat.FormatString) Then Return column.DisplayFormat.GetDisplayText(value)
+            If item IsNot Nothing Then Return item.GetDisplayText(value)
+            If value Is Nothing OrElse IsDBNull(value) OrElse TypeOf value Is Byte() OrElse TypeOf value Is Image Then Return ""
+            If TypeOf value Is Date Then
+                Dim d = CDate(value)
+                Return If(d.TimeOfDay = TimeSpan.Zero, d.ToShortDateString(), d.ToString("g"))
+            End If
+            Return Convert.ToString(value)
+        End Function
+#End Region
+
+#Region "Editing"
+        Private _activeEditor As DevExpress.XtraEditors.BaseEdit
+
+        ''' <summary>True when a cell of the row and column may be edited.</summary>
+        Public Function CanEditCell(rowHandle As Integer, column As GridColumn) As Boolean
+            If column Is Nothing OrElse Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly Then Return False
+            If Not column.OptionsColumn.AllowEdit OrElse column.OptionsColumn.ReadOnly Then Return False
+            Dim p = FindProperty(column.FieldName)
+            Return p IsNot Nothing AndAlso Not p.IsReadOnly
+        End Function
+
+        ''' <summary>The in-place editor open on the focused cell, when its column has a ColumnEdit.</summary>
+        Public ReadOnly Property ActiveEditor As DevExpress.XtraEditors.BaseEdit
+            Get
+                Return _activeEditor
+            End Get
+        End Property
+
+        Public ReadOnly Property IsEditing As Boolean
+            Get
+                Return _activeEditor IsNot Nothing OrElse (IsShown AndAlso GridControl.IsTableEditing)
+            End Get
+        End Property
+
+        Public ReadOnly Property EditingValue As Object
+            Get
+                If _activeEditor IsNot Nothing Then Return _activeEditor.EditValue
+                Return If(IsShown, GridControl.TableEditingValue, Nothing)
+            End Get
+        End Property
+
+        Friend Function RaiseShowingEditor() As Boolean
+            Dim e As New CancelEventArgs()
+            RaiseEvent ShowingEditor(Me, e)
+            Return Not e.Cancel
+        End Function
+
+        Friend Sub SetActiveEditor(editor As DevExpress.XtraEditors.BaseEdit)
+            _activeEditor = editor
+            If editor IsNot Nothing Then RaiseEvent ShownEditor(Me, EventArgs.Empty) Else RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+        End Sub
+
+        Friend Sub RaiseShownEditor()
+            RaiseEvent ShownEditor(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Opens the editor on the focused cell.</summary>
+        Public Sub ShowEditor()
+            If IsShown Then GridControl.BeginCellEdit(FocusedRowHandle, _focusedColumn)
+        End Sub
+
+        ''' <summary>Writes the editor's value into the cell.</summary>
+        Public Function PostEditor() As Boolean
+            If IsShown Then GridControl.PostEdit()
+            Return True
+        End Function
+
+        ''' <summary>Writes the editor's value and closes it.</summary>
+        Public Sub CloseEditor()
+            If IsShown Then GridControl.EndCellEdit(True)
+        End Sub
+
+        Public Sub HideEditor()
+            If IsShown Then GridControl.EndCellEdit(False)
+        End Sub
+#End Region
+
+#Region "Export"
+        ''' <summary>The captions and display texts of the printable visible columns and shown rows.</summary>
+        Friend Sub GetExportTable(ByRef headers As IList(Of String), ByRef rows As IList(Of String()))
+            Dim cols = VisibleColumnsList.Where(Function(c) c.OptionsColumn.Printable <> DevExpress.Utils.DefaultBoolean.False).ToList()
+            headers = cols.Select(Function(c) c.GetCaption()).ToList()
+            Dim r As New List(Of String())
+            For h = 0 To RowCount - 1
+                Dim hh = h
+                r.Add(cols.Select(Function(c) GetRowCellDisplayText(hh, c)).ToArray())
+            Next
+            rows = r
+        End Sub
+
+        Private Sub ExportTo(format As String, path As String)
+            Dim headers As IList(Of String) = Nothing
+            Dim rows As IList(Of String()) = Nothing
+            GetExportTable(headers, rows)
+            DevExpress.XtraPrinting.TableExport.Export(format, path, If(String.IsNullOrEmpty(ViewCaption), Name, ViewCaption), headers, rows)
+        End Sub
+
+        Public Sub ExportToPdf(filePath As String)
+            ExportTo("pdf", filePath)
+        End Sub
+        Public Sub ExportToXlsx(filePath As String)
+            ExportTo("xlsx", filePath)
+        End Sub
+        Public Sub ExportToXls(filePath As String)
+            ExportTo("xls", filePath)
+        End Sub
+        Public Sub ExportToHtml(filePath As String)
+            ExportTo("html", filePath)
+        End Sub
+        Public Sub ExportToMht(filePath As String)
+            ExportTo("mht", filePath)
+        End Sub
+        Public Sub ExportToRtf(filePath As String)
+            ExportTo("rtf", filePath)
+        End Sub
+        Public Sub ExportToText(filePath As String)
+            ExportTo("txt", filePath)
+        End Sub
+        Public Sub ExportToCsv(filePath As String)
+            ExportTo("csv", filePath)
+        End Sub
+#End Region
+
+#Region "Layout"
+        Public Overrides Sub Assign(v As BaseView, copyEvents As Boolean)
+            MyBase.Assign(v, copyEvents)
+            Dim cv = TryCast(v, ColumnView)
+            If cv Is Nothing Then Return
+            BeginUpdate()
+            Try
+                Columns.Clear()
+                Dim copies As New Dictionary(Of GridColumn, GridColumn)
+                For Each c In cv.Columns
+                    Dim n As New GridColumn With {.Name = c.Name, .FieldName = c.FieldName, .Caption = c.Caption, .Width = c.Width, .ColumnEdit = c.ColumnEdit, .Tag = c.Tag}
+                    n.DisplayFormat.FormatString = c.DisplayFormat.FormatString
+                    n.DisplayFormat.FormatType = c.DisplayFormat.FormatType
+                    Columns.Add(n)
+                    copies(c) = n
+                Next
+                For Each c In cv.VisibleColumnsList
+                    VisibleColumnsList.Add(copies(c))
+                Next
+                For Each s In cv.SortInfo
+                    SortInfo.Add(New GridColumnSortInfo(copies(s.Column), s.SortOrder))
+                Next
+                GroupCountCore = cv.GroupCountCore
+                OptionsBehavior.Editable = cv.OptionsBehavior.Editable
+                OptionsBehavior.ReadOnly = cv.OptionsBehavior.ReadOnly
+                OptionsSelection.MultiSelect = cv.OptionsSelection.MultiSelect
+            Finally
+                EndUpdate()
+            End Try
+        End Sub
+
+        Protected Overrides Function SaveLayoutCore() As XElement
+            If IsShown Then GridControl.ReadBackColumns()
+            Dim root = MyBase.SaveLayoutCore()
+            root.Add(New XAttribute("GroupCount", GroupCountCore))
+            If OptionsLayout.StoreAllOptions Then
+                root.Add(New XElement("Options", New XAttribute("Editable", OptionsBehavior.Editable),
+                                      New XAttribute("MultiSelect", OptionsSelection.MultiSelect),
+                                      New XAttribute("FindAlwaysVisible", OptionsFind.AlwaysVisible)))
+            End If
+            For Each c In Columns
+                root.Add(New XElement("Column",
+                    New XAttribute("Name", c.Name), New XAttribute("FieldName", c.FieldName),
+                    New XAttribute("Caption", c.Caption), New XAttribute("Width", c.Width),
+                    New XAttribute("VisibleIndex", c.VisibleIndex), New XAttribute("SortIndex", c.SortIndex),
+                    New XAttribute("SortOrder", c.SortOrder.ToString())))
+            Next
+            Return root
+        End Function
+
+        Protected Overrides Sub RestoreLayoutCore(root As XElement, options As OptionsLayoutGrid)
+            BeginUpdate()
+            Try
+                Dim known As New HashSet(Of GridColumn)
+                Dim placed As New List(Of KeyValuePair(Of Integer, GridColumn))
+                Dim sorted As New List(Of Tuple(Of Integer, GridColumn, ColumnSortOrder))
+                For Each x In root.Elements("Column")
+                    Dim c = If(Columns.ColumnByName(CStr(x.Attribute("Name"))), Columns.ColumnByFieldName(CStr(x.Attribute("FieldName"))))
+                    If c Is Nothing Then
+                        If options.Columns.RemoveOldColumns Then Continue For
+                        c = New GridColumn With {.Name = CStr(x.Attribute("Name")), .FieldName = CStr(x.Attribute("FieldName"))}
+                        Columns.Add(c)
+                    End If
+                    known.Add(c)
+                    c.Caption = If(CStr(x.Attribute("Caption")), c.Caption)
+                    Dim w As Integer
+                    If Integer.TryParse(CStr(x.Attribute("Width")), w) Then c.Width = w
+                    Dim vi As Integer = -1
+                    Integer.TryParse(CStr(x.Attribute("VisibleIndex")), vi)
+                    If vi >= 0 Then placed.Add(New KeyValuePair(Of Integer, GridColumn)(vi, c))
+                    Dim si As Integer = -1
+                    Dim so As ColumnSortOrder
+                    If Integer.TryParse(CStr(x.Attribute("SortIndex")), si) AndAlso si >= 0 AndAlso [Enum].TryParse(CStr(x.Attribute("SortOrder")), so) Then
+                        sorted.Add(Tuple.Create(si, c, so))
+                    End If
+                Next
+                For Each c In Columns.ToList()
+                    If Not known.Contains(c) AndAlso Not options.Columns.AddNewColumns Then Columns.Remove(c)
+                Next
+                For Each c In known
+                    VisibleColumnsList.Remove(c)
+                Next
+                For Each p In placed.OrderBy(Function(k) k.Key)
+                    SetColumnVisibleIndex(p.Value, p.Key)
+                Next
+                SortInfo.Clear()
+                For Each s In sorted.OrderBy(Function(t) t.Item1)
+                    SortInfo.Add(New GridColumnSortInfo(s.Item2, s.Item3))
+                Next
+                Dim gc As Integer
+                If Integer.TryParse(CStr(root.Attribute("GroupCount")), gc) Then GroupCountCore = Math.Min(gc, SortInfo.Count)
+                Dim o = root.Element("Options")
+                If o IsNot Nothing Then
+                    Dim b As Boolean
+                    If Boolean.TryParse(CStr(o.Attribute("Editable")), b) Then OptionsBehavior.Editable = b
+                    If Boolean.TryParse(CStr(o.Attribute("MultiSelect")), b) Then OptionsSelection.MultiSelect = b
+                    If Boolean.TryParse(CStr(o.Attribute("FindAlwaysVisible")), b) Then OptionsFind.AlwaysVisible = b
+                End If
+                _rowsDirty = True
+            Finally
+                EndUpdate()
+            End Try
+        End Sub
+#End Region
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _bindingList IsNot Nothing Then RemoveHandler _bindingList.ListChanged, AddressOf OnListChanged
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+End Namespace

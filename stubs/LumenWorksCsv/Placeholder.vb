@@ -1,3 +1,0 @@
-' Stand-in: see README.md.
-Friend Module Placeholder
-End Module

@@ -1,0 +1,11 @@
+' The connection the tests use: the MariaDB database that database/load.sh creates, reached
+' through the program's own connection objects.
+Public Module TestDatabase
+
+    Public Const ConnectionString As String = "Data Source=127.0.0.1;Initial Catalog=aldatec;User ID=aldatec;Password=aldatec"
+
+    Public Sub UseTestDatabase()
+        GlobalApp.ActiveConnection = New M365Connection With {.ClientID = "Tests", .ConnectionString = ConnectionString}
+    End Sub
+
+End Module
