@@ -166,8 +166,12 @@ BEGIN
     IF EXISTS (SELECT 1 FROM Job j WHERE j.IDAsset = p_Id) THEN
       SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'This asset can not be deleted because it is used in jobs.';
     END IF;
-  ELSEIF p_Mode IN ('has_gps', 'for_gps') THEN
-    SELECT a.*, IFNULL(a.`Year`, 0) AS `year`, m.MachineName, mk.MakeName, md.ModelName
+  ELSEIF p_Mode = 'has_gps' THEN
+    SELECT a.IDAsset, a.MachineID, a.AssetID, a.GPSIdentifier, IFNULL(a.`Year`, 0) AS `Year`, m.MachineName, mk.MakeName, md.ModelName
+    FROM Asset a LEFT JOIN Machine m ON m.MachineID = a.MachineID LEFT JOIN Make mk ON mk.MakeID = a.MakeID LEFT JOIN Model md ON md.ModelID = a.ModelID
+    WHERE IFNULL(a.GPSIdentifier, '') <> '' AND IFNULL(a.Archived, 0) = 0 ORDER BY m.MachineName, a.AssetID;
+  ELSEIF p_Mode = 'for_gps' THEN
+    SELECT a.*, m.MachineName
     FROM Asset a LEFT JOIN Machine m ON m.MachineID = a.MachineID LEFT JOIN Make mk ON mk.MakeID = a.MakeID LEFT JOIN Model md ON md.ModelID = a.ModelID
     WHERE IFNULL(a.GPSIdentifier, '') <> '' AND IFNULL(a.Archived, 0) = 0 ORDER BY m.MachineName, a.AssetID;
   ELSEIF p_Mode = 'Assets' THEN

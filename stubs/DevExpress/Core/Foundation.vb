@@ -259,6 +259,7 @@ End Namespace
 
 Namespace DevExpress.Utils.Svg
     ''' <summary>An SVG image: only its bytes are kept; it is not drawn.</summary>
+    <System.ComponentModel.TypeConverter(GetType(SvgImageConverter))>
     Public Class SvgImage
         Public Sub New()
         End Sub
@@ -277,6 +278,20 @@ Namespace DevExpress.Utils.Svg
             Using fs = IO.File.OpenRead(path)
                 Return New SvgImage(fs)
             End Using
+        End Function
+    End Class
+End Namespace
+
+Namespace DevExpress.Utils.Svg
+    ''' <summary>Reads an SvgImage from the bytes a resource file holds.</summary>
+    Public Class SvgImageConverter
+        Inherits System.ComponentModel.TypeConverter
+        Public Overrides Function CanConvertFrom(context As System.ComponentModel.ITypeDescriptorContext, sourceType As Type) As Boolean
+            Return sourceType Is GetType(Byte()) OrElse MyBase.CanConvertFrom(context, sourceType)
+        End Function
+        Public Overrides Function ConvertFrom(context As System.ComponentModel.ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object) As Object
+            If TypeOf value Is Byte() Then Return New SvgImage(New IO.MemoryStream(DirectCast(value, Byte())))
+            Return MyBase.ConvertFrom(context, culture, value)
         End Function
     End Class
 End Namespace

@@ -25,10 +25,32 @@ Namespace DevExpress.Utils
         Warning
     End Enum
 
-    ''' <summary>The images of an ImageCollection as stored in a resource.</summary>
-    <Serializable>
+    ''' <summary>The images of an ImageCollection as stored in a resource: one PNG strip of square
+    ''' images, each as wide as the strip is high.</summary>
+    <Serializable, TypeConverter(GetType(ImageCollectionStreamer.BytesConverter))>
     Public Class ImageCollectionStreamer
         Public Property Images As New List(Of Image)
+
+        Public Shared Function FromStrip(data As Byte()) As ImageCollectionStreamer
+            Dim s As New ImageCollectionStreamer()
+            Using ms As New IO.MemoryStream(data), strip As New Bitmap(ms)
+                For x = 0 To strip.Width - strip.Height Step Math.Max(1, strip.Height)
+                    s.Images.Add(strip.Clone(New Rectangle(x, 0, strip.Height, strip.Height), strip.PixelFormat))
+                Next
+            End Using
+            Return s
+        End Function
+
+        Public Class BytesConverter
+            Inherits TypeConverter
+            Public Overrides Function CanConvertFrom(context As ITypeDescriptorContext, sourceType As Type) As Boolean
+                Return sourceType Is GetType(Byte()) OrElse MyBase.CanConvertFrom(context, sourceType)
+            End Function
+            Public Overrides Function ConvertFrom(context As ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object) As Object
+                If TypeOf value Is Byte() Then Return FromStrip(DirectCast(value, Byte()))
+                Return MyBase.ConvertFrom(context, culture, value)
+            End Function
+        End Class
     End Class
 
     ''' <summary>The images of an ImageCollection, with their key names.</summary>

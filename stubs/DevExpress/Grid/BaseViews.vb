@@ -286,7 +286,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             RestoreLayoutFromStream(stream, Nothing)
         End Sub
 
-        Public Sub RestoreLayoutFromStream(stream As IO.Stream, options As OptionsLayoutGrid)
+        Public Sub RestoreLayoutFromStream(stream As IO.Stream, options As DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid)
             Dim root As XElement = Nothing
             Try
                 root = XDocument.Load(stream).Root
@@ -294,14 +294,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return
             End Try
             If root Is Nothing OrElse root.Name.LocalName <> LayoutRootName Then Return
-            RestoreLayoutCore(root, If(options, New OptionsLayoutGrid()))
+            RestoreLayoutCore(root, If(options, New DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid()))
         End Sub
 
         Public Sub RestoreLayoutFromXml(path As String)
             RestoreLayoutFromXml(path, Nothing)
         End Sub
 
-        Public Sub RestoreLayoutFromXml(path As String, options As OptionsLayoutGrid)
+        Public Sub RestoreLayoutFromXml(path As String, options As DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid)
             If Not IO.File.Exists(path) Then Return
             Using fs = IO.File.OpenRead(path)
                 RestoreLayoutFromStream(fs, options)
@@ -314,7 +314,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return New XElement(LayoutRootName, New XAttribute("Name", Name))
         End Function
 
-        Protected Overridable Sub RestoreLayoutCore(root As XElement, options As OptionsLayoutGrid)
+        Protected Overridable Sub RestoreLayoutCore(root As XElement, options As DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid)
         End Sub
 #End Region
 
@@ -363,7 +363,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
 End Namespace
 
-Namespace DevExpress.XtraGrid
+Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Class OptionsColumnLayout
         Public Property AddNewColumns As Boolean = True

@@ -134,7 +134,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             c.Width = Math.Max(c.MinWidth, w)
         End Sub
 
-        Public Sub BestFitColumns()
+        Public Sub BestFitColumns(Optional applyAutoWidth As Boolean = False)
             BeginUpdate()
             For Each c In VisibleColumnsList.ToList()
                 If Not c.OptionsColumn.FixedWidth Then BestFitColumn(c)
@@ -828,7 +828,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return root
         End Function
 
-        Protected Overrides Sub RestoreLayoutCore(root As XElement, options As OptionsLayoutGrid)
+        Protected Overrides Sub RestoreLayoutCore(root As XElement, options As DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid)
             BeginUpdate()
             Try
                 Dim known As New HashSet(Of GridColumn)
