@@ -165,6 +165,13 @@ BEGIN
   RETURN v_first + v_every * FLOOR((v_target - v_first) / v_every);
 END//
 
+-- The open alerts: not removed and no job made from them yet; overdue once the date has passed or
+-- the asset's reading has reached the meter value.
+CREATE OR REPLACE VIEW PMAlertOpen AS
+SELECT al.*, to_bit(IF(al.ScheduledDate IS NOT NULL, al.ScheduledDate < CURDATE(), IFNULL(a.Reading, 0) >= al.ScheduledMeter)) AS isOverDue
+FROM PMAlert al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset
+WHERE IFNULL(al.isRemoved, 0) = 0 AND NOT EXISTS (SELECT 1 FROM Job j WHERE j.PMAlertId = al.PMAlertId)//
+
 CREATE OR REPLACE PROCEDURE `ProcPMAlert`(IN p_mode VARCHAR(50))
 BEGIN
   IF p_mode = 'CREATE_ALERT' THEN
@@ -181,14 +188,11 @@ BEGIN
       WHERE s.TimeOrMeter = 2) x
     WHERE x.due IS NOT NULL AND NOT EXISTS (SELECT 1 FROM PMAlert p WHERE p.PMScheduleID = x.PMScheduleID AND p.IDAsset = x.IDAsset AND p.ScheduledMeter = x.due);
   ELSEIF p_mode = 'SHOW_ALERT_LIST' THEN
-    -- The open alerts: not removed and no job made from them yet.
-    SELECT al.PMAlertId, s.PMName AS pmname, al.RaisedOnDate, al.ScheduledDate, al.ScheduledMeter, al.IDAsset, a.AssetID, mk.MakeName, md.ModelName, m.MachineName,
-      to_bit(IF(al.ScheduledDate IS NOT NULL, al.ScheduledDate < CURDATE(), IFNULL(a.Reading, 0) >= al.ScheduledMeter)) AS isOverDue,
+    SELECT al.PMAlertId, s.PMName AS pmname, al.RaisedOnDate, al.ScheduledDate, al.ScheduledMeter, al.IDAsset, a.AssetID, mk.MakeName, md.ModelName, m.MachineName, al.isOverDue,
       IF(al.ScheduledDate IS NOT NULL, CONCAT('Due ', DATE_FORMAT(al.ScheduledDate, '%d/%m/%Y')),
          CONCAT('Due at ', FORMAT(al.ScheduledMeter, 0), ' (reading ', FORMAT(IFNULL(a.Reading, 0), 0), ')')) AS Display
-    FROM PMAlert al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset
+    FROM PMAlertOpen al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset
     LEFT JOIN Machine m ON m.MachineID = a.MachineID LEFT JOIN Make mk ON mk.MakeID = a.MakeID LEFT JOIN Model md ON md.ModelID = a.ModelID
-    WHERE IFNULL(al.isRemoved, 0) = 0 AND NOT EXISTS (SELECT 1 FROM Job j WHERE j.PMAlertId = al.PMAlertId)
     ORDER BY a.AssetID, IFNULL(al.ScheduledDate, al.RaisedOnDate);
   END IF;
 END//
@@ -282,8 +286,7 @@ BEGIN
   UNION ALL
   SELECT a.IDAsset, a.MachineID, m.MachineName, a.AssetID, 'PM', al.PMAlertId, DATE(IFNULL(al.ScheduledDate, al.RaisedOnDate)), DATE(IFNULL(al.ScheduledDate, al.RaisedOnDate)), 'LightBlue',
     CONCAT('PM ', s.PMName, IF(al.ScheduledMeter IS NULL, '', CONCAT(' - due at ', FORMAT(al.ScheduledMeter, 0))))
-  FROM PMAlert al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset LEFT JOIN Machine m ON m.MachineID = a.MachineID
-  WHERE IFNULL(al.isRemoved, 0) = 0 AND NOT EXISTS (SELECT 1 FROM Job j WHERE j.PMAlertId = al.PMAlertId);
+  FROM PMAlertOpen al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset LEFT JOIN Machine m ON m.MachineID = a.MachineID;
   IF p_mode = 'tooltip' THEN
     SELECT GROUP_CONCAT(t.Description ORDER BY t.StartDate, t.Id SEPARATOR '\n') AS tooltip FROM tmp_schedule t
     WHERE t.IDAsset = p_Id AND t.color = p_color AND DATE(p_FromDate) BETWEEN t.StartDate AND t.FinishDate HAVING COUNT(*) > 0;

@@ -150,3 +150,104 @@ BEGIN
 END//
 
 DELIMITER ;
+
+-- Area E, the procedures written from their callers (Lib/InventoryItem.vb, Lib/InventoryUtils.vb,
+-- Lib/invstock.vb, Lib/Administration.vb, Lib/DAL/UBDRefExtended.vb and the forms that use them).
+DELIMITER //
+
+CREATE OR REPLACE PROCEDURE `spInventory`(IN p_mode VARCHAR(50), IN p_Id BIGINT, IN p_ids LONGTEXT)
+BEGIN
+  CASE p_mode
+  WHEN 'delete' THEN
+    DELETE FROM InventoryItemAsset WHERE InventoryItemID = p_Id;
+    DELETE FROM InventoryItemSupplier WHERE InventoryItemID = p_Id;
+    DELETE FROM InvStock WHERE InventoryItemID = p_Id;
+    DELETE FROM PMInventory WHERE InventoryItemID = p_Id;
+    DELETE FROM InventoryItem WHERE InventoryItemID = p_Id;
+  WHEN 'save_InventoryItemAsset' THEN
+    -- @ids: the IDAsset list the item is linked to, replacing the links it had.
+    DELETE FROM InventoryItemAsset WHERE InventoryItemID = p_Id;
+    INSERT INTO InventoryItemAsset (InventoryItemID, MachineId, IDAsset)
+    SELECT p_Id, a.MachineID, a.IDAsset FROM Asset a WHERE FIND_IN_SET(a.IDAsset, REPLACE(IFNULL(p_ids, ''), ' ', '')) > 0;
+  WHEN 'machine' THEN
+    SELECT m.MachineID, m.MachineName FROM Machine m ORDER BY m.DisplayOrder, m.MachineName;
+  WHEN 'asset' THEN
+    -- @id: the asset type, 0 or NULL for all.
+    SELECT a.IDAsset, a.MachineID, a.AssetID, CONCAT(a.AssetID, IF(IFNULL(a.Description, '') = '', '', CONCAT(' - ', a.Description))) AS DisplayName
+    FROM Asset a WHERE IFNULL(a.Archived, 0) = 0 AND (IFNULL(p_Id, 0) = 0 OR a.MachineID = p_Id) ORDER BY a.AssetID;
+  WHEN 'InventoryAsset' THEN
+    SELECT ia.InventoryItemID, ia.MachineId, m.MachineName, ia.IDAsset FROM InventoryItemAsset ia LEFT JOIN Machine m ON m.MachineID = ia.MachineId
+    WHERE ia.InventoryItemID = p_Id ORDER BY m.MachineName;
+  ELSE BEGIN END;
+  END CASE;
+END//
+
+-- StockQuantity: on hand over all stores; TotalEstQty: estimated for the jobs not completed.
+CREATE OR REPLACE PROCEDURE `CSP__InventoryItem_SelectAll_WithDetails`()
+BEGIN
+  SELECT i.*, mf.ManufacturerName, t.Description AS InventoryTypeDescription, u.MeasureUnitDescription, tx.TaxDescription,
+    IFNULL((SELECT SUM(s.StockQuantity) FROM InvStock s WHERE s.InventoryItemID = i.InventoryItemID), 0) AS StockQuantity,
+    IFNULL((SELECT SUM(ji.EstQty) FROM JobInventory ji INNER JOIN Job j ON j.JobID = ji.JobID WHERE ji.InventoryItemID = i.InventoryItemID AND IFNULL(j.JobStatusID, 0) <> 1), 0) AS TotalEstQty
+  FROM InventoryItem i LEFT JOIN Manufacturer mf ON mf.ManufacturerID = i.ManufacturerID LEFT JOIN InventoryType t ON t.InventoryTypeID = i.InventoryTypeID
+  LEFT JOIN MeasureUnit u ON u.MeasureUnitID = i.MeasureUnitID LEFT JOIN Tax tx ON tx.TaxID = i.TaxID
+  ORDER BY i.Code;
+END//
+
+CREATE OR REPLACE PROCEDURE `CSP__InvStock_SelectStockQuantity_ByInventoryItemID`(IN p_InventoryItemID BIGINT)
+BEGIN
+  SELECT IFNULL(SUM(s.StockQuantity), 0) AS StockQuantity FROM InvStock s WHERE s.InventoryItemID = p_InventoryItemID;
+END//
+
+-- The stores that keep the item.
+CREATE OR REPLACE PROCEDURE `CSP__Store_SelectAll_ByInventoryItemID`(IN p_InventoryItemID BIGINT)
+BEGIN
+  SELECT st.* FROM Store st WHERE EXISTS (SELECT 1 FROM InvStock s WHERE s.StoreID = st.StoreID AND s.InventoryItemID = p_InventoryItemID) ORDER BY st.StoreDescription;
+END//
+
+CREATE OR REPLACE PROCEDURE `InvStockBarcode`(IN p_mode VARCHAR(50), IN p_barcode VARCHAR(255))
+BEGIN
+  IF p_mode = 'store_list' THEN
+    SELECT st.StoreID AS storeid, st.StoreCode, st.StoreDescription FROM Store st WHERE IFNULL(st.Active, 0) = 1 ORDER BY st.StoreCode;
+  ELSEIF p_mode = 'SELECT_INVENTORY' THEN
+    SELECT i.InventoryItemID, i.Code AS code, i.Description FROM InventoryItem i
+    WHERE IFNULL(i.Active, 0) = 1 AND (i.Barcode = TRIM(p_barcode) OR i.Code = TRIM(p_barcode)) ORDER BY i.Barcode = TRIM(p_barcode) DESC LIMIT 1;
+  END IF;
+END//
+
+-- Street directory (UBD) lookups.
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAllStreets`()
+BEGIN
+  SELECT DISTINCT u.StreetName FROM UBDRef u WHERE IFNULL(u.StreetName, '') <> '' ORDER BY u.StreetName;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAllStreets_BySuburb`(IN p_Suburb VARCHAR(100))
+BEGIN
+  SELECT DISTINCT u.StreetName FROM UBDRef u WHERE u.Suburb = p_Suburb AND IFNULL(u.StreetName, '') <> '' ORDER BY u.StreetName;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAllSuburbs`()
+BEGIN
+  SELECT DISTINCT u.Suburb FROM UBDRef u WHERE IFNULL(u.Suburb, '') <> '' ORDER BY u.Suburb;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAllSuburbs_ByStreetName`(IN p_StreetName VARCHAR(100))
+BEGIN
+  SELECT DISTINCT u.Suburb FROM UBDRef u WHERE u.StreetName = p_StreetName AND IFNULL(u.Suburb, '') <> '' ORDER BY u.Suburb;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAll_StreetTypes`()
+BEGIN
+  SELECT DISTINCT u.StreetType FROM UBDRef u WHERE IFNULL(u.StreetType, '') <> '' ORDER BY u.StreetType;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectAllStreetType_BySuburbAndStreet`(IN p_Suburb VARCHAR(100), IN p_StreetName VARCHAR(100))
+BEGIN
+  SELECT DISTINCT u.StreetType FROM UBDRef u WHERE u.Suburb = p_Suburb AND u.StreetName = p_StreetName AND IFNULL(u.StreetType, '') <> '' ORDER BY u.StreetType;
+END//
+
+CREATE OR REPLACE PROCEDURE `UBDRef_SelectUBDRef_ByVars`(IN p_StreetName VARCHAR(100), IN p_Suburb VARCHAR(100), IN p_StreetType VARCHAR(5))
+BEGIN
+  SELECT u.* FROM UBDRef u WHERE u.StreetName = p_StreetName AND u.Suburb = p_Suburb AND (IFNULL(p_StreetType, '') = '' OR u.StreetType = p_StreetType) ORDER BY u.UBDRefID LIMIT 1;
+END//
+
+DELIMITER ;

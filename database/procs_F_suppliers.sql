@@ -155,3 +155,130 @@ BEGIN
 END//
 
 DELIMITER ;
+
+-- Area F, the procedures written from their callers (Lib/DAL/Supplier.vb, Lib/DAL/SupplierContact.vb,
+-- Lib/Labourer.vb, Lib/DAL/SiteAddress.vb, Lib/DAL/siteaddress.2.vb, Lib/DAL/PortfolioTypeExtended.vb
+-- and the forms that use them). Labourers are the operators (contacts) of a supplier.
+DELIMITER //
+
+CREATE OR REPLACE PROCEDURE `CSP__Supplier_SelectAll_WithDetails`(IN p_Id INT)
+BEGIN
+  SELECT s.*, t.TypeName AS SupplierTypeName, st.StateName, st.StateCode, c.CountryName
+  FROM Supplier s LEFT JOIN SupplierType t ON t.SupplierTypeID = s.SupplierTypeID LEFT JOIN State st ON st.StateID = s.State LEFT JOIN Country c ON c.CountryID = s.Country
+  WHERE IFNULL(p_Id, 0) <= 0 OR s.SupplierID = p_Id ORDER BY s.Name;
+END//
+
+CREATE OR REPLACE PROCEDURE `CSP__Supplier_SelectAll_ByInventoryItemID`(IN p_InventoryItemID INT)
+BEGIN
+  SELECT s.* FROM Supplier s WHERE EXISTS (SELECT 1 FROM InventoryItemSupplier x WHERE x.SupplierID = s.SupplierID AND x.InventoryItemID = p_InventoryItemID) ORDER BY s.Name;
+END//
+
+CREATE OR REPLACE PROCEDURE `PortfolioType_SelectAllWithCountOperators`()
+BEGIN
+  SELECT t.*, (SELECT COUNT(DISTINCT p.LabourerID) FROM OperatorPortfolio p WHERE p.PortfolioTypeID = t.PortfolioTypeID) AS NoOfOperators
+  FROM PortfolioType t ORDER BY t.DisplayOrder, t.TypeName;
+END//
+
+-- Labourer rows with their labour type (Type) and supplier (Supplier).
+CREATE OR REPLACE PROCEDURE `ProcLabourer`(IN p_Id BIGINT, IN p_mode VARCHAR(50), IN p_typeId BIGINT, IN p_SupplierId BIGINT, IN p_Ids LONGTEXT)
+BEGIN
+  IF p_mode = 'getByID' THEN
+    SELECT l.* FROM Labourer l WHERE l.LabourerID = p_Id;
+  ELSEIF p_mode = 'SEARCH' THEN
+    SELECT l.LabourerID, l.SupplierID, l.LabourTypeID, l.Name, lt.Description AS Type, s.Name AS Supplier, l.ContactPhone, l.Email
+    FROM Labourer l LEFT JOIN LabourType lt ON lt.LabourTypeID = l.LabourTypeID LEFT JOIN Supplier s ON s.SupplierID = l.SupplierID
+    WHERE IFNULL(p_typeId, 0) = 0 OR l.LabourTypeID = p_typeId ORDER BY l.Name;
+  ELSEIF p_mode = 'email' THEN
+    -- A supplier's operators; those in @Ids come ticked.
+    SELECT l.LabourerID, l.Name, l.ContactPhone, l.Email, to_bit(FIND_IN_SET(l.LabourerID, REPLACE(IFNULL(p_Ids, ''), ' ', '')) > 0) AS chk
+    FROM Labourer l WHERE l.SupplierID = p_SupplierId ORDER BY l.Name;
+  ELSEIF p_mode = 'delete' THEN
+    DELETE FROM OperatorPortfolioUser WHERE OperatorPortfolioID IN (SELECT p.OperatorPortfolioID FROM OperatorPortfolio p WHERE p.LabourerID = p_Id);
+    DELETE FROM OperatorPortfolio WHERE LabourerID = p_Id;
+    DELETE FROM PMLabour WHERE LabourerID = p_Id;
+    UPDATE Job j SET j.LeadMechanicId = NULL WHERE j.LeadMechanicId = p_Id;
+    DELETE FROM Labourer WHERE LabourerID = p_Id;
+  END IF;
+END//
+
+CREATE OR REPLACE PROCEDURE `spSearchLabourer`(IN p_SupplierID INT, IN p_SupplierTypeID INT)
+BEGIN
+  SELECT l.LabourerID, l.SupplierID, l.LabourTypeID, l.Name, l.ContactPhone, l.Email, s.Name AS SupplierName, s.SupplierTypeID, lt.Description AS Type
+  FROM Labourer l LEFT JOIN Supplier s ON s.SupplierID = l.SupplierID LEFT JOIN LabourType lt ON lt.LabourTypeID = l.LabourTypeID
+  WHERE (p_SupplierID IS NULL OR l.SupplierID = p_SupplierID) AND (p_SupplierTypeID IS NULL OR s.SupplierTypeID = p_SupplierTypeID) ORDER BY l.Name;
+END//
+
+-- The operators of a supplier (0: those of no supplier); @Id > 0: that operator only.
+CREATE OR REPLACE PROCEDURE `spManageOperators`(IN p_SupplierID BIGINT, IN p_mode VARCHAR(50), IN p_Id INT)
+BEGIN
+  IF p_mode = 'Search' THEN
+    SELECT l.LabourerID, l.SupplierID, l.LabourTypeID, l.Name, l.Name AS displayName, l.ContactPhone, l.Email, lt.Description AS Type
+    FROM Labourer l LEFT JOIN LabourType lt ON lt.LabourTypeID = l.LabourTypeID
+    WHERE IFNULL(l.SupplierID, 0) = IFNULL(p_SupplierID, 0) AND (IFNULL(p_Id, 0) = 0 OR l.LabourerID = p_Id) ORDER BY l.Name;
+  END IF;
+END//
+
+CREATE OR REPLACE PROCEDURE `spSupplierContact`(IN p_Id INT, IN p_mode VARCHAR(50))
+BEGIN
+  IF p_mode = 'contacts_by_supplier' THEN
+    SELECT l.LabourerID, l.SupplierID, l.Name, l.ContactPhone, l.Email FROM Labourer l WHERE l.SupplierID = p_Id ORDER BY l.Name;
+  END IF;
+END//
+
+-- supplier_asset_types: the asset types of the supplier's assets; assets: the supplier's assets of
+-- the chosen types (@id > 0: that asset only), without those out of service unless asked.
+CREATE OR REPLACE PROCEDURE `spSupplierScreen`(IN p_SupplierID BIGINT, IN p_mode VARCHAR(50), IN p_id BIGINT, IN p_SelectedMachineIDs LONGTEXT, IN p_IncludeOutOfService BOOLEAN)
+BEGIN
+  IF p_mode = 'supplier_asset_types' THEN
+    SELECT DISTINCT m.MachineID AS id, m.MachineName AS name, m.DisplayOrder FROM Machine m INNER JOIN Asset a ON a.MachineID = m.MachineID
+    WHERE a.SupplierID = p_SupplierID ORDER BY m.DisplayOrder, m.MachineName;
+  ELSEIF p_mode = 'assets' THEN
+    SELECT a.IDAsset, a.MachineID, m.MachineName, a.AssetID, mk.MakeName, md.ModelName, a.`Year`, a.Archived, a.Rego, a.Serial, a.OutOfService, a.GPSIdentifier
+    FROM Asset a LEFT JOIN Machine m ON m.MachineID = a.MachineID LEFT JOIN Make mk ON mk.MakeID = a.MakeID LEFT JOIN Model md ON md.ModelID = a.ModelID
+    WHERE a.SupplierID = p_SupplierID AND (IFNULL(p_id, 0) = 0 OR a.IDAsset = p_id)
+      AND (IFNULL(p_SelectedMachineIDs, '') = '' OR FIND_IN_SET(a.MachineID, REPLACE(p_SelectedMachineIDs, ' ', '')) > 0)
+      AND (IFNULL(p_IncludeOutOfService, 0) = 1 OR IFNULL(a.OutOfService, 0) = 0)
+    ORDER BY m.MachineName, a.AssetID;
+  END IF;
+END//
+
+-- by_id and all_siteaddress_contact give the same columns (frmJob copies one onto the other).
+CREATE OR REPLACE PROCEDURE `spSiteAddressContact`(IN p_ID BIGINT, IN p_mode VARCHAR(50))
+BEGIN
+  IF p_mode IN ('by_id', 'all_siteaddress_contact') THEN
+    SELECT c.id, c.SiteAddressID, c.Name, c.Email, c.Phone, c.Position, c.SiteAddContactTags, c.isSendWebDocket,
+      CONCAT(IFNULL(c.Name, ''), IF(IFNULL(c.Phone, '') = '', '', CONCAT(' (', c.Phone, ')'))) AS ContactNameWithPhone
+    FROM SiteAddressContact c WHERE (p_mode = 'by_id' AND c.id = p_ID) OR (p_mode = 'all_siteaddress_contact' AND c.SiteAddressID = p_ID) ORDER BY c.Name;
+  ELSEIF p_mode = 'delete' THEN
+    UPDATE Job j SET j.SiteAddressContactId = NULL WHERE j.SiteAddressContactId = p_ID;
+    DELETE FROM SiteAddressContact WHERE id = p_ID;
+  END IF;
+END//
+
+-- Site addresses of a customer (0 or NULL: all); @mode 1 active, 2 archived, other all; @Id > 0
+-- that site only; @SiteName a part of the name.
+CREATE OR REPLACE PROCEDURE `SiteAddress_Select_ByCustomerID`(IN p_CustomerID INT, IN p_mode SMALLINT, IN p_Id INT, IN p_SiteName VARCHAR(255))
+BEGIN
+  SELECT sa.*, st.StateCode, to_bit(NOT IFNULL(sa.S_isArchive, 0)) AS Active, c.Name AS CustomerName
+  FROM SiteAddress sa LEFT JOIN State st ON st.StateID = sa.State LEFT JOIN Supplier c ON c.SupplierID = sa.CustomerID
+  WHERE (IFNULL(p_CustomerID, 0) = 0 OR sa.CustomerID = p_CustomerID) AND (IFNULL(p_Id, 0) = 0 OR sa.SiteAddressID = p_Id)
+    AND (IFNULL(p_mode, 0) NOT IN (1, 2) OR (p_mode = 1 AND IFNULL(sa.S_isArchive, 0) = 0) OR (p_mode = 2 AND sa.S_isArchive = 1))
+    AND (IFNULL(p_SiteName, '') = '' OR sa.Name LIKE CONCAT('%', p_SiteName, '%'))
+  ORDER BY sa.Name;
+END//
+
+CREATE OR REPLACE PROCEDURE `SiteAddress_CanDelete`(IN p_SiteAddressID INT)
+BEGIN
+  SELECT to_bit(NOT EXISTS (SELECT 1 FROM Job j WHERE j.SiteAddressID = p_SiteAddressID)) AS candelete;
+END//
+
+-- The jobs not completed at the site take its address again.
+CREATE OR REPLACE PROCEDURE `SiteAddress_UpdateBooking_Pickup_Delivery`(IN p_SiteAddressID BIGINT)
+BEGIN
+  UPDATE Job j INNER JOIN SiteAddress sa ON sa.SiteAddressID = j.SiteAddressID
+  SET j.SiteJobNumber = sa.SiteJobNumber, j.IsLot = sa.IsLot, j.StreetNum = sa.StreetNum, j.StreetName = sa.StreetName, j.StreetType = sa.StreetType, j.Suburb = sa.Suburb,
+    j.State = sa.State, j.hasCorner = sa.hasCorner, j.CornerStreetName = sa.CornerStreetName, j.CornerStreetType = sa.CornerStreetType, j.PostalCode = sa.PostalCode
+  WHERE j.SiteAddressID = p_SiteAddressID AND IFNULL(j.JobStatusID, 0) <> 1;
+END//
+
+DELIMITER ;

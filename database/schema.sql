@@ -892,6 +892,22 @@ CREATE TABLE IF NOT EXISTS `ImportTemplate` (
   `UpdateVer` BINARY(8) NULL DEFAULT (UNHEX(LPAD(HEX(NEXT VALUE FOR rowver_seq),16,"0")))
 );
 CREATE OR REPLACE TRIGGER `ImportTemplate_UpdateVer` BEFORE UPDATE ON `ImportTemplate` FOR EACH ROW SET NEW.UpdateVer = UNHEX(LPAD(HEX(NEXT VALUE FOR rowver_seq),16,"0"));
+-- The Excel import (procImport): the tables a sheet can be imported into, each with the procedure
+-- that takes one sheet row, and the columns that procedure takes (par = its parameter name).
+CREATE TABLE IF NOT EXISTS `ImportTable` (
+  `id` INT NOT NULL PRIMARY KEY,
+  `name` VARCHAR(100) NULL,
+  `sp` VARCHAR(64) NULL,
+  `SubMode` VARCHAR(50) NULL
+);
+CREATE TABLE IF NOT EXISTS `ImportColumn` (
+  `ImportTableID` INT NOT NULL,
+  `SeqNo` INT NOT NULL,
+  `excelcol` VARCHAR(100) NULL,
+  `par` VARCHAR(64) NULL,
+  `isrequired` BOOLEAN NULL DEFAULT 0,
+  PRIMARY KEY (`ImportTableID`, `SeqNo`)
+);
 CREATE TABLE IF NOT EXISTS `Report` (
   `ReportID` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `ReportGroupID` INT NULL,

@@ -119,3 +119,16 @@ INSERT INTO SystemSettingExt (SupplierWorksheetEmailSubject) SELECT NULL FROM DU
 INSERT INTO SMTPSetting (Port) SELECT 25 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SMTPSetting);
 
 INSERT INTO SystemGeneratedNo (WorkOrderNumber) SELECT 0 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SystemGeneratedNo);
+
+-- The tables the Excel import (frmImport, ctrSheet) can fill: a sheet named like the table is
+-- mapped to it, and sheet columns named like excelcol to the parameters.
+INSERT IGNORE INTO ImportTable (id, name, sp, SubMode) VALUES
+  (1, 'Supplier Types', 'spImportSupplierType', NULL),
+  (2, 'PM Schedules', 'spImportPMSchedule', NULL);
+INSERT IGNORE INTO ImportColumn (ImportTableID, SeqNo, excelcol, par, isrequired) VALUES
+  (1, 1, 'Type Name', '@TypeName', 1), (1, 2, 'Color', '@Color', 0),
+  (2, 1, 'PM Name', '@PMName', 1), (2, 2, 'Job Type', '@JobType', 1), (2, 3, 'Job Status', '@JobStatus', 0),
+  (2, 4, 'Job Priority', '@JobPriority', 0), (2, 5, 'Schedule Type', '@ScheduleType', 1), (2, 6, 'Every', '@EveryUnit', 1),
+  (2, 7, 'Frequency', '@Frequency', 1), (2, 8, 'First Start', '@FirstStart', 0), (2, 9, 'Trigger Unit', '@TriggerUnit', 1),
+  (2, 10, 'Trigger Type', '@TriggerType', 0), (2, 11, 'Est Duration', '@EstDuration', 0), (2, 12, 'Description', '@Description', 0),
+  (2, 13, 'Asset IDs', '@AssetIDs', 0);

@@ -235,10 +235,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             LayoutChanged()
         End Sub
 
-        Public Sub Invalidate()
-            If IsShown Then _grid.Invalidate(True)
-        End Sub
-
         ''' <summary>The list the view shows (a DataView for a DataTable).</summary>
         Public Overridable ReadOnly Property DataSource As Object
             Get

@@ -38,23 +38,13 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property OptionsClipboard As New OptionsClipboard()
 
         Public Event FocusedRowChanged As FocusedRowChangedEventHandler
-        Public Event FocusedColumnChanged As EventHandler
-        Public Event CellValueChanged As CellValueChangedEventHandler
+                Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CustomRowFilter As RowFilterEventHandler
         Public Event RowCountChanged As EventHandler
-        Public Event SelectionChanged As EventHandler
-        Public Event ShowingEditor As CancelEventHandler
+                Public Event ShowingEditor As CancelEventHandler
         Public Event ShownEditor As EventHandler
-        Public Event HiddenEditor As EventHandler
-
+        
 #Region "Columns"
-        ''' <summary>The visible columns in their order.</summary>
-        Public ReadOnly Property VisibleColumns As IList(Of GridColumn)
-            Get
-                Return VisibleColumnsList.AsReadOnly()
-            End Get
-        End Property
-
         Friend Sub SetColumnVisibleIndex(c As GridColumn, index As Integer)
             VisibleColumnsList.Remove(c)
             If index >= 0 Then VisibleColumnsList.Insert(Math.Min(index, VisibleColumnsList.Count), c)
@@ -90,14 +80,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If _focusedColumn Is value Then Return
                 _focusedColumn = value
                 If IsShown Then GridControl.ShowFocus()
-                RaiseEvent FocusedColumnChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
         Friend Sub SetFocusedColumnFromGrid(c As GridColumn)
             If _focusedColumn Is c Then Return
             _focusedColumn = c
-            RaiseEvent FocusedColumnChanged(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>Makes a visible column for each field of the data source.</summary>
@@ -168,10 +156,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If _bindingList IsNot Nothing Then AddHandler _bindingList.ListChanged, AddressOf OnListChanged
                 If Columns.Count = 0 AndAlso _props IsNot Nothing AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
             End If
-            MyBase.OnDataSourceChanged()
             _focused = GridControl.InvalidRowHandle
             _selected.Clear()
             RefreshData()
+            MyBase.OnDataSourceChanged()
         End Sub
 
         Protected Overrides Sub OnGridControlChanged()
@@ -188,7 +176,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then
                 _props = ListBindingHelper.GetListItemProperties(_list)
             End If
-            RefreshData()
+            ' Rows are read again when next asked for, or when the grid next shows them, so that
+            ' filling a bound table row by row reads it once.
+            _rowsDirty = True
+            If UpdateLevel = 0 AndAlso IsShown Then GridControl.RequestRefresh()
         End Sub
 
         ''' <summary>Reads the rows again from the data source and shows them.</summary>
@@ -320,17 +311,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return IsValidRowHandle(rowHandle)
         End Function
 
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Return rowHandle = GridControl.NewItemRowHandle
-        End Function
-
-        ''' <summary>The index in the data source of a shown row.</summary>
-        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
-            If Not IsValidRowHandle(rowHandle) Then Return GridControl.InvalidRowHandle
-            Return _rows(rowHandle)
-        End Function
-
-        Public Function GetRowHandle(dataSourceIndex As Integer) As Integer
+        Friend Function GetRowHandle(dataSourceIndex As Integer) As Integer
             EnsureRows()
             Dim h = _rows.IndexOf(dataSourceIndex)
             Return If(h < 0, GridControl.InvalidRowHandle, h)
@@ -351,10 +332,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRow(FocusedRowHandle)
         End Function
 
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(FocusedRowHandle)
-        End Function
-
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
             If column Is Nothing Then Return Nothing
             Return GetRowCellValue(rowHandle, column.FieldName)
@@ -363,14 +340,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             If Not IsValidRowHandle(rowHandle) Then Return Nothing
             Return GetListValue(_rows(rowHandle), fieldName)
-        End Function
-
-        Public Function GetFocusedRowCellValue(fieldName As String) As Object
-            Return GetRowCellValue(FocusedRowHandle, fieldName)
-        End Function
-
-        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return GetRowCellValue(FocusedRowHandle, column)
         End Function
 
         ''' <summary>Writes a cell's value into the data source and raises CellValueChanged.</summary>
@@ -402,10 +371,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 c = New GridColumn With {.FieldName = fieldName}
             End If
             SetRowCellValue(rowHandle, c, value)
-        End Sub
-
-        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
-            SetRowCellValue(FocusedRowHandle, fieldName, value)
         End Sub
 
         Friend Shared Function ConvertValue(value As Object, t As Type, dbNull As Boolean) As Object
@@ -462,20 +427,20 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Try
         End Sub
 
-        ''' <summary>Adds an item to the data source, focuses it and raises InitNewRow.</summary>
+        ''' <summary>Adds an item to the data source, focuses it and raises InitNewRow before it is committed.</summary>
         Public Overridable Sub AddNewRow()
             Dim bl = _bindingList
             If bl Is Nothing OrElse Not bl.AllowNew Then Return
             Dim item = bl.AddNew()
-            Dim ed = TryCast(item, IEditableObject)
-            If ed IsNot Nothing Then ed.EndEdit()
             RefreshData()
-            Dim listIndex = _list.IndexOf(item)
-            Dim h = GetRowHandle(listIndex)
+            Dim h = GetRowHandle(_list.IndexOf(item))
             If h >= 0 Then
                 FocusedRowHandle = h
                 OnInitNewRow(h)
             End If
+            Dim ed = TryCast(item, IEditableObject)
+            If ed IsNot Nothing Then ed.EndEdit()
+            RefreshData()
         End Sub
 
         Protected Overridable Sub OnInitNewRow(rowHandle As Integer)
@@ -515,18 +480,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             FocusedRowHandle = 0
         End Sub
 
-        Public Sub MoveLast()
-            FocusedRowHandle = RowCount - 1
-        End Sub
-
-        Public Sub MoveNext()
-            FocusedRowHandle = FocusedRowHandle + 1
-        End Sub
-
-        Public Sub MovePrev()
-            FocusedRowHandle = Math.Max(0, FocusedRowHandle - 1)
-        End Sub
-
         Public Sub MakeRowVisible(rowHandle As Integer)
             If IsShown Then GridControl.MakeRowVisible(rowHandle)
         End Sub
@@ -550,29 +503,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public Function IsRowSelected(rowHandle As Integer) As Boolean
-            Return GetSelectedRows().Contains(rowHandle)
-        End Function
-
         Public Sub SelectRow(rowHandle As Integer)
             If Not OptionsSelection.MultiSelect OrElse Not IsValidRowHandle(rowHandle) Then Return
             If _selected.Add(rowHandle) Then SelectionChangedCore()
-        End Sub
-
-        Public Sub UnselectRow(rowHandle As Integer)
-            If _selected.Remove(rowHandle) Then SelectionChangedCore()
-        End Sub
-
-        Public Sub SelectRange(startRowHandle As Integer, endRowHandle As Integer)
-            BeginSelection()
-            For h = Math.Min(startRowHandle, endRowHandle) To Math.Max(startRowHandle, endRowHandle)
-                SelectRow(h)
-            Next
-            EndSelection()
-        End Sub
-
-        Public Sub SelectAll()
-            SelectRange(0, RowCount - 1)
         End Sub
 
         Public Sub ClearSelection()
@@ -593,7 +526,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub SelectionChangedCore()
             If _selectionLevel > 0 Then Return
             If IsShown Then GridControl.ShowSelection()
-            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>Takes the selection the user made in the grid.</summary>
@@ -602,7 +534,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If n.SetEquals(_selected) Then Return
             _selected.Clear()
             _selected.UnionWith(n)
-            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 #End Region
 
@@ -620,19 +551,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If IsShown Then GridControl.ShowFindText(value)
             End Set
         End Property
-
-        Public Sub ApplyFindFilter(text As String)
-            FindFilterText = text
-        End Sub
-
-        Public Sub ShowFindPanel()
-            If IsShown Then GridControl.ShowFindPanel(True)
-        End Sub
-
-        Public Sub HideFindPanel()
-            FindFilterText = ""
-            If IsShown Then GridControl.ShowFindPanel(False)
-        End Sub
 
         ''' <summary>The editor settings of a cell: the column's ColumnEdit unless CustomRowCellEdit sets another.</summary>
         Public Overridable Function GetRowCellRepositoryItem(rowHandle As Integer, column As GridColumn) As DevExpress.XtraEditors.Repository.RepositoryItem
@@ -683,19 +601,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _activeEditor IsNot Nothing OrElse (IsShown AndAlso GridControl.IsTableEditing)
-            End Get
-        End Property
-
-        Public ReadOnly Property EditingValue As Object
-            Get
-                If _activeEditor IsNot Nothing Then Return _activeEditor.EditValue
-                Return If(IsShown, GridControl.TableEditingValue, Nothing)
-            End Get
-        End Property
-
         Friend Function RaiseShowingEditor() As Boolean
             Dim e As New CancelEventArgs()
             RaiseEvent ShowingEditor(Me, e)
@@ -704,7 +609,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Sub SetActiveEditor(editor As DevExpress.XtraEditors.BaseEdit)
             _activeEditor = editor
-            If editor IsNot Nothing Then RaiseEvent ShownEditor(Me, EventArgs.Empty) Else RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            If editor IsNot Nothing Then RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
         Friend Sub RaiseShownEditor()
@@ -727,9 +632,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If IsShown Then GridControl.EndCellEdit(True)
         End Sub
 
-        Public Sub HideEditor()
-            If IsShown Then GridControl.EndCellEdit(False)
-        End Sub
 #End Region
 
 #Region "Export"

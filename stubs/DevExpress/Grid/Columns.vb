@@ -204,17 +204,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                If _view Is Nothing Then Return -1
-                Return _view.Columns.IndexOf(Me)
-            End Get
-        End Property
-
-        Public Sub BestFit()
-            If _view IsNot Nothing Then _view.BestFitColumn(Me)
-        End Sub
-
         Private Sub Changed(dataChanged As Boolean)
             If _view Is Nothing Then Return
             If dataChanged Then _view.RefreshData() Else _view.LayoutChanged()
@@ -341,12 +330,6 @@ Namespace DevExpress.XtraGrid.Columns
             For Each i In infos
                 Add(i)
             Next
-        End Sub
-
-        Public Sub ClearAndAddRange(infos As GridColumnSortInfo(), Optional groupCount As Integer = 0)
-            Clear()
-            AddRange(infos)
-            _view.GroupCountCore = Math.Min(groupCount, Count)
         End Sub
 
         Public Function IndexOfColumn(column As GridColumn) As Integer

@@ -154,7 +154,6 @@ Namespace DevExpress.XtraGrid
                 If value IsNot Nothing Then value.AttachControl(Me)
             End Set
         End Property
-        Public Property ExternalRepository As Object
         Public Property ShowOnlyPredefinedDetails As Boolean
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel()
 
@@ -214,12 +213,6 @@ Namespace DevExpress.XtraGrid
         End Property
 
         Public ReadOnly Property DefaultView As BaseView
-            Get
-                Return _mainView
-            End Get
-        End Property
-
-        Public ReadOnly Property FocusedView As BaseView
             Get
                 Return _mainView
             End Get
@@ -560,18 +553,6 @@ Namespace DevExpress.XtraGrid
 #End Region
 
 #Region "Editing"
-        Friend ReadOnly Property IsTableEditing As Boolean
-            Get
-                Return Table.IsCurrentCellInEditMode
-            End Get
-        End Property
-
-        Friend ReadOnly Property TableEditingValue As Object
-            Get
-                Return If(Table.CurrentCell Is Nothing, Nothing, Table.CurrentCell.EditedFormattedValue)
-            End Get
-        End Property
-
         ''' <summary>Opens the cell's editor: its repository item's editor over the cell, else the table's own.</summary>
         Friend Sub BeginCellEdit(h As Integer, c As GridColumn)
             Dim v = View

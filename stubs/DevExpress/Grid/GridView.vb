@@ -232,9 +232,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub ExpandGroupRow(rowHandle As Integer)
         End Sub
 
-        Public Sub CollapseGroupRow(rowHandle As Integer)
-        End Sub
-
         Public Overrides Function GetRowCellRepositoryItem(rowHandle As Integer, column As GridColumn) As DevExpress.XtraEditors.Repository.RepositoryItem
             Dim e As New CustomRowCellEditEventArgs(rowHandle, column, column.ColumnEdit)
             RaiseEvent CustomRowCellEdit(Me, e)
