@@ -20,6 +20,10 @@ if [ ! -f "$cfg" ]; then
 XML
 fi
 export MONO_IOMAP=all
+# The outside web hosts and the mail server, on 127.0.0.1 (HTTP 8787, SMTP 2525).
+if ! (exec 3<>/dev/tcp/127.0.0.1/8787) 2>/dev/null; then
+  mono stubs/HostStandIns/bin/Release/net48/HostStandIns.exe --http 127.0.0.1:8787 --smtp 2525 --data "$PWD/run/hoststandins-data" >/dev/null 2>&1 &
+fi
 if [ -z "$DISPLAY" ]; then
   exec xvfb-run -a mono "$out/Aldatec.exe" "$@"
 else

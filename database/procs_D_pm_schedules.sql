@@ -188,7 +188,7 @@ BEGIN
       WHERE s.TimeOrMeter = 2) x
     WHERE x.due IS NOT NULL AND NOT EXISTS (SELECT 1 FROM PMAlert p WHERE p.PMScheduleID = x.PMScheduleID AND p.IDAsset = x.IDAsset AND p.ScheduledMeter = x.due);
   ELSEIF p_mode = 'SHOW_ALERT_LIST' THEN
-    SELECT al.PMAlertId, s.PMName AS pmname, al.RaisedOnDate, al.ScheduledDate, al.ScheduledMeter, al.IDAsset, a.AssetID, mk.MakeName, md.ModelName, m.MachineName, al.isOverDue,
+    SELECT al.PMAlertId, s.PMName AS pmname, al.RaisedOnDate, al.ScheduledDate, al.ScheduledMeter, al.IDAsset, a.AssetID, mk.MakeName, md.ModelName, m.MachineName, to_bit(al.isOverDue) AS isOverDue,
       IF(al.ScheduledDate IS NOT NULL, CONCAT('Due ', DATE_FORMAT(al.ScheduledDate, '%d/%m/%Y')),
          CONCAT('Due at ', FORMAT(al.ScheduledMeter, 0), ' (reading ', FORMAT(IFNULL(a.Reading, 0), 0), ')')) AS Display
     FROM PMAlertOpen al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID INNER JOIN Asset a ON a.IDAsset = al.IDAsset

@@ -108,14 +108,15 @@ BEGIN
   IF p_mode = 'GET_DATA' THEN
     DROP TEMPORARY TABLE IF EXISTS tmp_openjob;
     CREATE TEMPORARY TABLE tmp_openjob AS SELECT j.JobID, j.JobPriorityID, j.DTSDate, j.DTFDate FROM Job j WHERE IFNULL(j.JobStatusID, 0) <> 1 AND IFNULL(j.IsArchived, 0) = 0;
-    SELECT 0 AS ItemType, CAST(COUNT(*) AS DECIMAL(19,4)) AS ItemValue, to_bit(0) AS isDue FROM tmp_openjob
-    UNION ALL SELECT 1, COUNT(*), to_bit(0) FROM PMAlertOpen
-    UNION ALL SELECT 2, COUNT(*), to_bit(1) FROM PMAlertOpen WHERE isOverDue = 1
-    UNION ALL SELECT 3, COUNT(*), to_bit(1) FROM tmp_openjob WHERE JobPriorityID = 1
-    UNION ALL SELECT 4, COUNT(*), to_bit(0) FROM tmp_openjob WHERE DATE(DTSDate) BETWEEN CURDATE() AND CURDATE() + INTERVAL 7 DAY
-    UNION ALL SELECT 5, COUNT(*), to_bit(1) FROM tmp_openjob WHERE DATE(DTFDate) < CURDATE()
-    UNION ALL SELECT 6, COUNT(*), to_bit(1) FROM InventoryItem i WHERE IFNULL(i.Active, 0) = 1
-      AND EXISTS (SELECT 1 FROM InvStock s WHERE s.InventoryItemID = i.InventoryItemID GROUP BY s.InventoryItemID HAVING SUM(IFNULL(s.MinimumQuantity, 0)) > 0 AND SUM(IFNULL(s.StockQuantity, 0)) <= SUM(IFNULL(s.MinimumQuantity, 0)));
+    SELECT x.ItemType, x.ItemValue, to_bit(x.isDue) AS isDue FROM (
+    SELECT 0 AS ItemType, CAST(COUNT(*) AS DECIMAL(19,4)) AS ItemValue, 0 AS isDue FROM tmp_openjob
+    UNION ALL SELECT 1, COUNT(*), 0 FROM PMAlertOpen
+    UNION ALL SELECT 2, COUNT(*), 1 FROM PMAlertOpen WHERE isOverDue = 1
+    UNION ALL SELECT 3, COUNT(*), 1 FROM tmp_openjob WHERE JobPriorityID = 1
+    UNION ALL SELECT 4, COUNT(*), 0 FROM tmp_openjob WHERE DATE(DTSDate) BETWEEN CURDATE() AND CURDATE() + INTERVAL 7 DAY
+    UNION ALL SELECT 5, COUNT(*), 1 FROM tmp_openjob WHERE DATE(DTFDate) < CURDATE()
+    UNION ALL SELECT 6, COUNT(*), 1 FROM InventoryItem i WHERE IFNULL(i.Active, 0) = 1
+      AND EXISTS (SELECT 1 FROM InvStock s WHERE s.InventoryItemID = i.InventoryItemID GROUP BY s.InventoryItemID HAVING SUM(IFNULL(s.MinimumQuantity, 0)) > 0 AND SUM(IFNULL(s.StockQuantity, 0)) <= SUM(IFNULL(s.MinimumQuantity, 0)))) x ORDER BY x.ItemType;
     DROP TEMPORARY TABLE tmp_openjob;
   END IF;
 END//

@@ -204,6 +204,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             _rowsDirty = False
             Dim oldCount = _rows.Count
             Dim oldFocused = _focused
+            Dim focusedItem = If(_focused >= 0 AndAlso _focused < _rows.Count, _rows(_focused), -1)
             _rows.Clear()
             If _list IsNot Nothing Then
                 Dim find = If(_findFilterText, "").Trim().ToLowerInvariant()
@@ -221,6 +222,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _rows.AddRange(sorted)
                 End If
             End If
+            ' The focused row stays on the same data row when it is still shown.
+            If focusedItem >= 0 AndAlso _rows.Contains(focusedItem) Then _focused = _rows.IndexOf(focusedItem)
             If _rows.Count = 0 Then
                 _focused = GridControl.InvalidRowHandle
             ElseIf _focused = GridControl.InvalidRowHandle OrElse _focused < 0 Then

@@ -284,7 +284,7 @@ Namespace DevExpress.XtraGrid.Columns
             If item Is Nothing OrElse Contains(item) Then Return
             MyBase.InsertItem(index, item)
             item.SetView(_view)
-            If item.PendingVisibleIndex >= 0 AndAlso _view.UpdateLevel = 0 Then _view.SetColumnVisibleIndex(item, item.PendingVisibleIndex)
+            If item.PendingVisibleIndex >= 0 Then _view.SetColumnVisibleIndex(item, item.PendingVisibleIndex)
             _view.RefreshData()
         End Sub
 

@@ -582,11 +582,17 @@ Namespace DevExpress.XtraGrid
             _editorRow = h
             _editorColumn = c
             AddHandler ed.KeyDown, AddressOf EditorKeyDown
+            AddHandler ed.EditValueChanged, AddressOf EditorValueChanged
             Table.Controls.Add(ed)
             ed.Focus()
             v.SetActiveEditor(ed)
             Return True
         End Function
+
+        ''' <summary>A value chosen in the editor goes into the cell at once, so it is kept when the form is saved.</summary>
+        Private Sub EditorValueChanged(sender As Object, e As EventArgs)
+            If sender Is _editor Then PostEdit()
+        End Sub
 
         Private Sub EditorKeyDown(sender As Object, e As KeyEventArgs)
             If e.KeyCode = Keys.Enter Then
@@ -619,6 +625,7 @@ Namespace DevExpress.XtraGrid
                 Dim ed = _editor
                 _editor = Nothing
                 RemoveHandler ed.KeyDown, AddressOf EditorKeyDown
+                RemoveHandler ed.EditValueChanged, AddressOf EditorValueChanged
                 Table.Controls.Remove(ed)
                 ed.Dispose()
                 Dim v = View
@@ -810,7 +817,8 @@ Namespace DevExpress.XtraGrid
 
         Friend Sub TableDoubleClick(e As EventArgs)
             Dim m = TryCast(e, MouseEventArgs)
-            Dim a As EventArgs = If(m Is Nothing, DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(Table, e), MouseArgsOf(m))
+            Dim p = PointToClient(MousePosition)
+            Dim a As EventArgs = If(m Is Nothing, New DevExpress.Utils.DXMouseEventArgs(MouseButtons.Left, 2, p.X, p.Y, 0), MouseArgsOf(m))
             OnDoubleClick(a)
             If _mainView IsNot Nothing Then _mainView.RaiseDoubleClick(a)
         End Sub
