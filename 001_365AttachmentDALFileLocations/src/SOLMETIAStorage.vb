@@ -4,7 +4,14 @@ Imports RestSharp
 
 Public Class SOLMETIAStorage
     Private Const API_KEY As String = "YOUR_API_KEY"
-    Private Const ENDPOINT As String = "https://fileupload.storage-host.example/api"
+    ' The appSettings key Storage.Endpoint points the calls at another host; this is its default.
+    Private Const DEFAULT_ENDPOINT As String = "https://fileupload.storage-host.example/api"
+
+    Private Shared ReadOnly Property ENDPOINT As String
+        Get
+            Return If(System.Configuration.ConfigurationManager.AppSettings("Storage.Endpoint"), DEFAULT_ENDPOINT).TrimEnd("/"c)
+        End Get
+    End Property
 
 
     ''' <summary>

@@ -123,7 +123,7 @@ Partial Class AddEditAssetForm
         Me.PanelControl3 = New DevExpress.XtraEditors.PanelControl()
         Me.FileAttachment1 = New _365.Attachment.ctrFileAttachment()
         Me.tabPortfolio = New DevExpress.XtraTab.XtraTabPage()
-        Me.ctrPortfolio1 = New Allocate365.Library.ctrPortfolio()
+        Me.ctrPortfolio1 = New Aldatec.ctrPortfolio()
         Me.btnCancel = New DevExpress.XtraEditors.SimpleButton()
         Me.btnUpdate = New DevExpress.XtraEditors.SimpleButton()
         Me.DxErrorProvider1 = New DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider(Me.components)

@@ -64,7 +64,7 @@ Partial Public Class AddEditAssetForm
     ''' <summary>
     ''' Fully qualified because its namespace is not among the Imports.
     ''' </summary>
-    Friend WithEvents ctrPortfolio1 As Allocate365.Library.ctrPortfolio
+    Friend WithEvents ctrPortfolio1 As Aldatec.ctrPortfolio
     Friend WithEvents spSecondReading As SpinEdit
     Friend WithEvents LayoutControlItem21 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup

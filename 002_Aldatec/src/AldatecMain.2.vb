@@ -500,7 +500,7 @@ Partial Public Class AldatecMain
                 Me.m_sendMessages.CurrentWorkingGridView = view
                 ' Only the focused row handle is kept for refreshing after sending.
                 Me.m_sendMessages.GridRowHandles = New Integer() {view.FocusedRowHandle}
-                Me.m_sendMessages.RefreshBookingByID = AddressOf Me.RefreshJobsByJobId
+                Me.m_sendMessages.RefreshBookingByID = AddressOf Me.RefreshJobById
                 AddHandler Me.m_sendMessages.SendCompleted, AddressOf Me.SendMessageComplete_EmailSupplierWorkSheet
                 Using frm As New Library.frmEmail(Me.m_sendMessages.Messages, SMSUtils.EmailAttachmentSources.None, GlobalApp.Settings.AttachmentLocation, 900, False)
                     frm.Text = "Email Worksheet"

@@ -179,7 +179,7 @@ Partial Public Class AldatecMain
 
                 Application.DoEvents()
                 ' The notes panel is initialised only for users with Notes View permission.
-                If HasPermission("Notes", "View", GlobalApp.UsUserID) = True Then
+                If Security.HasPermission("Notes", "View", GlobalApp.UsUserID) = True Then
                     ctrNote1.InitMe()
                     ctrNote1.RefreshMe()
                     ctrNote1.ApplySecurity()

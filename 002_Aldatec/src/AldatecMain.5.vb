@@ -162,6 +162,8 @@ Partial Public Class AldatecMain
             End If
             'show msg box 
             msgbox.Buttons = {DialogResult.OK, DialogResult.Cancel}
+            msgbox.Text = msg
+            m_bulkChangeEditor = cbo
             AddHandler msgbox.Showing, AddressOf msgbox_customform
             Dim dlr As Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(msgbox)
             If dlr = Windows.Forms.DialogResult.OK Then

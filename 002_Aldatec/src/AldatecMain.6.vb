@@ -283,7 +283,7 @@ Partial Public Class AldatecMain
 
         newGrid.ToolTipController = Me.BookingGridToolTipController
 
-        RestoreGridLayout(newGrid.MainView, SelectedGridLayout, Library.GridExUtils.GenerateJobDataTableStructure())
+        MainShared.RestoreGridLayout(newGrid.MainView, SelectedGridLayout, Library.GridExUtils.GenerateJobDataTableStructure())
         Dim view As GridView = TryCast(newGrid.MainView, GridView)
         If view IsNot Nothing Then
 

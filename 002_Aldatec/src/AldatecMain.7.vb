@@ -9,6 +9,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.Data
 Imports Aldatec.Library
 Imports Aldatec.UI
+Imports FilterType = Aldatec.UI.FilterType
 Imports DevExpress.XtraPrinting
 Imports System.IO
 Imports Aldatec.Reporting
@@ -731,7 +732,7 @@ Partial Public Class AldatecMain
                     SetSelectedLayoutToJobsGrid(uv.Layout, m_userSetting.UserViewID)
                     ' Security runs last, so any menu or widget changed by the layout calls is
                     ' evaluated again.
-                    ApplySecurityOnMenus(Nothing, Nothing)
+                    ApplySecurityOnMenus()
                     applySecurityOnWidgets(Nothing, Nothing)
                 End If
             End If

@@ -8,6 +8,7 @@ Imports Aldatec.Library.NewSecurity
 Imports DevExpress.XtraReports.UI
 Imports Aldatec.Reporting
 Imports Aldatec.UI
+Imports FilterType = Aldatec.UI.FilterType
 Imports System.Reflection
 
 Partial Public Class AldatecMain

@@ -44,5 +44,6 @@ Partial Public Class AldatecMain
     Private Delegate Sub LoadGridViewDataDelegate1(ByVal grid As GridControl, ByVal jobsDS As DataSet)
     Private Delegate Sub SetStatusProgressBarValueDelegate(ByVal maxValue As Integer)
     Private Delegate Sub UpdateConnectionStateDelegate(ByVal state As Boolean)
+    Private Delegate Sub WFDelegate()
 
 End Class

@@ -122,11 +122,11 @@ Public Class frmSecurityGroup
     ''' open.
     ''' </summary>
     Private Function Save() As Boolean
-        Dim trans As SqlClient.SqlTransaction = Nothing
-        Dim conn As SqlClient.SqlConnection = Nothing
+        Dim trans As IDbTransaction = Nothing
+        Dim conn As IDbConnection = Nothing
         Try
             If Not isValid() Then Return False
-            conn = New SqlClient.SqlConnection(Library.Utils.ConnectionString)
+            conn = SqlHelper.CreateConnection(Library.Utils.ConnectionString)
             conn.Open()
             trans = conn.BeginTransaction
 

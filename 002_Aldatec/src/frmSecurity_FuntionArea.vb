@@ -23,12 +23,12 @@ Public Class frmSecurity_FuntionArea
     ''' Returns True only after Commit. On error it returns False, which keeps the dialog open.
     ''' </summary>
     Private Function Save() As Boolean
-        Dim mtran As SqlTransaction = Nothing
-        Dim mConnection As SqlConnection = Nothing
+        Dim mtran As IDbTransaction = Nothing
+        Dim mConnection As IDbConnection = Nothing
 
         Try
 
-            mConnection = New SqlConnection(Utils.ConnectionString)
+            mConnection = SqlHelper.CreateConnection(Utils.ConnectionString)
             mConnection.Open()
             mtran = mConnection.BeginTransaction
 

@@ -41,7 +41,7 @@ Public Class frmSecurity_SelectGroup
         ee.Bounds = r
         ee.PaintAppearance.ForeColor = Color.Black
         ee.CalcViewInfo(g)
-        Dim info As New ControlGraphicsInfoArgs(ee, New GraphicsCache(g), r)
+        Dim info As New ControlGraphicsInfoArgs(ee, New DevExpress.Utils.Drawing.GraphicsCache(g), r)
         painter.Draw(info)
         info.Cache.Dispose()
     End Sub

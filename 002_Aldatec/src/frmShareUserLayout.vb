@@ -2,6 +2,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraTreeList.Nodes
 Imports Allocate365.Library.GlobalVars
 Imports Allocate365.Library
+Imports Aldatec.Library
 Public Class frmShareUserLayout
 
     Private m_UserViewID As Integer = 0
@@ -42,7 +43,7 @@ Public Class frmShareUserLayout
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please select user(s) you want to share your layout.", "Invalid", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             Else
-                DAL.UserViewExtended.performShareUserLayout(Me.m_UserViewID, users)
+                UserViewExtended.performShareUserLayout(Me.m_UserViewID, users)
                 DevExpress.XtraEditors.XtraMessageBox.Show("Your layout was shared with selected users successfully!.", "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             End If
@@ -52,7 +53,7 @@ Public Class frmShareUserLayout
     End Sub
 
     Private Sub frmShareUserLayout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        griuser.DataSource = DAL.UserViewExtended.getUsers(GlobalApp.UsUserID)
+        griuser.DataSource = UserViewExtended.getUsers(GlobalApp.UsUserID)
     End Sub
 
     Private Sub checkUnCheckAll(ByVal check As Boolean)

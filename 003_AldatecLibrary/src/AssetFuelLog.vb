@@ -8,6 +8,17 @@ Imports System.Data.SqlClient
 Public Class AssetFuelLog
     Public Property AssetFuelLogID As Long
     Public Property AssetID As Long
+    Public Property FuelDate As Date?
+    Public Property LastReading As Decimal?
+    Public Property CurrentReading As Decimal?
+    Public Property ReadingCalc As Decimal?
+    Public Property Litres As Decimal?
+    Public Property TotalCost As Decimal?
+    Public Property FuelBrandId As Long?
+    Public Property FuelTypeId As Long?
+
+    Public Sub New()
+    End Sub
 
     Public Sub New(ByVal row As DataRow)
         If (row Is Nothing) Then Return
@@ -67,6 +78,25 @@ Public Class AssetFuelLog
     ''' </summary>
     Public Shared Function SelectAll_WithDetails(ByVal AssetID As Long) As DataSet
         Return SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, SelectWithDetails & "where f.AssetID=@AssetID order by f.FuelDate desc", Param("@AssetID", AssetID))
+    End Function
+
+    ''' <summary>
+    ''' Inserts (ID 0) or updates through save_AssetFuelLog, which works out LastReading and
+    ''' ReadingCalc from the asset's earlier log; returns the key.
+    ''' </summary>
+    Public Shared Function Save(ByVal obj As AssetFuelLog, ByVal userId As Long) As Long
+        Dim Params() As SqlParameter = {
+            Param("@AssetFuelLogID", obj.AssetFuelLogID),
+            Param("@AssetID", obj.AssetID),
+            New SqlParameter("@FuelDate", SqlDbType.DateTime) With {.Value = If(obj.FuelDate.HasValue, CObj(obj.FuelDate.Value), DBNull.Value)},
+            New SqlParameter("@CurrentReading", SqlDbType.Decimal) With {.Value = If(obj.CurrentReading.HasValue, CObj(obj.CurrentReading.Value), DBNull.Value)},
+            New SqlParameter("@Litres", SqlDbType.Decimal) With {.Value = If(obj.Litres.HasValue, CObj(obj.Litres.Value), DBNull.Value)},
+            New SqlParameter("@TotalCost", SqlDbType.Money) With {.Value = If(obj.TotalCost.HasValue, CObj(obj.TotalCost.Value), DBNull.Value)},
+            New SqlParameter("@FuelBrandId", SqlDbType.BigInt) With {.Value = If(obj.FuelBrandId.HasValue, CObj(obj.FuelBrandId.Value), DBNull.Value)},
+            New SqlParameter("@FuelTypeId", SqlDbType.BigInt) With {.Value = If(obj.FuelTypeId.HasValue, CObj(obj.FuelTypeId.Value), DBNull.Value)},
+            New SqlParameter("@userId", SqlDbType.Int) With {.Value = userId}}
+        Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "save_AssetFuelLog", Params)
+        Return ds.Tables(0).Rows(0)!id
     End Function
 
 End Class

@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 Public Class InventoryItemSupplier
     Public Property InventoryItemSupplierID As Long
     Public Property InventoryItemID As Long
-    Public Property SupplierID As Long
+    Public Property SupplierID As Integer
     Public Property SupplierPartNumber As String
     Public Property Cost As Double?
     Public Property Prefered As Boolean?

@@ -213,7 +213,7 @@ Namespace NewSecurity
             ' would throw here.
             id = CType(args(0).Value, Int32)
         End Sub
-        Public Shared Sub Save_AvailablePermissionBits(tran As SqlTransaction, ByVal id As Int32, ByVal AvailablePermissionBits As Int32)
+        Public Shared Sub Save_AvailablePermissionBits(tran As IDbTransaction, ByVal id As Int32, ByVal AvailablePermissionBits As Int32)
             Dim args(1) As SqlParameter
             args(0) = New SqlParameter("@Id", SqlDbType.Int)
             args(0).Direction = ParameterDirection.InputOutput
@@ -227,7 +227,7 @@ Namespace NewSecurity
         ''' This uses the caller's transaction so that clearing a group's details and saving its new
         ''' members and permissions succeed or fail together.
         ''' </summary>
-        Public Shared Sub DeleteGroupDetails(tran As SqlTransaction, ByVal ID As Int64)
+        Public Shared Sub DeleteGroupDetails(tran As IDbTransaction, ByVal ID As Int64)
             Dim args(1) As SqlParameter
             args(0) = New SqlParameter("@mode", SqlDbType.VarChar)
             args(0).Direction = ParameterDirection.Input
@@ -237,7 +237,7 @@ Namespace NewSecurity
             args(1).Value = ID
             SqlHelper.ExecuteNonQuery(tran, CommandType.StoredProcedure, "NewSecurityProc", args)
         End Sub
-        Public Shared Sub DeleteUserDetails(tran As SqlTransaction, ByVal ID As Int64)
+        Public Shared Sub DeleteUserDetails(tran As IDbTransaction, ByVal ID As Int64)
             Dim args(1) As SqlParameter
             args(0) = New SqlParameter("@mode", SqlDbType.VarChar)
             args(0).Direction = ParameterDirection.Input
@@ -251,7 +251,7 @@ Namespace NewSecurity
         ''' Each call adds one membership inside the caller's transaction. Duplicate handling is
         ''' left to Save_Sec_UserGroup.
         ''' </summary>
-        Public Shared Sub SaveUserGroup(tran As SqlTransaction, ByVal GroupID As Int32, UserID As Int32)
+        Public Shared Sub SaveUserGroup(tran As IDbTransaction, ByVal GroupID As Int32, UserID As Int32)
             Dim args(1) As SqlParameter
             args(0) = New SqlParameter("@GroupID", SqlDbType.Int)
             args(0).Direction = ParameterDirection.Input
@@ -265,7 +265,7 @@ Namespace NewSecurity
         ''' PermissionBitWise is the combined mask of permission bits for one function area.
         ''' GetPermissionUsingTag tests against masks of this form.
         ''' </summary>
-        Public Shared Sub SaveGroupPermission(tran As SqlTransaction, ByVal GroupID As Int32, FunctionID As Int32, PermissionBitWise As Int32)
+        Public Shared Sub SaveGroupPermission(tran As IDbTransaction, ByVal GroupID As Int32, FunctionID As Int32, PermissionBitWise As Int32)
             Dim args(2) As SqlParameter
             args(0) = New SqlParameter("@GroupID", SqlDbType.Int)
             args(0).Direction = ParameterDirection.Input
@@ -388,7 +388,7 @@ Namespace NewSecurity
             Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, sql, args)
             Return ds.Tables(0).Rows.Count > 0
         End Function
-        Public Shared Sub InsertUser(tran As SqlTransaction, ByVal UserName As String, ByVal Password As String, ByVal FullName As String, ByVal Email As String, ByVal Mobile As String, ByVal AccountLocked As Boolean, ByVal IsAdministrator As Boolean, ByVal UpdatedBy As Integer, ByRef UserID As Integer, ByVal Position As String, ByVal Extension As String, ByVal Prefix As String)
+        Public Shared Sub InsertUser(tran As IDbTransaction, ByVal UserName As String, ByVal Password As String, ByVal FullName As String, ByVal Email As String, ByVal Mobile As String, ByVal AccountLocked As Boolean, ByVal IsAdministrator As Boolean, ByVal UpdatedBy As Integer, ByRef UserID As Integer, ByVal Position As String, ByVal Extension As String, ByVal Prefix As String)
             Dim args(14) As SqlParameter
             ' Size caps what is sent for input strings. A user name longer than 100 characters is
             ' cut to 100 before it reaches the procedure.
@@ -453,7 +453,7 @@ Namespace NewSecurity
         ''' The caller owns tran. Nothing here commits, so the changes become visible only when the
         ''' caller commits.
         ''' </summary>
-        Public Shared Sub UpdateUser(tran As SqlTransaction, ByVal UserID As Integer, ByVal UserName As String, ByVal Password As String, ByVal FullName As String, ByVal Email As String, ByVal Mobile As String, ByVal AccountLocked As Boolean, ByVal IsAdministrator As Boolean, ByVal UpdatedBy As Integer, ByVal Position As String, ByVal Extension As String, ByVal Prefix As String, ByVal SecurityPermissions As String)
+        Public Shared Sub UpdateUser(tran As IDbTransaction, ByVal UserID As Integer, ByVal UserName As String, ByVal Password As String, ByVal FullName As String, ByVal Email As String, ByVal Mobile As String, ByVal AccountLocked As Boolean, ByVal IsAdministrator As Boolean, ByVal UpdatedBy As Integer, ByVal Position As String, ByVal Extension As String, ByVal Prefix As String, ByVal SecurityPermissions As String)
             Dim args(14) As SqlParameter
             args(0) = New SqlParameter("@UserID", SqlDbType.Int, 0)
             args(0).Direction = ParameterDirection.Input
