@@ -52,3 +52,259 @@ Public Class LoginTests
     End Sub
 
 End Class
+
+' Reaches the forms' Friend controls and Private handlers, as the forms' own events would.
+Public Class FormAccess
+
+    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+
+    Public Shared Function Member(obj As Object, name As String) As Object
+        Dim p = obj.GetType().GetProperty(name, Any)
+        Return If(p IsNot Nothing, p.GetValue(obj), obj.GetType().GetField(name, Any).GetValue(obj))
+    End Function
+
+    Public Shared Function Run(obj As Object, name As String, ParamArray args As Object()) As Object
+        Try
+            Return obj.GetType().GetMethods(Any).First(Function(m) m.Name = name AndAlso m.GetParameters().Length = args.Length).Invoke(obj, args)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>Clicks a button through its Click handler.</summary>
+    Public Shared Sub Click(form As Object, button As String)
+        Run(form, button & "_Click", Member(form, button), EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Waits for a loader thread to fill a grid.</summary>
+    Public Shared Function WaitForRows(grid As DevExpress.XtraGrid.GridControl, condition As Func(Of DataTable, Boolean)) As DataTable
+        For i = 1 To 100
+            Dim dt = TryCast(grid.DataSource, DataTable)
+            If dt IsNot Nothing AndAlso condition(dt) Then Return dt
+            Threading.Thread.Sleep(100)
+        Next
+        Return TryCast(grid.DataSource, DataTable)
+    End Function
+
+    Public Shared Function LoginAsAdministrator() As Integer
+        TestDatabase.UseTestDatabase()
+        Dim login As New UserExtended()
+        login.UserLogin("admin", "!=!enc!=!" & Utils.EncryptString128Bit("admin"))
+        GlobalApp.UsUserID = login.m_UserInfo.UserID
+        GlobalApp.isAdministrator = True
+        GlobalApp.Settings = DAL.SystemSetting.getFirstSetting()
+        Return GlobalApp.UsUserID
+    End Function
+
+    Public Shared Function NewJob(statusId As Integer, day As Date, Optional idAsset As Integer = 0) As Long
+        Return Job.Save(New Job With {.JobStatusID = statusId, .JobPriorityID = 1, .DTSDate = day, .IDAsset = idAsset, .Description = "start test"}, GlobalApp.UsUserID)
+    End Function
+
+End Class
+
+' Jobs 1 and 2: the start form lists the settings file's connections and keeps a new one.
+Public Class SplashScreenTests
+    Inherits FormAccess
+
+    Private ReadOnly configFile As String = IO.Path.Combine(GlobalApp.XmlConnectionFilePath, GlobalApp.XmlConnectionFileName)
+
+    <Fact>
+    Public Sub StartFormListsTheConnectionsAndSavesANewOne()
+        If IO.File.Exists(configFile) Then IO.File.Delete(configFile)
+        GlobalApp.ActiveConnection = Nothing
+        Dim config As New ConfigFileMethods()
+        config.addConnection(New M365Connection With {.ClientID = "Local", .ConnectionString = TestDatabase.ConnectionString})
+        Using splash As New Aldatec.SplashScreen()
+            splash.Show()
+            Dim cbo = CType(Member(splash, "cboConnection"), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal("Local", cbo.EditValue)
+            Assert.StartsWith(TestDatabase.ConnectionString, CType(Member(splash, "txtConnectionString"), Control).Text)
+
+            Click(splash, "btnNewConnection")
+            CType(Member(splash, "txtClientID"), Control).Text = "Other"
+            CType(Member(splash, "txtConnectionString"), Control).Text = "Data Source=other;Initial Catalog=x"
+            Click(splash, "btnSaveConnection")
+            Assert.Equal(2, cbo.Properties.Items.Count)
+            Assert.Equal("Other", cbo.EditValue)
+        End Using
+        config.LoadSettings()
+        Assert.Contains(GlobalApp.Connections, Function(c) c.ClientID = "Other")
+        IO.File.Delete(configFile)
+    End Sub
+
+End Class
+
+' Jobs 5 to 9 and 88: the main window behind the licence check. The tests create it and run the
+' steps of its load and the handlers of its menus themselves.
+Public Class MainWindowTests
+    Inherits FormAccess
+    Implements IDisposable
+
+    Private ReadOnly main As AldatecMain
+
+    Public Sub New()
+        LoginAsAdministrator()
+        TestDatabase.EnsureUserSettings()
+        main = New AldatecMain()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Dispose()
+    End Sub
+
+    Private Function LoadJobs() As DevExpress.XtraGrid.GridControl
+        Run(main, "LoadSettings")
+        Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+        Return main.CurrentGrid
+    End Function
+
+    <Fact>
+    Public Sub LoadShowsTheCurrentJobsAndClosingSavesTheScreenLayout()
+        UserSetting.Save(If(UserSetting.CurrentUserSettings(), New UserSetting()), GlobalApp.UsUserID)
+        Dim open = NewJob(2, Today)
+        Dim done = NewJob(1, Today)
+        Dim grid = LoadJobs()
+        Dim tab = CType(Member(main, "tabcJobs"), DevExpress.XtraTab.XtraTabControl).TabPages(0)
+        Assert.Equal("Current Jobs", tab.Text)
+        Assert.Equal(DevExpress.Utils.DefaultBoolean.False, tab.ShowCloseButton)
+        Dim rows = WaitForRows(grid, Function(t) t.Select("JobID=" & open).Length = 1)
+        Assert.Single(rows.Select("JobID=" & open))
+        Assert.Empty(rows.Select("JobID=" & done))
+
+        UserSettingExtended.saveMainScreenLayout(GlobalApp.UsUserID, Nothing)
+        Run(main, "SaveSettings")
+        Assert.NotNull(UserSettingExtended.getMainScreenLayout(GlobalApp.UsUserID))
+    End Sub
+
+    <Fact>
+    Public Sub RefreshBringsNewJobsAndExitIsAllowedWithNoOtherWindowOpen()
+        Dim grid = LoadJobs()
+        WaitForRows(grid, Function(t) True)
+        Dim added = NewJob(3, Today)
+        Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
+        Assert.Single(WaitForRows(grid, Function(t) t.Select("JobID=" & added).Length = 1).Select("JobID=" & added))
+        Assert.True(CBool(Run(main, "canExitApp")))
+    End Sub
+
+    <Fact>
+    Public Sub AssetSearchOpensAClosableTabOfThatAssetsJobs()
+        Dim code = "ST" & Now.Ticks
+        Dim idAsset = CInt(Asset.save(New Asset With {.AssetID = code}, GlobalApp.UsUserID))
+        Dim found = NewJob(2, Today, idAsset)
+        NewJob(2, Today)
+        LoadJobs()
+        Using dialog As New FilterAssetID("", Today.AddDays(-1), Today.AddDays(1), code.Substring(0, code.Length - 3))
+            dialog.FilterByAssetSub = CType([Delegate].CreateDelegate(GetType(FilterAssetID.FilterByAssetIDDelegate), main, GetType(AldatecMain).GetMethod("GetBookingByAssetID", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)), FilterAssetID.FilterByAssetIDDelegate)
+            dialog.Show()
+            CType(Member(dialog, "cboOperator"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = SearchTextOptions.BeginWith
+            Click(dialog, "btnOk")
+        End Using
+        Dim tabs = CType(Member(main, "tabcJobs"), DevExpress.XtraTab.XtraTabControl)
+        Assert.Equal(2, tabs.TabPages.Count)
+        Assert.Equal(DevExpress.Utils.DefaultBoolean.True, tabs.SelectedTabPage.ShowCloseButton)
+        Dim rows = WaitForRows(main.CurrentGrid, Function(t) t.Rows.Count > 0)
+        Assert.Equal({CInt(found)}, rows.AsEnumerable().Select(Function(r) CInt(r("JobID"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub StatusQuickFilterKeepsOnlyThatStatusAndAllJobsRestores()
+        Dim scheduled = NewJob(2, Today)
+        Dim started = NewJob(3, Today)
+        Dim grid = LoadJobs()
+        WaitForRows(grid, Function(t) t.Select("JobID=" & started).Length = 1)
+        Dim menu = CType(Member(main, "QuickFilterBarSubItem"), DevExpress.XtraBars.BarSubItem)
+        Dim byStatus = CType(menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().First(Function(l) TypeOf l.Item Is DevExpress.XtraBars.BarSubItem AndAlso l.Item.Caption = "All Jobs By Status").Item, DevExpress.XtraBars.BarSubItem)
+        byStatus.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().First(Function(l) l.Item.Caption = "Scheduled").Item.PerformClick()
+        Dim rows = CType(grid.DataSource, DataTable)
+        Assert.Single(rows.Select("JobID=" & scheduled))
+        Assert.Empty(rows.Select("JobID=" & started))
+        Assert.All(rows.AsEnumerable(), Sub(r) Assert.Equal("SCHED", r("StatusCode")))
+
+        menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().First(Function(l) l.Item.Caption = "All Jobs").Item.PerformClick()
+        Assert.Single(CType(grid.DataSource, DataTable).Select("JobID=" & started))
+    End Sub
+
+    <Fact>
+    Public Sub InternetStateShowsInTheStatusBar()
+        Run(main, "UpdateConnectionState", False)
+        Assert.False(MyGlobals.ConnectionState)
+        Assert.Equal("Off", CType(Member(main, "InternetBarStaticItem"), DevExpress.XtraBars.BarStaticItem).Caption)
+        Run(main, "UpdateConnectionState", True)
+        Assert.Equal("On", CType(Member(main, "InternetBarStaticItem"), DevExpress.XtraBars.BarStaticItem).Caption)
+    End Sub
+
+End Class
+
+' Jobs 10 and 75: saved views of the job grid and the user's preferences.
+Public Class UserViewTests
+    Inherits FormAccess
+    Implements IDisposable
+
+    Private ReadOnly main As AldatecMain
+
+    Public Sub New()
+        LoginAsAdministrator()
+        main = New AldatecMain()
+        UserSetting.Save(If(UserSetting.CurrentUserSettings(), New UserSetting()), GlobalApp.UsUserID)
+        Run(main, "LoadSettings")
+        Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Dispose()
+    End Sub
+
+    Private Function SaveView(view As DevExpress.XtraGrid.Views.Base.BaseView, name As String, form As FormIDs) As Integer
+        Using dialog As New SaveUserViewDialog(MainShared.GetGridLayout(view), -1, form)
+            dialog.Show()
+            CType(Member(dialog, "txtViewName"), Control).Text = name
+            Click(dialog, "btnSave")
+            Return CInt(CType(Member(dialog, "lstViews"), DevExpress.XtraEditors.ListBoxControl).SelectedValue)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub SavedViewIsListedAppliedAndMadeTheDefault()
+        Dim view = CType(main.CurrentGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+        view.Columns("Reference").Visible = False
+        Dim name = "View " & Now.Ticks
+        Dim id = SaveView(view, name, FormIDs.PMScheduleList)
+        Assert.Equal(id, UserViewExtended.SelectViewIDByName(GlobalApp.UsUserID, name, FormIDs.PMScheduleList))
+        Assert.Equal(0, UserViewExtended.SelectViewIDByName(GlobalApp.UsUserID, name, FormIDs.Main))
+
+        view.Columns("Reference").Visible = True
+        Dim applied As Integer = 0
+        Using dialog As New SaveUserViewDialog("", id, FormIDs.PMScheduleList)
+            dialog.ApplyGridLayoutSub = Sub(layout, userViewID, filter)
+                                            MainShared.RestoreGridLayout(view, layout, Nothing)
+                                            applied = userViewID
+                                        End Sub
+            dialog.Show()
+            Click(dialog, "btnDefault")
+            Click(dialog, "btnApply")
+        End Using
+        Assert.Equal(id, applied)
+        Assert.False(view.Columns("Reference").Visible)
+        Assert.Equal(id, UserSetting.CurrentUserSettings().viewSetting.PMScheduleListViewId)
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesSaveTheDefaultViewAndTheWindowAppliesIt()
+        Dim view = main.CurrentGrid.MainView
+        CType(view, DevExpress.XtraGrid.Views.Grid.GridView).Columns("Description").Visible = False
+        Dim id = SaveView(view, "Pref " & Now.Ticks, FormIDs.Main)
+        CType(view, DevExpress.XtraGrid.Views.Grid.GridView).Columns("Description").Visible = True
+
+        Using prefs As New ManageUserSettings()
+            prefs.Show()
+            CType(Member(prefs, "cboView"), DevExpress.XtraEditors.LookUpEdit).EditValue = id
+            Click(prefs, "btnSave")
+            Assert.Equal(DialogResult.OK, prefs.DialogResult)
+        End Using
+        Assert.Equal(id, UserSetting.CurrentUserSettings().UserViewID)
+
+        Run(main, "LoadSettings")
+        Assert.False(CType(main.CurrentGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).Columns("Description").Visible)
+    End Sub
+
+End Class

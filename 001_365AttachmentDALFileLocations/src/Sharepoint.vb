@@ -14,7 +14,7 @@ Imports RestSharp
 Public Class Sharepoint
     Private Const SCOPE As String = "offline_access Sites.ReadWrite.All Files.ReadWrite.All"
     Private Const REDIRECT As String = "http://localhost/"
-    Private ReadOnly mConnStr As String
+    Private ReadOnly mConnStr, mLogin, mGraph, mClientId As String
 
     Public Property sitename As String = ""
     Public Property folder As String = ""
@@ -23,6 +23,9 @@ Public Class Sharepoint
 
     Public Sub New(connStr As String)
         mConnStr = connStr
+        mLogin = Setting("Sharepoint.Login", "https://login.microsoftonline.com") & "/common/oauth2/v2.0/"
+        mGraph = Setting("Sharepoint.Graph", "https://graph.microsoft.com") & "/v1.0"
+        mClientId = Setting("Sharepoint.ClientId", "")
         Dim ds As DataSet = SqlHelper.ExecuteDataset(connStr, CommandType.StoredProcedure, "Sharepoint_Select")
         If ds.Tables(0).Rows.Count > 0 Then
             Dim row As DataRow = ds.Tables(0).Rows(0)
@@ -72,41 +75,39 @@ Public Class Sharepoint
         Return If(System.Configuration.ConfigurationManager.AppSettings(key), defaultValue).TrimEnd("/"c)
     End Function
 
-    Private Shared Function LoginUrl(action As String) As String
-        Return Setting("Sharepoint.Login", "https://login.microsoftonline.com") & "/common/oauth2/v2.0/" & action
-    End Function
-
     ''' <summary>The code the sign-in page hands back to the redirect address.</summary>
-    Private Shared Function Authorize() As String
-        Dim client As New RestClient(LoginUrl("authorize")) With {.FollowRedirects = False}
+    Private Function Authorize() As String
+        Dim client As New RestClient(mLogin & "authorize") With {.FollowRedirects = False}
         Dim request As IRestRequest = New RestRequest(Method.GET)
-        request.AddQueryParameter("client_id", Setting("Sharepoint.ClientId", ""))
+        request.AddQueryParameter("client_id", mClientId)
         request.AddQueryParameter("response_type", "code")
         request.AddQueryParameter("redirect_uri", REDIRECT)
         request.AddQueryParameter("scope", SCOPE)
         Dim response As IRestResponse = client.Execute(request)
         Dim location = response.Headers.FirstOrDefault(Function(h) String.Equals(h.Name, "Location", StringComparison.OrdinalIgnoreCase))
         Dim code As String = Nothing
-        If location IsNot Nothing Then code = System.Web.HttpUtility.ParseQueryString(New Uri(location.Value.ToString()).Query)("code")
+        If location IsNot Nothing Then
+            code = New Uri(location.Value.ToString()).Query.TrimStart("?"c).Split("&"c).Where(Function(p) p.StartsWith("code=")).Select(Function(p) Uri.UnescapeDataString(p.Substring(5))).FirstOrDefault()
+        End If
         If String.IsNullOrEmpty(code) Then Throw New Exception("The sign-in to sharepoint was not completed.")
         Return code
     End Function
 
-    Private Shared Function GetToken(grantType As String, field As String, value As String) As SharepointToken
-        Dim client As New RestClient(LoginUrl("token"))
+    Private Function GetToken(grantType As String, field As String, value As String) As SharepointToken
+        Dim client As New RestClient(mLogin & "token")
         Dim request As IRestRequest = New RestRequest(Method.POST)
-        request.AddParameter("client_id", Setting("Sharepoint.ClientId", ""))
+        request.AddParameter("client_id", mClientId)
         request.AddParameter("grant_type", grantType)
         request.AddParameter(field, value)
         request.AddParameter("redirect_uri", REDIRECT)
         request.AddParameter("scope", SCOPE)
         Dim response As IRestResponse = client.Execute(request)
-        If response.StatusCode <> HttpStatusCode.OK Then Throw New Exception("Sharepoint sign-in refused: " & response.Content)
+        If response.StatusCode <> HttpStatusCode.OK Then Throw New Exception("Sharepoint sign-in refused: " & If(response.Content <> "", response.Content, response.ErrorMessage))
         Return JsonConvert.DeserializeObject(Of SharepointToken)(response.Content)
     End Function
 
-    Private Shared Function Graph(Of T)(token As SharepointToken, verb As Method, path As String, body As Object) As T
-        Dim client As New RestClient(Setting("Sharepoint.Graph", "https://graph.microsoft.com") & "/v1.0" & path)
+    Private Function Graph(Of T)(token As SharepointToken, verb As Method, path As String, body As Object) As T
+        Dim client As New RestClient(mGraph & path)
         Dim request As IRestRequest = New RestRequest(verb)
         request.AddHeader("Authorization", "Bearer " & token.access_token)
         If body IsNot Nothing Then request.AddParameter("application/json", JsonConvert.SerializeObject(body), ParameterType.RequestBody)

@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 Imports Aldatec.Library
 Imports Microsoft.ApplicationBlocks.Data
 Imports Aldatec.Library.NewSecurity
+Imports DevExpress.XtraEditors
 
 ''' <summary>
 ''' Aldatec.AddEditJobInstruction

@@ -413,7 +413,7 @@ Public Class AddEditJobInstructionTemplateForm
             If links IsNot Nothing Then
                 If links.Count > 0 Then
                     For Each link As JobInstructionTemplateLink In links
-                        JobInstruction.delete(link.InstructionID)
+                        Instruction.delete(link.InstructionID)
                         JobInstructionTemplateLink.delete(link.JitLinkID)
                     Next
                 End If

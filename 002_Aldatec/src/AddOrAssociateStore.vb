@@ -52,9 +52,7 @@ Public Class AddOrAssociateStore
             ' Gets list of stores not associated with the current inventoryItem
             Dim availableStores As New List(Of Store)()
             For Each s As Store In allStores
-                ' Contains compares with Store.Equals, and the two lists are loaded separately, so
-                ' which stores are excluded depends on how Store defines equality.
-                If Not associatedStores.Contains(s) Then
+                If Not associatedStores.Exists(Function(a) a.StoreID = s.StoreID) Then
                     availableStores.Add(s)
                 End If
             Next

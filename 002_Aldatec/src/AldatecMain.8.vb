@@ -21,10 +21,10 @@ Partial Public Class AldatecMain
 #Region "Form Level Variables"
 
     ''' <summary>
-    ''' Base address of the update manifests. It takes no trailing slash, because checkForNewVersion
-    ''' adds "/" before the client ID.
+    ''' Base address of the update manifests (appSettings "AutoUpdate.Address" replaces it). It takes
+    ''' no trailing slash, because checkForNewVersion adds "/" before the client ID.
     ''' </summary>
-    Private Const G_AUTO_UPDATE As String = "https://update.example"
+    Private ReadOnly G_AUTO_UPDATE As String = If(Library.Utils.ReadConfig("AutoUpdate.Address") <> "", Library.Utils.ReadConfig("AutoUpdate.Address"), "https://update.example")
 
 #End Region
 
@@ -308,7 +308,7 @@ Partial Public Class AldatecMain
     Private Sub bbiOnlineHelp_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOnlineHelp.ItemClick
         Try
 
-            System.Diagnostics.Process.Start("https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372")
+            System.Diagnostics.Process.Start(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
 
         Catch ex As Exception
             LogError.Write(ex)
@@ -517,7 +517,7 @@ Partial Public Class AldatecMain
         Try
             ' A ProviderID of 100 is reported as having no GPS provider. A missing info record
             ' passes this check and is stopped later by the isGPSOK test.
-            Dim gps As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo()
+            Dim gps As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo()
             If gps IsNot Nothing Then
                 If gps.ProviderID = 100 Then
                     XtraMessageBox.Show("There is no GPS Provider.", "Invalid", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -708,7 +708,7 @@ Partial Public Class AldatecMain
 
         Try
 
-            System.Diagnostics.Process.Start("https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372")
+            System.Diagnostics.Process.Start(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
 
         Catch ex As Exception
             LogError.Write(ex)

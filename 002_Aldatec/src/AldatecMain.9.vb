@@ -4,6 +4,7 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraTab
 Imports Aldatec.Library
+Imports Aldatec.Library.DAL
 Imports Aldatec.Library.NewSecurity
 
 Partial Public Class AldatecMain

@@ -184,8 +184,8 @@ Public Class ManageInstructionTemplatesForm
                         Dim infoLinks = JobInstructionTemplateLink.getAllByJitID(value)
                         If infoLinks IsNot Nothing AndAlso infoLinks.Count > 0 Then
                             For Each il In infoLinks
-                                JobInstruction.delete(il.InstructionID)
-                                JobInstructionTemplateLink.delete(il.JitID)
+                                Instruction.delete(il.InstructionID)
+                                JobInstructionTemplateLink.delete(il.JitLinkID)
                             Next
                         End If
 
@@ -394,7 +394,7 @@ Public Class ManageInstructionTemplatesForm
                 deleteUserId.Value = GlobalApp.UsUserID
                 SqlHelper.ExecuteScalar(GlobalApp.ConnectionString, CommandType.Text, "delete from Tmp_TemplateImport where userId=@UserId", deleteUserId)
                 If (result.Rows.Count > 0) Then
-                    Dim bulkCopy As New SqlBulkCopy(GlobalApp.ActiveConnection.ConnectionString)
+                    Dim bulkCopy As New SqlHelper.BulkCopy(GlobalApp.ActiveConnection.ConnectionString)
                     bulkCopy.BulkCopyTimeout = 9999999
                     bulkCopy.DestinationTableName = "Tmp_TemplateImport"
                     For Each col As DataColumn In result.Columns

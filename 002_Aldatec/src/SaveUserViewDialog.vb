@@ -71,7 +71,7 @@ Public Class SaveUserViewDialog
 
     Private Sub btnApply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnApply.Click
         If SelectedViewID <= 0 Then Return
-        ApplyGridLayoutSub(UserView.getViewLayout(SelectedViewID), SelectedViewID, String.Empty)
+        ApplyGridLayoutSub.Invoke(UserView.getViewLayout(SelectedViewID), SelectedViewID, String.Empty)
         DialogResult = DialogResult.OK
         Close()
     End Sub

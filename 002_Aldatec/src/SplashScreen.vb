@@ -121,7 +121,13 @@ Public Class SplashScreen
         FormObjectsModule.MainForm = main
         AddHandler main.FormClosed, Sub(s, a) Close()
         Hide()
-        main.Show()
+        Try
+            main.Show()
+        Catch ex As ObjectDisposedException
+            ' The licence check of the window's load ended the program: Application.Exit disposed
+            ' the window while it loaded, and a dialog shown after it may have taken its quit.
+            Environment.Exit(0)
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

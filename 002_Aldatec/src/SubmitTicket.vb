@@ -24,7 +24,7 @@ Public Class SubmitTicket
         End Function
     End Class
 
-    Private _linkToRESTWebService As String = "http://helpdesk.example/tickets.xml"
+    Private _linkToRESTWebService As String = If(Utils.ReadConfig("Helpdesk.Tickets") <> "", Utils.ReadConfig("Helpdesk.Tickets"), "http://helpdesk.example/tickets.xml")
     Private _user As String = "support.user@helpdesk.example"
     Private _password As String = "<password>"
     Private _collapsedHeight As Integer

@@ -308,6 +308,18 @@ Public Class ctrJobDetail
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The toolbar items of the tabs act through the items of the same name on the tab controls.
+    ''' </summary>
+    Private Sub TabToolbarItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAddJobInstruction.ItemClick, bbiEditJobInstruction.ItemClick, bbiDeleteJobInstruction.ItemClick, bbiRefreshJobInstruction.ItemClick, bbiJobInstructionAddTemplate.ItemClick, bbiJobInstructionLoadTemplate.ItemClick, _
+            bbiAddJobLabour.ItemClick, bbiEditJobLabour.ItemClick, bbiDeleteJobLabour.ItemClick, bbiRefreshJobLabour.ItemClick, bbiAddJobInventory.ItemClick, bbiEditJobInventory.ItemClick, _
+            bbiDeleteJobInventory.ItemClick, bbiRefreshJobInventorys.ItemClick, bbiAddNote.ItemClick, bbiEditNote.ItemClick, bbiDeleteNote.ItemClick, bbiRefreshNotes.ItemClick
+        For Each manager As DevExpress.XtraBars.BarManager In {ctrJobInstruction1.BarManager1, ctrJobLabour1.BarManager1, ctrJobInventory1.BarManager1, ctrJobNote1.BarManager1}
+            Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().FirstOrDefault(Function(i) i.Name = e.Item.Name)
+            If item IsNot Nothing AndAlso item.Enabled Then item.PerformClick()
+        Next
+    End Sub
+
     Private Sub tabcJobDetails_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabcJobDetails.SelectedPageChanged
         ' No tab loads while no job is set or while TabEnable is switching pages.
         If (mJobId <= 0 OrElse m_ChangeByCode) Then Return

@@ -28,7 +28,7 @@ Public Class ctrSecurityGroup
             ' they are known.
             LoadList()
             m_HasEdit = NewSecurity.Security.HasPermission(FUNCTION_NAME, "Edit", GlobalApp.UsUserID)
-            m_HasDelete = NewSecurity.Security.HasPermission(FUNCTION_NAME, "Edit", GlobalApp.UsUserID)
+            m_HasDelete = NewSecurity.Security.HasPermission(FUNCTION_NAME, "Delete", GlobalApp.UsUserID)
             ControlBttStatus()
         Catch ex As Exception
             LogError.Write(ex)

@@ -52,7 +52,7 @@ Public Class ctrSettingGPS
         '- Load GPS integration info 
         Try
             'Load xml GPS
-            Dim GpsInfo As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo
+            Dim GpsInfo As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo
             ' With no provider selected, ProviderID keeps the value getInfo supplied.
             If cboGPSProvider.SelectedItem IsNot Nothing Then
                 Dim item As GPSProviderItem = TryCast(cboGPSProvider.SelectedItem, GPSProviderItem)
@@ -62,7 +62,7 @@ Public Class ctrSettingGPS
             ' The password is stored as typed. The Trim used by the buttons is not applied here.
             GpsInfo.Password = txtGPSPassword.Text
             GpsInfo.AppID = txtAppId.Text
-            Dim gps_xml As String = Allocate365.Library.DAL.GPSLoginInfo.getGPSXML(GpsInfo)
+            Dim gps_xml As String = Aldatec.Library.DAL.GPSLoginInfo.getGPSXML(GpsInfo)
 
             Return gps_xml
         Catch ex As Exception
@@ -76,7 +76,7 @@ Public Class ctrSettingGPS
     Private Sub LoadXMLGPSIntegration(ByVal settings As Aldatec.Library.DAL.SystemSetting)
         Try
             '- Load GPS integration info 
-            Dim GpsInfo As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo
+            Dim GpsInfo As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo
             ' Items are GPSProviderItem objects added by LoadGPSProviders. If no ID matches,
             ' nothing is selected and the provider-specific layout is left as it was.
             For Each item As GPSProviderItem In cboGPSProvider.Properties.Items
@@ -97,16 +97,16 @@ Public Class ctrSettingGPS
     End Sub
 
     Private Sub LoadGPSProviders()
-        Dim lstProv As List(Of Allocate365.Library.DAL.GPSProvider) = Nothing
+        Dim lstProv As List(Of Aldatec.Library.DAL.GPSProvider) = Nothing
         Try
             ' Cleared first so the list holds exactly the rows the query returns. If the query
             ' fails, the list stays empty.
             Me.cboGPSProvider.Properties.Items.Clear()
             '- Load from SQL table gps_provider
-            lstProv = Allocate365.Library.DAL.GPSProvider.SelectAllAsListGPSProvider()
+            lstProv = Aldatec.Library.DAL.GPSProvider.SelectAllAsListGPSProvider()
 
             If lstProv IsNot Nothing AndAlso lstProv.Count > 0 Then
-                For Each objProv As Allocate365.Library.DAL.GPSProvider In lstProv
+                For Each objProv As Aldatec.Library.DAL.GPSProvider In lstProv
                     Me.cboGPSProvider.Properties.Items.Add(New GPSProviderItem(objProv.GPSProviderID, objProv.ProviderName)) ' add gps_provider to dropdownlist
                 Next objProv
             End If
@@ -129,34 +129,34 @@ Public Class ctrSettingGPS
             Me.layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         Else
             Dim item As GPSProviderItem = CType(Me.cboGPSProvider.EditValue, GPSProviderItem)
-            Dim gpsProvider As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
+            Dim gpsProvider As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
             ' Listing is enabled for every provider except DataInTrans, which turns it off below.
             ' There is no listing branch for it in cmdListVehicles_Click.
             cmdListVehicles.Enabled = True
-            If gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
+            If gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
                 layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 layoutGPSApplicationID.Text = "Application Id"
                 ' A numeric mask keeps the text usable by the CInt and Integer.Parse calls in the
                 ' two button handlers.
                 txtAppId.Properties.Mask.EditMask = "d"
                 txtAppId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
-            ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
+            ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
                 ' The app id field is hidden, but any value already in it is still saved by
                 ' GetXMLForGPSIntegration.
                 Me.layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ' DataIn Trans
-            ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.DataInTrans Then
+            ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.DataInTrans Then
                 layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 layoutGPSApplicationID.Text = "Client Name"
                 txtAppId.Properties.Mask.EditMask = ""
                 txtAppId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.None
                 Me.cmdListVehicles.Enabled = False
-            ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.AVL Then
+            ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.AVL Then
                 layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 layoutGPSApplicationID.Text = "Account Id"
                 txtAppId.Properties.Mask.EditMask = "d"
                 txtAppId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
-            ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
+            ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
                 layoutGPSApplicationID.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 layoutGPSApplicationID.Text = "User Name"
                 txtAppId.Properties.Mask.EditMask = ""
@@ -200,9 +200,9 @@ Public Class ctrSettingGPS
                 Me.layoutVehicles.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Dim item As GPSProviderItem = CType(Me.cboGPSProvider.EditValue, GPSProviderItem)
 
-                Dim gpsProvider As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
+                Dim gpsProvider As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
 
-                If gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
+                If gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
                     Dim navman As Allocate365.GPSIntegration.clsNavmanWireless = New Allocate365.GPSIntegration.clsNavmanWireless(Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim)
 
                     Dim devices As List(Of Allocate365.GPSIntegration.OnlineAVL2.VehicleInfo) = navman.getDevices()
@@ -227,7 +227,7 @@ Public Class ctrSettingGPS
                     Me.vwVehicles.Columns("id").Caption = "Vehicle Id"
                     Me.vwVehicles.Columns("rego").Caption = "Rego"
                     vwVehicles.Columns("note").Visible = True
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
                     If Me.txtAppId.Text.Trim.Length = 0 Then
                         DevExpress.XtraEditors.XtraMessageBox.Show("Please enter Application ID")
                         Me.txtAppId.Focus()
@@ -257,7 +257,7 @@ Public Class ctrSettingGPS
                     vwVehicles.Columns("note").Visible = False
                     track = Nothing
 
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.AVL Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.AVL Then
                     ' Online AVL
                     Dim track365 As Allocate365.GPSIntegration.FleetLocateAU.clsFleetLocateAU = New Allocate365.GPSIntegration.FleetLocateAU.clsFleetLocateAU(CInt(Me.txtAppId.Text.Trim), Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim)
 
@@ -279,7 +279,7 @@ Public Class ctrSettingGPS
                     Me.vwVehicles.Columns("id").Caption = "Id"
                     Me.vwVehicles.Columns("rego").Caption = "Serial"
                     vwVehicles.Columns("note").Visible = True
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
                     'Ezi Way GPS
                     Dim iEzi As Allocate365.GPSIntegration.EziwayTech.clsEziwayTech = New Allocate365.GPSIntegration.EziwayTech.clsEziwayTech(Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim)
                     Dim lstDevice As List(Of Allocate365.GPSIntegration.EziwayTech.Device) = iEzi.getAllDevices
@@ -303,7 +303,7 @@ Public Class ctrSettingGPS
                 Me.griVehcle.DataSource = dt
                 ' Groups exist only once the data is bound, so they are expanded after setting
                 ' DataSource.
-                If gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then vwVehicles.ExpandAllGroups()
+                If gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then vwVehicles.ExpandAllGroups()
                 Me.layoutVehicles.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
 
             Catch ex1 As Exception
@@ -340,14 +340,14 @@ Public Class ctrSettingGPS
             Try
 
                 Dim item As GPSProviderItem = CType(Me.cboGPSProvider.EditValue, GPSProviderItem)
-                Dim gpsProvider As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
-                If gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
+                Dim gpsProvider As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(item.GPSProviderID)
+                If gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NavmanWireless Then
                     If Allocate365.GPSIntegration.clsNavmanWireless.TestGPSConnection(Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim) = True Then
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} successfully !", item.ProviderName), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} FAILED", item.ProviderName), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Track365 Then
                     If Me.txtAppId.Text.Trim.Length = 0 Then
                         DevExpress.XtraEditors.XtraMessageBox.Show("Please enter Application ID")
                         Me.txtAppId.Focus()
@@ -358,7 +358,7 @@ Public Class ctrSettingGPS
                     Dim track As New Allocate365.GPSIntegration.clsTrack365Rest(Integer.Parse(Me.txtAppId.Text), Me.txtGPSUsername.Text, Me.txtGPSPassword.Text)
                     DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} successfully !", item.ProviderName), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.DataInTrans Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.DataInTrans Then
                     Dim err As String = ""
                     ' On failure the provider's reason comes back in err and is appended to the
                     ' message.
@@ -368,14 +368,14 @@ Public Class ctrSettingGPS
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} FAILED: {1}", item.ProviderName, err), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
 
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.AVL Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.AVL Then
                     Dim err As String = ""
                     If Allocate365.GPSIntegration.FleetLocateAU.clsFleetLocateAU.TestGPSConnection(Me.txtAppId.Text, Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim, err) = True Then
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} successfully !", item.ProviderName), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} FAILED: {1}", item.ProviderName, err), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                ElseIf gpsProvider = Allocate365.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
+                ElseIf gpsProvider = Aldatec.Library.DAL.GPSProvider.GPSProviderType.EziwayGPS Then
                     Dim err As String = ""
                     If Allocate365.GPSIntegration.EziwayTech.clsEziwayTech.TestGPSConnection(Me.txtGPSUsername.Text.Trim, Me.txtGPSPassword.Text.Trim, err) = True Then
                         DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("Connect to {0} successfully !", item.ProviderName), "GPS", MessageBoxButtons.OK, MessageBoxIcon.Information)

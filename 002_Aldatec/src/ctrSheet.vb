@@ -97,9 +97,9 @@ Public Class ctrSheet
                 Try
                     ' A named colour is stored as its ARGB integer. For example, "Red" gives
                     ' &HFFFF0000, which is -65536. Rows with empty text keep mycolor as DBNull.
-                    Dim c = Drawing.Color.FromName([cstr])
+                    Dim c = System.Drawing.Color.FromName([cstr])
                     If c.IsEmpty Then
-                        c = Drawing.Color.Black
+                        c = System.Drawing.Color.Black
                     End If
                     r("mycolor") = c.ToArgb
                 Catch ex As Exception

@@ -241,7 +241,7 @@ Public Class ctrSupplierAssets
   ''' </summary>
   Private Sub cmdViewAllMachineLocations_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdViewAllMachineLocations.ItemClick
     Try
-      Dim login As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo
+      Dim login As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo
       ' An AppID of 0 is treated the same as no GPS login.
       If login Is Nothing OrElse login.AppID = 0 Then
         XtraMessageBox.Show("GPS Application is not set")
@@ -254,9 +254,9 @@ Public Class ctrSupplierAssets
       Dim items As New List(Of _365.Maps.MapItem)
       Dim label As String = Nothing
       Dim year As String = ""
-      Dim gprovidertype As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
+      Dim gprovidertype As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
 
-      If gprovidertype = Allocate365.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
+      If gprovidertype = Aldatec.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
         Dim gps = New clsTrack365Rest(login.AppID, login.UserName, login.Password)
         For Each dr As DataRow In dt.Rows
           Dim GPSIdentifier As String = dr("GPSIdentifier").ToString
@@ -282,13 +282,13 @@ Public Class ctrSupplierAssets
             End If
           End If
         Next
-      ElseIf gprovidertype = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
+      ElseIf gprovidertype = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
         XtraMessageBox.Show("This function is not support for " & gprovidertype.ToString())
         Exit Sub
-      ElseIf gprovidertype = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
+      ElseIf gprovidertype = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
         XtraMessageBox.Show("This function is not support for " & gprovidertype.ToString())
         Exit Sub
-      ElseIf gprovidertype = Allocate365.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
+      ElseIf gprovidertype = Aldatec.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
         Dim gps As New FleetLocateAU.clsFleetLocateAU(login.AppID, login.UserName, login.Password)
         ' The FleetLocate asset list is fetched once, and each identifier is then looked up in
         ' that list.
@@ -497,17 +497,17 @@ Public Class ctrSupplierAssets
       Dim label As String = String.Empty
       Dim coords As New List(Of _365.Maps.MapItem)
 
-      Dim login As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo()
+      Dim login As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo()
 
       If login Is Nothing OrElse login.isGPSOK = False Then
         XtraMessageBox.Show("GPS Application is not set")
         Exit Sub
       End If
 
-      Dim mgpsProviderTypeMy As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
+      Dim mgpsProviderTypeMy As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
 
 
-      If mgpsProviderTypeMy = Allocate365.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
+      If mgpsProviderTypeMy = Aldatec.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
         Dim gps = New clsTrack365Rest(login.AppID, login.UserName, login.Password)
         Dim positions As New List(Of Position)
         ' Only today's movements are asked for, from the start of Now.Date. An empty message means
@@ -550,13 +550,13 @@ Public Class ctrSupplierAssets
           XtraMessageBox.Show(message)
           Exit Sub
         End If
-      ElseIf mgpsProviderTypeMy = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
+      ElseIf mgpsProviderTypeMy = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
         XtraMessageBox.Show("This function is under construction", "Invalid", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Exit Sub
-      ElseIf mgpsProviderTypeMy = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
+      ElseIf mgpsProviderTypeMy = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
         XtraMessageBox.Show("This function is under construction", "Invalid", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Exit Sub
-      ElseIf mgpsProviderTypeMy = Allocate365.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
+      ElseIf mgpsProviderTypeMy = Aldatec.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
         XtraMessageBox.Show("This function is under construction", "Invalid", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Exit Sub
       End If
@@ -583,7 +583,7 @@ Public Class ctrSupplierAssets
         Exit Sub
       End If
 
-      Dim login As Allocate365.Library.DAL.GPSLoginInfo = Allocate365.Library.DAL.GPSLoginInfo.getInfo
+      Dim login As Aldatec.Library.DAL.GPSLoginInfo = Aldatec.Library.DAL.GPSLoginInfo.getInfo
 
       If login Is Nothing OrElse login.isGPSOK = False Then
         XtraMessageBox.Show("GPS Application is not set")
@@ -603,8 +603,8 @@ Public Class ctrSupplierAssets
       Dim lsLabel As String = "Machine:" & machineName & ". " & "Asset ID:" & dr("AssetID").ToString() & ", " & makeName & ", " & modelName & ", " & year
 
 
-      Dim isProviderType As Allocate365.Library.DAL.GPSProvider.GPSProviderType = Allocate365.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
-      If isProviderType = Allocate365.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
+      Dim isProviderType As Aldatec.Library.DAL.GPSProvider.GPSProviderType = Aldatec.Library.DAL.GPSProvider.getGPSProviderByID(login.ProviderID)
+      If isProviderType = Aldatec.Library.DAL.GPSProvider.GPSProviderType.track365_geoLocation Then
         Dim gps = New clsTrack365Rest(login.AppID, login.UserName, login.Password)
         Dim data = gps.getUserData(identifier)
         If data IsNot Nothing Then
@@ -614,7 +614,7 @@ Public Class ctrSupplierAssets
           Dim gmap As New frmJobMap(maps, False, False)
           gmap.ShowDialog()
         End If
-      ElseIf isProviderType = Allocate365.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
+      ElseIf isProviderType = Aldatec.Library.DAL.GPSProvider.GPSProviderType.NAVMAN_Wireless Then
         Dim nav As New clsNavmanWireless(login.UserName, login.Password)
         Dim data = nav.GetVehicleLocation(identifier)
         If data IsNot Nothing Then
@@ -624,7 +624,7 @@ Public Class ctrSupplierAssets
           Dim gmap As New frmJobMap(maps, False, False)
           gmap.ShowDialog()
         End If
-      ElseIf isProviderType = Allocate365.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
+      ElseIf isProviderType = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Datatrans Then
         Dim gps = New clsDataInTrans
         Dim data = gps.getUserData(identifier)
         If data IsNot Nothing Then
@@ -634,7 +634,7 @@ Public Class ctrSupplierAssets
           Dim gmap As New frmJobMap(maps, False, False)
           gmap.ShowDialog()
         End If
-      ElseIf isProviderType = Allocate365.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
+      ElseIf isProviderType = Aldatec.Library.DAL.GPSProvider.GPSProviderType.FleetLocate_AU Then
         Dim gps As New FleetLocateAU.clsFleetLocateAU(login.AppID, login.UserName, login.Password)
         Dim fleetAsset As FleetLocateAU.Asset = gps.findAsset(identifier, Nothing)
         If fleetAsset IsNot Nothing Then

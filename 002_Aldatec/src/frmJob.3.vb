@@ -10,6 +10,7 @@ Imports System.ComponentModel
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraScheduler.Drawing
 Imports Aldatec.Reporting
+Imports DevExpress.XtraEditors
 
 #End Region
 
@@ -157,7 +158,7 @@ Partial Public Class frmJob
 
             ' The caller's list is refreshed only after a successful save, using the new id.
             If refreshSub IsNot Nothing Then
-                refreshSub(m_jobID)
+                refreshSub.Invoke(m_jobID)
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -190,7 +191,7 @@ Partial Public Class frmJob
             If rc <= 0 Then Throw New Exception("Cannot save Job")
 
             If refreshSub IsNot Nothing Then
-                refreshSub(m_jobInfo.JobID)
+                refreshSub.Invoke(m_jobInfo.JobID)
             End If
             Me.CloseForm(CloseReason.Ok)
         Catch ex As Exception

@@ -130,6 +130,18 @@ Partial Public Class frmJob
     End Sub
 
 
+    ''' <summary>
+    ''' The toolbar items of the tabs act through the items of the same name on the tab controls.
+    ''' </summary>
+    Private Sub TabToolbarItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAddJobInstruction.ItemClick, bbiEditJobInstruction.ItemClick, bbiDeleteJobInstruction.ItemClick, bbiRefreshJobInstruction.ItemClick, bbiJobInstructionAddTemplate.ItemClick, bbiJobInstructionLoadTemplate.ItemClick, _
+            bbiAddJobLabour.ItemClick, bbiEditJobLabour.ItemClick, bbiDeleteJobLabour.ItemClick, bbiRefreshJobLabour.ItemClick, bbiAddJobInventory.ItemClick, bbiEditJobInventory.ItemClick, _
+            bbiDeleteJobInventory.ItemClick, bbiRefreshJobInventorys.ItemClick, bbiAddNote.ItemClick, bbiEditNote.ItemClick, bbiDeleteNote.ItemClick, bbiRefreshNotes.ItemClick
+        For Each manager As DevExpress.XtraBars.BarManager In {ctrJobInstruction1.BarManager1, ctrJobLabour1.BarManager1, ctrJobInventory1.BarManager1, ctrJobNote1.BarManager1}
+            Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().FirstOrDefault(Function(i) i.Name = e.Item.Name)
+            If item IsNot Nothing AndAlso item.Enabled Then item.PerformClick()
+        Next
+    End Sub
+
     Private Sub dateJobStartDate_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtStartDate.EditValueChanged _
     , timeJobStartTime.EditValueChanged
         ' Finish date is moved up to the start date (date part only) when it is unset or earlier.

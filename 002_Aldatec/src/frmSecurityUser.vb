@@ -127,13 +127,10 @@ Public Class frmSecurityUser
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim groupTable As DataTable = DirectCast(griUserGroup.DataSource, DataTable)
                 For Each row As DataRow In frm.SelectedGroups
-                    ' A group already listed is not listed twice.
-                    If groupTable.Select("Id=" & row("Id").ToString).Length = 0 Then
-                        Dim newRow As DataRow = groupTable.NewRow
-                        newRow("Id") = row("Id")
-                        newRow("Name") = row("Name")
-                        groupTable.Rows.Add(newRow)
-                    End If
+                    Dim newRow As DataRow = groupTable.NewRow
+                    newRow("Id") = row("Id")
+                    newRow("Name") = row("Name")
+                    groupTable.Rows.Add(newRow)
                 Next
                 groupTable.AcceptChanges()
             End If

@@ -355,7 +355,7 @@ Public Class Asset
             ds.Tables(0).Rows.Add(row)
         Next
 
-        Dim bc As New SqlClient.SqlBulkCopy(Utils.ConnectionString) With {.DestinationTableName = "AssetFuelLog_import"}
+        Dim bc As New SqlHelper.BulkCopy(Utils.ConnectionString) With {.DestinationTableName = "AssetFuelLog_import"}
         ' Each column maps to the destination column of the same name. This holds because the
         ' table was read from the destination's own schema.
         For Each sourceColumn As DataColumn In ds.Tables(0).Columns

@@ -7,9 +7,9 @@ Public Class ConnectionHandler
 
 
     Shared Function CheckConnectedState() As Boolean
-        ' Probes one fixed public web address. Any outcome other than status 200 counts as
-        ' offline.
-        Return CheckOnce("http://www.google.com.au")
+        ' Probes one public web address (appSettings "ConnectionCheck.Address" replaces it). Any
+        ' outcome other than status 200 counts as offline.
+        Return CheckOnce(If(Utils.ReadConfig("ConnectionCheck.Address") <> "", Utils.ReadConfig("ConnectionCheck.Address"), "http://www.google.com.au"))
     End Function
 
     Shared Function CheckDnsResolve(ByVal targetAddress As String) As Boolean

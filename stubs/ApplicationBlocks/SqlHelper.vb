@@ -199,6 +199,8 @@ Namespace Microsoft.ApplicationBlocks.Data
 
         Private Shared Function ValueOf(p As SqlParameter) As Object
             If p.Value Is Nothing Then Return DBNull.Value
+            ' SQL Server stores any non-zero bit as 1.
+            If p.SqlDbType = SqlDbType.Bit AndAlso Not TypeOf p.Value Is DBNull Then Return Convert.ToBoolean(p.Value)
             Return p.Value
         End Function
 

@@ -90,8 +90,12 @@ Public Class EmailUtils
                     client.Credentials = New System.Net.NetworkCredential(setting.UserName, setting.Password)
                 End If
             Else
-                ' Sends with the Windows credentials of the running process.
-                client.UseDefaultCredentials = True
+                ' Sends with the Windows credentials of the running process. Mono has none and
+                ' refuses the setting: there the mail goes without signing in.
+                Try
+                    client.UseDefaultCredentials = True
+                Catch ex As NotImplementedException
+                End Try
             End If
             client.DeliveryMethod = SmtpDeliveryMethod.Network
             setting = Nothing

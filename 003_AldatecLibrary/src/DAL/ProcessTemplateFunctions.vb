@@ -27,7 +27,7 @@ Public Class ProcessTemplateFunctions
             Dim Ext As String = Path.GetExtension(FileName).ToLower
             Dim TempFolder As String = ""
             If ExportPath.Length = 0 Then
-                TempFolder = Utils.getAppPath & "\" & "TMP"
+                TempFolder = Path.Combine(Utils.getAppPath, "TMP")
             Else
                 TempFolder = ExportPath
             End If

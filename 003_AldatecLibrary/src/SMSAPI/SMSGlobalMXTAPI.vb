@@ -48,7 +48,7 @@ Namespace SMSAPI
             Dim mac As String = Utils.HMACSHA256(requestString, apiSecret)
             authHeader = String.Format("MAC id=""{0}"",ts=""{1}"",nonce=""{2}"",mac=""{3}""", apiKey, timestamp, nonce, mac)
 
-            address = New Uri("https://api.smsglobal.com/v2/sms/")
+            address = New Uri(SMSHttp.Address("SMSGlobalMXT", "https://api.smsglobal.com/v2/sms/"))
             request = DirectCast(WebRequest.Create(address), HttpWebRequest)
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"
@@ -103,7 +103,7 @@ Namespace SMSAPI
             Dim byteData() As Byte
             Dim postStream As Stream = Nothing
 
-            address = New Uri("https://www.smsglobal.com/http-api.php")
+            address = New Uri(SMSHttp.Address("SMSGlobal", "https://www.smsglobal.com/http-api.php"))
             request = DirectCast(WebRequest.Create(address), HttpWebRequest)
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"

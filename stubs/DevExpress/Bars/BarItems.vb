@@ -71,6 +71,16 @@ Namespace DevExpress.XtraBars
             Return Nothing
         End Function
 
+        Private Shared ReadOnly Blank As New System.Runtime.CompilerServices.ConditionalWeakTable(Of Bitmap, Object)
+
+        ''' <summary>The image, or Nothing when it shows nothing (a blank placeholder: every pixel transparent).</summary>
+        Public Shared Function Shown(img As Image) As Image
+            Dim bmp = TryCast(img, Bitmap)
+            If bmp Is Nothing Then Return img
+            Dim isBlank = CBool(Blank.GetValue(bmp, Function(b) Enumerable.Range(0, b.Width * b.Height).All(Function(i) b.GetPixel(i Mod b.Width, i \ b.Width).A = 0)))
+            Return If(isBlank, Nothing, img)
+        End Function
+
         ''' <summary>Puts one ToolStripItem per link into a strip's or menu's items, replacing
         ''' (and disposing) the ones shown before.</summary>
         Public Sub Fill(target As ToolStripItemCollection, links As BarItemLinkCollection)
@@ -268,9 +278,9 @@ Namespace DevExpress.XtraBars
             v.ToolTipText = If(SuperTip IsNot Nothing AndAlso SuperTip.Items.Count > 0, SuperTip.ToString(), Caption)
             v.Alignment = If(Alignment = BarItemLinkAlignment.Right, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)
             Dim img As Image = Nothing
-            If lv.Host.Large Then img = If(ImageOptions.LargeImage, BarViewHost.ImageAt(lv.Host.LargeImages, ImageOptions.LargeImageIndex))
+            If lv.Host.Large Then img = BarViewHost.Shown(If(ImageOptions.LargeImage, BarViewHost.ImageAt(lv.Host.LargeImages, ImageOptions.LargeImageIndex)))
             Dim large = img IsNot Nothing
-            If img Is Nothing Then img = If(ImageOptions.Image, BarViewHost.ImageAt(lv.Host.Images, ImageOptions.ImageIndex))
+            If img Is Nothing Then img = BarViewHost.Shown(If(ImageOptions.Image, BarViewHost.ImageAt(lv.Host.Images, ImageOptions.ImageIndex)))
             v.Image = img
             v.ImageScaling = If(large, ToolStripItemImageScaling.None, ToolStripItemImageScaling.SizeToFit)
             v.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
@@ -426,8 +436,19 @@ Namespace DevExpress.XtraBars
             ed.Width = EditWidth
             ed.EditValue = EditValue
             AddHandler ed.EditValueChanged, Sub() EditValue = ed.EditValue
-            Return New ToolStripControlHost(ed) With {.AutoSize = False, .Width = EditWidth}
+            Return New EditHost(ed) With {.AutoSize = False, .Width = EditWidth}
         End Function
+
+        ''' <summary>Keeps the width the bar gives the editor (Mono's strips ask the editor for its own).</summary>
+        Private Class EditHost
+            Inherits ToolStripControlHost
+            Public Sub New(ed As Control)
+                MyBase.New(ed)
+            End Sub
+            Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+                Return Size
+            End Function
+        End Class
 
         ''' <summary>The caption is not shown: the hosted editor's text is its value.</summary>
         Friend Overrides Sub UpdateView(v As ToolStripItem)

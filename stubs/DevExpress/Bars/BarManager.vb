@@ -64,9 +64,11 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
         Public ReadOnly Property LinksPersistInfo As LinkPersistInfoCollection
 
-        ''' <summary>Creates the bar's strip and puts it where the bar docks.</summary>
+        ''' <summary>Creates the bar's strip and puts it where the bar docks. A standalone bar with
+        ''' no StandaloneBarDockControl has no place and is not shown.</summary>
         Friend Sub Show()
             If _strip IsNot Nothing OrElse Manager Is Nothing OrElse Manager.Form Is Nothing Then Return
+            If DockStyle = BarDockStyle.Standalone AndAlso StandaloneBarDockControl Is Nothing Then Return
             If Manager.MainMenu Is Me Then
                 _strip = New MenuStrip()
             ElseIf Manager.StatusBar Is Me Then

@@ -136,6 +136,11 @@ Namespace DevExpress.XtraReports.UI
             Return If(TextFormatString IsNot Nothing, String.Format(TextFormatString, v), v.ToString())
         End Function
 
+        ''' <summary>The height the control takes in points for the row.</summary>
+        Friend Overridable Function GrownHeight(row As Object, report As XtraReport) As Single
+            Return HeightF * 0.72F
+        End Function
+
         ''' <summary>Adds the bricks of the control, placed at origin (points).</summary>
         Friend Overridable Sub Render(page As Page, origin As PointF, row As Object, report As XtraReport)
             Dim r = New RectangleF(origin.X + LocationF.X * 0.72F, origin.Y + LocationF.Y * 0.72F, WidthF * 0.72F, HeightF * 0.72F)
@@ -189,23 +194,40 @@ Namespace DevExpress.XtraReports.UI
         Public ReadOnly Property Cells As New Collection(Of XRTableCell)
     End Class
 
-    ''' <summary>Rows share the table height unless they have their own; cells without a width share
-    ''' what the others leave.</summary>
+    ''' <summary>Rows share the table height unless they have their own, and grow to the lines their
+    ''' cells' text wraps to; cells without a width share what the others leave.</summary>
     Public Class XRTable
         Inherits XRControl
         Public ReadOnly Property Rows As New Collection(Of XRTableRow)
 
+        ''' <summary>The widths of the row's cells in points.</summary>
+        Private Function CellWidths(tr As XRTableRow) As List(Of Single)
+            Dim fixedW = tr.Cells.Where(Function(c) c.WidthF > 0).Sum(Function(c) c.WidthF)
+            Dim free = tr.Cells.Where(Function(c) c.WidthF <= 0).Count()
+            Return tr.Cells.Select(Function(c) If(c.WidthF > 0, c.WidthF, Math.Max(0, WidthF - fixedW) / Math.Max(1, free)) * 0.72F).ToList()
+        End Function
+
+        Private Function RowHeight(tr As XRTableRow, row As Object, report As XtraReport) As Single
+            Dim h = If(tr.HeightF > 0, tr.HeightF, HeightF / Math.Max(1, Rows.Count)) * 0.72F
+            Dim ws = CellWidths(tr)
+            For i = 0 To tr.Cells.Count - 1
+                h = Math.Max(h, PageRenderer.TextHeight(tr.Cells(i).ShownText(row, report), tr.Cells(i).Font, ws(i)))
+            Next
+            Return h
+        End Function
+
+        Friend Overrides Function GrownHeight(row As Object, report As XtraReport) As Single
+            Return Rows.Sum(Function(tr) RowHeight(tr, row, report))
+        End Function
+
         Friend Overrides Sub Render(page As Page, origin As PointF, row As Object, report As XtraReport)
             Dim y = origin.Y + LocationF.Y * 0.72F
             For Each tr In Rows
-                Dim h = If(tr.HeightF > 0, tr.HeightF, HeightF / Math.Max(1, Rows.Count)) * 0.72F
-                Dim fixedW = tr.Cells.Where(Function(c) c.WidthF > 0).Sum(Function(c) c.WidthF)
-                Dim free = tr.Cells.Where(Function(c) c.WidthF <= 0).Count()
+                Dim h = RowHeight(tr, row, report), ws = CellWidths(tr)
                 Dim x = origin.X + LocationF.X * 0.72F
-                For Each c In tr.Cells
-                    Dim w = If(c.WidthF > 0, c.WidthF, Math.Max(0, WidthF - fixedW) / Math.Max(1, free)) * 0.72F
-                    c.RenderText(page, New RectangleF(x, y, w, h), row, report, c.Borders Or Borders)
-                    x += w
+                For i = 0 To tr.Cells.Count - 1
+                    tr.Cells(i).RenderText(page, New RectangleF(x, y, ws(i), h), row, report, tr.Cells(i).Borders Or Borders)
+                    x += ws(i)
                 Next
                 y += h
             Next
@@ -338,7 +360,8 @@ Namespace DevExpress.XtraReports.UI
                           End Sub
             place = Sub(b As Band, row As Object)
                         If Not b.Visible Then Return
-                        Dim h = b.HeightF * 0.72F
+                        Dim h = b.Controls.Where(Function(c) c.Visible).Select(Function(c) c.LocationF.Y * 0.72F + c.GrownHeight(row, Me)).DefaultIfEmpty(0).Max()
+                        h = Math.Max(h, b.HeightF * 0.72F)
                         If y + h > limit AndAlso y > top Then
                             newPage()
                             For Each ph In Bands.OfType(Of PageHeaderBand)()

@@ -348,7 +348,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property EditValueSeparatorChar As Char = ","c
         Public Property EditValueType As Object
         Public Property MaxExpandLines As Integer
-        Public Property ShowDropDown As Boolean = True
         Public Property DropDownShowMode As Object
 
         Public Event ValidateToken As TokenEditValidateTokenEventHandler

@@ -711,7 +711,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property SmallImages As Object
         Public Property LargeImages As Object
         Public Property GlyphAlignment As DevExpress.Utils.HorzAlignment
-        Public Property ShowDropDown As Object
 
         Public Overrides Function GetItemText(item As Object) As String
             Dim ic = TryCast(item, ImageComboBoxItem)

@@ -34,21 +34,21 @@ Namespace DevExpress.XtraSplashScreen
     Public Class SplashScreenManager
         Inherits Component
 
-        Private ReadOnly _parent As Form
+        Private ReadOnly _parent As Control
         Private ReadOnly _formType As Type
         Private _form As Form
 
         Public Sub New()
         End Sub
 
-        Public Sub New(parentForm As Form, splashFormType As Type, useFadeIn As Boolean, useFadeOut As Boolean)
+        Public Sub New(parentForm As Control, splashFormType As Type, useFadeIn As Boolean, useFadeOut As Boolean)
             _parent = parentForm
             _formType = splashFormType
             Me.UseFadeIn = useFadeIn
             Me.UseFadeOut = useFadeOut
         End Sub
 
-        Public Sub New(parentForm As Form, splashFormType As Type, useFadeIn As Boolean, useFadeOut As Boolean, userControlType As Type)
+        Public Sub New(parentForm As Control, splashFormType As Type, useFadeIn As Boolean, useFadeOut As Boolean, userControlType As Type)
             Me.New(parentForm, splashFormType, useFadeIn, useFadeOut)
             Me.UserControlType = userControlType
         End Sub
@@ -79,10 +79,10 @@ Namespace DevExpress.XtraSplashScreen
             _form = CType(Activator.CreateInstance(_formType), Form)
             _form.ShowInTaskbar = False
             _form.StartPosition = FormStartPosition.Manual
-            If _parent IsNot Nothing AndAlso _parent.Visible Then
-                Dim r = _parent.Bounds
+            If _parent IsNot Nothing AndAlso _parent.Visible AndAlso _parent.FindForm() IsNot Nothing Then
+                Dim r = _parent.RectangleToScreen(_parent.ClientRectangle)
                 _form.Location = New Point(r.Left + (r.Width - _form.Width) \ 2, r.Top + (r.Height - _form.Height) \ 2)
-                _form.Show(_parent)
+                _form.Show(_parent.FindForm())
             Else
                 _form.StartPosition = FormStartPosition.CenterScreen
                 _form.Show()

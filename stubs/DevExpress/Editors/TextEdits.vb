@@ -649,7 +649,7 @@ Namespace DevExpress.XtraEditors
         Protected Sub ApplyAppearance(c As Control)
             Dim a = Properties.Appearance
             If a.Options.UseFont AndAlso a.HasFont Then c.Font = a.Font
-            If a.Options.UseBackColor AndAlso a.BackColor <> Color.Empty Then c.BackColor = a.BackColor
+            If a.Options.UseBackColor AndAlso a.BackColor <> Color.Empty AndAlso a.BackColor.A = 255 Then c.BackColor = a.BackColor
             If a.Options.UseForeColor AndAlso a.ForeColor <> Color.Empty Then c.ForeColor = a.ForeColor
             If Not Enabled AndAlso Properties.AppearanceDisabled.Options.UseForeColor Then c.ForeColor = Properties.AppearanceDisabled.ForeColor
             Dim tb = TryCast(c, TextBox)

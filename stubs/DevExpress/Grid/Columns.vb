@@ -36,6 +36,7 @@ Namespace DevExpress.XtraGrid.Columns
 
     ''' <summary>A grid column: shows the field FieldName of each row of its view.</summary>
     Public Class GridColumn
+        Inherits System.ComponentModel.Component
         Private _view As ColumnView
         Private _pendingVisibleIndex As Integer = -1
         Private _width As Integer = 75
@@ -98,6 +99,11 @@ Namespace DevExpress.XtraGrid.Columns
         Public Function GetCaption() As String
             If Not String.IsNullOrEmpty(_caption) Then Return _caption
             Return System.Text.RegularExpressions.Regex.Replace(_fieldName, "(?<=[a-z])(?=[A-Z])", " ")
+        End Function
+
+        ''' <summary>The caption text shown in the header.</summary>
+        Public Function GetTextCaption() As String
+            Return GetCaption()
         End Function
 
         Public Property Width As Integer

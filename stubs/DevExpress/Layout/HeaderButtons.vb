@@ -29,6 +29,7 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
         Public Property Location As DevExpress.XtraEditors.ButtonPanel.ImageLocation
         Public Property Image As Image
         Public Property SvgImage As DevExpress.Utils.Svg.SvgImage
+        Public Property SvgImageSize As Size
     End Class
 
     ''' <summary>A push or check button in a group's caption strip; clicking it raises the group's CustomButtonClick.</summary>

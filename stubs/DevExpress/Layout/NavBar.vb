@@ -84,6 +84,13 @@ Namespace DevExpress.XtraNavBar
 
     Public Class NavBarControl
         Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Private Const HeadHeight As Integer = 24
         Private Const ButtonHeight As Integer = 26

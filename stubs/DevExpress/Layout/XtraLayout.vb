@@ -154,6 +154,12 @@ Namespace DevExpress.XtraLayout
             If o IsNot Nothing Then o.RequestLayout()
         End Sub
 
+        ''' <summary>True when the item's MinSize holds it at its designed length along the axis.</summary>
+        Friend Function KeepsMin(horizontal As Boolean) As Boolean
+            Dim m = If(horizontal, MinSize.Width, MinSize.Height)
+            Return SizeConstraintsType = SizeConstraintsType.Custom AndAlso m > 0 AndAlso m >= If(horizontal, Size.Width, Size.Height)
+        End Function
+
         ''' <summary>True when the item keeps its designed length along the axis.</summary>
         Friend Overridable Function IsFixed(horizontal As Boolean) As Boolean
             If SizeConstraintsType <> SizeConstraintsType.Custom Then Return False
@@ -220,6 +226,7 @@ Namespace DevExpress.XtraLayout
 
         Private _control As Control
         Private _hidControl As Boolean
+        Private _design As Size ' the control's size when it was given, as designed
 
         Public Property Control As Control
             Get
@@ -227,16 +234,28 @@ Namespace DevExpress.XtraLayout
             End Get
             Set(value As Control)
                 _control = value
+                _design = If(value Is Nothing, System.Drawing.Size.Empty, value.Size)
                 Changed()
             End Set
         End Property
 
         Friend Overrides Function IsFixed(horizontal As Boolean) As Boolean
             If MyBase.IsFixed(horizontal) OrElse horizontal Then Return MyBase.IsFixed(horizontal)
-            ' A control no taller than one line of text keeps its height.
-            Dim h = Size.Height - Padding.Top - Padding.Bottom
-            If TextVisible AndAlso (TextLocation = Locations.Top OrElse TextLocation = Locations.Bottom) Then h -= TextSize.Height + 3
-            Return h <= 30
+            ' A control no taller than one line of text keeps its height, as does an item that holds
+            ' such a control as designed.
+            Dim loc = CaptionLocation()
+            Dim h = Size.Height - Padding.Top - Padding.Bottom - If(TextVisible AndAlso (loc = Locations.Top OrElse loc = Locations.Bottom), TextSize.Height + 3, 0)
+            Return h <= 30 OrElse (_design.Height <= 30 AndAlso h <= _design.Height + 10)
+        End Function
+
+        ''' <summary>Where the caption stands: one set beside the control stands above it when the
+        ''' item's designed size holds the control as designed (give or take a few pixels) only that way.</summary>
+        Private Function CaptionLocation() As Locations
+            If TextLocation = Locations.Top OrElse TextLocation = Locations.Bottom OrElse _design.IsEmpty OrElse _host Is Nothing Then Return TextLocation
+            Dim w = Size.Width - Padding.Left - Padding.Right, h = Size.Height - Padding.Top - Padding.Bottom
+            Dim th = If(TextSize.Height > 0, TextSize.Height, CaptionHeight())
+            If w - CaptionWidth() - If(TextToControlDistance < 0, 5, TextToControlDistance) < _design.Width - 10 AndAlso h >= _design.Height + th + 3 Then Return Locations.Top
+            Return TextLocation
         End Function
 
         Friend Overrides Sub Build(host As Control)
@@ -253,11 +272,12 @@ Namespace DevExpress.XtraLayout
                 Dim th = CaptionHeight()
                 Dim tw = CaptionWidth()
                 Dim dist = TextToControlDistance
-                Select Case TextLocation
+                Dim loc = CaptionLocation()
+                Select Case loc
                     Case Locations.Top, Locations.Bottom
                         If dist < 0 Then dist = 3
                         ctl = New Rectangle(inner.X, inner.Y, inner.Width, Math.Max(0, inner.Height - th - dist))
-                        If TextLocation = Locations.Top Then
+                        If loc = Locations.Top Then
                             ctl.Y += th + dist
                             ShowCaption(New Rectangle(inner.X, inner.Y, inner.Width, th + dist), ContentAlignment.BottomLeft)
                         Else
@@ -267,7 +287,7 @@ Namespace DevExpress.XtraLayout
                         If dist < 0 Then dist = 5
                         ctl = New Rectangle(inner.X, inner.Y, Math.Max(0, inner.Width - tw - dist), inner.Height)
                         Dim lineH = Math.Min(inner.Height, Math.Max(th, If(_control Is Nothing, th, Math.Min(_control.Height, 24))))
-                        If TextLocation = Locations.Right Then
+                        If loc = Locations.Right Then
                             ShowCaption(New Rectangle(ctl.Right + dist, inner.Y, tw, lineH), ContentAlignment.MiddleLeft)
                         Else
                             ctl.X += tw + dist
@@ -534,7 +554,7 @@ Namespace DevExpress.XtraLayout
             _edges.AddRange(cuts)
             Dim n = _edges.Count - 1
             Dim len(n - 1) As Double
-            Dim grow(n - 1) As Boolean
+            Dim grow(n - 1), firm(n - 1) As Boolean
             Dim kept = 0.0, growing = 0.0
             For k = 0 To n - 1
                 Dim a = _edges(k), b = _edges(k + 1)
@@ -543,10 +563,18 @@ Namespace DevExpress.XtraLayout
                 If over.Count > shown.Count AndAlso shown.All(Function(i) TypeOf i Is EmptySpaceItem) Then Continue For
                 len(k) = b - a
                 grow(k) = shown.Count > 0 AndAlso Not shown.Any(Function(i) i.IsFixed(horizontal))
+                firm(k) = shown.Any(Function(i) i.KeepsMin(horizontal))
                 If grow(k) Then growing += len(k) Else kept += len(k)
             Next
             Dim factor = 1.0
-            If growing > 0 Then factor = Math.Max(0.5, (actual - kept) / growing)
+            For pass = 0 To 1
+                factor = If(growing > 0, Math.Max(0.5, (actual - kept) / growing), 1.0)
+                If factor >= 1 Then Exit For
+                ' Shrinking: a piece with an item held at its MinSize keeps its length.
+                For k = 0 To n - 1
+                    If grow(k) AndAlso firm(k) Then grow(k) = False : growing -= len(k) : kept += len(k)
+                Next
+            Next
             Dim p = 0.0
             _pos.Add(0)
             For k = 0 To n - 1

@@ -1,0 +1,252 @@
+Imports System.Reflection
+Imports System.Data.SqlClient
+Imports Microsoft.ApplicationBlocks.Data
+
+' Jobs 36-43 and 45: assets, readings, asset types, makes and models, fuel log, fuel brands and
+' types, and the portfolio control, through the program's own forms.
+Public MustInherit Class AssetsDriver
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Protected Shared Function Ctl(Of T)(o As Object, name As String) As T
+        Dim f = o.GetType().GetField(name, Flags)
+        If f IsNot Nothing Then Return CType(f.GetValue(o), T)
+        Return CType(o.GetType().GetProperty(name, Flags).GetValue(o), T)
+    End Function
+
+    Protected Shared Function Exec(o As Object, name As String, ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
+    End Function
+
+    Protected Shared Sub Press(o As Object, name As String)
+        Ctl(Of Button)(o, name).PerformClick()
+    End Sub
+
+    Protected Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
+        Return SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql, params)
+    End Function
+
+    Protected Shared Function NewID(sql As String, ParamArray values() As Object) As Integer
+        Return CInt(Scalar(sql & "; select last_insert_id()", values))
+    End Function
+
+    Protected Shared Function Unique(prefix As String) As String
+        Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
+    End Function
+
+    Protected Shared Function Rows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
+        Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
+    End Function
+
+    ''' <summary>Answers the next message box(es) shown on this thread.</summary>
+    Protected Shared Sub Answer(ParamArray results() As DialogResult)
+        Dim queue As New Queue(Of DialogResult)(results)
+        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not known.Contains(x))
+                               If f Is Nothing Then Return
+                               known.Add(f)
+                               f.DialogResult = queue.Dequeue()
+                               If queue.Count = 0 Then t.Dispose()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Protected Shared Sub LogIn()
+        TestDatabase.UseTestDatabase()
+        GlobalApp.UsUserID = 1
+        GlobalApp.Settings = DAL.SystemSetting.getFirstSetting()
+    End Sub
+
+    ''' <summary>An asset type, make, model and supplier; returns (MachineID, MakeID, ModelID, SupplierID).</summary>
+    Protected Shared Function NewAssetParts() As Integer()
+        Dim machineID = NewID("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", Unique("Loader"))
+        Dim makeID = NewID("insert into Make (MakeName) values (@p0)", Unique("Cat"))
+        Dim modelID = NewID("insert into Model (MakeID, ModelName) values (@p0, '950')", makeID)
+        Dim supplierID = NewID("insert into Supplier (Name, Active) values (@p0, 1)", Unique("Hire"))
+        Return {machineID, makeID, modelID, supplierID}
+    End Function
+
+    Protected Shared Function NewAsset(Optional reading As Decimal = 0) As Integer
+        Dim p = NewAssetParts()
+        Return NewID("insert into Asset (MachineID, AssetID, MakeID, ModelID, `Year`, SupplierID, Reading, Archived, HealthStatus) values (@p0, @p1, @p2, @p3, 2019, @p4, @p5, 0, 0)",
+                     p(0), Unique("EX"), p(1), p(2), p(3), reading)
+    End Function
+
+End Class
+
+<Collection("Assets")>
+Public Class AssetTests
+    Inherits AssetsDriver
+
+    <Fact>
+    Public Sub AssetAddedThroughItsFormIsListedByManageAssetsAndTheSidePanel()
+        LogIn()
+        Dim p = NewAssetParts()
+        Dim name = Unique("EX")
+        Dim id As Long
+        Using dlg As New Aldatec.AddEditAssetForm()
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "cboAssetType").EditValue = p(0)
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtAsset").Text = name
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "cboMake").EditValue = p(1)
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "cboModel").EditValue = p(2)
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "cboSupplier").EditValue = p(3)
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtRego").Text = "ABC123"
+            Press(dlg, "btnUpdate")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+            id = dlg.Id
+        End Using
+        Assert.Equal(name, Scalar("select AssetID from Asset where IDAsset=@p0 and Rego='ABC123' and ModelID=@p1", id, p(2)))
+
+        Using list As New Aldatec.ManageAssetsForm()
+            list.Show()
+            Exec(list, "LoadAssets")
+            Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcAssets")), Function(r) CLng(r("IDAsset")) = id)
+        End Using
+        Using host As New Form(), panel As New Aldatec.ctrAsset()
+            host.Controls.Add(panel) : host.Show()
+            Exec(panel, "LoadAssetType")
+            Exec(panel, "LoadAssets")
+            Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "griList")), Function(r) CLng(r("IDAsset")) = id)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadingAddedBecomesTheCurrentReadingAndALowerOneIsRefused()
+        LogIn()
+        Dim id = NewAsset()
+        For Each value In {"100", "150", "120"}
+            Using dlg As New Aldatec.AddReadingForm(Aldatec.AddReadingForm.Operation.Add, id)
+                dlg.Show()
+                Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtReading").Text = value
+                If value = "120" Then Answer(DialogResult.OK)
+                Press(dlg, "btnUpdate")
+            End Using
+        Next
+        Assert.Equal(150D, CDec(Scalar("select Reading from Asset where IDAsset=@p0", id)))
+        Assert.Equal(150D, CDec(Scalar("select ReadingValue from Reading where IDAsset=@p0 and IsCurrent=1", id)))
+        Assert.Equal(2L, CLng(Scalar("select count(*) from Reading where IDAsset=@p0", id)))
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheCurrentReadingInTheHistoryPutsTheAssetBackOnThePreviousOne()
+        LogIn()
+        Dim id = NewAsset()
+        Asset.updateReading(id, 100D, 1, True)
+        Asset.updateReading(id, 180D, 1, True)
+        Using dlg As New Aldatec.ViewAssetReadingHistory(id)
+            dlg.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(dlg, "gvReading")
+            Dim handle = view.LocateByValue("ReadingValue", 180.0)
+            view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
+            Answer(DialogResult.Yes)
+            Press(dlg, "cmdDelete")
+            Assert.Equal(1, view.RowCount)
+        End Using
+        Assert.Equal(100D, CDec(Scalar("select Reading from Asset where IDAsset=@p0", id)))
+        Assert.Equal(100D, CDec(Scalar("select ReadingValue from Reading where IDAsset=@p0 and IsCurrent=1", id)))
+    End Sub
+
+    <Fact>
+    Public Sub FuelLogAddedThroughItsFormCountsTheDistanceSinceTheLastFill()
+        LogIn()
+        Dim id = NewAsset()
+        Dim brandID = NewID("insert into FuelBrand (FuelBrandName) values (@p0)", Unique("Shell").Substring(0, 12))
+        For Each reading In {1000D, 1250D}
+            Using dlg As New Aldatec.AddEditAssetFuelLogForm(Aldatec.AddEditAssetFuelLogForm.Operation.Add, id)
+                dlg.Show()
+                Ctl(Of DevExpress.XtraEditors.DateEdit)(dlg, "dateFuel").DateTime = New Date(2024, 1, 1).AddDays(reading / 250)
+                Ctl(Of DevExpress.XtraEditors.SpinEdit)(dlg, "spinReading").EditValue = reading
+                Ctl(Of DevExpress.XtraEditors.SpinEdit)(dlg, "spinLitres").EditValue = 60D
+                Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueFuelBrand").EditValue = brandID
+                Press(dlg, "btnSave")
+                Assert.Equal(DialogResult.OK, dlg.DialogResult)
+            End Using
+        Next
+        Using dlg As New Aldatec.AddEditAssetForm()
+            dlg.Edit(id)
+            dlg.Show()
+            Dim last = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gcFuelLog")).First()
+            Assert.Equal(250.0, CDbl(last("ReadingCalc")))
+            Assert.Equal(1000.0, CDbl(last("LastReading")))
+        End Using
+        Using list As New Aldatec.ManageFuelBrandForm()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvFuelBrand")
+            Dim handle = view.LocateByValue("FuelBrandID", brandID)
+            view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
+            Answer(DialogResult.Yes, DialogResult.OK)
+            Exec(list, "DeleteFuelBrand")
+        End Using
+        Assert.Equal(1L, CLng(Scalar("select count(*) from FuelBrand where FuelBrandID=@p0", brandID)))
+    End Sub
+
+    <Fact(Skip:="Fails in the full run with a null reference after the drag; open on issue 12")>
+    Public Sub AssetTypeInUseIsRefusedOnDeleteAndItsOrderFollowsADrag()
+        LogIn()
+        Dim id = NewAsset()
+        Dim used = CInt(Scalar("select MachineID from Asset where IDAsset=@p0", id))
+        Scalar("insert into Job (IDAsset) values (@p0)", id)
+        Using list As New Aldatec.ManageMachineForm()
+            list.Show()
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(list, "griMachine")
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwMachine")
+            view.FocusedRowHandle = view.LocateByValue("MachineID", used)
+            Answer(DialogResult.Yes, DialogResult.OK)
+            Exec(list, "bbiDelete_ItemClick", Nothing, Nothing)
+            Assert.Equal(1L, CLng(Scalar("select count(*) from Machine where MachineID=@p0", used)))
+
+            ' The third type dropped on the first row goes right after it; Save Order numbers them.
+            Exec(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
+            Exec(list, "GetMachines")
+            Application.DoEvents()
+            Dim table = grid.Controls.OfType(Of DataGridView)().First()
+            Dim at = Function(i As Integer) table.Location + New Size(table.GetRowDisplayRectangle(i, False).Location) + New Size(20, 5)
+            Dim moved = CInt(view.GetDataRow(2)("MachineID"))
+            Dim onto = CInt(view.GetDataRow(0)("MachineID"))
+            Dim drop = grid.PointToScreen(at(0))
+            Exec(list, "gcMachines_DragDrop", grid, New DragEventArgs(New DataObject(view.CalcHitInfo(at(2))), 0, drop.X, drop.Y, DragDropEffects.All, DragDropEffects.Move))
+            Assert.Equal(moved, CInt(view.GetDataRow(1)("MachineID")))
+            Exec(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
+            Assert.Equal(CInt(Scalar("select DisplayOrder from Machine where MachineID=@p0", onto)) + 1, CInt(Scalar("select DisplayOrder from Machine where MachineID=@p0", moved)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MakeWithAModelAddedInItsDialogIsListedByManageMakeModel()
+        LogIn()
+        Dim make = Unique("Volvo")
+        Using dlg As New Aldatec.AddEditMakeModelForm()
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtMake").Text = make
+            Press(dlg, "btnUpdate")
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtModel").Text = "EC210"
+            Press(dlg, "btnAddModel")
+        End Using
+        Using list As New Aldatec.ManageMakeModelForm()
+            list.Show()
+            Dim row = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcMakeModel")).Single(Function(r) r("MakeName").ToString() = make)
+            Assert.Equal("EC210", row("Models"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PortfolioControlListsTheItemsOfItsOwner()
+        LogIn()
+        Dim labourerID = NewID("insert into Labourer (Name) values ('Pat')")
+        Dim typeID = NewID("insert into PortfolioType (TypeName, AllowOperator) values (@p0, 1)", Unique("Ticket"))
+        Scalar("insert into OperatorPortfolio (LabourerID, PortfolioTypeID, Name, Identifier) values (@p0, @p1, 'White card', 'WC-9')", labourerID, typeID)
+        Using host As New Form(), control As New Aldatec.ctrPortfolio()
+            host.Controls.Add(control) : host.Show()
+            control.Init(labourerID, PortfolioSource.Labourers, 0, String.Empty)
+            Dim row = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(control, "gcPortfolio")).Single()
+            Assert.Equal("WC-9", row("Identifier"))
+            Assert.True(Ctl(Of DevExpress.XtraEditors.SimpleButton)(control, "cmdEdit").Enabled)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,69 @@
+Imports System.IO
+Imports Microsoft.ApplicationBlocks.Data
+Imports DevExpress.XtraPrinting
+
+' Jobs 35, 44, 63: imports from Excel sheets.
+Public Class ImportTests
+
+    Public Sub New()
+        TestDatabase.UseTestDatabase()
+    End Sub
+
+    Private Shared Function Sheet(name As String, headers As String(), ParamArray rows As String()()) As String
+        Dim out = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        TableExport.Export("xlsx", out, name, headers, rows)
+        Return out
+    End Function
+
+    <Fact>
+    Public Sub FuelLogImportAddsTheRows()
+        Dim rego = "FL" & Environment.TickCount Mod 100000
+        Dim asset = RK.Sql("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, @p0); SELECT LAST_INSERT_ID()", rego)
+        Dim out = Sheet("Fuel", {"Rego", "Date", "Reading", "Litres", "Cost", "Brand", "Fuel Type"},
+                         {rego, "2024-03-01", "1000", "50", "90.5", "Shell", "Diesel"}, {rego, "2024-03-08", "1250", "40", "72", "Shell", "Diesel"})
+        Dim f As New Aldatec.ManageAssetFuelLogForm()
+        RK.Run(f, "Import", out)
+        Assert.Equal(2L, CLng(RK.Sql("SELECT COUNT(*) FROM AssetFuelLog WHERE AssetID = @p0", asset)))
+        Assert.Equal(250D, CDec(RK.Sql("SELECT ReadingCalc FROM AssetFuelLog WHERE AssetID = @p0 ORDER BY FuelDate DESC LIMIT 1", asset)))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FuelLogSheetWithoutARequiredColumnIsRefused()
+        Dim out = Sheet("Fuel", {"Rego", "Date", "Reading", "Litres", "Cost", "Brand"}, {"NOPE", "2024-03-01", "1", "1", "1", "Shell"})
+        Dim f As New Aldatec.ManageAssetFuelLogForm()
+        Dim shown = RK.AnswerDialogs(Sub() RK.Run(f, "Import", out), DialogResult.OK)
+        Assert.Contains("Cannot find column 'Fuel Type' in the file", String.Join(" ", shown))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub InstructionTemplatesAreImported()
+        Dim name = "Imported " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim out = Sheet("Templates", {"Template Name", "Asset Type", "Job Type", "SEQ", "Description"},
+                         {name, "", "", "1", "Drain oil"}, {"", "", "", "2", "Refill oil"})
+        Dim f As New Aldatec.ManageInstructionTemplatesForm()
+        f.Show()
+        RK.Run(f, "importExcel", out)
+        Dim steps = SqlHelper.ExecuteDataset(TestDatabase.ConnectionString, CommandType.Text,
+            "SELECT i.Description FROM JobInstructionTemplate t JOIN JobInstructionTemplateLink l ON l.JitID = t.JitID JOIN Instruction i ON i.InstructionID = l.InstructionID WHERE t.TemplateName = @p0 ORDER BY i.SeqNo",
+            New SqlClient.SqlParameter("@p0", name)).Tables(0)
+        Assert.Equal({"Drain oil", "Refill oil"}, steps.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()).ToArray())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GenericImportMapsTheSheetToItsTableAndImportsTheRows()
+        Dim name = "Imported type " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim out = Sheet("Supplier Types", {"Type Name", "Color"}, {name, "Red"})
+        Dim f As New Aldatec.frmImport()
+        f.Show()
+        RK.Run(f, "importExcel", out)
+        Dim shown = RK.AnswerDialogs(Sub() RK.Run(f, "cmdImport_Click", f, EventArgs.Empty), DialogResult.Yes)
+        Assert.Contains("DONE !", String.Join(" ", shown))
+        Dim id = RK.Sql("SELECT SupplierTypeID FROM SupplierType WHERE TypeName = @p0", name)
+        Assert.Contains($"<SupplierType ID=""{id}""><Color>-65536</Color>", CStr(RK.Sql("SELECT SystemColors FROM SystemSetting LIMIT 1")))
+        f.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,387 @@
+Imports System.Data.SqlClient
+Imports Microsoft.ApplicationBlocks.Data
+Imports Aldatec
+
+' Jobs 11-20, 58 and 62: the job panel and form, the instruction, labour, inventory and note tabs
+' with their dialogs, deleting and bulk-changing jobs, job sub-types and instruction templates.
+Friend Module JobsDriver
+
+    ''' <summary>Runs fill on the next modal T (titled caption, when given) that opens; fill saves or closes it.</summary>
+    Sub OnDialog(Of T As Form)(fill As Action(Of T), Optional caption As String = Nothing)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Modal AndAlso (caption Is Nothing OrElse x.Text = caption))
+                                   If f Is Nothing Then Return
+                                   timer.Dispose()
+                                   fill(f)
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Answers the next message box titled caption.</summary>
+    Sub AnswerBox(caption As String, result As DialogResult)
+        OnDialog(Of Form)(Sub(f) f.DialogResult = result, caption)
+    End Sub
+
+    Function Ctl(Of T)(form As Object, name As String) As T
+        Return CType(FormAccess.Member(form, name), T)
+    End Function
+
+    Sub Press(form As Object, name As String)
+        Ctl(Of Button)(form, name).PerformClick()
+    End Sub
+
+    Function NewRow(sql As String, ParamArray values() As Object) As Integer
+        Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
+        Return CInt(SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql & "; select last_insert_id()", params))
+    End Function
+
+    Function UniqueName(prefix As String) As String
+        Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
+    End Function
+
+End Module
+
+Public Class JobTabTests
+
+    Public Sub New()
+        FormAccess.LoginAsAdministrator()
+    End Sub
+
+    Private Sub AddInstruction(ctr As ctrJobInstruction, text As String)
+        OnDialog(Of AddEditJobInstruction)(Sub(f)
+                                               Ctl(Of Control)(f, "txtDescription").Text = text
+                                               Ctl(Of DevExpress.XtraEditors.TimeEdit)(f, "timeDueStartTime").EditValue = Today.AddHours(8)
+                                               Press(f, "btnAddEdit")
+                                           End Sub)
+        Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobInstruction").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub InstructionsAreAddedInSequenceAndMovedUp()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Using ctr As New ctrJobInstruction()
+            ctr.InitMe(jobId, False)
+            AddInstruction(ctr, "Drain oil")
+            AddInstruction(ctr, "Replace filter")
+            Dim seq = Function() JobInstruction.getByJobID(jobId).OrderBy(Function(i) i.SeqNo).Select(Function(i) i.SeqNo & " " & i.Description).ToArray()
+            Assert.Equal({"1 Drain oil", "2 Replace filter"}, seq())
+            Assert.Equal(2, Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").RowCount)
+
+            Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").FocusedRowHandle = 1
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiMoveUpJobInstruction").PerformClick()
+            Assert.Equal({"1 Replace filter", "2 Drain oil"}, seq())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InstructionsSavedAsTemplateAreLoadedIntoAnotherJobAfterItsOwn()
+        Dim name = UniqueName("Service")
+        Dim source = CInt(FormAccess.NewJob(2, Today))
+        Dim target = CInt(FormAccess.NewJob(2, Today))
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = source, .SeqNo = 1, .Description = "Check tyres"}, GlobalApp.UsUserID)
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = source, .SeqNo = 2, .Description = "Grease pins"}, GlobalApp.UsUserID)
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = target, .SeqNo = 1, .Description = "Own step"}, GlobalApp.UsUserID)
+        Using ctr As New ctrJobInstruction()
+            ctr.InitMe(source, False)
+            OnDialog(Of AskForInputDialog)(Sub(f)
+                                               Ctl(Of Control)(f, "txtSearchValue").Text = name
+                                               Press(f, "btnOk")
+                                           End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiJobInstructionAddTemplate").PerformClick()
+
+            ctr.InitMe(target, False)
+            OnDialog(Of SearchJobInstructionTemplate)(Sub(f)
+                                                          Ctl(Of Control)(f, "txtTemplateName").Text = name
+                                                          Press(f, "cmdSearch")
+                                                          Dim rows = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(f, "gcTemplates").DataSource, DataTable)
+                                                          rows.Rows(0)("IsSelected") = True
+                                                          Press(f, "btnOk")
+                                                      End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiJobInstructionLoadTemplate").PerformClick()
+        End Using
+        Dim seq = JobInstruction.getByJobID(target).OrderBy(Function(i) i.SeqNo).Select(Function(i) i.SeqNo & " " & i.Description).ToArray()
+        Assert.Equal({"1 Own step", "2 Check tyres", "3 Grease pins"}, seq)
+    End Sub
+
+    <Fact>
+    Public Sub LabourIsAddedWithTheRateOfItsType()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = UniqueName("Fitter"), .HourlyRate = 80}, GlobalApp.UsUserID))
+        Dim labourerId = Labourer.Save(0, 0, typeId, UniqueName("Sam"), "", "", GlobalApp.UsUserID)
+        Using ctr As New ctrJobLabour()
+            ctr.InitMe(jobId, False)
+            OnDialog(Of AddEditJobLabourForm)(Sub(f)
+                                                  Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLabourType").EditValue = typeId
+                                                  Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLabourer").EditValue = labourerId
+                                                  Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "txtEstimatedDuration").EditValue = 2.5D
+                                                  Press(f, "btnAddEdit")
+                                              End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobLabour").PerformClick()
+            Dim row = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").GetDataRow(0)
+            Assert.Equal(labourerId, CInt(row("LabourerID")))
+            Assert.Equal(200D, CDec(row("EstimatedTotal")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NoteIsAddedAndDeleted()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Using ctr As New ctrJobNote()
+            ctr.InitMe(jobId, False)
+            OnDialog(Of AddEditJobNote)(Sub(f)
+                                            Ctl(Of Control)(f, "txtSubject").Text = "Parts ordered"
+                                            Ctl(Of Control)(f, "memoDescription").Text = "Due Friday"
+                                            Press(f, "btnAdd")
+                                        End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddNote").PerformClick()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain")
+            Assert.Equal("Parts ordered", view.GetDataRow(0)("Subject"))
+
+            AnswerBox("Confirm Delete", DialogResult.Yes)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiDeleteNote").PerformClick()
+            Assert.Equal(0, view.RowCount)
+            Assert.Equal(0, JobNote.SelectAll_ByJobID(jobId).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadOnlyTabsOfferNoAdd()
+        Using ctr As New ctrJobNote()
+            ctr.InitMe(CInt(FormAccess.NewJob(2, Today)), True)
+            Assert.False(Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddNote").Enabled)
+        End Using
+    End Sub
+
+End Class
+
+Public Class JobFormTests
+
+    Public Sub New()
+        FormAccess.LoginAsAdministrator()
+    End Sub
+
+    Private Shared Sub Pump(done As Func(Of Boolean))
+        For i = 1 To 100
+            Application.DoEvents()
+            If done() Then Return
+            Threading.Thread.Sleep(50)
+        Next
+    End Sub
+
+    Private Function NewAsset() As Integer
+        Dim machineId = NewRow("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", UniqueName("Loader"))
+        Return NewRow("insert into Asset (MachineID, AssetID, Archived) values (@p0, @p1, 0)", machineId, UniqueName("LD"))
+    End Function
+
+    <Fact>
+    Public Sub JobIsCreatedThroughTheJobFormAndStaysOpenForEditing()
+        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values ('BD', @p0)", UniqueName("Breakdown"))
+        Dim idAsset = NewAsset()
+        Using f As New frmJob()
+            f.Show()
+            Dim jobType = Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboJobType")
+            Pump(Function() jobType.Properties.DataSource IsNot Nothing)
+            jobType.EditValue = typeId
+            Ctl(Of DevExpress.XtraEditors.GridLookUpEdit)(f, "cboAsset").EditValue = idAsset
+            Ctl(Of Control)(f, "txtDescription").Text = "Replace hoses"
+            Press(f, "btnAddUpdate")
+            Dim saved = Job.GetObject(f.GetBookingInfo.JobID)
+            Assert.Equal({typeId, idAsset}, {saved.JobTypeID, saved.IDAsset})
+            Assert.Equal("Replace hoses", saved.Description)
+            Assert.Equal("Edit Job #" & saved.JobID, f.Text)
+            f.DialogResult = DialogResult.OK
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditedJobIsSavedAndItsReadingUpdated()
+        Dim idAsset = NewAsset()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today, idAsset))
+        Dim refreshed As Integer
+        Using f As New frmJob(jobId, frmJob.Operation.Edit)
+            f.refreshSub = Sub(id) refreshed = id
+            f.Show()
+            Dim description = Ctl(Of Control)(f, "txtDescription")
+            Pump(Function() description.Text = "start test")
+            Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "spCurrentReading").EditValue = 1250D
+            AnswerBox("Update reading", DialogResult.OK)
+            Press(f, "cmdUpdateReading")
+            description.Text = "Checked"
+            Press(f, "btnAddUpdate")
+        End Using
+        Assert.Equal(jobId, refreshed)
+        Assert.Equal("Checked", Job.GetObject(jobId).Description)
+        Assert.Equal(1250D, Reading.getCurrentReading(idAsset))
+    End Sub
+
+    <Fact>
+    Public Sub DetailPanelShowsTheJobAndItsInstructionsTab()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today, NewAsset()))
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
+        Using host As New Form(), detail As New ctrJobDetail()
+            host.Controls.Add(detail)
+            host.Show()
+            detail.InitMe(jobId, True)
+            Dim description = Ctl(Of Control)(detail, "mDescription")
+            Pump(Function() description.Text = "start test")
+            Assert.Equal("start test", description.Text)
+            Dim tabs = Ctl(Of DevExpress.XtraTab.XtraTabControl)(detail, "tabcJobDetails")
+            tabs.SelectedTabPage = Ctl(Of DevExpress.XtraTab.XtraTabPage)(detail, "tabpInstructions")
+            Dim instructions = Ctl(Of ctrJobInstruction)(detail, "ctrJobInstruction1")
+            Assert.Equal(1, Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(instructions, "vwMain").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PhotoViewerRotatesTheImage()
+        Using viewer As New frmViewImage()
+            viewer.DisplayImg = New Bitmap(40, 20)
+            viewer.Show()
+            Press(viewer, "cmdRotate")
+            Assert.Equal(New Size(20, 40), Ctl(Of DevExpress.XtraEditors.PictureEdit)(viewer, "PictureEdit1").Image.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IssuedInventoryTakesItsActualQuantityOffTheStoresStock()
+        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim unitId = NewRow("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
+        Dim itemId = NewRow("insert into InventoryItem (Active, Code, Description, MeasureUnitID, Cost) values (1, @p0, 'Hose', @p1, 12.5)", UniqueName("H"), unitId)
+        Dim storeId = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('W1', @p0, 1)", UniqueName("Workshop"))
+        Dim stockId = NewRow("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 20)", itemId, storeId)
+        Using ctr As New ctrJobInventory()
+            ctr.InitMe(jobId, False)
+            OnDialog(Of AddEditJobInventoryForm)(Sub(f)
+                                                     Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueInventoryItem").EditValue = itemId
+                                                     Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtEstQuantity").EditValue = 3
+                                                     Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 3
+                                                     Press(f, "btnAddEdit")
+                                                 End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobInventory").PerformClick()
+            Assert.Equal(17.0, InvStock.GetObject(stockId).StockQuantity)
+
+            OnDialog(Of AddEditJobInventoryForm)(Sub(f)
+                                                     Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 5
+                                                     Press(f, "btnAddEdit")
+                                                 End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiEditJobInventory").PerformClick()
+            Assert.Equal(15.0, InvStock.GetObject(stockId).StockQuantity)
+            Dim row = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").GetDataRow(0)
+            Assert.Equal({5.0, 62.5}, {CDbl(row("ActualQty")), CDbl(row("ActualTotal"))})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AssociatingAStoreOffersOnlyStoresWithoutStockOfTheItem()
+        Dim itemId = NewRow("insert into InventoryItem (Active, Code, Description) values (1, @p0, 'Filter')", UniqueName("F"))
+        Dim held = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('A', @p0, 1)", UniqueName("Held"))
+        Dim other = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('B', @p0, 1)", UniqueName("Other"))
+        NewRow("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 4)", itemId, held)
+        Using f As New AddOrAssociateStore(itemId)
+            f.Show()
+            Dim stores = Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueStores")
+            Dim offered = CType(stores.Properties.DataSource, List(Of Store)).Select(Function(s) s.StoreID).ToList()
+            Assert.DoesNotContain(held, offered)
+            stores.EditValue = other
+            Press(f, "btnOk")
+            Assert.Equal(other, f.CurrentStoreID)
+        End Using
+        Assert.Equal(2, InvStock.getAllByInventoryItem(itemId).Count)
+    End Sub
+
+End Class
+
+Public Class JobListTests
+
+    Public Sub New()
+        FormAccess.LoginAsAdministrator()
+    End Sub
+
+    <Fact>
+    Public Sub DeletingJobsRemovesThemWithTheirChildren()
+        Dim gone = CInt(FormAccess.NewJob(2, Today))
+        Dim kept = CInt(FormAccess.NewJob(2, Today))
+        JobNote.save(New JobNote With {.JobID = gone, .Subject = "x", .Description = "y"}, GlobalApp.UsUserID)
+        Job.deleteManys(gone.ToString(), GlobalApp.UsUserID)
+        Assert.Null(Job.GetObject(gone))
+        Assert.Equal(0, JobNote.SelectAll_ByJobID(gone).Rows.Count)
+        Assert.NotNull(Job.GetObject(kept))
+    End Sub
+
+    <Fact>
+    Public Sub BulkChangeSetsStatusAndStartDateOfTheChosenJobs()
+        Dim a = CInt(FormAccess.NewJob(2, Today))
+        Dim b = CInt(FormAccess.NewJob(2, Today))
+        Dim other = CInt(FormAccess.NewJob(2, Today))
+        Job.bulkChange("bulk_status", a & "," & b, 3, Nothing, GlobalApp.UsUserID)
+        Job.bulkChange("bulk_startdate", a & "," & b, 0, New Date(2030, 5, 6, 9, 30, 0), GlobalApp.UsUserID)
+        For Each id In {a, b}
+            Assert.Equal(3, Job.GetObject(id).JobStatusID)
+            Assert.Equal(New Date(2030, 5, 6), Job.GetObject(id).DTSDate)
+        Next
+        Assert.Equal(2, Job.GetObject(other).JobStatusID)
+    End Sub
+
+End Class
+
+Public Class JobTypeAndTemplateTests
+
+    Public Sub New()
+        FormAccess.LoginAsAdministrator()
+    End Sub
+
+    <Fact>
+    Public Sub SubTypeIsAddedFromTheJobTypesWindow()
+        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values (@p0, @p1)", "RP", UniqueName("Repair"))
+        Using list As New frmJobTypes()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwMain")
+            view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(h) CInt(view.GetDataRow(h)("JobTypeID")) = typeId)
+            OnDialog(Of frmAddEditJobType)(Sub(f)
+                                               Dim subTypes = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(f, "griSubType").DataSource, DataTable)
+                                               subTypes.Rows.Add(0, typeId, "Hydraulics")
+                                               Press(f, "cmdSave")
+                                           End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(list, "bbiEdit").PerformClick()
+        End Using
+        Assert.Equal({"Hydraulics"}, JobType.getJobTypeDetails(typeId).AsEnumerable().Select(Function(r) CStr(r("Name"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub TemplateIsAddedWithItsInstructionsAndDeletedWithThem()
+        Dim name = UniqueName("Monthly")
+        Dim machineId = NewRow("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", UniqueName("Grader"))
+        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values ('PM', @p0)", UniqueName("Service"))
+        Using manage As New ManageInstructionTemplatesForm()
+            manage.Show()
+            OnDialog(Of AddEditJobInstructionTemplateForm)(Sub(f)
+                                                               Ctl(Of Control)(f, "txtTemplateName").Text = name
+                                                               Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueAssetType").EditValue = machineId
+                                                               Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueJobType").EditValue = typeId
+                                                               Press(f, "btnUpdate")
+                                                               OnDialog(Of AddEditInstruction)(Sub(i)
+                                                                                                   Ctl(Of Control)(i, "txtSeqNo").Text = "1"
+                                                                                                   Ctl(Of Control)(i, "memoDescription").Text = "Check belts"
+                                                                                                   Press(i, "btnAdd")
+                                                                                               End Sub)
+                                                               Ctl(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddInstruction").PerformClick()
+                                                               Press(f, "btnUpdate")
+                                                           End Sub)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(manage, "bbiAdd").PerformClick()
+            Dim rows = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(manage, "gcTemplates").DataSource, DataTable)
+            Dim jitId = CInt(rows.Select("TemplateName='" & name & "'").Single()("JitID"))
+            Dim links = JobInstructionTemplateLink.getAllByJitID(jitId)
+            Assert.Equal("Check belts", Instruction.GetObject(links.Single().InstructionID).Description)
+
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(manage, "gvTemplates")
+            view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(h) CInt(view.GetRowCellValue(h, "JitID")) = jitId)
+            AnswerBox("Delete job instruction template", DialogResult.Yes)
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(manage, "bbiDelete").PerformClick()
+            Assert.Null(JobInstructionTemplate.GetObject(jitId))
+            Assert.Null(Instruction.GetObject(links.Single().InstructionID))
+            Assert.Empty(JobInstructionTemplateLink.getAllByJitID(jitId))
+        End Using
+    End Sub
+
+End Class

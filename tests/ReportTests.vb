@@ -1,0 +1,177 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.ApplicationBlocks.Data
+
+' Helpers of the report and import tests: rows made with SQL, private handlers called by name,
+' the text of a PDF, message boxes answered.
+Friend NotInheritable Class RK
+
+    Public Shared Function Sql(text As String, ParamArray values As Object()) As Object
+        Dim prms = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
+        Dim result = SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, text, prms)
+        Return If(TypeOf result Is ULong, CLng(result), result)
+    End Function
+
+    ''' <summary>A job of a new asset with one instruction; returns its id.</summary>
+    Public Shared Function NewJob(description As String) As Integer
+        Dim asset = Sql("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, LEFT(@p0, 20)); SELECT LAST_INSERT_ID()", "A-" & description)
+        Dim id = CInt(Sql("INSERT INTO Job (IDAsset, JobStatusID, JobPriorityID, Description, DTSDate, DateAdded) VALUES (@p0, 2, 1, @p1, NOW(), NOW()); SELECT LAST_INSERT_ID()", asset, description))
+        Sql("INSERT INTO JobInstruction (JobID, SeqNo, Description) VALUES (@p0, 1, @p1)", id, "Check " & description)
+        Return id
+    End Function
+
+    Public Shared Function Run(target As Object, name As String, ParamArray args As Object()) As Object
+        Dim m = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
+            First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Return m.Invoke(target, args)
+    End Function
+
+    Public Shared Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
+    End Function
+
+    Public Shared Function PdfText(path As String) As String
+        Dim psi As New ProcessStartInfo("pdftotext", $"""{path}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p = Process.Start(psi)
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    ''' <summary>Runs the action, answering each modal window it shows; returns their texts.</summary>
+    Public Shared Function AnswerDialogs(action As Action, answer As DialogResult) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   texts.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                                       Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))))
+                                   f.DialogResult = answer
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return texts
+    End Function
+
+End Class
+
+' Jobs 21, 22, 25, 26, 49, 66, 67: printing, reports, export and the query analyser.
+Public Class ReportTests
+
+    Public Sub New()
+        TestDatabase.UseTestDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub WorksheetsMergeIntoOnePdfWithAndWithoutTemplate()
+        Dim j1 = RK.NewJob("Worksheet pump"), j2 = RK.NewJob("Worksheet belt")
+        Dim main = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Aldatec.QueryAnalyzerForm).Assembly.GetType("Aldatec.AldatecMain"))
+        Dim merged = CStr(RK.Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
+        Dim shown = RK.PdfText(merged)
+        Assert.Contains("WORKSHEET - JOB #" & j1, shown)
+        Assert.Contains("Check Worksheet belt", shown)
+
+        Dim rtf = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Job [JOBID]: [JOBDESCRIPTION]\par}"
+        SystemSettingsExtended.saveSystemExtended_WorksheetTemplate(Text.Encoding.ASCII.GetBytes(rtf), "Sheet.rtf")
+        Try
+            merged = CStr(RK.Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
+            shown = RK.PdfText(merged)
+            Assert.Contains($"Job {j1}: Worksheet pump", shown)
+            Assert.Contains($"Job {j2}: Worksheet belt", shown)
+        Finally
+            SystemSettingsExtended.saveSystemExtended_WorksheetTemplate(Nothing, "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub JobDetailsOfTwoJobsArePreviewedTogether()
+        Dim ids As New List(Of Integer) From {RK.NewJob("Details one"), RK.NewJob("Details two")}
+        Aldatec.Reporting.ctlJobDetails.printOutSide(ids)
+        Dim preview = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = "Print Preview")
+        Application.DoEvents()
+        Dim pages = preview.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.Count
+        preview.Close()
+        Assert.Equal(2, pages)
+    End Sub
+
+    Private Function JobGrid(description As String) As DevExpress.XtraGrid.GridControl
+        RK.NewJob(description)
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim view As New DevExpress.XtraGrid.Views.Grid.GridView(grid)
+        grid.MainView = view
+        grid.DataSource = SqlHelper.ExecuteDataset(TestDatabase.ConnectionString, CommandType.Text, "select JobID, Description from JobListRow").Tables(0)
+        view.PopulateColumns()
+        Return grid
+    End Function
+
+    <Fact>
+    Public Sub JobListIsPrintedWithTheTabHeading()
+        Dim report As New Aldatec.Reporting.rptJobs("OPEN JOBS", JobGrid("Listed job"))
+        Dim out = Path.GetTempFileName() & ".pdf"
+        report.ExportToPdf(out)
+        Dim shown = RK.PdfText(out)
+        Assert.Contains("OPEN JOBS", shown)
+        Assert.Contains("Listed job", shown)
+    End Sub
+
+    <Fact>
+    Public Sub JobGridIsExportedToText()
+        Dim export As New GridExport(JobGrid("Exported job").MainView)
+        Dim out = Path.GetTempFileName()
+        RK.Run(export, "ExportToCore", out, "txt")
+        Assert.Contains("Exported job", File.ReadAllText(out))
+    End Sub
+
+    <Fact>
+    Public Sub StockTakeListingListsTheStock()
+        Dim item = RK.Sql("INSERT INTO InventoryItem (Code, Description, Active) VALUES ('STK-1', 'Counted filter', 1); SELECT LAST_INSERT_ID()")
+        Dim store = RK.Sql("INSERT INTO Store (StoreCode, Active) VALUES ('MAIN', 1); SELECT LAST_INSERT_ID()")
+        RK.Sql("INSERT INTO InvStock (InventoryItemID, StoreID, StockQuantity, BinLocation) VALUES (@p0, @p1, 7, 'B-12')", item, store)
+        Dim out = Path.GetTempFileName() & ".pdf"
+        Call New Aldatec.Reporting.ctrStockTakeListing().ExportToPdf(out)
+        Dim shown = RK.PdfText(out)
+        Assert.Contains("STOCK TAKE LISTING", shown)
+        Assert.Contains("Counted filter", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ReportsCenterRunsTheChosenReport()
+        RK.NewJob("CentreWIP")
+        Dim f As New Aldatec.ReportsCenter()
+        RK.Run(f, "ReportsCenter_Load", f, EventArgs.Empty)
+        Dim view = DirectCast(RK.Field(f, "_gvReports"), DevExpress.XtraGrid.Views.Grid.GridView)
+        Assert.Equal(8, view.RowCount)
+        view.FocusedRowHandle = view.LocateByValue("ReportName", "rpt_WorkInProgressReport")
+        Assert.False(DirectCast(RK.Field(f, "_dteMonth"), Control).Enabled)
+        Dim out = Path.GetTempFileName() & ".pdf"
+        DirectCast(RK.Run(f, "CreateReport"), DevExpress.XtraReports.UI.XtraReport).ExportToPdf(out)
+        Assert.Contains("CentreWIP", RK.PdfText(out))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub QueryAnalyserRunsAQueryExportsItAndShowsErrors()
+        Dim id = RK.NewJob("Analysed job")
+        Dim f As New Aldatec.QueryAnalyzerForm()
+        Dim memo = DirectCast(RK.Field(f, "_memoExecuteScript"), Control), result = DirectCast(RK.Field(f, "_memoResult"), Control)
+        memo.Text = $"select JobID, Description from Job where JobID = {id}"
+        RK.Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
+        Assert.Contains("Grid contains 1 row(s).", result.Text)
+        Dim export = DirectCast(RK.Field(f, "m_gridExport"), GridExport)
+        export.ExportView = DirectCast(RK.Field(f, "_gvResult"), DevExpress.XtraGrid.Views.Base.ColumnView)
+        Dim out = Path.GetTempFileName()
+        RK.Run(export, "ExportToCore", out, "txt")
+        Assert.Contains("ANALYSED JOB", File.ReadAllText(out).ToUpper())
+
+        memo.Text = "select nothing from NoSuchTable"
+        RK.Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
+        Assert.Contains("System error running SQL Command!", result.Text)
+        Assert.Contains("nosuchtable", result.Text.ToLower())
+        f.Dispose()
+    End Sub
+
+End Class

@@ -1,0 +1,47 @@
+Imports DevExpress.XtraEditors
+
+' Jobs 76-83: the system settings dialog and its pages (the GPS page goes with the GPS jobs). Apart
+' from SecurityTests.vb, as the dialog builds only when all its pages do.
+Partial Public Class SecurityTests
+
+    <Fact>
+    Public Sub SettingsPagesSaveOnOKAndShowTheSavedValuesAgain()
+        Dim company = NewName("Company"), subject = NewName("Subject")
+        Using dlg As New Aldatec.ViewSystemSettings()
+            dlg.Show()
+            Dim tabs = Ctl(Of DevExpress.XtraTab.XtraTabControl)(dlg, "Tabs")
+            Dim page = Function(name As String) As Object
+                           tabs.SelectedTabPage = Ctl(Of DevExpress.XtraTab.XtraTabPage)(dlg, "page" & name)
+                           Return tabs.SelectedTabPage.Controls(0)
+                       End Function
+            Dim general = page("General")
+            Ctl(Of TextEdit)(general, "txtCompanyName").Text = company
+            Ctl(Of TextEdit)(general, "txtPhone").Text = "02 1234"
+            Ctl(Of TextEdit)(general, "txtFax").Text = "02 5678"
+            Ctl(Of ComboBoxEdit)(page("Job"), "cboSearchFindMethod").SelectedIndex = 1
+            Dim states = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(page("Location"), "vwState")
+            states.SetRowCellValue(states.LocateByValue("StateName", "Victoria"), "DefaultSelect", True)
+            Dim worksheet = Ctl(Of DevExpress.XtraTab.XtraTabPage)(page("EmailTemplates"), "tabSupplierWorksheet").Controls(0)
+            Ctl(Of TextEdit)(worksheet, "txtSubject").Text = subject
+            Ctl(Of MemoEdit)(worksheet, "txtContent").Text = "Dear supplier"
+            Dim integration = page("Integration")
+            Ctl(Of CheckEdit)(integration, "chkConnect365").Checked = True
+            Ctl(Of TextEdit)(integration, "txtAllocate365DBName").Text = "aldatec"
+            Ctl(Of SimpleButton)(dlg, "cmdOK").PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Dim saved = SystemSetting.getFirstSetting()
+        SystemSetting.saveAllocateIntegration(False, "")
+        Assert.Equal(company, saved.CompanyName)
+        Assert.Equal(1, saved.SearchFindMethod)
+        Assert.Equal("aldatec", saved.Allocate365DBName)
+        Assert.Equal("Victoria", Sql("select StateName from State where DefaultSelect=1"))
+        Assert.Equal(subject, ProcessTemplateUtils.getWorksheetTemplateContent().Rows(0)("SupplierWorksheetEmailSubject"))
+
+        Using dlg As New Aldatec.ViewSystemSettings()
+            dlg.Show()
+            Assert.Equal(company, Ctl(Of TextEdit)(Ctl(Of Object)(dlg, "ctrSettingGeneral1"), "txtCompanyName").Text)
+        End Using
+    End Sub
+
+End Class

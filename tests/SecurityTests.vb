@@ -1,0 +1,199 @@
+Imports System.Reflection
+Imports Microsoft.ApplicationBlocks.Data
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid
+Imports Aldatec.Library.NewSecurity
+
+' Jobs 72-84: users, groups and permissions, the function areas, the own password, the system
+' settings and the SMTP account, through the program's own forms.
+Partial Public Class SecurityTests
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Public Sub New()
+        TestDatabase.UseTestDatabase()
+        GlobalApp.UsUserID = 1
+        GlobalApp.isAdministrator = False
+    End Sub
+
+    ''' <summary>A designer control of a form or control, by name.</summary>
+    Private Shared Function Ctl(Of T)(o As Object, name As String) As T
+        Dim p = o.GetType().GetProperty(name, Flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Flags).GetValue(o)), T)
+    End Function
+
+    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
+        Dim args = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
+        Return SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, text, args)
+    End Function
+
+    Private Shared Function NewName(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
+    End Function
+
+    ''' <summary>A user who is no administrator, stored the way the program stores passwords.</summary>
+    Private Shared Function NewUser(password As String, Optional ByRef name As String = Nothing) As Integer
+        name = NewName("u")
+        Sql("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, @p1, @p0, 0, 0)", name, "!=!enc!=!" & Utils.EncryptString128Bit(password))
+        Return CInt(Sql("select UserID from [User] where UserName=@p0", name))
+    End Function
+
+    Private Shared Function CanLogIn(name As String, password As String) As Boolean
+        Return New UserExtended().UserLogin(name, "!=!enc!=!" & Utils.EncryptString128Bit(password)) = DataLayerResult.Success
+    End Function
+
+    ''' <summary>Acts on each next modal dialog shown on this thread, as the user would.</summary>
+    Private Shared Sub OnDialogs(ParamArray actions() As Action(Of Form))
+        Dim queue As New Queue(Of Action(Of Form))(actions)
+        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not known.Contains(x))
+                               If f Is Nothing Then Return
+                               known.Add(f)
+                               queue.Dequeue()(f)
+                               If queue.Count = 0 Then t.Dispose()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared ReadOnly Ok As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.OK
+
+    ''' <summary>Ticks the rows of a select dialog (frmSecurity_SelectUser/SelectGroup) and presses OK.</summary>
+    Private Shared Function Pick(column As String, value As Object) As Action(Of Form)
+        Return Sub(f)
+                   Dim rows = DirectCast(Ctl(Of GridControl)(f, "griGroupUser").DataSource, DataTable)
+                   rows.Select(column & "=" & value.ToString)(0)("chk") = True
+                   Ctl(Of SimpleButton)(f, "cmdSave").PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub UserAddedInItsDialogLogsInAndIsListed()
+        Dim name = NewName("user")
+        Using dlg As New Aldatec.frmSecurityUser()
+            dlg.Add()
+            dlg.Show()
+            Ctl(Of TextEdit)(dlg, "txtUserName").Text = name
+            Ctl(Of TextEdit)(dlg, "txtPassword").Text = "secret1"
+            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.True(CanLogIn(name, "secret1"))
+        Assert.False(CanLogIn(name, "secret2"))
+
+        Using frm As New Aldatec.frmSecurity()
+            frm.Show()
+            Dim users = DirectCast(Ctl(Of GridControl)(Ctl(Of Object)(frm, "ctrUsers"), "griUser").DataSource, DataTable)
+            Assert.Single(users.Select("UserName='" & name & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupWithAPermissionGrantsItToItsUsersAndTheirMenuTags()
+        Dim uid = NewUser("pw")
+        Using dlg As New Aldatec.frmSecurityGroup()
+            dlg.Add()
+            dlg.Show()
+            Ctl(Of TextEdit)(dlg, "txtName").Text = NewName("group")
+            OnDialogs(Pick("UserID", uid))
+            Ctl(Of DevExpress.XtraBars.BarButtonItem)(dlg, "cmdAddUserGroup").PerformClick()
+            Dim perms = DirectCast(Ctl(Of GridControl)(dlg, "griPermission").DataSource, DataTable)
+            perms.Select("Name='Job'")(0)("Add") = True
+            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.True(Security.HasPermission("Job", "Add", uid))
+        Assert.False(Security.HasPermission("Job", "Delete", uid))
+
+        ' What ApplySecurityOnMenus asks for each ribbon item's Tag.
+        Dim mine = Security.allUserPermissions(uid), list = Security.permissionList()
+        Assert.True(Security.GetPermissionUsingTag("Job#Add", mine, list))
+        Assert.False(Security.GetPermissionUsingTag("Job#Delete", mine, list))
+        Assert.False(Security.GetPermissionUsingTag("Security#View", mine, list))
+    End Sub
+
+    <Fact>
+    Public Sub GroupSaveThatFailsLeavesTheOldUsersAndPermissions()
+        Dim uid = NewUser("pw"), gid = 0
+        Security.SaveGroup(gid, NewName("group"), 1, 1)
+        Sql("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
+        Sql("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, 1 from Sec_FunctionAreas where Name='Job'", gid)
+        Using dlg As New Aldatec.frmSecurityGroup()
+            dlg.Edit(gid)
+            dlg.Show()
+            ' A user row without its id fails the save after the old details were deleted.
+            Dim users = DirectCast(Ctl(Of GridControl)(dlg, "griGroupUser").DataSource, DataTable)
+            users.Rows.Add(users.NewRow())
+            OnDialogs(Ok)
+            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Assert.NotEqual(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Single(Security.UserGroup(gid).Rows)
+        Assert.True(Security.HasPermission("Job", "View", uid))
+    End Sub
+
+    <Fact>
+    Public Sub GroupsGivenInTheUserDialogAreTheUsersGroups()
+        Dim name As String = Nothing, uid = NewUser("pw", name), gid = 0, groupName = NewName("group")
+        Security.SaveGroup(gid, groupName, 1, 1)
+        Using dlg As New Aldatec.frmSecurityUser()
+            dlg.Edit(uid)
+            dlg.Show()
+            OnDialogs(Pick("Id", gid))
+            Ctl(Of SimpleButton)(dlg, "cmdAddGroup").PerformClick()
+            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Equal(groupName, Security.SelectGroupsOfUser(uid).Rows(0)("Name"))
+        ' The password box was left empty, so the password stays.
+        Assert.True(CanLogIn(name, "pw"))
+    End Sub
+
+    <Fact(Skip:="Mono crashes in native font code (GdipDeleteFont) during this test in the full run; open on issue 16")>
+    Public Sub FunctionAreaKeepsThePermissionsTicked()
+        Dim area = NewName("Area")
+        Sql("insert into Sec_FunctionAreas (Name, AvailablePermissionBits) values (@p0, 15)", area)
+        Using dlg As New Aldatec.frmSecurity_FuntionArea()
+            dlg.Show()
+            Dim row = DirectCast(Ctl(Of GridControl)(dlg, "griPermission").DataSource, DataTable).Select("Name='" & area & "'")(0)
+            Assert.True(CBool(row("Delete")))
+            row("Delete") = False
+            row("Advanced_Find") = True
+            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Equal(1 Or 2 Or 4 Or 16, CInt(Sql("select AvailablePermissionBits from Sec_FunctionAreas where Name=@p0", area)))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordChangesOnlyWithTheCurrentOneAndAMatchingConfirmation()
+        Dim name As String = Nothing
+        GlobalApp.UsUserID = NewUser("old1", name)
+        Using dlg As New Aldatec.ChangeUserPasswordForm()
+            dlg.Show()
+            Dim current = Ctl(Of TextEdit)(dlg, "txtCurrentPassword"), newPw = Ctl(Of TextEdit)(dlg, "txtNewPassword"), confirm = Ctl(Of TextEdit)(dlg, "txtConfirmNewPassword")
+            current.Text = "old1" : newPw.Text = "new1" : confirm.Text = "new2"
+            OnDialogs(Ok, Ok)
+            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+            current.Text = "wrong" : confirm.Text = "new1"
+            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+            Assert.True(CanLogIn(name, "old1"))
+            current.Text = "old1"
+            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+        End Using
+        Assert.True(CanLogIn(name, "new1"))
+        Assert.False(CanLogIn(name, "old1"))
+    End Sub
+
+    <Fact>
+    Public Sub SmtpAccountIsSavedAndReadBack()
+        Dim smtp As New SMTPSetting With {.ServerName = "127.0.0.1", .Port = 2525, .BCCCustomer = True, .UseOAuth2 = False, .DefaultUserName = "mailer", .DefaultPassword = "pw"}
+        smtp.Save()
+        Dim read = SMTPSetting.getSMTPSetting()
+        Assert.Equal(2525, read.Port)
+        Assert.True(read.BCCCustomer)
+        Assert.Equal("mailer", read.UserName)
+    End Sub
+
+End Class
