@@ -185,12 +185,15 @@ Public Class AssetTests
         Assert.Equal(1L, CLng(Scalar("select count(*) from FuelBrand where FuelBrandID=@p0", brandID)))
     End Sub
 
-    <Fact(Skip:="Fails in the full run with a null reference after the drag; open on issue 12")>
+    <Fact>
     Public Sub AssetTypeInUseIsRefusedOnDeleteAndItsOrderFollowsADrag()
         LogIn()
         Dim id = NewAsset()
         Dim used = CInt(Scalar("select MachineID from Asset where IDAsset=@p0", id))
         Scalar("insert into Job (IDAsset) values (@p0)", id)
+        For Each name In {"Roller", "Grader"}
+            Scalar("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", Unique(name))
+        Next
         Using list As New Aldatec.ManageMachineForm()
             list.Show()
             Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(list, "griMachine")
@@ -238,7 +241,7 @@ Public Class AssetTests
     Public Sub PortfolioControlListsTheItemsOfItsOwner()
         LogIn()
         Dim labourerID = NewID("insert into Labourer (Name) values ('Pat')")
-        Dim typeID = NewID("insert into PortfolioType (TypeName, AllowOperator) values (@p0, 1)", Unique("Ticket"))
+        Dim typeID = NewID("insert into PortfolioType (TypeName, AllowOperator, isActive, UpdatedBy, LastUpdated) values (@p0, 1, 1, 1, now())", Unique("Ticket"))
         Scalar("insert into OperatorPortfolio (LabourerID, PortfolioTypeID, Name, Identifier) values (@p0, @p1, 'White card', 'WC-9')", labourerID, typeID)
         Using host As New Form(), control As New Aldatec.ctrPortfolio()
             host.Controls.Add(control) : host.Show()

@@ -60,7 +60,7 @@ Public Class CommsTests
         Return Directory.GetFiles(dir).Select(AddressOf File.ReadAllText).FirstOrDefault(Function(t) t.Contains(text))
     End Function
 
-    <Fact(Skip:="Fails in the full run: the mail kept has no worksheet attached; open on issue 18")>
+    <Fact>
     Public Sub EmailWorksheetMailsThePdfToTheSupplierAndLogsIt()
         Dim smtpPort = CInt(Text.RegularExpressions.Regex.Match(CType(Member(hosts, "mHost"), Process).StartInfo.Arguments, "--smtp (\d+)").Groups(1).Value)
         Dim email = "supplier" & Now.Ticks & "@example.com"
@@ -91,7 +91,8 @@ Public Class CommsTests
             Sql("update SMTPSetting set Port = 2525")
         End Try
         Dim message = Received("mail", "<" & email & ">")
-        Assert.Contains("Worksheet " & jobId & ".pdf", message)
+        ' The temporary folder may hold an older worksheet of that job: the code then numbers the name.
+        Assert.Matches("filename=""Worksheet " & jobId & "( \(\d+\))?\.pdf""", message)
         Assert.Contains("JVBERi", message)
         Assert.Equal("OK", LastLog(jobId)("SMSSentStatus"))
     End Sub

@@ -150,7 +150,7 @@ Partial Public Class SecurityTests
         Assert.True(CanLogIn(name, "pw"))
     End Sub
 
-    <Fact(Skip:="Mono crashes in native font code (GdipDeleteFont) during this test in the full run; open on issue 16")>
+    <Fact>
     Public Sub FunctionAreaKeepsThePermissionsTicked()
         Dim area = NewName("Area")
         Sql("insert into Sec_FunctionAreas (Name, AvailablePermissionBits) values (@p0, 15)", area)

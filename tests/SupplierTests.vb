@@ -199,7 +199,7 @@ End Class
 Public Class OperatorPortfolioTests
     Inherits SitesFormTest
 
-    <Fact(Skip:="Fails in the full run: the portfolio type is missing from the list of the form; open on issue 15")>
+    <Fact>
     Public Sub PortfolioItemAddedForAnOperatorShowsInTheOperatorsPortfolio()
         LoginAsAdministrator()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
