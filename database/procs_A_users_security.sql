@@ -150,13 +150,15 @@ BEGIN
   END CASE;
 END//
 
-CREATE OR REPLACE PROCEDURE `Save_Sec_Group`(INOUT p_Id INT, IN p_Name VARCHAR(255), IN p_isEnable BOOLEAN, IN p_userID INT)
+-- Save_Sec_Group: Security.SaveGroup sends isEnable as an Int32 (True = -1); a bit takes any
+-- non-zero value as 1, which the enabled-group checks of NewSecurityProc compare with.
+CREATE OR REPLACE PROCEDURE `Save_Sec_Group`(INOUT p_Id INT, IN p_Name VARCHAR(255), IN p_isEnable INT, IN p_userID INT)
 BEGIN
   IF IFNULL(p_Id, 0) <= 0 THEN
-    INSERT INTO Sec_Group (Name, isEnable) VALUES (p_Name, IFNULL(p_isEnable, 0));
+    INSERT INTO Sec_Group (Name, isEnable) VALUES (p_Name, IFNULL(p_isEnable, 0) <> 0);
     SET p_Id = LAST_INSERT_ID();
   ELSE
-    UPDATE Sec_Group g SET g.Name = p_Name, g.isEnable = IFNULL(p_isEnable, 0) WHERE g.Id = p_Id;
+    UPDATE Sec_Group g SET g.Name = p_Name, g.isEnable = IFNULL(p_isEnable, 0) <> 0 WHERE g.Id = p_Id;
   END IF;
 END//
 

@@ -202,9 +202,14 @@ BEGIN
   WHERE a.MachineID = p_MachineID AND (IFNULL(p_includeArchive, 0) = 1 OR IFNULL(a.Archived, 0) = 0) ORDER BY a.AssetID;
 END//
 
+-- The asset list (ManageAssetsForm) converts the type, number, make, model and year of every
+-- row to Integer and String, and the fuel-log form names an asset by them: an asset without
+-- them (an imported one) comes back with 0 and '' instead of NULL.
 CREATE OR REPLACE PROCEDURE `CSP__Asset_SelectAll_WithDetails`()
 BEGIN
-  SELECT a.*, m.MachineName, mk.MakeName, md.ModelName
+  SELECT a.IDAsset, IFNULL(a.MachineID, 0) AS MachineID, IFNULL(a.AssetID, '') AS AssetID, IFNULL(a.MakeID, 0) AS MakeID, IFNULL(a.ModelID, 0) AS ModelID,
+    IFNULL(CAST(a.`Year` AS CHAR), '') AS `Year`, IFNULL(a.Archived, 0) AS Archived, a.Rego, a.Reading,
+    IFNULL(m.MachineName, '') AS MachineName, IFNULL(mk.MakeName, '') AS MakeName, IFNULL(md.ModelName, '') AS ModelName
   FROM Asset a LEFT JOIN Machine m ON m.MachineID = a.MachineID LEFT JOIN Make mk ON mk.MakeID = a.MakeID LEFT JOIN Model md ON md.ModelID = a.ModelID
   ORDER BY m.MachineName, a.AssetID;
 END//
@@ -294,6 +299,35 @@ BEGIN
       p_userId, NOW(), p_userId, NOW());
   END LOOP;
   CLOSE c;
+END//
+
+CREATE OR REPLACE PROCEDURE `save_FuelType`(IN p_FuelTypeID BIGINT, IN p_FuelTypeName VARCHAR(255))
+BEGIN
+  IF IFNULL(p_FuelTypeID, 0) <= 0 THEN
+    INSERT INTO `FuelType` (`FuelTypeName`) VALUES (p_FuelTypeName);
+    SET p_FuelTypeID = LAST_INSERT_ID();
+  ELSE
+    UPDATE `FuelType` t SET t.`FuelTypeName` = p_FuelTypeName WHERE t.`FuelTypeID` = p_FuelTypeID;
+  END IF;
+  SELECT p_FuelTypeID AS ID;
+END//
+
+-- The reading before this fill is the asset's latest earlier log; ReadingCalc is the distance
+-- (or hours) since it.
+CREATE OR REPLACE PROCEDURE `save_AssetFuelLog`(IN p_AssetFuelLogID BIGINT, IN p_AssetID BIGINT, IN p_FuelDate DATETIME, IN p_CurrentReading DECIMAL(19,4), IN p_Litres DECIMAL(19,4), IN p_TotalCost DECIMAL(19,4), IN p_FuelBrandId BIGINT, IN p_FuelTypeId BIGINT, IN p_userId INT)
+BEGIN
+  DECLARE v_last DECIMAL(19,4);
+  SET v_last = (SELECT f.CurrentReading FROM AssetFuelLog f WHERE f.AssetID = p_AssetID AND f.FuelDate <= p_FuelDate AND f.AssetFuelLogID <> IFNULL(p_AssetFuelLogID, 0) ORDER BY f.FuelDate DESC, f.AssetFuelLogID DESC LIMIT 1);
+  IF IFNULL(p_AssetFuelLogID, 0) <= 0 THEN
+    INSERT INTO `AssetFuelLog` (`AssetID`, `FuelDate`, `LastReading`, `CurrentReading`, `ReadingCalc`, `Litres`, `TotalCost`, `FuelBrandId`, `FuelTypeId`, `AddedBy`, `DateAdded`, `UpdatedBy`, `LastUpdated`)
+    VALUES (p_AssetID, p_FuelDate, IFNULL(v_last, 0), p_CurrentReading, p_CurrentReading - IFNULL(v_last, p_CurrentReading), p_Litres, p_TotalCost, p_FuelBrandId, p_FuelTypeId, p_userId, NOW(), p_userId, NOW());
+    SET p_AssetFuelLogID = LAST_INSERT_ID();
+  ELSE
+    UPDATE `AssetFuelLog` t SET t.`AssetID` = p_AssetID, t.`FuelDate` = p_FuelDate, t.`LastReading` = IFNULL(v_last, 0), t.`CurrentReading` = p_CurrentReading,
+      t.`ReadingCalc` = p_CurrentReading - IFNULL(v_last, p_CurrentReading), t.`Litres` = p_Litres, t.`TotalCost` = p_TotalCost, t.`FuelBrandId` = p_FuelBrandId, t.`FuelTypeId` = p_FuelTypeId,
+      t.`UpdatedBy` = p_userId, t.`LastUpdated` = NOW() WHERE t.`AssetFuelLogID` = p_AssetFuelLogID;
+  END IF;
+  SELECT p_AssetFuelLogID AS ID;
 END//
 
 DELIMITER ;

@@ -240,11 +240,13 @@ BEGIN
   END CASE;
 END//
 
+-- spJob "jobdetail": ctrJobDetail.showData puts Description and AssignedTo straight into text
+-- boxes, so a job without a description or an assignee gives empty strings, not NULL.
 CREATE OR REPLACE PROCEDURE `spJob`(IN p_JobId BIGINT, IN p_mode VARCHAR(50), IN p_userId INT, IN p_Id INT, IN p_templateName VARCHAR(50), IN p_Ids LONGTEXT)
 BEGIN
   DECLARE v_jit BIGINT;
   IF p_mode = 'jobdetail' THEN
-    SELECT j.JobID, j.IDAsset, j.Description, j.EstDuration, j.ActDuration, j.EstDownDuration, j.ActDownDuration, j.TimeOfJobReading, u.FullName AS AssignedTo, j.AssignedTo AS AssignedToID,
+    SELECT j.JobID, j.IDAsset, IFNULL(j.Description, '') AS Description, j.EstDuration, j.ActDuration, j.EstDownDuration, j.ActDownDuration, j.TimeOfJobReading, IFNULL(u.FullName, '') AS AssignedTo, j.AssignedTo AS AssignedToID,
       (SELECT rd.ReadingValue FROM Reading rd WHERE rd.IDAsset = j.IDAsset AND rd.IsCurrent = 1 ORDER BY rd.ReadingID DESC LIMIT 1) AS CurrentReadingValue
     FROM Job j LEFT JOIN `User` u ON u.UserID = j.AssignedTo WHERE j.JobID = p_JobId;
   ELSEIF p_mode = 'createTemplateFromJob' THEN

@@ -46,11 +46,22 @@ BEGIN
   SELECT p_InventoryTypeID AS ID;
 END//
 
+-- A store holds one stock row per item (a job issues from the first row of the pair): saving
+-- new stock for a store that already keeps the item adds the quantity to that row, and keeps
+-- its bin and levels where none are given (the barcode scan sends only the quantity).
 CREATE OR REPLACE PROCEDURE `save_InvStock`(IN p_InvStockID BIGINT, IN p_StoreID BIGINT, IN p_InventoryItemID BIGINT, IN p_BinLocation LONGTEXT, IN p_StockQuantity DOUBLE, IN p_MinimumQuantity DOUBLE, IN p_MaximumQuantity DOUBLE, IN p_ReorderQuantity DOUBLE)
 BEGIN
   IF IFNULL(p_InvStockID, 0) <= 0 THEN
-    INSERT INTO `InvStock` (`StoreID`, `InventoryItemID`, `BinLocation`, `StockQuantity`, `MinimumQuantity`, `MaximumQuantity`, `ReorderQuantity`) VALUES (p_StoreID, p_InventoryItemID, p_BinLocation, p_StockQuantity, p_MinimumQuantity, p_MaximumQuantity, p_ReorderQuantity);
-    SET p_InvStockID = LAST_INSERT_ID();
+    SET p_InvStockID = (SELECT s.InvStockID FROM InvStock s WHERE s.StoreID = p_StoreID AND s.InventoryItemID = p_InventoryItemID ORDER BY s.InvStockID LIMIT 1);
+    IF p_InvStockID IS NULL THEN
+      INSERT INTO `InvStock` (`StoreID`, `InventoryItemID`, `BinLocation`, `StockQuantity`, `MinimumQuantity`, `MaximumQuantity`, `ReorderQuantity`) VALUES (p_StoreID, p_InventoryItemID, p_BinLocation, p_StockQuantity, p_MinimumQuantity, p_MaximumQuantity, p_ReorderQuantity);
+      SET p_InvStockID = LAST_INSERT_ID();
+    ELSE
+      UPDATE `InvStock` t SET t.`StockQuantity` = IFNULL(t.`StockQuantity`, 0) + IFNULL(p_StockQuantity, 0),
+        t.`BinLocation` = IFNULL(NULLIF(p_BinLocation, ''), t.`BinLocation`), t.`MinimumQuantity` = IFNULL(NULLIF(p_MinimumQuantity, 0), t.`MinimumQuantity`),
+        t.`MaximumQuantity` = IFNULL(NULLIF(p_MaximumQuantity, 0), t.`MaximumQuantity`), t.`ReorderQuantity` = IFNULL(NULLIF(p_ReorderQuantity, 0), t.`ReorderQuantity`)
+      WHERE t.`InvStockID` = p_InvStockID;
+    END IF;
   ELSE
     UPDATE `InvStock` t SET t.`StoreID` = p_StoreID, t.`InventoryItemID` = p_InventoryItemID, t.`BinLocation` = p_BinLocation, t.`StockQuantity` = p_StockQuantity, t.`MinimumQuantity` = p_MinimumQuantity, t.`MaximumQuantity` = p_MaximumQuantity, t.`ReorderQuantity` = p_ReorderQuantity WHERE t.`InvStockID` = p_InvStockID;
   END IF;
@@ -248,6 +259,17 @@ END//
 CREATE OR REPLACE PROCEDURE `UBDRef_SelectUBDRef_ByVars`(IN p_StreetName VARCHAR(100), IN p_Suburb VARCHAR(100), IN p_StreetType VARCHAR(5))
 BEGIN
   SELECT u.* FROM UBDRef u WHERE u.StreetName = p_StreetName AND u.Suburb = p_Suburb AND (IFNULL(p_StreetType, '') = '' OR u.StreetType = p_StreetType) ORDER BY u.UBDRefID LIMIT 1;
+END//
+
+CREATE OR REPLACE PROCEDURE `save_InventoryItemSupplier`(IN p_InventoryItemSupplierID BIGINT, IN p_InventoryItemID BIGINT, IN p_SupplierID BIGINT, IN p_SupplierPartNumber VARCHAR(255), IN p_Cost DECIMAL(19,4), IN p_Prefered BOOLEAN)
+BEGIN
+  IF IFNULL(p_InventoryItemSupplierID, 0) <= 0 THEN
+    INSERT INTO `InventoryItemSupplier` (`InventoryItemID`, `SupplierID`, `SupplierPartNumber`, `Cost`, `Prefered`) VALUES (p_InventoryItemID, p_SupplierID, p_SupplierPartNumber, p_Cost, p_Prefered);
+    SET p_InventoryItemSupplierID = LAST_INSERT_ID();
+  ELSE
+    UPDATE `InventoryItemSupplier` t SET t.`InventoryItemID` = p_InventoryItemID, t.`SupplierID` = p_SupplierID, t.`SupplierPartNumber` = p_SupplierPartNumber, t.`Cost` = p_Cost, t.`Prefered` = p_Prefered WHERE t.`InventoryItemSupplierID` = p_InventoryItemSupplierID;
+  END IF;
+  SELECT p_InventoryItemSupplierID AS ID;
 END//
 
 DELIMITER ;

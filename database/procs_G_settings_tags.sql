@@ -168,4 +168,15 @@ BEGIN
   END IF;
 END//
 
+CREATE OR REPLACE PROCEDURE `Sharepoint_Select`()
+BEGIN
+  SELECT t.* FROM `SharepointSetting` t LIMIT 1;
+END//
+
+CREATE OR REPLACE PROCEDURE `Sharepoint_Save`(IN p_SiteName VARCHAR(255), IN p_Folder VARCHAR(255), IN p_RefreshToken LONGTEXT, IN p_SiteID VARCHAR(255))
+BEGIN
+  DELETE FROM `SharepointSetting`;
+  INSERT INTO `SharepointSetting` (`SiteName`, `Folder`, `RefreshToken`, `SiteID`) VALUES (p_SiteName, p_Folder, p_RefreshToken, p_SiteID);
+END//
+
 DELIMITER ;

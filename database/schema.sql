@@ -66,7 +66,12 @@ CREATE TABLE IF NOT EXISTS `UserSetting` (
   `MainScreenLayout` LONGBLOB NULL,
   `BookingLayout` INT NULL,
   `UserViewID` INT NULL,
-  `ShowDashBoard` BOOLEAN NULL DEFAULT 0
+  `ShowDashBoard` BOOLEAN NULL DEFAULT 0,
+  -- The default views that SaveUserViewDialog sets through Save_UserSettingDefaultView.
+  `SupplierAssetViewId` INT NULL,
+  `PMScheduleAssetViewId` INT NULL,
+  `PMScheduleListViewId` INT NULL,
+  `MaintenaceAlertViewId` INT NULL
 );
 CREATE TABLE IF NOT EXISTS `UserView` (
   `UserViewID` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -84,7 +89,7 @@ CREATE OR REPLACE TRIGGER `UserView_UpdateVer` BEFORE UPDATE ON `UserView` FOR E
 CREATE TABLE IF NOT EXISTS `Asset` (
   `IDAsset` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `AssetID` VARCHAR(100) NULL,
-  `MachineID` BIGINT NULL,
+  `MachineID` INT NULL,
   `GPSIdentifier` VARCHAR(255) NULL,
   `ExternalRefID` BIGINT NULL,
   `MakeID` INT NULL,
@@ -159,7 +164,9 @@ CREATE TABLE IF NOT EXISTS `InventoryItemAsset` (
   `IDAsset` BIGINT NULL
 );
 CREATE TABLE IF NOT EXISTS `Machine` (
-  `MachineID` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  -- An asset type's id is an int to the code: frmAddEditSchedule.LoadAssets matches the ASSETS rows'
+  -- MachineID against Integer ids (Hashtable.ContainsValue), which a BIGINT (Int64) never equals.
+  `MachineID` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `MachineName` VARCHAR(255) NULL,
   `DisplayOrder` INT NULL,
   `ExternalRefID` INT NULL,
@@ -167,7 +174,10 @@ CREATE TABLE IF NOT EXISTS `Machine` (
   `HasSizes` BOOLEAN NULL DEFAULT 0,
   `LastUpdated` DATETIME NULL,
   `UpdatedBy` INT NULL,
-  `UpdateVer` BINARY(8) NULL DEFAULT (UNHEX(LPAD(HEX(NEXT VALUE FOR rowver_seq),16,"0")))
+  `UpdateVer` BINARY(8) NULL DEFAULT (UNHEX(LPAD(HEX(NEXT VALUE FOR rowver_seq),16,"0"))),
+  -- The asset-type list (Machine.getAll, select *) sorts and drags on "Order", which Save Order
+  -- writes back as DisplayOrder.
+  `Order` DECIMAL(19,4) AS (IFNULL(`DisplayOrder`, 0)) VIRTUAL
 );
 CREATE OR REPLACE TRIGGER `Machine_UpdateVer` BEFORE UPDATE ON `Machine` FOR EACH ROW SET NEW.UpdateVer = UNHEX(LPAD(HEX(NEXT VALUE FOR rowver_seq),16,"0"));
 CREATE TABLE IF NOT EXISTS `MachineAttachment` (
@@ -535,7 +545,7 @@ CREATE TABLE IF NOT EXISTS `InventoryItemSupplier` (
   `InventoryItemID` INT NULL,
   `SupplierPartNumber` VARCHAR(255) NULL,
   `Cost` DECIMAL(19,4) NULL,
-  `Prefered` VARCHAR(255) NULL
+  `Prefered` BOOLEAN NULL
 );
 CREATE TABLE IF NOT EXISTS `InventoryType` (
   `InventoryTypeID` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -822,8 +832,8 @@ CREATE TABLE IF NOT EXISTS `SMTPSetting` (
   `ServerName` VARCHAR(255) NULL,
   `Port` INT NULL,
   `isAuthenticated` BOOLEAN NULL DEFAULT 0,
-  `BCCCustomer` VARCHAR(255) NULL,
-  `BCCCustomerContact` VARCHAR(255) NULL,
+  `BCCCustomer` BOOLEAN NULL DEFAULT 0,
+  `BCCCustomerContact` BOOLEAN NULL DEFAULT 0,
   `DefaultPassword` VARCHAR(255) NULL,
   `DefaultUserName` VARCHAR(255) NULL,
   `SentFromUserId` INT NULL,
@@ -832,9 +842,9 @@ CREATE TABLE IF NOT EXISTS `SMTPSetting` (
   `SentFromDocketUserId` INT NULL,
   `SentFromWHSUserId` INT NULL,
   `InvoicingUserId` INT NULL,
-  `UseOAuth2` VARCHAR(255) NULL,
-  `tenantID` INT NULL,
-  `clientId` INT NULL,
+  `UseOAuth2` BOOLEAN NULL DEFAULT 0,
+  `tenantID` VARCHAR(255) NULL,
+  `clientId` VARCHAR(255) NULL,
   `ClientSecret` VARCHAR(255) NULL,
   `ssl` VARCHAR(255) NULL
 );
@@ -878,7 +888,7 @@ CREATE OR REPLACE TRIGGER `SystemSetting_UpdateVer` BEFORE UPDATE ON `SystemSett
 CREATE TABLE IF NOT EXISTS `SystemSettingExt` (
   `SupplierWorksheetEmailSubject` LONGTEXT NULL,
   `WorksheetTemplate` VARCHAR(255) NULL,
-  `WorksheetTemplateContent` VARCHAR(255) NULL,
+  `WorksheetTemplateContent` LONGBLOB NULL,
   `SupplierWorksheetEmailContent` LONGTEXT NULL
 );
 
@@ -948,3 +958,24 @@ CREATE TABLE IF NOT EXISTS `webDocket` (
 CREATE TABLE IF NOT EXISTS `webDocket_Instructions` (
   `docketId` INT NULL
 );
+-- The log of sent messages that BookingSMSExtended.saveSentResult writes and SearchSMSLog reads.
+CREATE TABLE IF NOT EXISTS `BookingSMS` (
+  `BookingSMSID` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `JobID` BIGINT NULL,
+  `LabourerID` BIGINT NULL,
+  `SupplierID` BIGINT NULL,
+  `SentTo` LONGTEXT NULL,
+  `SentDate` DATETIME NULL,
+  `Message` LONGTEXT NULL,
+  `SMSSentStatus` LONGTEXT NULL,
+  `MsgType` INT NULL,
+  `SentBy` INT NULL
+);
+-- The SharePoint location of part 001 (FileLocations.Sharepoint: one row per database).
+CREATE TABLE IF NOT EXISTS `SharepointSetting` (
+  `SiteName` VARCHAR(255) NULL,
+  `Folder` VARCHAR(255) NULL,
+  `RefreshToken` LONGTEXT NULL,
+  `SiteID` VARCHAR(255) NULL
+);
+

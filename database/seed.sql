@@ -102,7 +102,11 @@ INSERT IGNORE INTO Sec_FunctionAreas (id, Name, AvailablePermissionBits) VALUES
   (51, 'ViewCurLocation', 15),
   (52, 'ViewLocations', 15),
   (53, 'ViewMovement', 15),
-  (54, 'Workspace', 15);
+  (54, 'Workspace', 15),
+  -- The lists of frmSecurity: ctrSecurityUser checks "SecurityUser", ctrSecurityGroup and
+  -- frmSecurityGroup "SecurityGroup".
+  (55, 'SecurityUser', 15),
+  (56, 'SecurityGroup', 15);
 
 -- The administrator: user name admin, password admin, stored the way ChangeUserPasswordForm
 -- stores a password ('!=!enc!=!' + Utils.EncryptString128Bit(password)).
@@ -116,7 +120,12 @@ SELECT '', 0, 0, 0, 0, 0, NULL, NULL, NOW() FROM DUAL WHERE NOT EXISTS (SELECT 1
 
 INSERT INTO SystemSettingExt (SupplierWorksheetEmailSubject) SELECT NULL FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SystemSettingExt);
 
-INSERT INTO SMTPSetting (Port) SELECT 25 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SMTPSetting);
+-- The mail server: the SMTP stand-in on this machine, without SSL or sign-in (getSMTPSetting reads
+-- Port and the flags without a NULL check).
+INSERT INTO SMTPSetting (ServerName, Port, `ssl`, isAuthenticated, BCCCustomer, BCCCustomerContact)
+SELECT '127.0.0.1', 2525, '0', 0, 0, 0 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SMTPSetting);
+UPDATE SMTPSetting SET ServerName = '127.0.0.1', Port = 2525, `ssl` = '0', isAuthenticated = 0, BCCCustomer = 0, BCCCustomerContact = 0
+WHERE IFNULL(ServerName, '') = '';
 
 INSERT INTO SystemGeneratedNo (WorkOrderNumber) SELECT 0 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM SystemGeneratedNo);
 
@@ -132,3 +141,29 @@ INSERT IGNORE INTO ImportColumn (ImportTableID, SeqNo, excelcol, par, isrequired
   (2, 7, 'Frequency', '@Frequency', 1), (2, 8, 'First Start', '@FirstStart', 0), (2, 9, 'Trigger Unit', '@TriggerUnit', 1),
   (2, 10, 'Trigger Type', '@TriggerType', 0), (2, 11, 'Est Duration', '@EstDuration', 0), (2, 12, 'Description', '@Description', 0),
   (2, 13, 'Asset IDs', '@AssetIDs', 0);
+
+-- The location settings page lists the countries and their states and fails on an empty list;
+-- Country.vb makes Australia the default when none is, so it is the one country given.
+INSERT INTO Country (CountryName, isDefault) SELECT 'Australia', 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Country);
+INSERT INTO State (StateName, StateCode, CountryID, DefaultSelect)
+SELECT s.StateName, s.StateCode, c.CountryID, 0 FROM Country c
+CROSS JOIN (SELECT 'New South Wales' AS StateName, 'NSW' AS StateCode UNION ALL SELECT 'Victoria', 'VIC'
+  UNION ALL SELECT 'Queensland', 'QLD' UNION ALL SELECT 'South Australia', 'SA' UNION ALL SELECT 'Western Australia', 'WA'
+  UNION ALL SELECT 'Tasmania', 'TAS' UNION ALL SELECT 'Northern Territory', 'NT' UNION ALL SELECT 'Australian Capital Territory', 'ACT') s
+WHERE c.CountryName = 'Australia' AND NOT EXISTS (SELECT 1 FROM State t WHERE t.CountryID = c.CountryID);
+
+-- The GPS providers the settings page lists (AldatecMain takes 1 Navman, 2 Track365, 3 DataInTrans).
+INSERT IGNORE INTO `GPSProvider` (`GPSProviderID`, `ProviderName`) VALUES (1, 'Navman Wireless'), (2, 'Track365'), (3, 'DataInTrans'), (4, 'FleetLocate AU'), (5, 'Eziway GPS');
+
+-- The reports of the reports centre (ReportsCenter): each Report row names, in ReportName, the
+-- report procedure that the centre runs through ReportExtended.
+INSERT IGNORE INTO ReportGroup (ReportGroupID, ReportGroupName) VALUES (1, 'Jobs'), (2, 'Assets'), (3, 'Inventory');
+INSERT IGNORE INTO Report (ReportID, ReportGroupID, ReportName, ReportVisualName, Description) VALUES
+  (1, 1, 'rpt_ServiceHistory', 'Service History', 'The jobs of the period by asset, with their labour and inventory costs.'),
+  (2, 1, 'rpt_JobListingByJobType', 'Job Listing by Job Type', 'The jobs of the period by job type; detailed adds their instructions.'),
+  (3, 1, 'rpt_WorkInProgressReport', 'Work in Progress', 'The jobs not completed that start in the period.'),
+  (4, 1, 'rpt_ActualCostsOfMaintenance', 'Actual Costs of Maintenance', 'Labour and inventory costs of the jobs completed in the period, by asset or by job.'),
+  (5, 2, 'rptAssetListingReport', 'Asset Listing', 'The assets not archived.'),
+  (6, 2, 'rptAssetHours', 'Asset Hours', 'Each asset''s current reading and when it was last read.'),
+  (7, 3, 'rpt_InventoryCostPerMonth', 'Inventory Cost per Month', 'The inventory used by the jobs finished in the month.'),
+  (8, 3, 'rpt_StockTakeListing', 'Stock Take Listing', 'The stock of the active items by store and bin, to count.');

@@ -1,26 +1,10 @@
-Imports System.Reflection
 Imports System.Data.SqlClient
 Imports Microsoft.ApplicationBlocks.Data
 
 ' Jobs 36-43 and 45: assets, readings, asset types, makes and models, fuel log, fuel brands and
 ' types, and the portfolio control, through the program's own forms.
 Public MustInherit Class AssetsDriver
-
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-
-    Protected Shared Function Ctl(Of T)(o As Object, name As String) As T
-        Dim f = o.GetType().GetField(name, Flags)
-        If f IsNot Nothing Then Return CType(f.GetValue(o), T)
-        Return CType(o.GetType().GetProperty(name, Flags).GetValue(o), T)
-    End Function
-
-    Protected Shared Function Exec(o As Object, name As String, ParamArray args() As Object) As Object
-        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-    End Function
-
-    Protected Shared Sub Press(o As Object, name As String)
-        Ctl(Of Button)(o, name).PerformClick()
-    End Sub
+    Inherits FormAccess
 
     Protected Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
         Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
@@ -39,27 +23,6 @@ Public MustInherit Class AssetsDriver
         Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
         Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
     End Function
-
-    ''' <summary>Answers the next message box(es) shown on this thread.</summary>
-    Protected Shared Sub Answer(ParamArray results() As DialogResult)
-        Dim queue As New Queue(Of DialogResult)(results)
-        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not known.Contains(x))
-                               If f Is Nothing Then Return
-                               known.Add(f)
-                               f.DialogResult = queue.Dequeue()
-                               If queue.Count = 0 Then t.Dispose()
-                           End Sub
-        t.Start()
-    End Sub
-
-    Protected Shared Sub LogIn()
-        TestDatabase.UseTestDatabase()
-        GlobalApp.UsUserID = 1
-        GlobalApp.Settings = DAL.SystemSetting.getFirstSetting()
-    End Sub
 
     ''' <summary>An asset type, make, model and supplier; returns (MachineID, MakeID, ModelID, SupplierID).</summary>
     Protected Shared Function NewAssetParts() As Integer()
@@ -84,7 +47,7 @@ Public Class AssetTests
 
     <Fact>
     Public Sub AssetAddedThroughItsFormIsListedByManageAssetsAndTheSidePanel()
-        LogIn()
+        LoginAsAdministrator()
         Dim p = NewAssetParts()
         Dim name = Unique("EX")
         Dim id As Long
@@ -104,20 +67,20 @@ Public Class AssetTests
 
         Using list As New Aldatec.ManageAssetsForm()
             list.Show()
-            Exec(list, "LoadAssets")
+            Run(list, "LoadAssets")
             Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcAssets")), Function(r) CLng(r("IDAsset")) = id)
         End Using
         Using host As New Form(), panel As New Aldatec.ctrAsset()
             host.Controls.Add(panel) : host.Show()
-            Exec(panel, "LoadAssetType")
-            Exec(panel, "LoadAssets")
+            Run(panel, "LoadAssetType")
+            Run(panel, "LoadAssets")
             Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "griList")), Function(r) CLng(r("IDAsset")) = id)
         End Using
     End Sub
 
     <Fact>
     Public Sub ReadingAddedBecomesTheCurrentReadingAndALowerOneIsRefused()
-        LogIn()
+        LoginAsAdministrator()
         Dim id = NewAsset()
         For Each value In {"100", "150", "120"}
             Using dlg As New Aldatec.AddReadingForm(Aldatec.AddReadingForm.Operation.Add, id)
@@ -134,7 +97,7 @@ Public Class AssetTests
 
     <Fact>
     Public Sub DeletingTheCurrentReadingInTheHistoryPutsTheAssetBackOnThePreviousOne()
-        LogIn()
+        LoginAsAdministrator()
         Dim id = NewAsset()
         Asset.updateReading(id, 100D, 1, True)
         Asset.updateReading(id, 180D, 1, True)
@@ -153,7 +116,7 @@ Public Class AssetTests
 
     <Fact>
     Public Sub FuelLogAddedThroughItsFormCountsTheDistanceSinceTheLastFill()
-        LogIn()
+        LoginAsAdministrator()
         Dim id = NewAsset()
         Dim brandID = NewID("insert into FuelBrand (FuelBrandName) values (@p0)", Unique("Shell").Substring(0, 12))
         For Each reading In {1000D, 1250D}
@@ -180,14 +143,14 @@ Public Class AssetTests
             Dim handle = view.LocateByValue("FuelBrandID", brandID)
             view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
             Answer(DialogResult.Yes, DialogResult.OK)
-            Exec(list, "DeleteFuelBrand")
+            Run(list, "DeleteFuelBrand")
         End Using
         Assert.Equal(1L, CLng(Scalar("select count(*) from FuelBrand where FuelBrandID=@p0", brandID)))
     End Sub
 
     <Fact>
     Public Sub AssetTypeInUseIsRefusedOnDeleteAndItsOrderFollowsADrag()
-        LogIn()
+        LoginAsAdministrator()
         Dim id = NewAsset()
         Dim used = CInt(Scalar("select MachineID from Asset where IDAsset=@p0", id))
         Scalar("insert into Job (IDAsset) values (@p0)", id)
@@ -200,28 +163,28 @@ Public Class AssetTests
             Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwMachine")
             view.FocusedRowHandle = view.LocateByValue("MachineID", used)
             Answer(DialogResult.Yes, DialogResult.OK)
-            Exec(list, "bbiDelete_ItemClick", Nothing, Nothing)
+            Run(list, "bbiDelete_ItemClick", Nothing, Nothing)
             Assert.Equal(1L, CLng(Scalar("select count(*) from Machine where MachineID=@p0", used)))
 
             ' The third type dropped on the first row goes right after it; Save Order numbers them.
-            Exec(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
-            Exec(list, "GetMachines")
+            Run(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
+            Run(list, "GetMachines")
             Application.DoEvents()
             Dim table = grid.Controls.OfType(Of DataGridView)().First()
             Dim at = Function(i As Integer) table.Location + New Size(table.GetRowDisplayRectangle(i, False).Location) + New Size(20, 5)
             Dim moved = CInt(view.GetDataRow(2)("MachineID"))
             Dim onto = CInt(view.GetDataRow(0)("MachineID"))
             Dim drop = grid.PointToScreen(at(0))
-            Exec(list, "gcMachines_DragDrop", grid, New DragEventArgs(New DataObject(view.CalcHitInfo(at(2))), 0, drop.X, drop.Y, DragDropEffects.All, DragDropEffects.Move))
+            Run(list, "gcMachines_DragDrop", grid, New DragEventArgs(New DataObject(view.CalcHitInfo(at(2))), 0, drop.X, drop.Y, DragDropEffects.All, DragDropEffects.Move))
             Assert.Equal(moved, CInt(view.GetDataRow(1)("MachineID")))
-            Exec(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
+            Run(list, "bbiSaveDisplayOrder_ItemClick", Nothing, Nothing)
             Assert.Equal(CInt(Scalar("select DisplayOrder from Machine where MachineID=@p0", onto)) + 1, CInt(Scalar("select DisplayOrder from Machine where MachineID=@p0", moved)))
         End Using
     End Sub
 
     <Fact>
     Public Sub MakeWithAModelAddedInItsDialogIsListedByManageMakeModel()
-        LogIn()
+        LoginAsAdministrator()
         Dim make = Unique("Volvo")
         Using dlg As New Aldatec.AddEditMakeModelForm()
             dlg.Show()
@@ -239,7 +202,7 @@ Public Class AssetTests
 
     <Fact>
     Public Sub PortfolioControlListsTheItemsOfItsOwner()
-        LogIn()
+        LoginAsAdministrator()
         Dim labourerID = NewID("insert into Labourer (Name) values ('Pat')")
         Dim typeID = NewID("insert into PortfolioType (TypeName, AllowOperator, isActive, UpdatedBy, LastUpdated) values (@p0, 1, 1, 1, now())", Unique("Ticket"))
         Scalar("insert into OperatorPortfolio (LabourerID, PortfolioTypeID, Name, Identifier) values (@p0, @p1, 'White card', 'WC-9')", labourerID, typeID)

@@ -26,16 +26,11 @@ Public Class HostStandInFixture
         Next
     End Sub
 
-    ''' <summary>
-    ''' The program's appSettings, as the start command's config file would give them (Mono's
-    ''' ConfigurationManager hands out copies and may reload, so the keys go into the loaded configuration).
-    ''' </summary>
+    ''' <summary>The program's appSettings, as the start command's config file would give them.</summary>
     Public Sub PointSettingsHere()
-        Dim system = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("ConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        Dim settings As Object = system.GetType().GetProperty("Configuration", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(system).AppSettings.Settings
         For Each key In {"Storage.Endpoint|fileupload.storage-host.example/api", "Sharepoint.Login|login.microsoftonline.com", "Sharepoint.Graph|graph.microsoft.com",
                          "GPSIntegration.Track365|track365.com.au/comGpsGate/api/v.1", "GoogleAPI.Maps|maps.googleapis.com"}
-            If settings(key.Split("|"c)(0)) Is Nothing Then settings.Add(key.Split("|"c)(0), Base & "/" & key.Split("|"c)(1))
+            FormAccess.SetAppSetting(key.Split("|"c)(0), Base & "/" & key.Split("|"c)(1))
         Next
     End Sub
 
@@ -64,6 +59,7 @@ End Class
 ' Job 18 (attachments of a job, in a shared folder or the file-storage web API) and jobs 24 and 80
 ' (GPS providers, the map of a position, the GPS settings page), against the host stand-in.
 Public Class AttachmentTests
+    Inherits FormAccess
     Implements IClassFixture(Of HostStandInFixture)
 
     Private ReadOnly hosts As HostStandInFixture
@@ -71,7 +67,7 @@ Public Class AttachmentTests
     Public Sub New(fixture As HostStandInFixture)
         hosts = fixture
         hosts.PointSettingsHere()
-        FormAccess.LoginAsAdministrator()
+        LoginAsAdministrator()
     End Sub
 
     <Theory>
@@ -87,7 +83,7 @@ Public Class AttachmentTests
         ctl.InitMe(folder, GlobalApp.UsUserID, TestDatabase.ConnectionString, CType(locationType, _365.Attachment.DAL.FileLocations.FileLocationTypes))
         ctl.LoadAttachments(0)
         ctl.AddFiles({file})
-        Dim jobId = FormAccess.NewJob(1, Today)
+        Dim jobId = NewJob(1, Today)
         ctl.Save(jobId)
 
         Dim rows = CType(ctl.Controls.OfType(Of DevExpress.XtraGrid.GridControl)().First().DataSource, DataTable)
@@ -100,7 +96,7 @@ Public Class AttachmentTests
                       Path.Combine(hosts.DataDir, "store", "fileupload.storage-host.example", "files", "Maintenance", "Docs", "Jobs", jobId.ToString(), name))
         Assert.Equal("hello", IO.File.ReadAllText(kept))
 
-        FormAccess.Run(ctl, "DeleteAttachment", rows.Rows(0))
+        Run(ctl, "DeleteAttachment", rows.Rows(0))
         Assert.Equal(0, rows.Rows.Count)
         Assert.Null(FileAttachmentExtended.SelectAllAttachmentsByTypeAndID(1, CInt(jobId)))
         Assert.False(IO.File.Exists(kept))
@@ -124,13 +120,13 @@ Public Class AttachmentTests
         hosts.Post("track365.com.au/comGpsGate/api/v.1/applications/7/users", "{""username"":""truck1"",""name"":""Truck one"",""devices"":[{""imei"":""356000""}]}")
         Dim page As New ctrSettingGPS()
         page.InitMe(GlobalApp.Settings)
-        Dim cbo = CType(FormAccess.Member(page, "cboGPSProvider"), DevExpress.XtraEditors.ComboBoxEdit)
+        Dim cbo = Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(page, "cboGPSProvider")
         cbo.SelectedItem = cbo.Properties.Items.Cast(Of Object)().First(Function(i) i.ToString() = "Track365")
-        CType(FormAccess.Member(page, "txtGPSUsername"), Control).Text = "office"
-        CType(FormAccess.Member(page, "txtGPSPassword"), Control).Text = "secret"
-        CType(FormAccess.Member(page, "txtAppId"), Control).Text = "7"
-        FormAccess.Click(page, "cmdListVehicles")
-        Dim rows = CType(CType(FormAccess.Member(page, "griVehcle"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+        Ctl(Of Control)(page, "txtGPSUsername").Text = "office"
+        Ctl(Of Control)(page, "txtGPSPassword").Text = "secret"
+        Ctl(Of Control)(page, "txtAppId").Text = "7"
+        Press(page, "cmdListVehicles")
+        Dim rows = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(page, "griVehcle").DataSource, DataTable)
         Assert.Equal("truck1", rows.Rows(0)("id"))
         Assert.Equal("356000", rows.Rows(0)("rego"))
     End Sub
@@ -145,7 +141,7 @@ Public Class AttachmentTests
         gps.GetAddressFromPosition(New Allocate365.GPSIntegration.Position With {.latitude = data.latitude, .longitude = data.longitude}, address)
         Assert.Equal("1 George St, Sydney NSW", address)
         Using map As New _365.Maps.frmJobMap(Nothing, data.latitude, data.longitude, address, "Machine: digger")
-            Dim pin = CType(FormAccess.Member(map, "lvPins"), ListView).Items(0)
+            Dim pin = Ctl(Of ListView)(map, "lvPins").Items(0)
             Assert.Equal({"Machine: digger", "1 George St, Sydney NSW", "-33.870000", "151.210000"}, pin.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray())
         End Using
         Assert.Null(gps.getUserData("nobody"))

@@ -18,22 +18,13 @@ Public Class CommsTests
         LoginAsAdministrator()
         For Each key In {"SMSAPI.SMSBroadcast|api.smsbroadcast.com.au/api-adv.php", "ConnectionCheck.Address|www.google.com.au", "AutoUpdate.Address|update.example",
                          "Helpdesk.Tickets|helpdesk.example/tickets.xml", "Bugsnag.Endpoint|notify.bugsnag.com"}
-            SetKey(key.Split("|"c)(0), hosts.Base & "/" & key.Split("|"c)(1))
+            saved(key.Split("|"c)(0)) = SetAppSetting(key.Split("|"c)(0), hosts.Base & "/" & key.Split("|"c)(1))
         Next
     End Sub
 
-    ''' <summary>Replaces an appSettings key in the loaded configuration (see HostStandInFixture.PointSettingsHere); Dispose puts the old value back.</summary>
-    Private Sub SetKey(key As String, value As String)
-        Dim system = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("ConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        Dim settings As Object = system.GetType().GetProperty("Configuration", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(system).AppSettings.Settings
-        If Not saved.ContainsKey(key) Then saved(key) = Utils.ReadConfig(key)
-        settings.Remove(key)
-        If value <> "" Then settings.Add(key, value)
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each kv In saved.ToList()
-            SetKey(kv.Key, kv.Value)
+        For Each kv In saved
+            SetAppSetting(kv.Key, kv.Value)
         Next
     End Sub
 
@@ -62,7 +53,7 @@ Public Class CommsTests
 
     <Fact>
     Public Sub EmailWorksheetMailsThePdfToTheSupplierAndLogsIt()
-        Dim smtpPort = CInt(Text.RegularExpressions.Regex.Match(CType(Member(hosts, "mHost"), Process).StartInfo.Arguments, "--smtp (\d+)").Groups(1).Value)
+        Dim smtpPort = CInt(Text.RegularExpressions.Regex.Match(Ctl(Of Process)(hosts, "mHost").StartInfo.Arguments, "--smtp (\d+)").Groups(1).Value)
         Dim email = "supplier" & Now.Ticks & "@example.com"
         Dim supplierId = JobsDriver.NewRow("insert into Supplier (Name, Email, Active) values (@p0, @p1, 1)", "Mail supplier", email)
         Dim jobId = Job.Save(New Job With {.JobStatusID = 2, .JobPriorityID = 1, .DTSDate = Today, .SupplierId = supplierId, .Description = "Mail pump"}, GlobalApp.UsUserID)
@@ -78,12 +69,12 @@ Public Class CommsTests
                 WaitForRows(main.CurrentGrid, Function(t) t.Select("JobID=" & jobId).Length = 1)
                 Dim view = CType(main.CurrentGrid.DefaultView, DevExpress.XtraGrid.Views.Grid.GridView)
                 view.FocusedRowHandle = view.LocateByValue("JobId", jobId)
-                JobsDriver.OnDialog(Of frmEmail)(Sub(f)
-                                                     Dim mail = CType(JobsDriver.Ctl(Of DevExpress.XtraTab.XtraTabControl)(f, "XtraTabControl1").TabPages(0).Controls(0), ctrEmail)
-                                                     mail.Subject = "Worksheet"
-                                                     mail.Content = "The worksheet is attached."
-                                                     JobsDriver.Press(f, "cmdSend")
-                                                 End Sub)
+                OnDialog(Of frmEmail)(Sub(f)
+                                          Dim mail = CType(Ctl(Of DevExpress.XtraTab.XtraTabControl)(f, "XtraTabControl1").TabPages(0).Controls(0), ctrEmail)
+                                          mail.Subject = "Worksheet"
+                                          mail.Content = "The worksheet is attached."
+                                          Press(f, "cmdSend")
+                                      End Sub)
                 Run(main, "cmdEmailWorkSheet_ItemClick", Nothing, Nothing)
             End Using
         Finally
@@ -104,12 +95,12 @@ Public Class CommsTests
         BookingSMSExtended.saveSentResult(msg, "OK", SMSLogMsgType.Email)
         Using f As New Aldatec.frmSMSLog()
             f.Show()
-            Dim rows = CType(JobsDriver.Ctl(Of DevExpress.XtraGrid.GridControl)(f, "griSMSLog").DataSource, DataTable).Select("jobid=" & jobId)
+            Dim rows = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(f, "griSMSLog").DataSource, DataTable).Select("jobid=" & jobId)
             Assert.Equal("log" & jobId & "@example.com", rows.Single()("SentTo"))
             Assert.Equal("Administrator", rows.Single()("sentby"))
-            JobsDriver.Ctl(Of DateEdit)(f, "dSentFrom").EditValue = Today.AddDays(1)
-            Click(f, "cmdSearch")
-            Assert.Empty(CType(JobsDriver.Ctl(Of DevExpress.XtraGrid.GridControl)(f, "griSMSLog").DataSource, DataTable).Select("jobid=" & jobId))
+            Ctl(Of DateEdit)(f, "dSentFrom").EditValue = Today.AddDays(1)
+            Press(f, "cmdSearch")
+            Assert.Empty(CType(Ctl(Of DevExpress.XtraGrid.GridControl)(f, "griSMSLog").DataSource, DataTable).Select("jobid=" & jobId))
         End Using
     End Sub
 
@@ -125,10 +116,10 @@ Public Class CommsTests
         Try
             Dim dialog As New SendMessageDialog()
             dialog.AddMessage(MyMessage.CreateMessage(jobId, 0, "0400 000 001", "Pump due", MessageTypeExt.OperatorSMS, False, , , "0400111222"))
-            JobsDriver.OnDialog(Of Form)(Sub(f)
-                                             warned = True
-                                             f.DialogResult = DialogResult.OK
-                                         End Sub, "SMS Credits")
+            OnDialog(Of Form)(Sub(f)
+                                  warned = True
+                                  f.DialogResult = DialogResult.OK
+                              End Sub, "SMS Credits")
             dialog.Show()
             Assert.True(WaitFor(Function() dialog.IsDisposed))
             Assert.True(warned)
@@ -149,10 +140,10 @@ Public Class CommsTests
         Dim description = "Pump <" & Now.Ticks & "> leaks"
         Using f As New Aldatec.SubmitTicket()
             f.Show()
-            JobsDriver.Ctl(Of ComboBoxEdit)(f, "comboPriority").SelectedIndex = 3
-            JobsDriver.Ctl(Of MemoEdit)(f, "memoDescription").Text = description
-            Click(f, "btnSubmit")
-            Assert.Equal("Status: ticket created!", JobsDriver.Ctl(Of Control)(f, "lStatus").Text)
+            Ctl(Of ComboBoxEdit)(f, "comboPriority").SelectedIndex = 3
+            Ctl(Of MemoEdit)(f, "memoDescription").Text = description
+            Press(f, "btnSubmit")
+            Assert.Equal("Status: ticket created!", Ctl(Of Control)(f, "lStatus").Text)
         End Using
         Dim ticket = Received(Path.Combine("store", "helpdesk.example", "tickets"), System.Security.SecurityElement.Escape(description))
         Assert.Contains("<priority-id>3</priority-id>", ticket)
@@ -195,10 +186,10 @@ Public Class CommsTests
         TestDatabase.EnsureUserSettings()
         Using main As New AldatecMain()
             Run(main, "CheckConnectionState", New Object() {Nothing})
-            Assert.Equal("On", JobsDriver.Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
-            SetKey("ConnectionCheck.Address", "http://127.0.0.1:1/")
+            Assert.Equal("On", Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
+            SetAppSetting("ConnectionCheck.Address", "http://127.0.0.1:1/")
             Run(main, "CheckConnectionState", New Object() {Nothing})
-            Assert.Equal("Off", JobsDriver.Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
+            Assert.Equal("Off", Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
         End Using
     End Sub
 

@@ -4,6 +4,7 @@ Imports DevExpress.XtraPrinting
 
 ' Jobs 35, 44, 63: imports from Excel sheets.
 Public Class ImportTests
+    Inherits FormAccess
 
     Public Sub New()
         TestDatabase.UseTestDatabase()
@@ -22,7 +23,7 @@ Public Class ImportTests
         Dim out = Sheet("Fuel", {"Rego", "Date", "Reading", "Litres", "Cost", "Brand", "Fuel Type"},
                          {rego, "2024-03-01", "1000", "50", "90.5", "Shell", "Diesel"}, {rego, "2024-03-08", "1250", "40", "72", "Shell", "Diesel"})
         Dim f As New Aldatec.ManageAssetFuelLogForm()
-        RK.Run(f, "Import", out)
+        Run(f, "Import", out)
         Assert.Equal(2L, CLng(RK.Sql("SELECT COUNT(*) FROM AssetFuelLog WHERE AssetID = @p0", asset)))
         Assert.Equal(250D, CDec(RK.Sql("SELECT ReadingCalc FROM AssetFuelLog WHERE AssetID = @p0 ORDER BY FuelDate DESC LIMIT 1", asset)))
         f.Dispose()
@@ -32,7 +33,8 @@ Public Class ImportTests
     Public Sub FuelLogSheetWithoutARequiredColumnIsRefused()
         Dim out = Sheet("Fuel", {"Rego", "Date", "Reading", "Litres", "Cost", "Brand"}, {"NOPE", "2024-03-01", "1", "1", "1", "Shell"})
         Dim f As New Aldatec.ManageAssetFuelLogForm()
-        Dim shown = RK.AnswerDialogs(Sub() RK.Run(f, "Import", out), DialogResult.OK)
+        Dim shown = Answer(DialogResult.OK)
+        Run(f, "Import", out)
         Assert.Contains("Cannot find column 'Fuel Type' in the file", String.Join(" ", shown))
         f.Dispose()
     End Sub
@@ -44,7 +46,7 @@ Public Class ImportTests
                          {name, "", "", "1", "Drain oil"}, {"", "", "", "2", "Refill oil"})
         Dim f As New Aldatec.ManageInstructionTemplatesForm()
         f.Show()
-        RK.Run(f, "importExcel", out)
+        Run(f, "importExcel", out)
         Dim steps = SqlHelper.ExecuteDataset(TestDatabase.ConnectionString, CommandType.Text,
             "SELECT i.Description FROM JobInstructionTemplate t JOIN JobInstructionTemplateLink l ON l.JitID = t.JitID JOIN Instruction i ON i.InstructionID = l.InstructionID WHERE t.TemplateName = @p0 ORDER BY i.SeqNo",
             New SqlClient.SqlParameter("@p0", name)).Tables(0)
@@ -58,8 +60,9 @@ Public Class ImportTests
         Dim out = Sheet("Supplier Types", {"Type Name", "Color"}, {name, "Red"})
         Dim f As New Aldatec.frmImport()
         f.Show()
-        RK.Run(f, "importExcel", out)
-        Dim shown = RK.AnswerDialogs(Sub() RK.Run(f, "cmdImport_Click", f, EventArgs.Empty), DialogResult.Yes)
+        Run(f, "importExcel", out)
+        Dim shown = Answer(DialogResult.Yes, DialogResult.Yes)
+        Run(f, "cmdImport_Click", f, EventArgs.Empty)
         Assert.Contains("DONE !", String.Join(" ", shown))
         Dim id = RK.Sql("SELECT SupplierTypeID FROM SupplierType WHERE TypeName = @p0", name)
         Assert.Contains($"<SupplierType ID=""{id}""><Color>-65536</Color>", CStr(RK.Sql("SELECT SystemColors FROM SystemSetting LIMIT 1")))

@@ -15,7 +15,7 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub ItemAddedThroughItsFormIsListedWithItsStock()
-        LogIn()
+        LoginAsAdministrator()
         Dim code = Unique("AF")
         Dim typeID = NewID("insert into InventoryType (Code, Description) values ('FLT', 'Filters')")
         Dim unitID = NewID("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
@@ -43,7 +43,7 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub StockAddedForANewStoreIsKeptPerStore()
-        LogIn()
+        LoginAsAdministrator()
         Dim itemID = NewItem()
         Dim storeCode = Unique("S")
         Using dlg As New Aldatec.AddEditInventaryItemStock(Aldatec.AddEditInventaryItemStock.Operation.Add, itemID)
@@ -55,7 +55,7 @@ Public Class InventoryTests
                 Press(store, "btnAdd")
                 Assert.Equal(DialogResult.OK, store.DialogResult)
             End Using
-            Exec(dlg, "LoadStores")
+            Run(dlg, "LoadStores")
             Dim storeID = CInt(Scalar("select StoreID from Store where StoreCode=@p0", storeCode))
             Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueStores").EditValue = storeID
             Ctl(Of DevExpress.XtraEditors.SpinEdit)(dlg, "spinStockQuantity").Value = 5
@@ -71,7 +71,7 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub BarcodeScansAddToTheStoresStock()
-        LogIn()
+        LoginAsAdministrator()
         Dim itemID = NewItem()
         Dim barcode = CStr(Scalar("select Barcode from InventoryItem where InventoryItemID=@p0", itemID))
         Dim storeID = NewID("insert into Store (StoreCode, StoreDescription, Active) values (@p0, 'Depot', 1)", Unique("S"))
@@ -83,7 +83,7 @@ Public Class InventoryTests
             Dim box = Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtBarcode")
             For i = 1 To 2
                 box.Text = barcode
-                Exec(dlg, "txtSeqNo_KeyDown", box, New KeyEventArgs(Keys.Enter))
+                Run(dlg, "txtSeqNo_KeyDown", box, New KeyEventArgs(Keys.Enter))
             Next
             Assert.Equal(2, Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(dlg, "viewDetail").RowCount)
             Press(dlg, "btnAddEdit")
@@ -97,7 +97,7 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub SupplierOfAnItemIsSavedWithItsPartNumberAndCost()
-        LogIn()
+        LoginAsAdministrator()
         Dim itemID = NewItem()
         Dim supplierID = NewID("insert into Supplier (Name, Active) values (@p0, 1)", Unique("Parts"))
         Using dlg As New Aldatec.AddEditInventaryItemSupplierForm(Aldatec.AddEditInventaryItemSupplierForm.Operation.Add, itemID)
@@ -118,7 +118,7 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub InventoryLookupsSavedByTheirDialogsAreListed()
-        LogIn()
+        LoginAsAdministrator()
         Dim code = Unique("L").Replace(" ", "").Substring(0, 6)
         Dim cases As New List(Of Tuple(Of Form, String(), Form, String)) From {
             Tuple.Create(Of Form, String(), Form, String)(New Aldatec.AddEditStore(Aldatec.AddEditStore.Operation.Add), {"txtCode", "txtDescription"}, New Aldatec.ManageStoreForm(), "gcStore"),

@@ -6,31 +6,6 @@ Imports Aldatec
 ' with their dialogs, deleting and bulk-changing jobs, job sub-types and instruction templates.
 Friend Module JobsDriver
 
-    ''' <summary>Runs fill on the next modal T (titled caption, when given) that opens; fill saves or closes it.</summary>
-    Sub OnDialog(Of T As Form)(fill As Action(Of T), Optional caption As String = Nothing)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Modal AndAlso (caption Is Nothing OrElse x.Text = caption))
-                                   If f Is Nothing Then Return
-                                   timer.Dispose()
-                                   fill(f)
-                               End Sub
-        timer.Start()
-    End Sub
-
-    ''' <summary>Answers the next message box titled caption.</summary>
-    Sub AnswerBox(caption As String, result As DialogResult)
-        OnDialog(Of Form)(Sub(f) f.DialogResult = result, caption)
-    End Sub
-
-    Function Ctl(Of T)(form As Object, name As String) As T
-        Return CType(FormAccess.Member(form, name), T)
-    End Function
-
-    Sub Press(form As Object, name As String)
-        Ctl(Of Button)(form, name).PerformClick()
-    End Sub
-
     Function NewRow(sql As String, ParamArray values() As Object) As Integer
         Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
         Return CInt(SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql & "; select last_insert_id()", params))
@@ -43,9 +18,10 @@ Friend Module JobsDriver
 End Module
 
 Public Class JobTabTests
+    Inherits FormAccess
 
     Public Sub New()
-        FormAccess.LoginAsAdministrator()
+        LoginAsAdministrator()
     End Sub
 
     Private Sub AddInstruction(ctr As ctrJobInstruction, text As String)
@@ -54,12 +30,12 @@ Public Class JobTabTests
                                                Ctl(Of DevExpress.XtraEditors.TimeEdit)(f, "timeDueStartTime").EditValue = Today.AddHours(8)
                                                Press(f, "btnAddEdit")
                                            End Sub)
-        Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobInstruction").PerformClick()
+        Press(ctr, "bbiAddJobInstruction")
     End Sub
 
     <Fact>
     Public Sub InstructionsAreAddedInSequenceAndMovedUp()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim jobId = CInt(NewJob(2, Today))
         Using ctr As New ctrJobInstruction()
             ctr.InitMe(jobId, False)
             AddInstruction(ctr, "Drain oil")
@@ -69,7 +45,7 @@ Public Class JobTabTests
             Assert.Equal(2, Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").RowCount)
 
             Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").FocusedRowHandle = 1
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiMoveUpJobInstruction").PerformClick()
+            Press(ctr, "bbiMoveUpJobInstruction")
             Assert.Equal({"1 Replace filter", "2 Drain oil"}, seq())
         End Using
     End Sub
@@ -77,8 +53,8 @@ Public Class JobTabTests
     <Fact>
     Public Sub InstructionsSavedAsTemplateAreLoadedIntoAnotherJobAfterItsOwn()
         Dim name = UniqueName("Service")
-        Dim source = CInt(FormAccess.NewJob(2, Today))
-        Dim target = CInt(FormAccess.NewJob(2, Today))
+        Dim source = CInt(NewJob(2, Today))
+        Dim target = CInt(NewJob(2, Today))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = source, .SeqNo = 1, .Description = "Check tyres"}, GlobalApp.UsUserID)
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = source, .SeqNo = 2, .Description = "Grease pins"}, GlobalApp.UsUserID)
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = target, .SeqNo = 1, .Description = "Own step"}, GlobalApp.UsUserID)
@@ -88,7 +64,7 @@ Public Class JobTabTests
                                                Ctl(Of Control)(f, "txtSearchValue").Text = name
                                                Press(f, "btnOk")
                                            End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiJobInstructionAddTemplate").PerformClick()
+            Press(ctr, "bbiJobInstructionAddTemplate")
 
             ctr.InitMe(target, False)
             OnDialog(Of SearchJobInstructionTemplate)(Sub(f)
@@ -98,7 +74,7 @@ Public Class JobTabTests
                                                           rows.Rows(0)("IsSelected") = True
                                                           Press(f, "btnOk")
                                                       End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiJobInstructionLoadTemplate").PerformClick()
+            Press(ctr, "bbiJobInstructionLoadTemplate")
         End Using
         Dim seq = JobInstruction.getByJobID(target).OrderBy(Function(i) i.SeqNo).Select(Function(i) i.SeqNo & " " & i.Description).ToArray()
         Assert.Equal({"1 Own step", "2 Check tyres", "3 Grease pins"}, seq)
@@ -106,7 +82,7 @@ Public Class JobTabTests
 
     <Fact>
     Public Sub LabourIsAddedWithTheRateOfItsType()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim jobId = CInt(NewJob(2, Today))
         Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = UniqueName("Fitter"), .HourlyRate = 80}, GlobalApp.UsUserID))
         Dim labourerId = Labourer.Save(0, 0, typeId, UniqueName("Sam"), "", "", GlobalApp.UsUserID)
         Using ctr As New ctrJobLabour()
@@ -117,7 +93,7 @@ Public Class JobTabTests
                                                   Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "txtEstimatedDuration").EditValue = 2.5D
                                                   Press(f, "btnAddEdit")
                                               End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobLabour").PerformClick()
+            Press(ctr, "bbiAddJobLabour")
             Dim row = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").GetDataRow(0)
             Assert.Equal(labourerId, CInt(row("LabourerID")))
             Assert.Equal(200D, CDec(row("EstimatedTotal")))
@@ -126,7 +102,7 @@ Public Class JobTabTests
 
     <Fact>
     Public Sub NoteIsAddedAndDeleted()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim jobId = CInt(NewJob(2, Today))
         Using ctr As New ctrJobNote()
             ctr.InitMe(jobId, False)
             OnDialog(Of AddEditJobNote)(Sub(f)
@@ -134,12 +110,12 @@ Public Class JobTabTests
                                             Ctl(Of Control)(f, "memoDescription").Text = "Due Friday"
                                             Press(f, "btnAdd")
                                         End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddNote").PerformClick()
+            Press(ctr, "bbiAddNote")
             Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain")
             Assert.Equal("Parts ordered", view.GetDataRow(0)("Subject"))
 
-            AnswerBox("Confirm Delete", DialogResult.Yes)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiDeleteNote").PerformClick()
+            OnDialog(Of Form)(Sub(d) d.DialogResult = DialogResult.Yes, "Confirm Delete")
+            Press(ctr, "bbiDeleteNote")
             Assert.Equal(0, view.RowCount)
             Assert.Equal(0, JobNote.SelectAll_ByJobID(jobId).Rows.Count)
         End Using
@@ -148,7 +124,7 @@ Public Class JobTabTests
     <Fact>
     Public Sub ReadOnlyTabsOfferNoAdd()
         Using ctr As New ctrJobNote()
-            ctr.InitMe(CInt(FormAccess.NewJob(2, Today)), True)
+            ctr.InitMe(CInt(NewJob(2, Today)), True)
             Assert.False(Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddNote").Enabled)
         End Using
     End Sub
@@ -156,9 +132,10 @@ Public Class JobTabTests
 End Class
 
 Public Class JobFormTests
+    Inherits FormAccess
 
     Public Sub New()
-        FormAccess.LoginAsAdministrator()
+        LoginAsAdministrator()
     End Sub
 
     Private Shared Sub Pump(done As Func(Of Boolean))
@@ -197,7 +174,7 @@ Public Class JobFormTests
     <Fact>
     Public Sub EditedJobIsSavedAndItsReadingUpdated()
         Dim idAsset = NewAsset()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today, idAsset))
+        Dim jobId = CInt(NewJob(2, Today, idAsset))
         Dim refreshed As Integer
         Using f As New frmJob(jobId, frmJob.Operation.Edit)
             f.refreshSub = Sub(id) refreshed = id
@@ -205,7 +182,7 @@ Public Class JobFormTests
             Dim description = Ctl(Of Control)(f, "txtDescription")
             Pump(Function() description.Text = "start test")
             Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "spCurrentReading").EditValue = 1250D
-            AnswerBox("Update reading", DialogResult.OK)
+            OnDialog(Of Form)(Sub(d) d.DialogResult = DialogResult.OK, "Update reading")
             Press(f, "cmdUpdateReading")
             description.Text = "Checked"
             Press(f, "btnAddUpdate")
@@ -217,7 +194,7 @@ Public Class JobFormTests
 
     <Fact>
     Public Sub DetailPanelShowsTheJobAndItsInstructionsTab()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today, NewAsset()))
+        Dim jobId = CInt(NewJob(2, Today, NewAsset()))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
         Using host As New Form(), detail As New ctrJobDetail()
             host.Controls.Add(detail)
@@ -245,7 +222,7 @@ Public Class JobFormTests
 
     <Fact>
     Public Sub IssuedInventoryTakesItsActualQuantityOffTheStoresStock()
-        Dim jobId = CInt(FormAccess.NewJob(2, Today))
+        Dim jobId = CInt(NewJob(2, Today))
         Dim unitId = NewRow("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
         Dim itemId = NewRow("insert into InventoryItem (Active, Code, Description, MeasureUnitID, Cost) values (1, @p0, 'Hose', @p1, 12.5)", UniqueName("H"), unitId)
         Dim storeId = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('W1', @p0, 1)", UniqueName("Workshop"))
@@ -258,14 +235,14 @@ Public Class JobFormTests
                                                      Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 3
                                                      Press(f, "btnAddEdit")
                                                  End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiAddJobInventory").PerformClick()
+            Press(ctr, "bbiAddJobInventory")
             Assert.Equal(17.0, InvStock.GetObject(stockId).StockQuantity)
 
             OnDialog(Of AddEditJobInventoryForm)(Sub(f)
                                                      Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 5
                                                      Press(f, "btnAddEdit")
                                                  End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(ctr, "bbiEditJobInventory").PerformClick()
+            Press(ctr, "bbiEditJobInventory")
             Assert.Equal(15.0, InvStock.GetObject(stockId).StockQuantity)
             Dim row = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").GetDataRow(0)
             Assert.Equal({5.0, 62.5}, {CDbl(row("ActualQty")), CDbl(row("ActualTotal"))})
@@ -293,15 +270,16 @@ Public Class JobFormTests
 End Class
 
 Public Class JobListTests
+    Inherits FormAccess
 
     Public Sub New()
-        FormAccess.LoginAsAdministrator()
+        LoginAsAdministrator()
     End Sub
 
     <Fact>
     Public Sub DeletingJobsRemovesThemWithTheirChildren()
-        Dim gone = CInt(FormAccess.NewJob(2, Today))
-        Dim kept = CInt(FormAccess.NewJob(2, Today))
+        Dim gone = CInt(NewJob(2, Today))
+        Dim kept = CInt(NewJob(2, Today))
         JobNote.save(New JobNote With {.JobID = gone, .Subject = "x", .Description = "y"}, GlobalApp.UsUserID)
         Job.deleteManys(gone.ToString(), GlobalApp.UsUserID)
         Assert.Null(Job.GetObject(gone))
@@ -311,9 +289,9 @@ Public Class JobListTests
 
     <Fact>
     Public Sub BulkChangeSetsStatusAndStartDateOfTheChosenJobs()
-        Dim a = CInt(FormAccess.NewJob(2, Today))
-        Dim b = CInt(FormAccess.NewJob(2, Today))
-        Dim other = CInt(FormAccess.NewJob(2, Today))
+        Dim a = CInt(NewJob(2, Today))
+        Dim b = CInt(NewJob(2, Today))
+        Dim other = CInt(NewJob(2, Today))
         Job.bulkChange("bulk_status", a & "," & b, 3, Nothing, GlobalApp.UsUserID)
         Job.bulkChange("bulk_startdate", a & "," & b, 0, New Date(2030, 5, 6, 9, 30, 0), GlobalApp.UsUserID)
         For Each id In {a, b}
@@ -326,9 +304,10 @@ Public Class JobListTests
 End Class
 
 Public Class JobTypeAndTemplateTests
+    Inherits FormAccess
 
     Public Sub New()
-        FormAccess.LoginAsAdministrator()
+        LoginAsAdministrator()
     End Sub
 
     <Fact>
@@ -343,7 +322,7 @@ Public Class JobTypeAndTemplateTests
                                                subTypes.Rows.Add(0, typeId, "Hydraulics")
                                                Press(f, "cmdSave")
                                            End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(list, "bbiEdit").PerformClick()
+            Press(list, "bbiEdit")
         End Using
         Assert.Equal({"Hydraulics"}, JobType.getJobTypeDetails(typeId).AsEnumerable().Select(Function(r) CStr(r("Name"))).ToArray())
     End Sub
@@ -365,10 +344,10 @@ Public Class JobTypeAndTemplateTests
                                                                                                    Ctl(Of Control)(i, "memoDescription").Text = "Check belts"
                                                                                                    Press(i, "btnAdd")
                                                                                                End Sub)
-                                                               Ctl(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddInstruction").PerformClick()
+                                                               Press(f, "bbiAddInstruction")
                                                                Press(f, "btnUpdate")
                                                            End Sub)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(manage, "bbiAdd").PerformClick()
+            Press(manage, "bbiAdd")
             Dim rows = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(manage, "gcTemplates").DataSource, DataTable)
             Dim jitId = CInt(rows.Select("TemplateName='" & name & "'").Single()("JitID"))
             Dim links = JobInstructionTemplateLink.getAllByJitID(jitId)
@@ -376,8 +355,8 @@ Public Class JobTypeAndTemplateTests
 
             Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(manage, "gvTemplates")
             view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(h) CInt(view.GetRowCellValue(h, "JitID")) = jitId)
-            AnswerBox("Delete job instruction template", DialogResult.Yes)
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(manage, "bbiDelete").PerformClick()
+            OnDialog(Of Form)(Sub(d) d.DialogResult = DialogResult.Yes, "Delete job instruction template")
+            Press(manage, "bbiDelete")
             Assert.Null(JobInstructionTemplate.GetObject(jitId))
             Assert.Null(Instruction.GetObject(links.Single().InstructionID))
             Assert.Empty(JobInstructionTemplateLink.getAllByJitID(jitId))

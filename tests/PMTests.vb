@@ -6,16 +6,12 @@ Imports DevExpress.XtraEditors
 ' with them, the schedule view, the workspace and the notes journal, through the program's own
 ' forms and controls.
 Public Class PMTests
+    Inherits FormAccess
 
-    Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
-
-    ''' <summary>A form's or control's designer control (a WithEvents property), by name.</summary>
-    Private Shared Function Member(Of T)(o As Object, name As String) As T
-        Return CType(o.GetType().GetProperty(name, Flags).GetValue(o), T)
-    End Function
-
-    Private Shared Sub Run(o As Object, name As String, ParamArray args() As Object)
-        o.GetType().GetMethod(name, Flags).Invoke(o, args)
+    Public Sub New()
+        LoginAsAdministrator()
+        ' The main window has the user make their settings (ManageUserSettings) before any screen.
+        TestDatabase.EnsureUserSettings()
     End Sub
 
     Private Shared Function Scalar(sql As String, ParamArray params() As SqlParameter) As Object
@@ -26,30 +22,6 @@ Public Class PMTests
         Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
         Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
     End Function
-
-    Private Shared Sub LogInAsAdmin()
-        TestDatabase.UseTestDatabase()
-        GlobalApp.UsUserID = 1
-        GlobalApp.Settings = SystemSetting.getFirstSetting()
-        ' The main window has the user make their settings (ManageUserSettings) before any screen.
-        If UserSetting.CurrentUserSettings() Is Nothing Then UserSetting.Save(New UserSetting With {.UserID = 1}, 1)
-    End Sub
-
-    ''' <summary>
-    ''' Runs act on the next modal dialog of type T, as the user who fills and closes it. Any other
-    ''' modal dialog (an error box) is closed, so that the test fails instead of waiting.
-    ''' </summary>
-    Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T))
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso Not TypeOf x Is T)?.Close()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Modal)
-                                   If f Is Nothing Then Return
-                                   timer.Dispose()
-                                   act(f)
-                               End Sub
-        timer.Start()
-    End Sub
 
     Private Shared Function P(name As String, value As Object) As SqlParameter
         Return New SqlParameter(name, value)
@@ -95,49 +67,48 @@ Public Class PMTests
     End Function
 
     Private Shared Sub FocusAlert(panel As Aldatec.ctrAlert, alert As Long)
-        Dim view = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(panel, "vwAlert")
+        Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(panel, "vwAlert")
         view.FocusedRowHandle = view.LocateByValue("PMAlertId", alert)
         Assert.True(view.FocusedRowHandle >= 0)
     End Sub
 
     ''' <summary>Picks the matching row of a line dialog's lookup, enters the quantity and adds the line.</summary>
     Private Shared Sub PickAndAdd(Of T)(f As Form, lookup As String, match As Func(Of T, Boolean), qty As Decimal)
-        Dim cbo = Member(Of LookUpEdit)(f, lookup)
+        Dim cbo = Ctl(Of LookUpEdit)(f, lookup)
         cbo.EditValue = CallByName(CType(cbo.Properties.DataSource, IEnumerable).Cast(Of T)().Single(match), cbo.Properties.ValueMember, CallType.Get)
-        Member(Of SpinEdit)(f, "spQty").EditValue = qty
-        Member(Of SimpleButton)(f, "btnAdd").PerformClick()
+        Ctl(Of SpinEdit)(f, "spQty").EditValue = qty
+        Press(f, "btnAdd")
     End Sub
 
     <Fact>
     Public Sub ScheduleWithAnAssetAndItsLinesIsSavedByItsFormReloadedAndListed()
-        LogInAsAdmin()
         Dim asset = NewAsset(0), jobType = NewJobType()
         Dim name = "Grease " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Scalar("insert into InventoryItem (Code, Description, Active) values (@n, 'Grease', 1)", P("@n", name))
         Scalar("insert into Labourer (Name) values (@n)", P("@n", name))
         Using dlg As New Aldatec.frmAddEditSchedule(Aldatec.frmAddEditSchedule.Operation.Add)
             dlg.Show()
-            Member(Of TextEdit)(dlg, "txtPMName").Text = name
-            Member(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
-            Member(Of LookUpEdit)(dlg, "cboJobPriority").EditValue = 1
-            Member(Of LookUpEdit)(dlg, "cboJobStatus").EditValue = 2
-            Member(Of ComboBoxEdit)(dlg, "cboScheduleType").SelectedIndex = 0
-            Member(Of LookUpEdit)(dlg, "cboFrequency").EditValue = 3
-            Member(Of LookUpEdit)(dlg, "cboTriggerType").EditValue = 1
-            Member(Of SpinEdit)(dlg, "spEveryUnit").EditValue = 6
-            Member(Of SpinEdit)(dlg, "spTriggerUnit").EditValue = 7
-            Member(Of DateEdit)(dlg, "dtFirstStartDate").EditValue = Today
-            CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "gridAsset").DataSource, BindingList(Of PMSchedule_AssetList)).Single(Function(a) a.IDAsset = asset).chk = True
+            Ctl(Of TextEdit)(dlg, "txtPMName").Text = name
+            Ctl(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
+            Ctl(Of LookUpEdit)(dlg, "cboJobPriority").EditValue = 1
+            Ctl(Of LookUpEdit)(dlg, "cboJobStatus").EditValue = 2
+            Ctl(Of ComboBoxEdit)(dlg, "cboScheduleType").SelectedIndex = 0
+            Ctl(Of LookUpEdit)(dlg, "cboFrequency").EditValue = 3
+            Ctl(Of LookUpEdit)(dlg, "cboTriggerType").EditValue = 1
+            Ctl(Of SpinEdit)(dlg, "spEveryUnit").EditValue = 6
+            Ctl(Of SpinEdit)(dlg, "spTriggerUnit").EditValue = 7
+            Ctl(Of DateEdit)(dlg, "dtFirstStartDate").EditValue = Today
+            CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gridAsset").DataSource, BindingList(Of PMSchedule_AssetList)).Single(Function(a) a.IDAsset = asset).chk = True
             OnDialog(Of Aldatec.frmAddEditScheduleInstruction)(Sub(f)
-                                                                  Member(Of MemoEdit)(f, "txtText").Text = "Grease the pins"
-                                                                  Member(Of SimpleButton)(f, "btnAdd").PerformClick()
+                                                                  Ctl(Of MemoEdit)(f, "txtText").Text = "Grease the pins"
+                                                                  Press(f, "btnAdd")
                                                               End Sub)
-            Member(Of DevExpress.XtraBars.BarButtonItem)(dlg, "bbAdd").PerformClick()
+            Press(dlg, "bbAdd")
             OnDialog(Of Aldatec.frmAddEditScheduleInventory)(Sub(f) PickAndAdd(f, "cboInventory", Function(i As InventoryItem) i.Code = name, 2))
-            Member(Of DevExpress.XtraBars.BarButtonItem)(dlg, "bbAddInventory").PerformClick()
+            Press(dlg, "bbAddInventory")
             OnDialog(Of Aldatec.frmAddEditScheduleLabour)(Sub(f) PickAndAdd(f, "cboLabour", Function(l As Labourer) l.Name = name, 1.5))
-            Member(Of DevExpress.XtraBars.BarButtonItem)(dlg, "cmdAddLabour").PerformClick()
-            Member(Of SimpleButton)(dlg, "btnAdd").PerformClick()
+            Press(dlg, "cmdAddLabour")
+            Press(dlg, "btnAdd")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Dim id = CLng(Scalar("select PMScheduleID from PMSchedule where PMName=@n and TimeOrMeter=1 and EveryUnit=6 and TimeMeterFrequencyTypeID=3 and TriggerUnit=7", P("@n", name)))
@@ -145,55 +116,53 @@ Public Class PMTests
         Assert.Equal("Grease the pins", Scalar("select Description from PMInstruction where PMScheduleID=@s and SeqNo=1", P("@s", id)))
         Using dlg As New Aldatec.frmAddEditSchedule(Aldatec.frmAddEditSchedule.Operation.Edit, CInt(id))
             dlg.Show()
-            Assert.Equal(name, Member(Of TextEdit)(dlg, "txtPMName").Text)
-            Assert.Equal(2.0, CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInventory").DataSource, BindingList(Of PMSchedule_PMInventory)).Single().EstQty)
-            Assert.Equal(name, CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "griLabour").DataSource, BindingList(Of PMSchedule_PMLabour)).Single().Name)
+            Assert.Equal(name, Ctl(Of TextEdit)(dlg, "txtPMName").Text)
+            Assert.Equal(2.0, CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInventory").DataSource, BindingList(Of PMSchedule_PMInventory)).Single().EstQty)
+            Assert.Equal(name, CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "griLabour").DataSource, BindingList(Of PMSchedule_PMLabour)).Single().Name)
         End Using
 
         Using list As New Aldatec.frmManagePMForm()
             list.Show()
             Application.DoEvents()
-            Dim row = GridRows(Member(Of DevExpress.XtraGrid.GridControl)(list, "griList")).Single(Function(r) r("PMName").ToString() = name)
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "griList")).Single(Function(r) r("PMName").ToString() = name)
             Assert.Equal("Calendar Based", row("TimeOrMeter"))
         End Using
     End Sub
 
     <Fact>
     Public Sub InstructionsSavedAsTemplateLoadIntoAnotherSchedule()
-        LogInAsAdmin()
         Dim asset = NewAsset(0), jobType = NewJobType()
         Dim template = "Tpl " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using dlg As New Aldatec.frmAddEditSchedule(Aldatec.frmAddEditSchedule.Operation.Add)
             dlg.Show()
-            Member(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
-            CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "gridAsset").DataSource, BindingList(Of PMSchedule_AssetList)).Single(Function(a) a.IDAsset = asset).chk = True
-            CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInstruction").DataSource, BindingList(Of PMInstruction)).Add(New PMInstruction With {.SeqNo = 1, .Description = "Check tracks"})
+            Ctl(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
+            CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gridAsset").DataSource, BindingList(Of PMSchedule_AssetList)).Single(Function(a) a.IDAsset = asset).chk = True
+            CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInstruction").DataSource, BindingList(Of PMInstruction)).Add(New PMInstruction With {.SeqNo = 1, .Description = "Check tracks"})
             OnDialog(Of Aldatec.AskForInputDialog)(Sub(f)
-                                                      Member(Of TextEdit)(f, "txtSearchValue").Text = template
-                                                      Member(Of SimpleButton)(f, "btnOk").PerformClick()
+                                                      Ctl(Of TextEdit)(f, "txtSearchValue").Text = template
+                                                      Press(f, "btnOk")
                                                   End Sub)
-            Member(Of DevExpress.XtraBars.BarButtonItem)(dlg, "bbiSaveTemplate").PerformClick()
+            Press(dlg, "bbiSaveTemplate")
         End Using
         Assert.Equal(1L, CLng(Scalar("select count(*) from JobInstructionTemplate where TemplateName=@t and JobTypeID=@j", P("@t", template), P("@j", jobType))))
 
         Using dlg As New Aldatec.frmAddEditSchedule(Aldatec.frmAddEditSchedule.Operation.Add)
             dlg.Show()
-            Member(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
+            Ctl(Of LookUpEdit)(dlg, "cboJobType").EditValue = jobType
             OnDialog(Of Aldatec.SearchJobInstructionTemplate)(Sub(f)
-                                                                 For Each r In CType(Member(Of DevExpress.XtraGrid.GridControl)(f, "gcTemplates").DataSource, DataTable).Rows.Cast(Of DataRow)()
+                                                                 For Each r In CType(Ctl(Of DevExpress.XtraGrid.GridControl)(f, "gcTemplates").DataSource, DataTable).Rows.Cast(Of DataRow)()
                                                                      r("IsSelected") = r("TemplateName").ToString() = template
                                                                  Next
-                                                                 Member(Of SimpleButton)(f, "btnOk").PerformClick()
+                                                                 Press(f, "btnOk")
                                                              End Sub)
-            Member(Of DevExpress.XtraBars.BarButtonItem)(dlg, "bbiLoadTemplate").PerformClick()
-            Dim loaded = CType(Member(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInstruction").DataSource, BindingList(Of PMInstruction))
+            Press(dlg, "bbiLoadTemplate")
+            Dim loaded = CType(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gridInstruction").DataSource, BindingList(Of PMInstruction))
             Assert.Equal({"Check tracks"}, loaded.Select(Function(i) i.Description).ToArray())
         End Using
     End Sub
 
     <Fact>
     Public Sub DateScheduleRaisesItsAlertOnlyOnceTheTriggerReachesTheDueDateAndThePanelListsIt()
-        LogInAsAdmin()
         Dim asset = NewAsset(0)
         Dim id = NewSchedule(asset, 1, 10, 1, 3, Today.AddDays(5))
         PMScheduleAlert.CreateAlerts()
@@ -205,14 +174,13 @@ Public Class PMTests
         Assert.Equal(Today.AddDays(5), CDate(Scalar("select ScheduledDate from PMAlert where IDAsset=@a", P("@a", asset))))
         Assert.Equal(1L, CLng(Scalar("select count(*) from PMAlert where IDAsset=@a", P("@a", asset))))
         Using host As New Form()
-            Dim rows = GridRows(Member(Of DevExpress.XtraGrid.GridControl)(AlertPanel(host), "gridAlert"))
+            Dim rows = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(AlertPanel(host), "gridAlert"))
             Assert.Contains(rows, Function(r) CLng(r("PMAlertId")) = OpenAlert(asset).Value AndAlso Not CBool(r("isOverDue")))
         End Using
     End Sub
 
     <Fact>
     Public Sub MeterScheduleRaisesItsAlertOnlyOnceTheReadingComesWithinTheTrigger()
-        LogInAsAdmin()
         Dim asset = NewAsset(400)
         NewSchedule(asset, 2, 500, 4, 50)
         PMScheduleAlert.CreateAlerts()
@@ -227,7 +195,6 @@ Public Class PMTests
 
     <Fact>
     Public Sub JobCreatedFromAnAlertTakesTheScheduleInstructionsAndTheAlertLeavesThePanel()
-        LogInAsAdmin()
         Dim asset = NewAsset(0)
         NewSchedule(asset, 1, 1, 2, 1, Today)
         PMScheduleAlert.CreateAlerts()
@@ -237,10 +204,10 @@ Public Class PMTests
             FocusAlert(panel, alert)
             Dim refreshed = False
             AddHandler panel.refreshJob, Sub() refreshed = True
-            OnDialog(Of Aldatec.frmCreateJobFromAlert)(Sub(f) Member(Of SimpleButton)(f, "btnAddUpdate").PerformClick())
-            Member(Of DevExpress.XtraBars.BarButtonItem)(panel, "cmdCreateJob").PerformClick()
+            OnDialog(Of Aldatec.frmCreateJobFromAlert)(Sub(f) Press(f, "btnAddUpdate"))
+            Press(panel, "cmdCreateJob")
             Assert.True(refreshed)
-            Assert.DoesNotContain(GridRows(Member(Of DevExpress.XtraGrid.GridControl)(panel, "gridAlert")), Function(r) r.RowState <> DataRowState.Detached AndAlso CLng(r("PMAlertId")) = alert)
+            Assert.DoesNotContain(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "gridAlert")), Function(r) r.RowState <> DataRowState.Detached AndAlso CLng(r("PMAlertId")) = alert)
         End Using
         Dim job = CLng(Scalar("select JobID from Job where PMAlertId=@p and IDAsset=@a", P("@p", alert), P("@a", asset)))
         Assert.Equal("Change the oil", Scalar("select Description from JobInstruction where JobID=@j", P("@j", job)))
@@ -249,7 +216,6 @@ Public Class PMTests
 
     <Fact>
     Public Sub AlertDismissedWithAReasonIsRemovedWithIt()
-        LogInAsAdmin()
         Dim asset = NewAsset(0)
         NewSchedule(asset, 1, 1, 2, 1, Today)
         PMScheduleAlert.CreateAlerts()
@@ -258,10 +224,10 @@ Public Class PMTests
             Dim panel = AlertPanel(host)
             FocusAlert(panel, alert)
             OnDialog(Of Aldatec.frmEnterLongNote)(Sub(f)
-                                                     Member(Of MemoEdit)(f, "txtText").Text = "Asset sold"
-                                                     Member(Of SimpleButton)(f, "btnAdd").PerformClick()
+                                                     Ctl(Of MemoEdit)(f, "txtText").Text = "Asset sold"
+                                                     Press(f, "btnAdd")
                                                  End Sub)
-            Member(Of DevExpress.XtraBars.BarButtonItem)(panel, "cmdRemoveJob").PerformClick()
+            Press(panel, "cmdRemoveJob")
         End Using
         Assert.Equal("Asset sold", Scalar("select RemovedNote from PMAlert where PMAlertId=@p and isRemoved=1 and RemovedBy=1", P("@p", alert)))
         Assert.Null(OpenAlert(asset))
@@ -269,26 +235,24 @@ Public Class PMTests
 
     <Fact>
     Public Sub ScheduleViewColoursTheDaysOfAJobAndItsTooltipNamesIt()
-        LogInAsAdmin()
         Dim asset = NewAsset(0)
         Scalar("insert into Job (IDAsset, JobStatusID, Description, DTSDate, DTFDate, IsArchived) values (@a, 2, 'Replace hoses', @s, @f, 0)", P("@a", asset), P("@s", Today.AddDays(1)), P("@f", Today.AddDays(2)))
         Using frm As New Aldatec.frmSchedule()
             frm.Show()
-            Dim grid = Member(Of DataGridView)(Member(Of Aldatec.ctrSchedule)(frm, "CtrSchedule1"), "gridSchedule")
+            Dim grid = Ctl(Of DataGridView)(Ctl(Of Aldatec.ctrSchedule)(frm, "CtrSchedule1"), "gridSchedule")
             Dim wait = Stopwatch.StartNew()
             While Not grid.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Tag) = asset) AndAlso wait.ElapsedMilliseconds < 10000
                 Application.DoEvents()
             End While
             Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Tag) = asset)
             Assert.Equal({Color.Empty, Color.Yellow, Color.Yellow, Color.Empty}, row.Cells.Cast(Of DataGridViewCell)().Skip(2).Take(4).Select(Function(c) c.Style.BackColor).ToArray())
-            Run(Member(Of Aldatec.ctrSchedule)(frm, "CtrSchedule1"), "gridSchedule_CellMouseEnter", grid, New DataGridViewCellEventArgs(3, row.Index))
+            Run(Ctl(Of Aldatec.ctrSchedule)(frm, "CtrSchedule1"), "gridSchedule_CellMouseEnter", grid, New DataGridViewCellEventArgs(3, row.Index))
             Assert.Contains("Replace hoses", row.Cells(3).ToolTipText)
         End Using
     End Sub
 
     <Fact>
     Public Sub WorkspaceCountsTheOpenAlertsAndItsQuickButtonAsksForAPMSchedule()
-        LogInAsAdmin()
         Dim asset = NewAsset(0)
         NewSchedule(asset, 1, 1, 2, 1, Today)
         PMScheduleAlert.CreateAlerts()
@@ -298,17 +262,16 @@ Public Class PMTests
             dash.Show()
             Application.DoEvents()
             Dim count = CLng(Scalar("select count(*) from PMAlertOpen"))
-            Dim alerts = Member(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dash, "docAlert").Control
-            Assert.Equal(String.Format("{0:#,##0}", count), Member(Of LabelControl)(alerts, "LabelControl1").Text)
-            Dim workspace = Member(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dash, "docWorkSpace").Control
-            Member(Of SimpleButton)(workspace, "cmdAddPMSchedule").PerformClick()
+            Dim alerts = Ctl(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dash, "docAlert").Control
+            Assert.Equal(String.Format("{0:#,##0}", count), Ctl(Of LabelControl)(alerts, "LabelControl1").Text)
+            Dim workspace = Ctl(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dash, "docWorkSpace").Control
+            Press(workspace, "cmdAddPMSchedule")
             Assert.Equal({Aldatec.ctrWidgetWorkspace.enuWorkspaceFunction.enuAddPMSchedule}, clicked.ToArray())
         End Using
     End Sub
 
     <Fact>
     Public Sub NoteAddedThroughTheNotesPanelIsListedForItsDay()
-        LogInAsAdmin()
         Dim title = "Yard " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using host As New Form()
             Dim notes As New Aldatec.ctrNotes With {.Dock = DockStyle.Fill}
@@ -318,12 +281,12 @@ Public Class PMTests
             notes.RefreshMe()
             notes.ApplySecurity()
             OnDialog(Of Aldatec.AddEditNote)(Sub(f)
-                                                Member(Of TextEdit)(f, "txtTitle").Text = title
-                                                Member(Of MemoEdit)(f, "memoDetails").Text = "Gate code changed"
-                                                Member(Of SimpleButton)(f, "btnAdd").PerformClick()
+                                                Ctl(Of TextEdit)(f, "txtTitle").Text = title
+                                                Ctl(Of MemoEdit)(f, "memoDetails").Text = "Gate code changed"
+                                                Press(f, "btnAdd")
                                             End Sub)
-            Member(Of SimpleButton)(notes, "cmdAdd").PerformClick()
-            Assert.Contains(GridRows(Member(Of DevExpress.XtraGrid.GridControl)(notes, "gridNotes")), Function(r) r("Title").ToString() = title AndAlso r("Details").ToString() = "Gate code changed")
+            Press(notes, "cmdAdd")
+            Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(notes, "gridNotes")), Function(r) r("Title").ToString() = title AndAlso r("Details").ToString() = "Gate code changed")
         End Using
     End Sub
 

@@ -1,9 +1,7 @@
 Imports System.IO
-Imports System.Reflection
 Imports Microsoft.ApplicationBlocks.Data
 
-' Helpers of the report and import tests: rows made with SQL, private handlers called by name,
-' the text of a PDF, message boxes answered.
+' Helpers of the report and import tests: rows made with SQL, the text of a PDF.
 Friend NotInheritable Class RK
 
     Public Shared Function Sql(text As String, ParamArray values As Object()) As Object
@@ -20,16 +18,6 @@ Friend NotInheritable Class RK
         Return id
     End Function
 
-    Public Shared Function Run(target As Object, name As String, ParamArray args As Object()) As Object
-        Dim m = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
-            First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
-        Return m.Invoke(target, args)
-    End Function
-
-    Public Shared Function Field(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
-    End Function
-
     Public Shared Function PdfText(path As String) As String
         Dim psi As New ProcessStartInfo("pdftotext", $"""{path}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p = Process.Start(psi)
@@ -37,30 +25,11 @@ Friend NotInheritable Class RK
         End Using
     End Function
 
-    ''' <summary>Runs the action, answering each modal window it shows; returns their texts.</summary>
-    Public Shared Function AnswerDialogs(action As Action, answer As DialogResult) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   texts.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
-                                       Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))))
-                                   f.DialogResult = answer
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-        End Try
-        Return texts
-    End Function
-
 End Class
 
 ' Jobs 21, 22, 25, 26, 49, 66, 67: printing, reports, export and the query analyser.
 Public Class ReportTests
+    Inherits FormAccess
 
     Public Sub New()
         TestDatabase.UseTestDatabase()
@@ -70,7 +39,7 @@ Public Class ReportTests
     Public Sub WorksheetsMergeIntoOnePdfWithAndWithoutTemplate()
         Dim j1 = RK.NewJob("Worksheet pump"), j2 = RK.NewJob("Worksheet belt")
         Dim main = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Aldatec.QueryAnalyzerForm).Assembly.GetType("Aldatec.AldatecMain"))
-        Dim merged = CStr(RK.Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
+        Dim merged = CStr(Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
         Dim shown = RK.PdfText(merged)
         Assert.Contains("WORKSHEET - JOB #" & j1, shown)
         Assert.Contains("Check Worksheet belt", shown)
@@ -78,7 +47,7 @@ Public Class ReportTests
         Dim rtf = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Job [JOBID]: [JOBDESCRIPTION]\par}"
         SystemSettingsExtended.saveSystemExtended_WorksheetTemplate(Text.Encoding.ASCII.GetBytes(rtf), "Sheet.rtf")
         Try
-            merged = CStr(RK.Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
+            merged = CStr(Run(main, "GenerateWorksheet", New List(Of Integer) From {j1, j2}, Nothing, Nothing))
             shown = RK.PdfText(merged)
             Assert.Contains($"Job {j1}: Worksheet pump", shown)
             Assert.Contains($"Job {j2}: Worksheet belt", shown)
@@ -122,7 +91,7 @@ Public Class ReportTests
     Public Sub JobGridIsExportedToText()
         Dim export As New GridExport(JobGrid("Exported job").MainView)
         Dim out = Path.GetTempFileName()
-        RK.Run(export, "ExportToCore", out, "txt")
+        Run(export, "ExportToCore", out, "txt")
         Assert.Contains("Exported job", File.ReadAllText(out))
     End Sub
 
@@ -142,13 +111,13 @@ Public Class ReportTests
     Public Sub ReportsCenterRunsTheChosenReport()
         RK.NewJob("CentreWIP")
         Dim f As New Aldatec.ReportsCenter()
-        RK.Run(f, "ReportsCenter_Load", f, EventArgs.Empty)
-        Dim view = DirectCast(RK.Field(f, "_gvReports"), DevExpress.XtraGrid.Views.Grid.GridView)
+        Run(f, "ReportsCenter_Load", f, EventArgs.Empty)
+        Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "_gvReports")
         Assert.Equal(8, view.RowCount)
         view.FocusedRowHandle = view.LocateByValue("ReportName", "rpt_WorkInProgressReport")
-        Assert.False(DirectCast(RK.Field(f, "_dteMonth"), Control).Enabled)
+        Assert.False(Ctl(Of Control)(f, "_dteMonth").Enabled)
         Dim out = Path.GetTempFileName() & ".pdf"
-        DirectCast(RK.Run(f, "CreateReport"), DevExpress.XtraReports.UI.XtraReport).ExportToPdf(out)
+        DirectCast(Run(f, "CreateReport"), DevExpress.XtraReports.UI.XtraReport).ExportToPdf(out)
         Assert.Contains("CentreWIP", RK.PdfText(out))
         f.Dispose()
     End Sub
@@ -157,18 +126,18 @@ Public Class ReportTests
     Public Sub QueryAnalyserRunsAQueryExportsItAndShowsErrors()
         Dim id = RK.NewJob("Analysed job")
         Dim f As New Aldatec.QueryAnalyzerForm()
-        Dim memo = DirectCast(RK.Field(f, "_memoExecuteScript"), Control), result = DirectCast(RK.Field(f, "_memoResult"), Control)
+        Dim memo = Ctl(Of Control)(f, "_memoExecuteScript"), result = Ctl(Of Control)(f, "_memoResult")
         memo.Text = $"select JobID, Description from Job where JobID = {id}"
-        RK.Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
+        Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
         Assert.Contains("Grid contains 1 row(s).", result.Text)
-        Dim export = DirectCast(RK.Field(f, "m_gridExport"), GridExport)
-        export.ExportView = DirectCast(RK.Field(f, "_gvResult"), DevExpress.XtraGrid.Views.Base.ColumnView)
+        Dim export = Ctl(Of GridExport)(f, "m_gridExport")
+        export.ExportView = Ctl(Of DevExpress.XtraGrid.Views.Base.ColumnView)(f, "_gvResult")
         Dim out = Path.GetTempFileName()
-        RK.Run(export, "ExportToCore", out, "txt")
+        Run(export, "ExportToCore", out, "txt")
         Assert.Contains("ANALYSED JOB", File.ReadAllText(out).ToUpper())
 
         memo.Text = "select nothing from NoSuchTable"
-        RK.Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
+        Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
         Assert.Contains("System error running SQL Command!", result.Text)
         Assert.Contains("nosuchtable", result.Text.ToLower())
         f.Dispose()

@@ -28,7 +28,7 @@ Partial Public Class SecurityTests
             Dim integration = page("Integration")
             Ctl(Of CheckEdit)(integration, "chkConnect365").Checked = True
             Ctl(Of TextEdit)(integration, "txtAllocate365DBName").Text = "aldatec"
-            Ctl(Of SimpleButton)(dlg, "cmdOK").PerformClick()
+            Press(dlg, "cmdOK")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Dim saved = SystemSetting.getFirstSetting()

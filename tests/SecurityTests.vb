@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Microsoft.ApplicationBlocks.Data
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
@@ -7,20 +6,13 @@ Imports Aldatec.Library.NewSecurity
 ' Jobs 72-84: users, groups and permissions, the function areas, the own password, the system
 ' settings and the SMTP account, through the program's own forms.
 Partial Public Class SecurityTests
-
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Inherits FormAccess
 
     Public Sub New()
         TestDatabase.UseTestDatabase()
         GlobalApp.UsUserID = 1
         GlobalApp.isAdministrator = False
     End Sub
-
-    ''' <summary>A designer control of a form or control, by name.</summary>
-    Private Shared Function Ctl(Of T)(o As Object, name As String) As T
-        Dim p = o.GetType().GetProperty(name, Flags)
-        Return CType(If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Flags).GetValue(o)), T)
-    End Function
 
     Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
         Dim args = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
@@ -42,29 +34,12 @@ Partial Public Class SecurityTests
         Return New UserExtended().UserLogin(name, "!=!enc!=!" & Utils.EncryptString128Bit(password)) = DataLayerResult.Success
     End Function
 
-    ''' <summary>Acts on each next modal dialog shown on this thread, as the user would.</summary>
-    Private Shared Sub OnDialogs(ParamArray actions() As Action(Of Form))
-        Dim queue As New Queue(Of Action(Of Form))(actions)
-        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not known.Contains(x))
-                               If f Is Nothing Then Return
-                               known.Add(f)
-                               queue.Dequeue()(f)
-                               If queue.Count = 0 Then t.Dispose()
-                           End Sub
-        t.Start()
-    End Sub
-
-    Private Shared ReadOnly Ok As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.OK
-
     ''' <summary>Ticks the rows of a select dialog (frmSecurity_SelectUser/SelectGroup) and presses OK.</summary>
     Private Shared Function Pick(column As String, value As Object) As Action(Of Form)
         Return Sub(f)
                    Dim rows = DirectCast(Ctl(Of GridControl)(f, "griGroupUser").DataSource, DataTable)
                    rows.Select(column & "=" & value.ToString)(0)("chk") = True
-                   Ctl(Of SimpleButton)(f, "cmdSave").PerformClick()
+                   Press(f, "cmdSave")
                End Sub
     End Function
 
@@ -76,7 +51,7 @@ Partial Public Class SecurityTests
             dlg.Show()
             Ctl(Of TextEdit)(dlg, "txtUserName").Text = name
             Ctl(Of TextEdit)(dlg, "txtPassword").Text = "secret1"
-            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Assert.True(CanLogIn(name, "secret1"))
@@ -96,11 +71,11 @@ Partial Public Class SecurityTests
             dlg.Add()
             dlg.Show()
             Ctl(Of TextEdit)(dlg, "txtName").Text = NewName("group")
-            OnDialogs(Pick("UserID", uid))
-            Ctl(Of DevExpress.XtraBars.BarButtonItem)(dlg, "cmdAddUserGroup").PerformClick()
+            OnDialog(Pick("UserID", uid))
+            Press(dlg, "cmdAddUserGroup")
             Dim perms = DirectCast(Ctl(Of GridControl)(dlg, "griPermission").DataSource, DataTable)
             perms.Select("Name='Job'")(0)("Add") = True
-            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Assert.True(Security.HasPermission("Job", "Add", uid))
@@ -125,8 +100,8 @@ Partial Public Class SecurityTests
             ' A user row without its id fails the save after the old details were deleted.
             Dim users = DirectCast(Ctl(Of GridControl)(dlg, "griGroupUser").DataSource, DataTable)
             users.Rows.Add(users.NewRow())
-            OnDialogs(Ok)
-            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Answer(DialogResult.OK)
+            Press(dlg, "cmdSave")
             Assert.NotEqual(DialogResult.OK, dlg.DialogResult)
         End Using
         Assert.Single(Security.UserGroup(gid).Rows)
@@ -140,9 +115,9 @@ Partial Public Class SecurityTests
         Using dlg As New Aldatec.frmSecurityUser()
             dlg.Edit(uid)
             dlg.Show()
-            OnDialogs(Pick("Id", gid))
-            Ctl(Of SimpleButton)(dlg, "cmdAddGroup").PerformClick()
-            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            OnDialog(Pick("Id", gid))
+            Press(dlg, "cmdAddGroup")
+            Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Assert.Equal(groupName, Security.SelectGroupsOfUser(uid).Rows(0)("Name"))
@@ -160,7 +135,7 @@ Partial Public Class SecurityTests
             Assert.True(CBool(row("Delete")))
             row("Delete") = False
             row("Advanced_Find") = True
-            Ctl(Of SimpleButton)(dlg, "cmdSave").PerformClick()
+            Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Assert.Equal(1 Or 2 Or 4 Or 16, CInt(Sql("select AvailablePermissionBits from Sec_FunctionAreas where Name=@p0", area)))
@@ -174,13 +149,13 @@ Partial Public Class SecurityTests
             dlg.Show()
             Dim current = Ctl(Of TextEdit)(dlg, "txtCurrentPassword"), newPw = Ctl(Of TextEdit)(dlg, "txtNewPassword"), confirm = Ctl(Of TextEdit)(dlg, "txtConfirmNewPassword")
             current.Text = "old1" : newPw.Text = "new1" : confirm.Text = "new2"
-            OnDialogs(Ok, Ok)
-            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+            Answer(DialogResult.OK, DialogResult.OK)
+            Press(dlg, "btnConfirm")
             current.Text = "wrong" : confirm.Text = "new1"
-            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+            Press(dlg, "btnConfirm")
             Assert.True(CanLogIn(name, "old1"))
             current.Text = "old1"
-            Ctl(Of SimpleButton)(dlg, "btnConfirm").PerformClick()
+            Press(dlg, "btnConfirm")
         End Using
         Assert.True(CanLogIn(name, "new1"))
         Assert.False(CanLogIn(name, "old1"))

@@ -53,55 +53,6 @@ Public Class LoginTests
 
 End Class
 
-' Reaches the forms' Friend controls and Private handlers, as the forms' own events would.
-Public Class FormAccess
-
-    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-
-    Public Shared Function Member(obj As Object, name As String) As Object
-        Dim p = obj.GetType().GetProperty(name, Any)
-        Return If(p IsNot Nothing, p.GetValue(obj), obj.GetType().GetField(name, Any).GetValue(obj))
-    End Function
-
-    Public Shared Function Run(obj As Object, name As String, ParamArray args As Object()) As Object
-        Try
-            Return obj.GetType().GetMethods(Any).First(Function(m) m.Name = name AndAlso m.GetParameters().Length = args.Length).Invoke(obj, args)
-        Catch ex As Reflection.TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
-    ''' <summary>Clicks a button through its Click handler.</summary>
-    Public Shared Sub Click(form As Object, button As String)
-        Run(form, button & "_Click", Member(form, button), EventArgs.Empty)
-    End Sub
-
-    ''' <summary>Waits for a loader thread to fill a grid.</summary>
-    Public Shared Function WaitForRows(grid As DevExpress.XtraGrid.GridControl, condition As Func(Of DataTable, Boolean)) As DataTable
-        For i = 1 To 100
-            Dim dt = TryCast(grid.DataSource, DataTable)
-            If dt IsNot Nothing AndAlso condition(dt) Then Return dt
-            Threading.Thread.Sleep(100)
-        Next
-        Return TryCast(grid.DataSource, DataTable)
-    End Function
-
-    Public Shared Function LoginAsAdministrator() As Integer
-        TestDatabase.UseTestDatabase()
-        Dim login As New UserExtended()
-        login.UserLogin("admin", "!=!enc!=!" & Utils.EncryptString128Bit("admin"))
-        GlobalApp.UsUserID = login.m_UserInfo.UserID
-        GlobalApp.isAdministrator = True
-        GlobalApp.Settings = DAL.SystemSetting.getFirstSetting()
-        Return GlobalApp.UsUserID
-    End Function
-
-    Public Shared Function NewJob(statusId As Integer, day As Date, Optional idAsset As Integer = 0) As Long
-        Return Job.Save(New Job With {.JobStatusID = statusId, .JobPriorityID = 1, .DTSDate = day, .IDAsset = idAsset, .Description = "start test"}, GlobalApp.UsUserID)
-    End Function
-
-End Class
-
 ' Jobs 1 and 2: the start form lists the settings file's connections and keeps a new one.
 Public Class SplashScreenTests
     Inherits FormAccess
@@ -116,14 +67,14 @@ Public Class SplashScreenTests
         config.addConnection(New M365Connection With {.ClientID = "Local", .ConnectionString = TestDatabase.ConnectionString})
         Using splash As New Aldatec.SplashScreen()
             splash.Show()
-            Dim cbo = CType(Member(splash, "cboConnection"), DevExpress.XtraEditors.ComboBoxEdit)
+            Dim cbo = Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(splash, "cboConnection")
             Assert.Equal("Local", cbo.EditValue)
-            Assert.StartsWith(TestDatabase.ConnectionString, CType(Member(splash, "txtConnectionString"), Control).Text)
+            Assert.StartsWith(TestDatabase.ConnectionString, Ctl(Of Control)(splash, "txtConnectionString").Text)
 
-            Click(splash, "btnNewConnection")
-            CType(Member(splash, "txtClientID"), Control).Text = "Other"
-            CType(Member(splash, "txtConnectionString"), Control).Text = "Data Source=other;Initial Catalog=x"
-            Click(splash, "btnSaveConnection")
+            Press(splash, "btnNewConnection")
+            Ctl(Of Control)(splash, "txtClientID").Text = "Other"
+            Ctl(Of Control)(splash, "txtConnectionString").Text = "Data Source=other;Initial Catalog=x"
+            Press(splash, "btnSaveConnection")
             Assert.Equal(2, cbo.Properties.Items.Count)
             Assert.Equal("Other", cbo.EditValue)
         End Using
@@ -164,7 +115,7 @@ Public Class MainWindowTests
         Dim open = NewJob(2, Today)
         Dim done = NewJob(1, Today)
         Dim grid = LoadJobs()
-        Dim tab = CType(Member(main, "tabcJobs"), DevExpress.XtraTab.XtraTabControl).TabPages(0)
+        Dim tab = Ctl(Of DevExpress.XtraTab.XtraTabControl)(main, "tabcJobs").TabPages(0)
         Assert.Equal("Current Jobs", tab.Text)
         Assert.Equal(DevExpress.Utils.DefaultBoolean.False, tab.ShowCloseButton)
         Dim rows = WaitForRows(grid, Function(t) t.Select("JobID=" & open).Length = 1)
@@ -196,10 +147,10 @@ Public Class MainWindowTests
         Using dialog As New FilterAssetID("", Today.AddDays(-1), Today.AddDays(1), code.Substring(0, code.Length - 3))
             dialog.FilterByAssetSub = CType([Delegate].CreateDelegate(GetType(FilterAssetID.FilterByAssetIDDelegate), main, GetType(AldatecMain).GetMethod("GetBookingByAssetID", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)), FilterAssetID.FilterByAssetIDDelegate)
             dialog.Show()
-            CType(Member(dialog, "cboOperator"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = SearchTextOptions.BeginWith
-            Click(dialog, "btnOk")
+            Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(dialog, "cboOperator").SelectedIndex = SearchTextOptions.BeginWith
+            Press(dialog, "btnOk")
         End Using
-        Dim tabs = CType(Member(main, "tabcJobs"), DevExpress.XtraTab.XtraTabControl)
+        Dim tabs = Ctl(Of DevExpress.XtraTab.XtraTabControl)(main, "tabcJobs")
         Assert.Equal(2, tabs.TabPages.Count)
         Assert.Equal(DevExpress.Utils.DefaultBoolean.True, tabs.SelectedTabPage.ShowCloseButton)
         Dim rows = WaitForRows(main.CurrentGrid, Function(t) t.Rows.Count > 0)
@@ -212,7 +163,7 @@ Public Class MainWindowTests
         Dim started = NewJob(3, Today)
         Dim grid = LoadJobs()
         WaitForRows(grid, Function(t) t.Select("JobID=" & started).Length = 1)
-        Dim menu = CType(Member(main, "QuickFilterBarSubItem"), DevExpress.XtraBars.BarSubItem)
+        Dim menu = Ctl(Of DevExpress.XtraBars.BarSubItem)(main, "QuickFilterBarSubItem")
         Dim byStatus = CType(menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().First(Function(l) TypeOf l.Item Is DevExpress.XtraBars.BarSubItem AndAlso l.Item.Caption = "All Jobs By Status").Item, DevExpress.XtraBars.BarSubItem)
         byStatus.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().First(Function(l) l.Item.Caption = "Scheduled").Item.PerformClick()
         Dim rows = CType(grid.DataSource, DataTable)
@@ -228,9 +179,9 @@ Public Class MainWindowTests
     Public Sub InternetStateShowsInTheStatusBar()
         Run(main, "UpdateConnectionState", False)
         Assert.False(MyGlobals.ConnectionState)
-        Assert.Equal("Off", CType(Member(main, "InternetBarStaticItem"), DevExpress.XtraBars.BarStaticItem).Caption)
+        Assert.Equal("Off", Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
         Run(main, "UpdateConnectionState", True)
-        Assert.Equal("On", CType(Member(main, "InternetBarStaticItem"), DevExpress.XtraBars.BarStaticItem).Caption)
+        Assert.Equal("On", Ctl(Of DevExpress.XtraBars.BarStaticItem)(main, "InternetBarStaticItem").Caption)
     End Sub
 
 End Class
@@ -257,9 +208,9 @@ Public Class UserViewTests
     Private Function SaveView(view As DevExpress.XtraGrid.Views.Base.BaseView, name As String, form As FormIDs) As Integer
         Using dialog As New SaveUserViewDialog(MainShared.GetGridLayout(view), -1, form)
             dialog.Show()
-            CType(Member(dialog, "txtViewName"), Control).Text = name
-            Click(dialog, "btnSave")
-            Return CInt(CType(Member(dialog, "lstViews"), DevExpress.XtraEditors.ListBoxControl).SelectedValue)
+            Ctl(Of Control)(dialog, "txtViewName").Text = name
+            Press(dialog, "btnSave")
+            Return CInt(Ctl(Of DevExpress.XtraEditors.ListBoxControl)(dialog, "lstViews").SelectedValue)
         End Using
     End Function
 
@@ -280,8 +231,8 @@ Public Class UserViewTests
                                             applied = userViewID
                                         End Sub
             dialog.Show()
-            Click(dialog, "btnDefault")
-            Click(dialog, "btnApply")
+            Press(dialog, "btnDefault")
+            Press(dialog, "btnApply")
         End Using
         Assert.Equal(id, applied)
         Assert.False(view.Columns("Reference").Visible)
@@ -297,8 +248,8 @@ Public Class UserViewTests
 
         Using prefs As New ManageUserSettings()
             prefs.Show()
-            CType(Member(prefs, "cboView"), DevExpress.XtraEditors.LookUpEdit).EditValue = id
-            Click(prefs, "btnSave")
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(prefs, "cboView").EditValue = id
+            Press(prefs, "btnSave")
             Assert.Equal(DialogResult.OK, prefs.DialogResult)
         End Using
         Assert.Equal(id, UserSetting.CurrentUserSettings().UserViewID)

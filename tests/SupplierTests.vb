@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Microsoft.ApplicationBlocks.Data
 
 ' Jobs 52-55, 59-61, 64 and 65: suppliers, their assets and contacts, supplier types, operator
@@ -6,36 +5,12 @@ Imports Microsoft.ApplicationBlocks.Data
 Public MustInherit Class SitesFormTest
     Inherits FormAccess
 
-    Protected Shared Function Part(Of T)(o As Object, name As String) As T
-        Return CType(FormAccess.Member(o, name), T)
-    End Function
-
-    ''' <summary>Acts on each next modal dialog (message box or form) shown on this thread, in turn.</summary>
-    Protected Shared Sub OnDialog(ParamArray actions() As Action(Of Form))
-        Dim queue As New Queue(Of Action(Of Form))(actions)
-        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not known.Contains(x))
-                               If f Is Nothing Then Return
-                               known.Add(f)
-                               If queue.Count = 1 Then t.Dispose()
-                               queue.Dequeue()(f)
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>Answers the next message boxes with the results given.</summary>
-    Protected Shared Sub Answer(ParamArray results() As DialogResult)
-        OnDialog(results.Select(Function(r) New Action(Of Form)(Sub(f) f.DialogResult = r)).ToArray())
-    End Sub
-
     ''' <summary>Left-clicks the header of a grid column, as the user does.</summary>
     Protected Shared Sub ClickHeader(grid As DevExpress.XtraGrid.GridControl, column As DevExpress.XtraGrid.Columns.GridColumn)
         Dim table = grid.Controls.OfType(Of DataGridView)().First()
         Dim index = table.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is column).Index
         Dim r = table.GetColumnDisplayRectangle(index, False)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(table, {New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, table.ColumnHeadersHeight \ 2, 0)})
+        Run(table, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, table.ColumnHeadersHeight \ 2, 0))
     End Sub
 
     Protected Shared Function SqlValue(sql As String, ParamArray params() As SqlClient.SqlParameter) As Object
@@ -58,8 +33,8 @@ Public Class SupplierTypeTests
         Dim name = "Hire " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using dlg As New Aldatec.AddEditSupplierTypeForm(Aldatec.AddEditSupplierTypeForm.Operation.Add)
             dlg.Show()
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtTypeName").Text = name
-            Part(Of DevExpress.XtraEditors.SimpleButton)(dlg, "btnAddEdit").PerformClick()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtTypeName").Text = name
+            Press(dlg, "btnAddEdit")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Dim typeID = CInt(SqlValue("select SupplierTypeID from SupplierType where TypeName=@n", New SqlClient.SqlParameter("@n", name)))
@@ -67,8 +42,8 @@ Public Class SupplierTypeTests
 
         Using list As New Aldatec.ManageSupplierTypeForm()
             list.Show()
-            Dim grid = Part(Of DevExpress.XtraGrid.GridControl)(list, "gcSupplierType")
-            Dim view = Part(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvSupplierType")
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcSupplierType")
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvSupplierType")
             Dim handle = view.LocateByValue("SupplierTypeID", typeID)
             Assert.True(handle >= 0)
             view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
@@ -93,13 +68,13 @@ Public Class PortfolioTypeTests
         Dim shown As Integer
         Using dlg As New Aldatec.AddEditPortfolioType()
             dlg.Show()
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtTypeName").Text = name
-            Part(Of DevExpress.XtraEditors.CheckEdit)(dlg, "chkOperator").Checked = True
-            Dim grid = Part(Of DevExpress.XtraGrid.GridControl)(dlg, "griMachine")
-            ClickHeader(grid, Part(Of DevExpress.XtraGrid.Columns.GridColumn)(dlg, "colIsSelected"))
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtTypeName").Text = name
+            Ctl(Of DevExpress.XtraEditors.CheckEdit)(dlg, "chkOperator").Checked = True
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "griMachine")
+            ClickHeader(grid, Ctl(Of DevExpress.XtraGrid.Columns.GridColumn)(dlg, "colIsSelected"))
             Assert.True(GridRows(grid).All(Function(r) CBool(r("IsSelected"))))
             shown = GridRows(grid).Count
-            Part(Of Button)(dlg, "btnAdd").PerformClick()
+            Press(dlg, "btnAdd")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
 
@@ -107,7 +82,7 @@ Public Class PortfolioTypeTests
         Assert.Equal(CLng(shown), CLng(SqlValue("select count(*) from PortfolioTypeMachineLink where PortfolioTypeID=@t", New SqlClient.SqlParameter("@t", typeID))))
         Using list As New Aldatec.ManagePortfolioTypes()
             list.Show()
-            Assert.Contains(GridRows(Part(Of DevExpress.XtraGrid.GridControl)(list, "gcPortfolioTypes")), Function(r) r("TypeName").ToString() = name)
+            Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcPortfolioTypes")), Function(r) r("TypeName").ToString() = name)
         End Using
     End Sub
 
@@ -122,15 +97,15 @@ Public Class BrokerTests
         Dim company = "Cover " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using dlg As New Aldatec.frmAddEditBroker()
             dlg.Show()
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtCompany").Text = company
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtName").Text = "Ann Broker"
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtEmail").Text = "ann @cover.example"
-            Part(Of Button)(dlg, "cmdSave").PerformClick()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtCompany").Text = company
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtName").Text = "Ann Broker"
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtEmail").Text = "ann @cover.example"
+            Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Using list As New Aldatec.frmBroker()
             list.Show()
-            Dim row = GridRows(Part(Of DevExpress.XtraGrid.GridControl)(list, "gcBroker")).Single(Function(r) r("BrokerCompanyName").ToString() = company)
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcBroker")).Single(Function(r) r("BrokerCompanyName").ToString() = company)
             Assert.Equal("ann@cover.example", row("BrokerEmail"))
         End Using
     End Sub
@@ -149,21 +124,21 @@ Public Class SiteAddressTests
         Dim siteID As Integer
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Show()
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtSiteName").Text = site
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtStreetNo").Text = "7"
-            Part(Of DevExpress.XtraEditors.MRUEdit)(dlg, "cboStreetName").Text = street
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtSiteName").Text = site
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtStreetNo").Text = "7"
+            Ctl(Of DevExpress.XtraEditors.MRUEdit)(dlg, "cboStreetName").Text = street
             Run(dlg, "MruEditStreetName_Leave", Nothing, EventArgs.Empty)
-            Assert.Equal("Rockdale", Part(Of DevExpress.XtraEditors.MRUEdit)(dlg, "cboSuburb").Text)
-            Assert.Equal("12 B4", Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtUbdRef").Text)
+            Assert.Equal("Rockdale", Ctl(Of DevExpress.XtraEditors.MRUEdit)(dlg, "cboSuburb").Text)
+            Assert.Equal("12 B4", Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtUbdRef").Text)
             Using contact As New Aldatec.frmAddEditSiteAddressContact()
                 contact.Add(0)
                 contact.Show()
-                Part(Of DevExpress.XtraEditors.TextEdit)(contact, "txtContactName").Text = "Site Manager"
-                Part(Of DevExpress.XtraEditors.TextEdit)(contact, "txtContactNumber").Text = "0400 000 000"
-                Part(Of Button)(contact, "btnAddEdit").PerformClick()
+                Ctl(Of DevExpress.XtraEditors.TextEdit)(contact, "txtContactName").Text = "Site Manager"
+                Ctl(Of DevExpress.XtraEditors.TextEdit)(contact, "txtContactNumber").Text = "0400 000 000"
+                Press(contact, "btnAddEdit")
                 Run(dlg, "addOrUpdateContact", contact.contact)
             End Using
-            Part(Of Button)(dlg, "btnAddEdit").PerformClick()
+            Press(dlg, "btnAddEdit")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
             siteID = dlg.CurrentSiteID
         End Using
@@ -173,9 +148,9 @@ Public Class SiteAddressTests
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Edit(siteID)
             dlg.Show()
-            Assert.Equal("12 B4", Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtUbdRef").Text)
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtStreetNo").Text = "9"
-            Part(Of Button)(dlg, "btnAddEdit").PerformClick()
+            Assert.Equal("12 B4", Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtUbdRef").Text)
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtStreetNo").Text = "9"
+            Press(dlg, "btnAddEdit")
         End Using
         Assert.Equal("9", SqlValue("select StreetNum from SiteAddress where SiteAddressID=@s", p()))
 
@@ -183,7 +158,7 @@ Public Class SiteAddressTests
         Using list As New Aldatec.ManageSiteAddress(False)
             list.Show()
             Application.DoEvents()
-            Dim view = Part(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwSiteAddress")
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwSiteAddress")
             Dim handle = view.LocateByValue("SiteAddressID", siteID)
             Assert.True(handle >= 0)
             view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
@@ -209,23 +184,23 @@ Public Class OperatorPortfolioTests
 
         Using list As New Aldatec.ManageOperatorForm()
             list.Show()
-            Part(Of DevExpress.XtraEditors.GridLookUpEdit)(list, "cboSupplier").EditValue = supplierID
-            Part(Of Button)(list, "btnFilter").PerformClick()
-            Dim operators = GridRows(Part(Of DevExpress.XtraGrid.GridControl)(list, "griOperators"))
+            Ctl(Of DevExpress.XtraEditors.GridLookUpEdit)(list, "cboSupplier").EditValue = supplierID
+            Press(list, "btnFilter")
+            Dim operators = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "griOperators"))
             Assert.Equal({"Operator " & tag}, operators.Select(Function(r) r("Name").ToString()))
 
             Using item As New Aldatec.PortfolioForm(labourerID, supplierID, 0, 0, PortfolioSource.Labourer, 0)
                 item.Show()
-                Dim types = Part(Of DevExpress.XtraEditors.ComboBoxEdit)(item, "cboPortfolioType")
+                Dim types = Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(item, "cboPortfolioType")
                 types.SelectedItem = types.Properties.Items.Cast(Of Object)().Single(Function(i) i.ToString() = "Ticket " & tag)
-                Part(Of DevExpress.XtraEditors.TextEdit)(item, "txtName").Text = "Crane ticket"
+                Ctl(Of DevExpress.XtraEditors.TextEdit)(item, "txtName").Text = "Crane ticket"
                 Answer(DialogResult.OK)
-                Part(Of Button)(item, "cmdSave").PerformClick()
+                Press(item, "cmdSave")
                 Assert.Equal(DialogResult.OK, item.DialogResult)
             End Using
             list.LoadDetail()
-            Dim portfolio = Part(Of Aldatec.ctrPortfolio)(list, "ctrPortfolio1")
-            Assert.Equal({"Crane ticket"}, GridRows(Part(Of DevExpress.XtraGrid.GridControl)(portfolio, "gcPortfolio")).Select(Function(r) r("Name").ToString()))
+            Dim portfolio = Ctl(Of Aldatec.ctrPortfolio)(list, "ctrPortfolio1")
+            Assert.Equal({"Crane ticket"}, GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(portfolio, "gcPortfolio")).Select(Function(r) r("Name").ToString()))
         End Using
     End Sub
 
@@ -244,17 +219,17 @@ Public Class SupplierContactTests
             host.Controls.Add(contacts)
             host.Show()
             contacts.Init(supplierID)
-            OnDialog(Sub(f)
-                         Part(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLaybourType").EditValue = typeID
-                         Part(Of DevExpress.XtraEditors.TextEdit)(f, "txtName").Text = "Rigger " & tag
-                         Part(Of Button)(f, "btnUpdate").PerformClick()
+            OnDialog(Of Form)(Sub(f)
+                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLaybourType").EditValue = typeID
+                         Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtName").Text = "Rigger " & tag
+                         Press(f, "btnUpdate")
                      End Sub)
-            Part(Of DevExpress.XtraBars.BarItem)(contacts, "cmdAddOperator").PerformClick()
-            Dim grid = Part(Of DevExpress.XtraGrid.GridControl)(contacts, "griContacts")
+            Press(contacts, "cmdAddOperator")
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(contacts, "griContacts")
             Assert.Equal({"Rigger " & tag}, GridRows(grid).Select(Function(r) r("Name").ToString()))
 
             Answer(DialogResult.Yes)
-            Part(Of DevExpress.XtraBars.BarItem)(contacts, "bbiDeleteOperator").PerformClick()
+            Press(contacts, "bbiDeleteOperator")
             Assert.Empty(GridRows(grid))
         End Using
         Assert.Equal(0L, CLng(SqlValue("select count(*) from Labourer where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
@@ -273,16 +248,16 @@ Public Class SupplierTests
         Dim countryID = CInt(SqlValue("insert into Country (CountryName) values ('Australia'); select last_insert_id()"))
         Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Add)
             dlg.Show()
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLastName").Text = "Hire Co " & tag
-            Part(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueSupplierType").EditValue = typeID
-            Part(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueCountry").EditValue = countryID
-            Part(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtPhone").Text = "02 9000 0000"
-            Part(Of Button)(dlg, "btnAddEdit").PerformClick()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLastName").Text = "Hire Co " & tag
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueSupplierType").EditValue = typeID
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueCountry").EditValue = countryID
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtPhone").Text = "02 9000 0000"
+            Press(dlg, "btnAddEdit")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
         Using list As New Aldatec.ManageSupplierForm()
             list.Show()
-            Dim row = GridRows(Part(Of DevExpress.XtraGrid.GridControl)(list, "gcSupplier")).Single(Function(r) r("Name").ToString() = "Hire Co " & tag)
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcSupplier")).Single(Function(r) r("Name").ToString() = "Hire Co " & tag)
             Assert.Equal("Plant " & tag, row("SupplierTypeName"))
             Assert.Equal("02 9000 0000", row("Phone"))
         End Using
@@ -301,22 +276,22 @@ Public Class SupplierTests
             host.Controls.Add(assets)
             host.Show()
             assets.Init(supplierID)
-            OnDialog(Sub(f)
-                         Part(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboAssetType").EditValue = machineID
-                         Part(Of DevExpress.XtraEditors.TextEdit)(f, "txtAsset").Text = "L-" & tag
-                         Part(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboMake").EditValue = makeID
-                         Part(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboModel").EditValue = modelID
-                         Part(Of Button)(f, "btnUpdate").PerformClick()
+            OnDialog(Of Form)(Sub(f)
+                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboAssetType").EditValue = machineID
+                         Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtAsset").Text = "L-" & tag
+                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboMake").EditValue = makeID
+                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboModel").EditValue = modelID
+                         Press(f, "btnUpdate")
                      End Sub)
-            Part(Of DevExpress.XtraBars.BarItem)(assets, "cmdAddMachine").PerformClick()
-            Dim grid = Part(Of DevExpress.XtraGrid.GridControl)(assets, "griAsset")
+            Press(assets, "cmdAddMachine")
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(assets, "griAsset")
             Assert.Equal({"L-" & tag}, GridRows(grid).Select(Function(r) r("AssetID").ToString()))
 
             Answer(DialogResult.Yes)
-            Part(Of DevExpress.XtraBars.BarItem)(assets, "cmdDuplicateMachine").PerformClick()
+            Press(assets, "cmdDuplicateMachine")
             Assert.Equal(2, GridRows(grid).Count)
             Answer(DialogResult.Yes)
-            Part(Of DevExpress.XtraBars.BarItem)(assets, "bbiDeleteMachine").PerformClick()
+            Press(assets, "bbiDeleteMachine")
             Assert.Single(GridRows(grid))
         End Using
         Assert.Equal(1L, CLng(SqlValue("select count(*) from Asset where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
@@ -336,7 +311,7 @@ Public Class SupplierRibbonTests
                 Run(main, item & "_ItemClick", Nothing, Nothing)
             Next
             Dim broker As Form = Nothing
-            OnDialog(Sub(f)
+            OnDialog(Of Form)(Sub(f)
                          broker = f
                          f.DialogResult = DialogResult.Cancel
                      End Sub)
