@@ -214,7 +214,7 @@ Public Class SupplierContactTests
         LoginAsAdministrator()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim supplierID = CInt(Supplier.save(New Supplier With {.Name = "Rigging " & tag, .Active = True}, GlobalApp.UsUserID))
-        Dim typeID = CInt(SqlValue("insert into LabourType (Description) values ('Rigger'); select last_insert_id()"))
+        Dim typeID = CInt(LabourType.save(New LabourType With {.Code = "RIG", .Description = "Rigger " & tag, .HourlyRate = 70}, GlobalApp.UsUserID))
         Using host As New Form(), contacts As New Aldatec.ctrSupplierContacts()
             host.Controls.Add(contacts)
             host.Show()
@@ -323,6 +323,74 @@ Public Class SupplierRibbonTests
                 f.Close()
             Next
         End Using
+    End Sub
+
+End Class
+
+' Jobs 56 and 57: labour types and labourers, each refused on delete while a job's labour uses it.
+Public Class LabourTests
+    Inherits SitesFormTest
+
+    Private Shared Function P(name As String, value As Object) As SqlClient.SqlParameter
+        Return New SqlClient.SqlParameter(name, value)
+    End Function
+
+    <Fact>
+    Public Sub LabourTypeSavedByItsDialogIsListedAndRefusedOnDeleteWhileInUse()
+        LoginAsAdministrator()
+        Dim name = "Welder " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using dlg As New Aldatec.AddEditLabourTypeForm(Aldatec.AddEditLabourTypeForm.Operation.Add)
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLabourTypeCode").Text = "WLD"
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLabourTypeDescription").Text = name
+            Ctl(Of DevExpress.XtraEditors.SpinEdit)(dlg, "spinLabourTypeHourlyRate").Value = 95
+            Press(dlg, "btnAddEdit")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Dim typeID = CInt(SqlValue("select LabourTypeID from LabourType where Description=@n", P("@n", name)))
+        SqlValue("insert into JobLabour (LabourTypeID) values (@t)", P("@t", typeID))
+
+        Using list As New Aldatec.ManageLabourType()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvLabourType")
+            Dim handle = view.LocateByValue("LabourTypeID", typeID)
+            Assert.Equal(95.0, CDbl(view.GetRowCellValue(handle, "HourlyRate")))
+            view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
+            Dim shown = Answer(DialogResult.Yes, DialogResult.OK)
+            Run(list, "DeleteLabourType")
+            Assert.Contains("job labours", shown(1))
+        End Using
+        Assert.Equal(1L, CLng(SqlValue("select count(*) from LabourType where LabourTypeID=@t", P("@t", typeID))))
+    End Sub
+
+    <Fact>
+    Public Sub LabourerSavedByItsDialogIsListedAndRefusedOnDeleteWhileInAJob()
+        LoginAsAdministrator()
+        Dim name = "Fitter " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim supplierID = CInt(Supplier.save(New Supplier With {.Name = "Crew of " & name, .Active = True}, GlobalApp.UsUserID))
+        Dim typeID = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = name, .HourlyRate = 80}, GlobalApp.UsUserID))
+        Dim labourerID As Integer
+        Using dlg As New Aldatec.frmAddEditLabourer()
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.BaseEdit)(dlg, "cboSupplier").EditValue = supplierID
+            Ctl(Of DevExpress.XtraEditors.BaseEdit)(dlg, "cboLaybourType").EditValue = typeID
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtName").Text = name
+            Press(dlg, "btnUpdate")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+            labourerID = dlg.LabourerID()
+        End Using
+        SqlValue("insert into JobLabour (LabourerID, LabourTypeID) values (@l, @t)", P("@l", labourerID), P("@t", typeID))
+
+        Using list As New Aldatec.frmManageLabourer()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvView")
+            view.FocusedRowHandle = view.LocateByValue("LabourerID", labourerID)
+            Assert.Equal(name, view.GetRowCellValue(view.FocusedRowHandle, "Name"))
+            Dim shown = Answer(DialogResult.OK)
+            Run(list, "DeleteMe")
+            Assert.Contains("used in Job", shown.Single())
+        End Using
+        Assert.Equal(1L, CLng(SqlValue("select count(*) from Labourer where LabourerID=@l", P("@l", labourerID))))
     End Sub
 
 End Class
