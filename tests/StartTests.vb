@@ -85,6 +85,24 @@ Public Class SplashScreenTests
 
 End Class
 
+' Job 4: the seeded settings carry no licence, so the main window's check refuses to run (in a
+' class of its own: the refusal ends the application's message loops).
+Public Class LicenceTests
+    Inherits FormAccess
+
+    <Fact>
+    Public Sub WithoutALicenceTheMainWindowRefusesToRun()
+        LoginAsAdministrator()
+        TestDatabase.EnsureUserSettings()
+        Using main As New AldatecMain()
+            Dim shown = Answer(DialogResult.OK)
+            Run(main, "LoadSystemSettings")
+            Assert.Contains("can not validate your license", shown.Single())
+        End Using
+    End Sub
+
+End Class
+
 ' Jobs 5 to 9 and 88: the main window behind the licence check. The tests create it and run the
 ' steps of its load and the handlers of its menus themselves.
 Public Class MainWindowTests
