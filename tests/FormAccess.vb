@@ -20,9 +20,10 @@ Public Class FormAccess
         End Try
     End Function
 
-    ''' <summary>Clicks a button (also on a form not shown) or a bar item.</summary>
+    ''' <summary>Clicks an enabled button (also on a form not shown) or a bar item.</summary>
     Public Shared Sub Press(obj As Object, name As String)
         Dim b As Object = Ctl(Of Object)(obj, name)
+        Assert.True(CBool(b.Enabled), name & " is disabled")
         If TypeOf b Is Control Then Run(b, "OnClick", EventArgs.Empty) Else b.PerformClick()
     End Sub
 
