@@ -17,7 +17,8 @@ Public Class CommsTests
         hosts = fixture
         LoginAsAdministrator()
         For Each key In {"SMSAPI.SMSBroadcast|api.smsbroadcast.com.au/api-adv.php", "ConnectionCheck.Address|www.google.com.au", "AutoUpdate.Address|update.example",
-                         "Helpdesk.Tickets|helpdesk.example/tickets.xml", "Bugsnag.Endpoint|notify.bugsnag.com"}
+                         "Helpdesk.Tickets|helpdesk.example/tickets.xml", "Bugsnag.Endpoint|notify.bugsnag.com",
+                         "SMSAPI.SMSGlobal|api.smsglobal.com/http-api.php", "SMSAPI.TextMagic|rest.textmagic.com/api/v2", "SMSAPI.MessageMedia|api.messagemedia.com/v1", "SMSAPI.Clickatel|api.clickatell.com/http"}
             saved(key.Split("|"c)(0)) = SetAppSetting(key.Split("|"c)(0), hosts.Base & "/" & key.Split("|"c)(1))
         Next
     End Sub
@@ -133,6 +134,28 @@ Public Class CommsTests
             SynchronizationContext.SetSynchronizationContext(old)
             Sql("update SystemSetting set SMSAccountID = NULL, SMSUsername = NULL, SMSPassword = NULL")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachSmsProviderIsCalledThroughItsWebApiAndItsAnswerIsLogged()
+        ' Provider, then what its answer holds with one credit left and with none.
+        For Each provider In {"SMSGLOBAL|OK: 0|Insufficient credit", "TEXTMAGIC|""messageId""|Insufficient balance",
+                              "MESSAGEMEDIA|queued|Insufficient credit", "CLICKATEL|ID: |No Credit Left"}
+            Dim f = provider.Split("|"c), account = "sms" & Now.Ticks
+            Dim credit = Path.Combine(hosts.DataDir, "credits", f(0).ToLowerInvariant().Replace("clickatel", "clickatell") & "-" & account & ".txt")
+            Directory.CreateDirectory(Path.GetDirectoryName(credit))
+            File.WriteAllText(credit, "1")
+            Sql("update SystemSetting set SMSAccountID = @p0, SMSAppID = 3851, SMSUsername = @p1, SMSPassword = 'secret'", f(0), account)
+            Try
+                For Each expected In {f(1), f(2)}
+                    Dim jobId = NewJob(2, Today)
+                    SendSMS.doSendSMS(MyMessage.CreateMessage(jobId, 0, "0400000001", "Pump due", MessageTypeExt.OperatorSMS, False, , , "0400111222")(0), Now)
+                    Assert.Contains(expected, CStr(LastLog(jobId)("SMSSentStatus")))
+                Next
+            Finally
+                Sql("update SystemSetting set SMSAccountID = NULL, SMSAppID = NULL, SMSUsername = NULL, SMSPassword = NULL")
+            End Try
+        Next
     End Sub
 
     <Fact>
