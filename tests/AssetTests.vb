@@ -149,6 +149,30 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub FuelTypeAddedThroughItsDialogIsListedAndRefusedOnDeleteWhileALogUsesIt()
+        LoginAsAdministrator()
+        Dim name = Unique("Diesel")
+        Using dlg As New Aldatec.AddEditFuelType(Aldatec.AddEditFuelType.Operation.Add)
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtFuelType").Text = name
+            Press(dlg, "btnAdd")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Dim typeID = CInt(Scalar("select FuelTypeID from FuelType where FuelTypeName=@p0", name))
+        Scalar("insert into AssetFuelLog (AssetID, FuelDate, CurrentReading, Litres, FuelTypeId) values (@p0, now(), 10, 20, @p1)", NewAsset(), typeID)
+        Using list As New Aldatec.ManageFuelTypeForm()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvFuelType")
+            Dim handle = view.LocateByValue("FuelTypeID", typeID)
+            Assert.Equal(name, view.GetRowCellValue(handle, "FuelTypeName"))
+            view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
+            Answer(DialogResult.Yes, DialogResult.OK)
+            Run(list, "DeleteFuelType")
+        End Using
+        Assert.Equal(1L, CLng(Scalar("select count(*) from FuelType where FuelTypeID=@p0", typeID)))
+    End Sub
+
+    <Fact>
     Public Sub AssetTypeInUseIsRefusedOnDeleteAndItsOrderFollowsADrag()
         LoginAsAdministrator()
         Dim id = NewAsset()

@@ -18,7 +18,8 @@ Public Class CommsTests
         LoginAsAdministrator()
         For Each key In {"SMSAPI.SMSBroadcast|api.smsbroadcast.com.au/api-adv.php", "ConnectionCheck.Address|www.google.com.au", "AutoUpdate.Address|update.example",
                          "Helpdesk.Tickets|helpdesk.example/tickets.xml", "Bugsnag.Endpoint|notify.bugsnag.com",
-                         "SMSAPI.SMSGlobal|api.smsglobal.com/http-api.php", "SMSAPI.TextMagic|rest.textmagic.com/api/v2", "SMSAPI.MessageMedia|api.messagemedia.com/v1", "SMSAPI.Clickatel|api.clickatell.com/http"}
+                         "SMSAPI.SMSGlobal|api.smsglobal.com/http-api.php", "SMSAPI.TextMagic|rest.textmagic.com/api/v2", "SMSAPI.MessageMedia|api.messagemedia.com/v1", "SMSAPI.Clickatel|api.clickatell.com/http",
+                         "SMSAPI.OneSignal|onesignal.com/api/v1"}
             saved(key.Split("|"c)(0)) = SetAppSetting(key.Split("|"c)(0), hosts.Base & "/" & key.Split("|"c)(1))
         Next
     End Sub
@@ -156,6 +157,23 @@ Public Class CommsTests
                 Sql("update SystemSetting set SMSAccountID = NULL, SMSAppID = NULL, SMSUsername = NULL, SMSPassword = NULL")
             End Try
         Next
+    End Sub
+
+    <Fact>
+    Public Sub PushGoesOutWithTheAppOfThePushAccountAndFailsWithoutOne()
+        Dim push = Function(jobId As Long) Aldatec.Library.Push.doSendPUSH(MyMessage.CreateMessage(jobId, 0, "op17", "Pump due", MessageTypeExt.OperatorSMS, False, , , "0400111222")(0))
+        Sql("update SystemSetting set PushBox_APPID = 7, PushBox_Secret = 'rest-key'")
+        Try
+            Dim jobId = NewJob(2, Today)
+            Assert.True(push(jobId))
+            Assert.StartsWith("OK:", CStr(LastLog(jobId)("SMSSentStatus")))
+            Sql("update SystemSetting set PushBox_APPID = NULL")
+            jobId = NewJob(2, Today)
+            Assert.False(push(jobId))
+            Assert.Contains("app_id not found", CStr(LastLog(jobId)("SMSSentStatus")))
+        Finally
+            Sql("update SystemSetting set PushBox_APPID = NULL, PushBox_Secret = NULL")
+        End Try
     End Sub
 
     <Fact>
