@@ -1,49 +1,8 @@
-Imports System.Data.SqlClient
-Imports Microsoft.ApplicationBlocks.Data
-
 ' Jobs 36-43 and 45: assets, readings, asset types, makes and models, fuel log, fuel brands and
 ' types, and the portfolio control, through the program's own forms.
-Public MustInherit Class AssetsDriver
-    Inherits FormAccess
-
-    Protected Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
-        Return SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql, params)
-    End Function
-
-    Protected Shared Function NewID(sql As String, ParamArray values() As Object) As Integer
-        Return CInt(Scalar(sql & "; select last_insert_id()", values))
-    End Function
-
-    Protected Shared Function Unique(prefix As String) As String
-        Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
-    End Function
-
-    Protected Shared Function Rows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
-        Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
-    End Function
-
-    ''' <summary>An asset type, make, model and supplier; returns (MachineID, MakeID, ModelID, SupplierID).</summary>
-    Protected Shared Function NewAssetParts() As Integer()
-        Dim machineID = NewID("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", Unique("Loader"))
-        Dim makeID = NewID("insert into Make (MakeName) values (@p0)", Unique("Cat"))
-        Dim modelID = NewID("insert into Model (MakeID, ModelName) values (@p0, '950')", makeID)
-        Dim supplierID = NewID("insert into Supplier (Name, Active) values (@p0, 1)", Unique("Hire"))
-        Return {machineID, makeID, modelID, supplierID}
-    End Function
-
-    Protected Shared Function NewAsset(Optional reading As Decimal = 0) As Integer
-        Dim p = NewAssetParts()
-        Return NewID("insert into Asset (MachineID, AssetID, MakeID, ModelID, `Year`, SupplierID, Reading, Archived, HealthStatus) values (@p0, @p1, @p2, @p3, 2019, @p4, @p5, 0, 0)",
-                     p(0), Unique("EX"), p(1), p(2), p(3), reading)
-    End Function
-
-End Class
-
 <Collection("Assets")>
 Public Class AssetTests
-    Inherits AssetsDriver
+    Inherits FormAccess
 
     <Fact>
     Public Sub AssetAddedThroughItsFormIsListedByManageAssetsAndTheSidePanel()
@@ -68,13 +27,13 @@ Public Class AssetTests
         Using list As New Aldatec.ManageAssetsForm()
             list.Show()
             Run(list, "LoadAssets")
-            Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcAssets")), Function(r) CLng(r("IDAsset")) = id)
+            Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcAssets")), Function(r) CLng(r("IDAsset")) = id)
         End Using
         Using host As New Form(), panel As New Aldatec.ctrAsset()
             host.Controls.Add(panel) : host.Show()
             Run(panel, "LoadAssetType")
             Run(panel, "LoadAssets")
-            Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "griList")), Function(r) CLng(r("IDAsset")) = id)
+            Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "griList")), Function(r) CLng(r("IDAsset")) = id)
         End Using
     End Sub
 
@@ -133,7 +92,7 @@ Public Class AssetTests
         Using dlg As New Aldatec.AddEditAssetForm()
             dlg.Edit(id)
             dlg.Show()
-            Dim last = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gcFuelLog")).First()
+            Dim last = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "gcFuelLog")).First()
             Assert.Equal(250.0, CDbl(last("ReadingCalc")))
             Assert.Equal(1000.0, CDbl(last("LastReading")))
         End Using
@@ -219,7 +178,7 @@ Public Class AssetTests
         End Using
         Using list As New Aldatec.ManageMakeModelForm()
             list.Show()
-            Dim row = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcMakeModel")).Single(Function(r) r("MakeName").ToString() = make)
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcMakeModel")).Single(Function(r) r("MakeName").ToString() = make)
             Assert.Equal("EC210", row("Models"))
         End Using
     End Sub
@@ -233,7 +192,7 @@ Public Class AssetTests
         Using host As New Form(), control As New Aldatec.ctrPortfolio()
             host.Controls.Add(control) : host.Show()
             control.Init(labourerID, PortfolioSource.Labourers, 0, String.Empty)
-            Dim row = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(control, "gcPortfolio")).Single()
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(control, "gcPortfolio")).Single()
             Assert.Equal("WC-9", row("Identifier"))
             Assert.True(Ctl(Of DevExpress.XtraEditors.SimpleButton)(control, "cmdEdit").Enabled)
         End Using

@@ -30,10 +30,6 @@ Public Class CommsTests
         Next
     End Sub
 
-    Private Shared Sub Sql(text As String, ParamArray values() As Object)
-        Microsoft.ApplicationBlocks.Data.SqlHelper.ExecuteNonQuery(TestDatabase.ConnectionString, CommandType.Text, text, values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray())
-    End Sub
-
     Private Shared Function LastLog(jobId As Long) As DataRow
         Return BookingSMSExtended.SearchSMSLog(Today, Today).Select("jobid=" & jobId).FirstOrDefault()
     End Function
@@ -57,10 +53,10 @@ Public Class CommsTests
     Public Sub EmailWorksheetMailsThePdfToTheSupplierAndLogsIt()
         Dim smtpPort = CInt(Text.RegularExpressions.Regex.Match(Ctl(Of Process)(hosts, "mHost").StartInfo.Arguments, "--smtp (\d+)").Groups(1).Value)
         Dim email = "supplier" & Now.Ticks & "@example.com"
-        Dim supplierId = JobsDriver.NewRow("insert into Supplier (Name, Email, Active) values (@p0, @p1, 1)", "Mail supplier", email)
+        Dim supplierId = NewID("insert into Supplier (Name, Email, Active) values (@p0, @p1, 1)", "Mail supplier", email)
         Dim jobId = Job.Save(New Job With {.JobStatusID = 2, .JobPriorityID = 1, .DTSDate = Today, .SupplierId = supplierId, .Description = "Mail pump"}, GlobalApp.UsUserID)
-        Sql("update [User] set Email = 'admin@example.com' where UserID = @p0 and ifnull(Email, '') = ''", GlobalApp.UsUserID)
-        Sql("update SMTPSetting set Port = @p0", smtpPort)
+        Scalar("update [User] set Email = 'admin@example.com' where UserID = @p0 and ifnull(Email, '') = ''", GlobalApp.UsUserID)
+        Scalar("update SMTPSetting set Port = @p0", smtpPort)
         Dim old = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
@@ -81,7 +77,7 @@ Public Class CommsTests
             End Using
         Finally
             SynchronizationContext.SetSynchronizationContext(old)
-            Sql("update SMTPSetting set Port = 2525")
+            Scalar("update SMTPSetting set Port = 2525")
         End Try
         Dim message = Received("mail", "<" & email & ">")
         ' The temporary folder may hold an older worksheet of that job: the code then numbers the name.
@@ -111,7 +107,7 @@ Public Class CommsTests
         Dim account = "sms" & Now.Ticks, credit = Path.Combine(hosts.DataDir, "credits", "smsbroadcast-" & account & ".txt")
         Directory.CreateDirectory(Path.GetDirectoryName(credit))
         File.WriteAllText(credit, "1")
-        Sql("update SystemSetting set SMSAccountID = 'SMSBROADCAST', SMSUsername = @p0, SMSPassword = 'secret'", account)
+        Scalar("update SystemSetting set SMSAccountID = 'SMSBROADCAST', SMSUsername = @p0, SMSPassword = 'secret'", account)
         Dim jobId = NewJob(2, Today), warned = False
         Dim old = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
@@ -133,7 +129,7 @@ Public Class CommsTests
             Assert.Contains("Insufficient credits", CStr(LastLog(jobId)("SMSSentStatus")))
         Finally
             SynchronizationContext.SetSynchronizationContext(old)
-            Sql("update SystemSetting set SMSAccountID = NULL, SMSUsername = NULL, SMSPassword = NULL")
+            Scalar("update SystemSetting set SMSAccountID = NULL, SMSUsername = NULL, SMSPassword = NULL")
         End Try
     End Sub
 
@@ -146,7 +142,7 @@ Public Class CommsTests
             Dim credit = Path.Combine(hosts.DataDir, "credits", f(0).ToLowerInvariant().Replace("clickatel", "clickatell") & "-" & account & ".txt")
             Directory.CreateDirectory(Path.GetDirectoryName(credit))
             File.WriteAllText(credit, "1")
-            Sql("update SystemSetting set SMSAccountID = @p0, SMSAppID = 3851, SMSUsername = @p1, SMSPassword = 'secret'", f(0), account)
+            Scalar("update SystemSetting set SMSAccountID = @p0, SMSAppID = 3851, SMSUsername = @p1, SMSPassword = 'secret'", f(0), account)
             Try
                 For Each expected In {f(1), f(2)}
                     Dim jobId = NewJob(2, Today)
@@ -154,7 +150,7 @@ Public Class CommsTests
                     Assert.Contains(expected, CStr(LastLog(jobId)("SMSSentStatus")))
                 Next
             Finally
-                Sql("update SystemSetting set SMSAccountID = NULL, SMSAppID = NULL, SMSUsername = NULL, SMSPassword = NULL")
+                Scalar("update SystemSetting set SMSAccountID = NULL, SMSAppID = NULL, SMSUsername = NULL, SMSPassword = NULL")
             End Try
         Next
     End Sub
@@ -162,17 +158,17 @@ Public Class CommsTests
     <Fact>
     Public Sub PushGoesOutWithTheAppOfThePushAccountAndFailsWithoutOne()
         Dim push = Function(jobId As Long) Aldatec.Library.Push.doSendPUSH(MyMessage.CreateMessage(jobId, 0, "op17", "Pump due", MessageTypeExt.OperatorSMS, False, , , "0400111222")(0))
-        Sql("update SystemSetting set PushBox_APPID = 7, PushBox_Secret = 'rest-key'")
+        Scalar("update SystemSetting set PushBox_APPID = 7, PushBox_Secret = 'rest-key'")
         Try
             Dim jobId = NewJob(2, Today)
             Assert.True(push(jobId))
             Assert.StartsWith("OK:", CStr(LastLog(jobId)("SMSSentStatus")))
-            Sql("update SystemSetting set PushBox_APPID = NULL")
+            Scalar("update SystemSetting set PushBox_APPID = NULL")
             jobId = NewJob(2, Today)
             Assert.False(push(jobId))
             Assert.Contains("app_id not found", CStr(LastLog(jobId)("SMSSentStatus")))
         Finally
-            Sql("update SystemSetting set PushBox_APPID = NULL, PushBox_Secret = NULL")
+            Scalar("update SystemSetting set PushBox_APPID = NULL, PushBox_Secret = NULL")
         End Try
     End Sub
 

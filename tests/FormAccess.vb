@@ -85,6 +85,43 @@ Public Class FormAccess
         Return Job.Save(New Job With {.JobStatusID = statusId, .JobPriorityID = 1, .DTSDate = day, .IDAsset = idAsset, .Description = "start test"}, GlobalApp.UsUserID)
     End Function
 
+    ''' <summary>Runs SQL on the test database with the values as @p0, @p1, ... (a SqlParameter goes as it is); returns the first value.</summary>
+    Public Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim params = values.Select(Function(v, i) If(TryCast(v, SqlClient.SqlParameter), New SqlClient.SqlParameter("@p" & i, v))).ToArray()
+        Dim result = Microsoft.ApplicationBlocks.Data.SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql, params)
+        Return If(TypeOf result Is ULong, CLng(result), result)
+    End Function
+
+    ''' <summary>Inserts a row and returns its new id.</summary>
+    Public Shared Function NewID(sql As String, ParamArray values() As Object) As Integer
+        Return CInt(Scalar(sql & "; select last_insert_id()", values))
+    End Function
+
+    Public Shared Function Unique(prefix As String) As String
+        Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
+    End Function
+
+    ''' <summary>An asset type, make, model and supplier; returns (MachineID, MakeID, ModelID, SupplierID).</summary>
+    Public Shared Function NewAssetParts() As Integer()
+        Dim machineID = NewID("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", Unique("Loader"))
+        Dim makeID = NewID("insert into Make (MakeName) values (@p0)", Unique("Cat"))
+        Dim modelID = NewID("insert into Model (MakeID, ModelName) values (@p0, '950')", makeID)
+        Dim supplierID = NewID("insert into Supplier (Name, Active) values (@p0, 1)", Unique("Hire"))
+        Return {machineID, makeID, modelID, supplierID}
+    End Function
+
+    Public Shared Function NewAsset(Optional reading As Decimal = 0) As Integer
+        Dim p = NewAssetParts()
+        Return NewID("insert into Asset (MachineID, AssetID, MakeID, ModelID, `Year`, SupplierID, Reading, Archived, HealthStatus) values (@p0, @p1, @p2, @p3, 2019, @p4, @p5, 0, 0)",
+                     p(0), Unique("EX"), p(1), p(2), p(3), reading)
+    End Function
+
+    ''' <summary>The data rows a grid shows, in its order.</summary>
+    Public Shared Function GridRows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
+        Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
+    End Function
+
     ''' <summary>
     ''' Sets an appSettings key (a value "" removes it) in the loaded configuration: Mono's
     ''' ConfigurationManager hands out copies and may reload. Returns the value it had.

@@ -19,13 +19,13 @@ Public Class ImportTests
     <Fact>
     Public Sub FuelLogImportAddsTheRows()
         Dim rego = "FL" & Environment.TickCount Mod 100000
-        Dim asset = RK.Sql("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, @p0); SELECT LAST_INSERT_ID()", rego)
+        Dim asset = Scalar("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, @p0); SELECT LAST_INSERT_ID()", rego)
         Dim out = Sheet("Fuel", {"Rego", "Date", "Reading", "Litres", "Cost", "Brand", "Fuel Type"},
                          {rego, "2024-03-01", "1000", "50", "90.5", "Shell", "Diesel"}, {rego, "2024-03-08", "1250", "40", "72", "Shell", "Diesel"})
         Dim f As New Aldatec.ManageAssetFuelLogForm()
         Run(f, "Import", out)
-        Assert.Equal(2L, CLng(RK.Sql("SELECT COUNT(*) FROM AssetFuelLog WHERE AssetID = @p0", asset)))
-        Assert.Equal(250D, CDec(RK.Sql("SELECT ReadingCalc FROM AssetFuelLog WHERE AssetID = @p0 ORDER BY FuelDate DESC LIMIT 1", asset)))
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM AssetFuelLog WHERE AssetID = @p0", asset)))
+        Assert.Equal(250D, CDec(Scalar("SELECT ReadingCalc FROM AssetFuelLog WHERE AssetID = @p0 ORDER BY FuelDate DESC LIMIT 1", asset)))
         f.Dispose()
     End Sub
 
@@ -64,8 +64,8 @@ Public Class ImportTests
         Dim shown = Answer(DialogResult.Yes, DialogResult.Yes)
         Run(f, "cmdImport_Click", f, EventArgs.Empty)
         Assert.Contains("DONE !", String.Join(" ", shown))
-        Dim id = RK.Sql("SELECT SupplierTypeID FROM SupplierType WHERE TypeName = @p0", name)
-        Assert.Contains($"<SupplierType ID=""{id}""><Color>-65536</Color>", CStr(RK.Sql("SELECT SystemColors FROM SystemSetting LIMIT 1")))
+        Dim id = Scalar("SELECT SupplierTypeID FROM SupplierType WHERE TypeName = @p0", name)
+        Assert.Contains($"<SupplierType ID=""{id}""><Color>-65536</Color>", CStr(Scalar("SELECT SystemColors FROM SystemSetting LIMIT 1")))
         f.Close()
     End Sub
 

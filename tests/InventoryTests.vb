@@ -2,7 +2,7 @@
 ' inventory lookups, through the program's own forms (helpers in AssetTests.vb).
 <Collection("Assets")>
 Public Class InventoryTests
-    Inherits AssetsDriver
+    Inherits FormAccess
 
     Private Shared Function NewItem() As Integer
         Dim code = Unique("P")
@@ -35,7 +35,7 @@ Public Class InventoryTests
         InvStock.save(New InvStock With {.InventoryItemID = itemID, .StoreID = storeID, .StockQuantity = 3}, 1)
         Using list As New Aldatec.ManageInventoryItemsForm()
             list.Show()
-            Dim row = Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcInventoryItem")).Single(Function(r) CInt(r("InventoryItemID")) = itemID)
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcInventoryItem")).Single(Function(r) CInt(r("InventoryItemID")) = itemID)
             Assert.Equal(code, row("Code"))
             Assert.Equal(3.0, CDbl(row("StockQuantity")))
         End Using
@@ -135,7 +135,7 @@ Public Class InventoryTests
                 Press(dlg, "btnAdd")
                 Assert.Equal(DialogResult.OK, dlg.DialogResult)
                 list.Show()
-                Assert.Contains(Rows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, c.Item4)), Function(r) r.ItemArray.Contains(code))
+                Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, c.Item4)), Function(r) r.ItemArray.Contains(code))
             End Using
         Next
     End Sub

@@ -1,22 +1,7 @@
-Imports System.Data.SqlClient
-Imports Microsoft.ApplicationBlocks.Data
 Imports Aldatec
 
 ' Jobs 11-20, 58 and 62: the job panel and form, the instruction, labour, inventory and note tabs
 ' with their dialogs, deleting and bulk-changing jobs, job sub-types and instruction templates.
-Friend Module JobsDriver
-
-    Function NewRow(sql As String, ParamArray values() As Object) As Integer
-        Dim params = values.Select(Function(v, i) New SqlParameter("@p" & i, v)).ToArray()
-        Return CInt(SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql & "; select last_insert_id()", params))
-    End Function
-
-    Function UniqueName(prefix As String) As String
-        Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
-    End Function
-
-End Module
-
 Public Class JobTabTests
     Inherits FormAccess
 
@@ -52,7 +37,7 @@ Public Class JobTabTests
 
     <Fact>
     Public Sub InstructionsSavedAsTemplateAreLoadedIntoAnotherJobAfterItsOwn()
-        Dim name = UniqueName("Service")
+        Dim name = Unique("Service")
         Dim source = CInt(NewJob(2, Today))
         Dim target = CInt(NewJob(2, Today))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = source, .SeqNo = 1, .Description = "Check tyres"}, GlobalApp.UsUserID)
@@ -83,8 +68,8 @@ Public Class JobTabTests
     <Fact>
     Public Sub LabourIsAddedWithTheRateOfItsType()
         Dim jobId = CInt(NewJob(2, Today))
-        Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = UniqueName("Fitter"), .HourlyRate = 80}, GlobalApp.UsUserID))
-        Dim labourerId = Labourer.Save(0, 0, typeId, UniqueName("Sam"), "", "", GlobalApp.UsUserID)
+        Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = Unique("Fitter"), .HourlyRate = 80}, GlobalApp.UsUserID))
+        Dim labourerId = Labourer.Save(0, 0, typeId, Unique("Sam"), "", "", GlobalApp.UsUserID)
         Using ctr As New ctrJobLabour()
             ctr.InitMe(jobId, False)
             OnDialog(Of AddEditJobLabourForm)(Sub(f)
@@ -146,14 +131,9 @@ Public Class JobFormTests
         Next
     End Sub
 
-    Private Function NewAsset() As Integer
-        Dim machineId = NewRow("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", UniqueName("Loader"))
-        Return NewRow("insert into Asset (MachineID, AssetID, Archived) values (@p0, @p1, 0)", machineId, UniqueName("LD"))
-    End Function
-
     <Fact>
     Public Sub JobIsCreatedThroughTheJobFormAndStaysOpenForEditing()
-        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values ('BD', @p0)", UniqueName("Breakdown"))
+        Dim typeId = NewID("insert into JobType (TypeCode, TypeDescription) values ('BD', @p0)", Unique("Breakdown"))
         Dim idAsset = NewAsset()
         Using f As New frmJob()
             f.Show()
@@ -223,10 +203,10 @@ Public Class JobFormTests
     <Fact>
     Public Sub IssuedInventoryTakesItsActualQuantityOffTheStoresStock()
         Dim jobId = CInt(NewJob(2, Today))
-        Dim unitId = NewRow("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
-        Dim itemId = NewRow("insert into InventoryItem (Active, Code, Description, MeasureUnitID, Cost) values (1, @p0, 'Hose', @p1, 12.5)", UniqueName("H"), unitId)
-        Dim storeId = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('W1', @p0, 1)", UniqueName("Workshop"))
-        Dim stockId = NewRow("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 20)", itemId, storeId)
+        Dim unitId = NewID("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
+        Dim itemId = NewID("insert into InventoryItem (Active, Code, Description, MeasureUnitID, Cost) values (1, @p0, 'Hose', @p1, 12.5)", Unique("H"), unitId)
+        Dim storeId = NewID("insert into Store (StoreCode, StoreDescription, Active) values ('W1', @p0, 1)", Unique("Workshop"))
+        Dim stockId = NewID("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 20)", itemId, storeId)
         Using ctr As New ctrJobInventory()
             ctr.InitMe(jobId, False)
             OnDialog(Of AddEditJobInventoryForm)(Sub(f)
@@ -251,10 +231,10 @@ Public Class JobFormTests
 
     <Fact>
     Public Sub AssociatingAStoreOffersOnlyStoresWithoutStockOfTheItem()
-        Dim itemId = NewRow("insert into InventoryItem (Active, Code, Description) values (1, @p0, 'Filter')", UniqueName("F"))
-        Dim held = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('A', @p0, 1)", UniqueName("Held"))
-        Dim other = NewRow("insert into Store (StoreCode, StoreDescription, Active) values ('B', @p0, 1)", UniqueName("Other"))
-        NewRow("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 4)", itemId, held)
+        Dim itemId = NewID("insert into InventoryItem (Active, Code, Description) values (1, @p0, 'Filter')", Unique("F"))
+        Dim held = NewID("insert into Store (StoreCode, StoreDescription, Active) values ('A', @p0, 1)", Unique("Held"))
+        Dim other = NewID("insert into Store (StoreCode, StoreDescription, Active) values ('B', @p0, 1)", Unique("Other"))
+        NewID("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 4)", itemId, held)
         Using f As New AddOrAssociateStore(itemId)
             f.Show()
             Dim stores = Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueStores")
@@ -312,7 +292,7 @@ Public Class JobTypeAndTemplateTests
 
     <Fact>
     Public Sub SubTypeIsAddedFromTheJobTypesWindow()
-        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values (@p0, @p1)", "RP", UniqueName("Repair"))
+        Dim typeId = NewID("insert into JobType (TypeCode, TypeDescription) values (@p0, @p1)", "RP", Unique("Repair"))
         Using list As New frmJobTypes()
             list.Show()
             Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "vwMain")
@@ -329,9 +309,9 @@ Public Class JobTypeAndTemplateTests
 
     <Fact>
     Public Sub TemplateIsAddedWithItsInstructionsAndDeletedWithThem()
-        Dim name = UniqueName("Monthly")
-        Dim machineId = NewRow("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", UniqueName("Grader"))
-        Dim typeId = NewRow("insert into JobType (TypeCode, TypeDescription) values ('PM', @p0)", UniqueName("Service"))
+        Dim name = Unique("Monthly")
+        Dim machineId = NewID("insert into Machine (MachineName, DisplayOrder) values (@p0, 1)", Unique("Grader"))
+        Dim typeId = NewID("insert into JobType (TypeCode, TypeDescription) values ('PM', @p0)", Unique("Service"))
         Using manage As New ManageInstructionTemplatesForm()
             manage.Show()
             OnDialog(Of AddEditJobInstructionTemplateForm)(Sub(f)

@@ -14,27 +14,11 @@ Public Class PMTests
         TestDatabase.EnsureUserSettings()
     End Sub
 
-    Private Shared Function Scalar(sql As String, ParamArray params() As SqlParameter) As Object
-        Return Microsoft.ApplicationBlocks.Data.SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql, params)
-    End Function
-
-    Private Shared Function GridRows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
-        Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
-    End Function
-
     Private Shared Function P(name As String, value As Object) As SqlParameter
         Return New SqlParameter(name, value)
     End Function
 
     ''' <summary>A new asset type with one asset at the given reading; returns IDAsset.</summary>
-    Private Shared Function NewAsset(reading As Decimal) As Integer
-        Dim name = "PM " & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Scalar("insert into Machine (MachineName) values (@n)", P("@n", name))
-        Scalar("insert into Asset (AssetID, MachineID, Reading, Archived) select @n, MachineID, @r, 0 from Machine where MachineName=@n", P("@n", name), P("@r", reading))
-        Return CInt(Scalar("select IDAsset from Asset where AssetID=@n", P("@n", name)))
-    End Function
-
     Private Shared Function NewJobType() As Integer
         Dim name = "Service " & Guid.NewGuid().ToString("N").Substring(0, 8)
         Scalar("insert into JobType (TypeCode, TypeDescription) values ('SRV', @n)", P("@n", name))

@@ -4,17 +4,11 @@ Imports Microsoft.ApplicationBlocks.Data
 ' Helpers of the report and import tests: rows made with SQL, the text of a PDF.
 Friend NotInheritable Class RK
 
-    Public Shared Function Sql(text As String, ParamArray values As Object()) As Object
-        Dim prms = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
-        Dim result = SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, text, prms)
-        Return If(TypeOf result Is ULong, CLng(result), result)
-    End Function
-
     ''' <summary>A job of a new asset with one instruction; returns its id.</summary>
     Public Shared Function NewJob(description As String) As Integer
-        Dim asset = Sql("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, LEFT(@p0, 20)); SELECT LAST_INSERT_ID()", "A-" & description)
-        Dim id = CInt(Sql("INSERT INTO Job (IDAsset, JobStatusID, JobPriorityID, Description, DTSDate, DateAdded) VALUES (@p0, 2, 1, @p1, NOW(), NOW()); SELECT LAST_INSERT_ID()", asset, description))
-        Sql("INSERT INTO JobInstruction (JobID, SeqNo, Description) VALUES (@p0, 1, @p1)", id, "Check " & description)
+        Dim asset = FormAccess.Scalar("INSERT INTO Asset (AssetID, Rego) VALUES (@p0, LEFT(@p0, 20)); SELECT LAST_INSERT_ID()", "A-" & description)
+        Dim id = CInt(FormAccess.Scalar("INSERT INTO Job (IDAsset, JobStatusID, JobPriorityID, Description, DTSDate, DateAdded) VALUES (@p0, 2, 1, @p1, NOW(), NOW()); SELECT LAST_INSERT_ID()", asset, description))
+        FormAccess.Scalar("INSERT INTO JobInstruction (JobID, SeqNo, Description) VALUES (@p0, 1, @p1)", id, "Check " & description)
         Return id
     End Function
 
@@ -97,9 +91,9 @@ Public Class ReportTests
 
     <Fact>
     Public Sub StockTakeListingListsTheStock()
-        Dim item = RK.Sql("INSERT INTO InventoryItem (Code, Description, Active) VALUES ('STK-1', 'Counted filter', 1); SELECT LAST_INSERT_ID()")
-        Dim store = RK.Sql("INSERT INTO Store (StoreCode, Active) VALUES ('MAIN', 1); SELECT LAST_INSERT_ID()")
-        RK.Sql("INSERT INTO InvStock (InventoryItemID, StoreID, StockQuantity, BinLocation) VALUES (@p0, @p1, 7, 'B-12')", item, store)
+        Dim item = Scalar("INSERT INTO InventoryItem (Code, Description, Active) VALUES ('STK-1', 'Counted filter', 1); SELECT LAST_INSERT_ID()")
+        Dim store = Scalar("INSERT INTO Store (StoreCode, Active) VALUES ('MAIN', 1); SELECT LAST_INSERT_ID()")
+        Scalar("INSERT INTO InvStock (InventoryItemID, StoreID, StockQuantity, BinLocation) VALUES (@p0, @p1, 7, 'B-12')", item, store)
         Dim out = Path.GetTempFileName() & ".pdf"
         Call New Aldatec.Reporting.ctrStockTakeListing().ExportToPdf(out)
         Dim shown = RK.PdfText(out)

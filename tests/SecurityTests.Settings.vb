@@ -6,7 +6,7 @@ Partial Public Class SecurityTests
 
     <Fact>
     Public Sub SettingsPagesSaveOnOKAndShowTheSavedValuesAgain()
-        Dim company = NewName("Company"), subject = NewName("Subject")
+        Dim company = Unique("Company"), subject = Unique("Subject")
         Using dlg As New Aldatec.ViewSystemSettings()
             dlg.Show()
             Dim tabs = Ctl(Of DevExpress.XtraTab.XtraTabControl)(dlg, "Tabs")
@@ -36,7 +36,7 @@ Partial Public Class SecurityTests
         Assert.Equal(company, saved.CompanyName)
         Assert.Equal(1, saved.SearchFindMethod)
         Assert.Equal("aldatec", saved.Allocate365DBName)
-        Assert.Equal("Victoria", Sql("select StateName from State where DefaultSelect=1"))
+        Assert.Equal("Victoria", Scalar("select StateName from State where DefaultSelect=1"))
         Assert.Equal(subject, ProcessTemplateUtils.getWorksheetTemplateContent().Rows(0)("SupplierWorksheetEmailSubject"))
 
         Using dlg As New Aldatec.ViewSystemSettings()

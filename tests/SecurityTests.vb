@@ -14,20 +14,11 @@ Partial Public Class SecurityTests
         GlobalApp.isAdministrator = False
     End Sub
 
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Dim args = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
-        Return SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, text, args)
-    End Function
-
-    Private Shared Function NewName(prefix As String) As String
-        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
-    End Function
-
     ''' <summary>A user who is no administrator, stored the way the program stores passwords.</summary>
     Private Shared Function NewUser(password As String, Optional ByRef name As String = Nothing) As Integer
-        name = NewName("u")
-        Sql("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, @p1, @p0, 0, 0)", name, "!=!enc!=!" & Utils.EncryptString128Bit(password))
-        Return CInt(Sql("select UserID from [User] where UserName=@p0", name))
+        name = Unique("u")
+        Scalar("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, @p1, @p0, 0, 0)", name, "!=!enc!=!" & Utils.EncryptString128Bit(password))
+        Return CInt(Scalar("select UserID from [User] where UserName=@p0", name))
     End Function
 
     Private Shared Function CanLogIn(name As String, password As String) As Boolean
@@ -45,7 +36,7 @@ Partial Public Class SecurityTests
 
     <Fact>
     Public Sub UserAddedInItsDialogLogsInAndIsListed()
-        Dim name = NewName("user")
+        Dim name = Unique("user")
         Using dlg As New Aldatec.frmSecurityUser()
             dlg.Add()
             dlg.Show()
@@ -70,7 +61,7 @@ Partial Public Class SecurityTests
         Using dlg As New Aldatec.frmSecurityGroup()
             dlg.Add()
             dlg.Show()
-            Ctl(Of TextEdit)(dlg, "txtName").Text = NewName("group")
+            Ctl(Of TextEdit)(dlg, "txtName").Text = Unique("group")
             OnDialog(Pick("UserID", uid))
             Press(dlg, "cmdAddUserGroup")
             Dim perms = DirectCast(Ctl(Of GridControl)(dlg, "griPermission").DataSource, DataTable)
@@ -91,9 +82,9 @@ Partial Public Class SecurityTests
     <Fact>
     Public Sub GroupSaveThatFailsLeavesTheOldUsersAndPermissions()
         Dim uid = NewUser("pw"), gid = 0
-        Security.SaveGroup(gid, NewName("group"), 1, 1)
-        Sql("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
-        Sql("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, 1 from Sec_FunctionAreas where Name='Job'", gid)
+        Security.SaveGroup(gid, Unique("group"), 1, 1)
+        Scalar("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
+        Scalar("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, 1 from Sec_FunctionAreas where Name='Job'", gid)
         Using dlg As New Aldatec.frmSecurityGroup()
             dlg.Edit(gid)
             dlg.Show()
@@ -110,7 +101,7 @@ Partial Public Class SecurityTests
 
     <Fact>
     Public Sub GroupsGivenInTheUserDialogAreTheUsersGroups()
-        Dim name As String = Nothing, uid = NewUser("pw", name), gid = 0, groupName = NewName("group")
+        Dim name As String = Nothing, uid = NewUser("pw", name), gid = 0, groupName = Unique("group")
         Security.SaveGroup(gid, groupName, 1, 1)
         Using dlg As New Aldatec.frmSecurityUser()
             dlg.Edit(uid)
@@ -127,8 +118,8 @@ Partial Public Class SecurityTests
 
     <Fact>
     Public Sub FunctionAreaKeepsThePermissionsTicked()
-        Dim area = NewName("Area")
-        Sql("insert into Sec_FunctionAreas (Name, AvailablePermissionBits) values (@p0, 15)", area)
+        Dim area = Unique("Area")
+        Scalar("insert into Sec_FunctionAreas (Name, AvailablePermissionBits) values (@p0, 15)", area)
         Using dlg As New Aldatec.frmSecurity_FuntionArea()
             dlg.Show()
             Dim row = DirectCast(Ctl(Of GridControl)(dlg, "griPermission").DataSource, DataTable).Select("Name='" & area & "'")(0)
@@ -138,7 +129,7 @@ Partial Public Class SecurityTests
             Press(dlg, "cmdSave")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
-        Assert.Equal(1 Or 2 Or 4 Or 16, CInt(Sql("select AvailablePermissionBits from Sec_FunctionAreas where Name=@p0", area)))
+        Assert.Equal(1 Or 2 Or 4 Or 16, CInt(Scalar("select AvailablePermissionBits from Sec_FunctionAreas where Name=@p0", area)))
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports Microsoft.ApplicationBlocks.Data
-
 ' Jobs 52-55, 59-61, 64 and 65: suppliers, their assets and contacts, supplier types, operator
 ' portfolios, portfolio types, brokers and site addresses, through the program's own forms.
 Public MustInherit Class SitesFormTest
@@ -12,15 +10,6 @@ Public MustInherit Class SitesFormTest
         Dim r = table.GetColumnDisplayRectangle(index, False)
         Run(table, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, table.ColumnHeadersHeight \ 2, 0))
     End Sub
-
-    Protected Shared Function SqlValue(sql As String, ParamArray params() As SqlClient.SqlParameter) As Object
-        Return SqlHelper.ExecuteScalar(TestDatabase.ConnectionString, CommandType.Text, sql, params)
-    End Function
-
-    Protected Shared Function GridRows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
-        Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
-    End Function
 
 End Class
 
@@ -37,8 +26,8 @@ Public Class SupplierTypeTests
             Press(dlg, "btnAddEdit")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
-        Dim typeID = CInt(SqlValue("select SupplierTypeID from SupplierType where TypeName=@n", New SqlClient.SqlParameter("@n", name)))
-        SqlValue("insert into Supplier (Name, SupplierTypeID, Active) values ('Uses the type', @t, 1)", New SqlClient.SqlParameter("@t", typeID))
+        Dim typeID = CInt(Scalar("select SupplierTypeID from SupplierType where TypeName=@n", New SqlClient.SqlParameter("@n", name)))
+        Scalar("insert into Supplier (Name, SupplierTypeID, Active) values ('Uses the type', @t, 1)", New SqlClient.SqlParameter("@t", typeID))
 
         Using list As New Aldatec.ManageSupplierTypeForm()
             list.Show()
@@ -49,7 +38,7 @@ Public Class SupplierTypeTests
             view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
             Answer(DialogResult.Yes, DialogResult.OK)
             Run(list, "DeleteSupplierType")
-            Assert.Equal(typeID, CInt(SqlValue("select SupplierTypeID from SupplierType where SupplierTypeID=@t", New SqlClient.SqlParameter("@t", typeID))))
+            Assert.Equal(typeID, CInt(Scalar("select SupplierTypeID from SupplierType where SupplierTypeID=@t", New SqlClient.SqlParameter("@t", typeID))))
         End Using
     End Sub
 
@@ -62,7 +51,7 @@ Public Class PortfolioTypeTests
     Public Sub PortfolioTypeWithAllAssetTypesTickedFromTheHeaderIsSavedWithItsLinks()
         LoginAsAdministrator()
         For Each n In {"Excavator", "Crane"}
-            SqlValue("insert into Machine (MachineName) values (@n)", New SqlClient.SqlParameter("@n", n))
+            Scalar("insert into Machine (MachineName) values (@n)", New SqlClient.SqlParameter("@n", n))
         Next
         Dim name = "Licence " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim shown As Integer
@@ -78,8 +67,8 @@ Public Class PortfolioTypeTests
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
 
-        Dim typeID = CInt(SqlValue("select PortfolioTypeID from PortfolioType where TypeName=@n", New SqlClient.SqlParameter("@n", name)))
-        Assert.Equal(CLng(shown), CLng(SqlValue("select count(*) from PortfolioTypeMachineLink where PortfolioTypeID=@t", New SqlClient.SqlParameter("@t", typeID))))
+        Dim typeID = CInt(Scalar("select PortfolioTypeID from PortfolioType where TypeName=@n", New SqlClient.SqlParameter("@n", name)))
+        Assert.Equal(CLng(shown), CLng(Scalar("select count(*) from PortfolioTypeMachineLink where PortfolioTypeID=@t", New SqlClient.SqlParameter("@t", typeID))))
         Using list As New Aldatec.ManagePortfolioTypes()
             list.Show()
             Assert.Contains(GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcPortfolioTypes")), Function(r) r("TypeName").ToString() = name)
@@ -120,7 +109,7 @@ Public Class SiteAddressTests
         LoginAsAdministrator()
         Dim site = "Depot " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim street = "Quarry" & Guid.NewGuid().ToString("N").Substring(0, 4)
-        SqlValue("insert into UBDRef (StreetName, StreetType, Suburb, Page, Loc1, Loc2) values (@s, 'St', 'Rockdale', '12', 'B', 4)", New SqlClient.SqlParameter("@s", street))
+        Scalar("insert into UBDRef (StreetName, StreetType, Suburb, Page, Loc1, Loc2) values (@s, 'St', 'Rockdale', '12', 'B', 4)", New SqlClient.SqlParameter("@s", street))
         Dim siteID As Integer
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Show()
@@ -143,8 +132,8 @@ Public Class SiteAddressTests
             siteID = dlg.CurrentSiteID
         End Using
         Dim p = Function() New SqlClient.SqlParameter("@s", siteID)
-        Assert.Equal("12 B4", SqlValue("select UBDRef from SiteAddress where SiteAddressID=@s", p()))
-        Assert.Equal("Site Manager", SqlValue("select Name from SiteAddressContact where SiteAddressID=@s", p()))
+        Assert.Equal("12 B4", Scalar("select UBDRef from SiteAddress where SiteAddressID=@s", p()))
+        Assert.Equal("Site Manager", Scalar("select Name from SiteAddressContact where SiteAddressID=@s", p()))
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Edit(siteID)
             dlg.Show()
@@ -152,9 +141,9 @@ Public Class SiteAddressTests
             Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtStreetNo").Text = "9"
             Press(dlg, "btnAddEdit")
         End Using
-        Assert.Equal("9", SqlValue("select StreetNum from SiteAddress where SiteAddressID=@s", p()))
+        Assert.Equal("9", Scalar("select StreetNum from SiteAddress where SiteAddressID=@s", p()))
 
-        SqlValue("insert into Job (SiteAddressID) values (@s)", p())
+        Scalar("insert into Job (SiteAddressID) values (@s)", p())
         Using list As New Aldatec.ManageSiteAddress(False)
             list.Show()
             Application.DoEvents()
@@ -166,7 +155,7 @@ Public Class SiteAddressTests
             Run(list, "DeleteSiteAddress")
             Assert.Equal(site, view.GetRowCellValue(view.LocateByValue("SiteAddressID", siteID), "Name"))
         End Using
-        Assert.Equal(1L, CLng(SqlValue("select count(*) from SiteAddress where SiteAddressID=@s", p())))
+        Assert.Equal(1L, CLng(Scalar("select count(*) from SiteAddress where SiteAddressID=@s", p())))
     End Sub
 
 End Class
@@ -232,7 +221,7 @@ Public Class SupplierContactTests
             Press(contacts, "bbiDeleteOperator")
             Assert.Empty(GridRows(grid))
         End Using
-        Assert.Equal(0L, CLng(SqlValue("select count(*) from Labourer where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
+        Assert.Equal(0L, CLng(Scalar("select count(*) from Labourer where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
     End Sub
 
 End Class
@@ -245,7 +234,7 @@ Public Class SupplierTests
         LoginAsAdministrator()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim typeID = CInt(SupplierType.save(New SupplierType With {.TypeName = "Plant " & tag}, GlobalApp.UsUserID))
-        Dim countryID = CInt(SqlValue("insert into Country (CountryName) values ('Australia'); select last_insert_id()"))
+        Dim countryID = CInt(Scalar("insert into Country (CountryName) values ('Australia'); select last_insert_id()"))
         Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Add)
             dlg.Show()
             Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLastName").Text = "Hire Co " & tag
@@ -269,9 +258,9 @@ Public Class SupplierTests
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         UserSetting.Save(If(UserSetting.CurrentUserSettings(), New UserSetting()), GlobalApp.UsUserID)
         Dim supplierID = CInt(Supplier.save(New Supplier With {.Name = "Plant " & tag, .Active = True}, GlobalApp.UsUserID))
-        Dim machineID = CInt(SqlValue("insert into Machine (MachineName) values ('Loader'); select last_insert_id()"))
-        Dim makeID = CInt(SqlValue("insert into Make (MakeName) values ('Cat'); select last_insert_id()"))
-        Dim modelID = CInt(SqlValue("insert into Model (MakeID, ModelName) values (@m, '950'); select last_insert_id()", New SqlClient.SqlParameter("@m", makeID)))
+        Dim machineID = CInt(Scalar("insert into Machine (MachineName) values ('Loader'); select last_insert_id()"))
+        Dim makeID = CInt(Scalar("insert into Make (MakeName) values ('Cat'); select last_insert_id()"))
+        Dim modelID = CInt(Scalar("insert into Model (MakeID, ModelName) values (@m, '950'); select last_insert_id()", New SqlClient.SqlParameter("@m", makeID)))
         Using host As New Form(), assets As New Aldatec.ctrSupplierAssets()
             host.Controls.Add(assets)
             host.Show()
@@ -294,7 +283,7 @@ Public Class SupplierTests
             Press(assets, "bbiDeleteMachine")
             Assert.Single(GridRows(grid))
         End Using
-        Assert.Equal(1L, CLng(SqlValue("select count(*) from Asset where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
+        Assert.Equal(1L, CLng(Scalar("select count(*) from Asset where SupplierID=@s", New SqlClient.SqlParameter("@s", supplierID))))
     End Sub
 
 End Class
@@ -331,10 +320,6 @@ End Class
 Public Class LabourTests
     Inherits SitesFormTest
 
-    Private Shared Function P(name As String, value As Object) As SqlClient.SqlParameter
-        Return New SqlClient.SqlParameter(name, value)
-    End Function
-
     <Fact>
     Public Sub LabourTypeSavedByItsDialogIsListedAndRefusedOnDeleteWhileInUse()
         LoginAsAdministrator()
@@ -347,8 +332,8 @@ Public Class LabourTests
             Press(dlg, "btnAddEdit")
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
         End Using
-        Dim typeID = CInt(SqlValue("select LabourTypeID from LabourType where Description=@n", P("@n", name)))
-        SqlValue("insert into JobLabour (LabourTypeID) values (@t)", P("@t", typeID))
+        Dim typeID = CInt(Scalar("select LabourTypeID from LabourType where Description=@p0", name))
+        Scalar("insert into JobLabour (LabourTypeID) values (@p0)", typeID)
 
         Using list As New Aldatec.ManageLabourType()
             list.Show()
@@ -360,7 +345,7 @@ Public Class LabourTests
             Run(list, "DeleteLabourType")
             Assert.Contains("job labours", shown(1))
         End Using
-        Assert.Equal(1L, CLng(SqlValue("select count(*) from LabourType where LabourTypeID=@t", P("@t", typeID))))
+        Assert.Equal(1L, CLng(Scalar("select count(*) from LabourType where LabourTypeID=@p0", typeID)))
     End Sub
 
     <Fact>
@@ -379,7 +364,7 @@ Public Class LabourTests
             Assert.Equal(DialogResult.OK, dlg.DialogResult)
             labourerID = dlg.LabourerID()
         End Using
-        SqlValue("insert into JobLabour (LabourerID, LabourTypeID) values (@l, @t)", P("@l", labourerID), P("@t", typeID))
+        Scalar("insert into JobLabour (LabourerID, LabourTypeID) values (@p0, @p1)", labourerID, typeID)
 
         Using list As New Aldatec.frmManageLabourer()
             list.Show()
@@ -390,7 +375,7 @@ Public Class LabourTests
             Run(list, "DeleteMe")
             Assert.Contains("used in Job", shown.Single())
         End Using
-        Assert.Equal(1L, CLng(SqlValue("select count(*) from Labourer where LabourerID=@l", P("@l", labourerID))))
+        Assert.Equal(1L, CLng(Scalar("select count(*) from Labourer where LabourerID=@p0", labourerID)))
     End Sub
 
 End Class
