@@ -135,16 +135,16 @@ Public Class CommsTests
 
     <Fact>
     Public Sub EachSmsProviderIsCalledThroughItsWebApiAndItsAnswerIsLogged()
-        ' Provider, then what its answer holds with one credit left and with none.
-        For Each provider In {"SMSGLOBAL|OK: 0|Insufficient credit", "TEXTMAGIC|""messageId""|Insufficient balance",
-                              "MESSAGEMEDIA|queued|Insufficient credit", "CLICKATEL|ID: |No Credit Left"}
+        ' Provider, its name at the stand-in, then what its answer holds with one credit left and with none.
+        For Each provider In {"SMSGLOBAL|smsglobal|OK: 0|Insufficient credit", "TEXTMAGIC|textmagic|""messageId""|Insufficient balance",
+                              "MESSAGEMEDIA|messagemedia|queued|Insufficient credit", "CLICKATEL|clickatell|ID: |No Credit Left"}
             Dim f = provider.Split("|"c), account = "sms" & Now.Ticks
-            Dim credit = Path.Combine(hosts.DataDir, "credits", f(0).ToLowerInvariant().Replace("clickatel", "clickatell") & "-" & account & ".txt")
+            Dim credit = Path.Combine(hosts.DataDir, "credits", f(1) & "-" & account & ".txt")
             Directory.CreateDirectory(Path.GetDirectoryName(credit))
             File.WriteAllText(credit, "1")
             Scalar("update SystemSetting set SMSAccountID = @p0, SMSAppID = 3851, SMSUsername = @p1, SMSPassword = 'secret'", f(0), account)
             Try
-                For Each expected In {f(1), f(2)}
+                For Each expected In {f(2), f(3)}
                     Dim jobId = NewJob(2, Today)
                     SendSMS.doSendSMS(MyMessage.CreateMessage(jobId, 0, "0400000001", "Pump due", MessageTypeExt.OperatorSMS, False, , , "0400111222")(0), Now)
                     Assert.Contains(expected, CStr(LastLog(jobId)("SMSSentStatus")))
