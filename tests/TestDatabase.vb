@@ -2,7 +2,8 @@
 ' through the program's own connection objects.
 Public Module TestDatabase
 
-    Public Const ConnectionString As String = "Data Source=127.0.0.1;Initial Catalog=aldatec;User ID=aldatec;Password=aldatec"
+    ' The database that database/load.sh loaded (DB_NAME, as there).
+    Public ReadOnly ConnectionString As String = "Data Source=127.0.0.1;Initial Catalog=" & If(Environment.GetEnvironmentVariable("DB_NAME"), "aldatec") & ";User ID=aldatec;Password=aldatec"
 
     ''' <summary>The main window has the user make their settings (ManageUserSettings, a modal
     ''' dialog) when there are none; tests begin behind that.</summary>
