@@ -30,8 +30,9 @@ Public Class FormAccess
     ''' <summary>
     ''' Runs act on the next modal dialog of type T (titled caption, when given) that opens on this
     ''' thread. Any other new modal dialog (an error box) is closed, so that the test fails instead of waiting.
+    ''' Disposing the returned timer stops the watch when no dialog came.
     ''' </summary>
-    Public Shared Sub OnDialog(Of T As Form)(act As Action(Of T), Optional caption As String = Nothing)
+    Public Shared Function OnDialog(Of T As Form)(act As Action(Of T), Optional caption As String = Nothing) As Timer
         Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
@@ -46,7 +47,8 @@ Public Class FormAccess
                                    End If
                                End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
     ''' <summary>Answers the next message boxes with the results given, in turn; returns their texts as they come.</summary>
     Public Shared Function Answer(ParamArray results() As DialogResult) As List(Of String)

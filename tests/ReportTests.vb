@@ -51,6 +51,47 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PrintWorksheetOfTwoJobsOpensTheMergedPdf()
+        LoginAsAdministrator()
+        TestDatabase.EnsureUserSettings()
+        Dim j1 = RK.NewJob("Opened pump"), j2 = RK.NewJob("Opened belt")
+        ' A stand-in xdg-open, first on PATH, writes down the file it is given.
+        Dim bin = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim opened = Path.Combine(bin, "opened.txt"), oldPath = Environment.GetEnvironmentVariable("PATH")
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), $"#!/bin/sh{vbLf}printf %s ""$1"" > '{opened}'{vbLf}")
+        Process.Start("chmod", $"+x ""{bin}/xdg-open""").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Dim boxes As New List(Of String)
+        Try
+            Using main As New AldatecMain()
+                Run(main, "LoadSettings")
+                Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+                WaitForRows(main.CurrentGrid, Function(t) t.Select($"JobID in ({j1}, {j2})").Length = 2)
+                Dim view = CType(main.CurrentGrid.DefaultView, DevExpress.XtraGrid.Views.Grid.GridView)
+                view.ClearSelection()
+                view.SelectRow(view.LocateByValue("JobId", j1))
+                view.SelectRow(view.LocateByValue("JobId", j2))
+                Using OnDialog(Of Form)(Sub(f)
+                                            boxes.Add(f.Text)
+                                            f.DialogResult = DialogResult.OK
+                                        End Sub)
+                    Run(main, "cmdPrintWorkSheet_ItemClick", Nothing, Nothing)
+                End Using
+            End Using
+            For i = 1 To 50
+                If File.Exists(opened) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
+        Assert.Empty(boxes)
+        Dim shown = RK.PdfText(File.ReadAllText(opened))
+        Assert.Contains("WORKSHEET - JOB #" & j1, shown)
+        Assert.Contains("WORKSHEET - JOB #" & j2, shown)
+    End Sub
+
+    <Fact>
     Public Sub JobDetailsOfTwoJobsArePreviewedTogether()
         Dim ids As New List(Of Integer) From {RK.NewJob("Details one"), RK.NewJob("Details two")}
         Aldatec.Reporting.ctlJobDetails.printOutSide(ids)

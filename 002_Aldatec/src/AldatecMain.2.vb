@@ -232,7 +232,7 @@ Partial Public Class AldatecMain
             Dim file As String = GenerateWorksheet(jobIDList, showWF, closeWF)
 
             If file.Length > 0 AndAlso IO.File.Exists(file) Then
-                Process.Start(file)
+                Library.Utils.OpenWithDefaultProgram(file)
             End If
 
         Catch ex As Exception
@@ -299,7 +299,7 @@ Partial Public Class AldatecMain
 
             If lstFile.Count > 0 Then
                 If lstFile.Count = 1 Then
-                    Process.Start(lstFile(0))
+                    Library.Utils.OpenWithDefaultProgram(lstFile(0))
                 Else
                     Dim pdfFile As String = $"{Library.Utils.generateUniqueFileName()}.pdf"
                     pdfFile = Library.Utils.EnsureFileNameDoesNotExist(tmpFolder, pdfFile, True)

@@ -308,7 +308,7 @@ Partial Public Class AldatecMain
     Private Sub bbiOnlineHelp_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOnlineHelp.ItemClick
         Try
 
-            System.Diagnostics.Process.Start(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
+            Library.Utils.OpenWithDefaultProgram(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
 
         Catch ex As Exception
             LogError.Write(ex)
@@ -708,7 +708,7 @@ Partial Public Class AldatecMain
 
         Try
 
-            System.Diagnostics.Process.Start(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
+            Library.Utils.OpenWithDefaultProgram(If(Library.Utils.ReadConfig("Helpdesk.Portal") <> "", Library.Utils.ReadConfig("Helpdesk.Portal"), "https://helpdesk.example/servicedesk/customer/portal/1/topic/a919ab49-9aa4-4a0e-af37-dc8f081fc372"))
 
         Catch ex As Exception
             LogError.Write(ex)

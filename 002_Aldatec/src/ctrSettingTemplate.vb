@@ -170,7 +170,7 @@ Public Class ctrSettingTemplate
                             End Using
                             ' Opens the file with whatever program Windows associates with its
                             ' extension.
-                            Process.Start(tmpPath)
+                            Library.Utils.OpenWithDefaultProgram(tmpPath)
                         End If
                     End If
                 Catch ex As Exception
@@ -223,7 +223,7 @@ Public Class ctrSettingTemplate
             Dim content = String.Join(vbNewLine, Tags.ToArray)
 
             File.WriteAllText(tmpPath, content)
-            Process.Start(tmpPath)
+            Library.Utils.OpenWithDefaultProgram(tmpPath)
         Catch
         End Try
     End Sub

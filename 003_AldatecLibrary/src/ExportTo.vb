@@ -33,11 +33,8 @@ Public Class ExportTo
             Return
         End If
 
-        Dim process As Process = New Process()
-
         Try
-            process.StartInfo.FileName = fileName
-            process.Start()
+            Utils.OpenWithDefaultProgram(fileName)
         Catch
         End Try
     End Sub

@@ -131,10 +131,8 @@ Public Class GridExport
         If XtraMessageBox.Show(ExportFileOpen, Export, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             ' Starting a process with a document name hands it to the program associated with that
             ' file type. Any failure to start is swallowed silently.
-            Dim exportProcess As New Process()
             Try
-                exportProcess.StartInfo.FileName = fileName
-                exportProcess.Start()
+                Utils.OpenWithDefaultProgram(fileName)
             Catch
 
             End Try

@@ -7,7 +7,7 @@ Imports System.Text.RegularExpressions
 ''' <summary>
 ''' Helpers shared by the library and the program: the connection string every data call uses, row
 ''' to object mapping, the two-way encoding of stored passwords, connection strings and settings,
-''' and the image, file-name and temp-folder helpers.
+''' the image, file-name and temp-folder helpers, and the opening of a file or address.
 ''' </summary>
 Public Module Utils
 
@@ -192,6 +192,19 @@ Public Module Utils
         End While
         Return If(returnFullPath, Path.Combine(folder, candidate), candidate)
     End Function
+
+    ''' <summary>
+    ''' Opens a file or a web address with the system's default program. Where shell execution is
+    ''' not available (Mono), xdg-open is started with it; whether the desktop then has a program
+    ''' for it is the desktop's part and is not checked.
+    ''' </summary>
+    Public Sub OpenWithDefaultProgram(fileOrAddress As String)
+        Try
+            Process.Start(fileOrAddress)
+        Catch ex As ComponentModel.Win32Exception
+            Process.Start(New ProcessStartInfo("xdg-open", """" & fileOrAddress & """") With {.UseShellExecute = False})
+        End Try
+    End Sub
 
 #End Region
 

@@ -275,7 +275,7 @@ Public Class ctrEmail
                         If dr Is Nothing Then Return
                         If Not dr Is Nothing AndAlso dr("filename") IsNot Nothing AndAlso dr("filename").ToString.Length > 0 Then
                             Try
-                                Process.Start(dr("filename").ToString)
+                                Utils.OpenWithDefaultProgram(dr("filename").ToString)
                             Catch ex As Exception
 
                             End Try

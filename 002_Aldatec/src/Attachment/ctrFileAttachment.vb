@@ -95,7 +95,7 @@ Namespace Global._365.Attachment
         Private Sub OpenAttachment(row As DataRow)
             Dim file As String = row("LocalPath").ToString()
             If CInt(row("FileAttachmentId")) <> 0 Then file = FetchFile(row("Name").ToString())
-            Process.Start(file)
+            Aldatec.Library.Utils.OpenWithDefaultProgram(file)
         End Sub
 
         Private Sub DeleteAttachment(row As DataRow)
