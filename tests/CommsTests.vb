@@ -64,7 +64,7 @@ Public Class CommsTests
             Using main As New AldatecMain()
                 Run(main, "LoadSettings")
                 Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
-                WaitForRows(main.CurrentGrid, Function(t) t.Select("JobID=" & jobId).Length = 1)
+                WaitForLoaders(main)
                 Dim view = CType(main.CurrentGrid.DefaultView, DevExpress.XtraGrid.Views.Grid.GridView)
                 view.FocusedRowHandle = view.LocateByValue("JobId", jobId)
                 OnDialog(Of frmEmail)(Sub(f)

@@ -71,6 +71,17 @@ Public Class FormAccess
         Return TryCast(grid.DataSource, DataTable)
     End Function
 
+    ''' <summary>
+    ''' Waits for a form's loader threads (its Thread fields) to finish: a loader stopped mid-load, by
+    ''' the form's next load or by disposing the form, shows an error box on its own thread.
+    ''' </summary>
+    Public Shared Sub WaitForLoaders(form As Form)
+        For Each f In form.GetType().GetFields(Any).Where(Function(x) x.FieldType Is GetType(Threading.Thread))
+            Dim t = CType(f.GetValue(form), Threading.Thread)
+            If t IsNot Nothing AndAlso t.IsAlive Then t.Join(30000)
+        Next
+    End Sub
+
     Public Shared Function LoginAsAdministrator() As Integer
         TestDatabase.UseTestDatabase()
         Dim login As New UserExtended()

@@ -118,12 +118,14 @@ Public Class MainWindowTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        WaitForLoaders(main)
         main.Dispose()
     End Sub
 
     Private Function LoadJobs() As DevExpress.XtraGrid.GridControl
         Run(main, "LoadSettings")
         Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+        WaitForLoaders(main)
         Return main.CurrentGrid
     End Function
 
@@ -148,7 +150,6 @@ Public Class MainWindowTests
     <Fact>
     Public Sub RefreshBringsNewJobsAndExitIsAllowedWithNoOtherWindowOpen()
         Dim grid = LoadJobs()
-        WaitForRows(grid, Function(t) True)
         Dim added = NewJob(3, Today)
         Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
         Assert.Single(WaitForRows(grid, Function(t) t.Select("JobID=" & added).Length = 1).Select("JobID=" & added))
@@ -220,6 +221,7 @@ Public Class UserViewTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        WaitForLoaders(main)
         main.Dispose()
     End Sub
 
