@@ -83,6 +83,29 @@ Public Class SplashScreenTests
         IO.File.Delete(configFile)
     End Sub
 
+    ' Job 5: the first start, on a settings file without user settings (as start.sh writes it). A
+    ' login's main window ends the program at the licence check, so the test saves what the login
+    ' saves and runs the window's LoadSettings behind the check.
+    <Fact>
+    Public Sub FirstStartOpensTheMainWindowAtTheDefaultSize()
+        IO.File.WriteAllText(configFile, "<Settings><Connection ClientId=""Local"" isSelected=""True""><connectionString>" & TestDatabase.ConnectionString & "</connectionString></Connection></Settings>")
+        GlobalApp.ActiveConnection = Nothing
+        GlobalApp.UsWidth = 0
+        GlobalApp.UsHeight = 0
+        Using splash As New Aldatec.SplashScreen()
+            splash.Show()
+            Ctl(Of ConfigFileMethods)(splash, "m_Config").saveUserSettings()
+        End Using
+        LoginAsAdministrator()
+        TestDatabase.EnsureUserSettings()
+        Using main As New AldatecMain()
+            Run(main, "LoadSettings")
+            Assert.Equal(New Size(1296, 744), main.Size)
+        End Using
+        Assert.Contains("<Width>1296</Width>", IO.File.ReadAllText(configFile))
+        IO.File.Delete(configFile)
+    End Sub
+
 End Class
 
 ' Job 4: the seeded settings carry no licence, so the main window's check refuses to run (in a

@@ -13,6 +13,9 @@ Public Class SplashScreen
 
     Private Sub SplashScreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         m_Config.LoadSettings()
+        ' A settings file without user settings (the first start) is given the default ones by that
+        ' read, which leaves the size at 0; a second read takes them up.
+        If GlobalApp.UsWidth = 0 Then m_Config.LoadSettings()
         FillConnections()
         txtUsername.Text = GlobalApp.UsUsername
     End Sub
