@@ -56,8 +56,9 @@ Public Class HostStandInFixture
     End Sub
 End Class
 
-' Job 18 (attachments of a job, in a shared folder or the file-storage web API) and jobs 24 and 80
-' (GPS providers, the map of a position, the GPS settings page), against the host stand-in.
+' Job 18 (attachments of a job, in a shared folder or the file-storage web API) and jobs 24, 53 and
+' 80 (GPS providers, the map of a position or of a supplier asset's movements, the GPS settings
+' page), against the host stand-in.
 Public Class AttachmentTests
     Inherits FormAccess
     Implements IClassFixture(Of HostStandInFixture)
@@ -113,6 +114,35 @@ Public Class AttachmentTests
         Assert.True(Directory.Exists(Path.Combine(hosts.DataDir, "store", "graph.microsoft.com", "sites", "Works", "Files")))
         site.sitename = "Nowhere"
         Assert.Contains("Cannot find the sharepoint site", Assert.ThrowsAny(Of Exception)(Function() site.Connect()).Message)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierAssetMovementsAreShownOnTheMap()
+        TestDatabase.EnsureUserSettings()
+        Dim before = Scalar("select GPSIntegration from SystemSetting")
+        Aldatec.Library.DAL.GPSLoginInfo.Save(New Aldatec.Library.DAL.GPSLoginInfo With {.ProviderID = Aldatec.Library.DAL.GPSProvider.GPSProviderType.Track365, .UserName = "office", .Password = "secret", .AppID = "11"})
+        Try
+            Dim id = NewAsset()
+            Dim gpsId = Unique("dozer").Replace(" ", "")
+            Scalar("update Asset set GPSIdentifier=@p0 where IDAsset=@p1", gpsId, id)
+            For Each latitude In {"-33.87", "-33.80"}
+                hosts.Post("track365.com.au/comGpsGate/api/v.1/applications/11/users/" & gpsId & "/tracks", "{""position"":{""latitude"":" & latitude & ",""longitude"":151.21}}")
+            Next
+            Dim pins As String() = Nothing
+            Using host As New Form(), assets As New Aldatec.ctrSupplierAssets()
+                host.Controls.Add(assets) : host.Show()
+                assets.Init(CInt(Scalar("select SupplierID from Asset where IDAsset=@p0", id)))
+                OnDialog(Of _365.Maps.frmJobMap)(Sub(map)
+                                                     pins = Ctl(Of ListView)(map, "lvPins").Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(0).Text & " " & i.SubItems(2).Text).ToArray()
+                                                     map.Close()
+                                                 End Sub)
+                Press(assets, "bbiViewMovements")
+            End Using
+            Dim label = Scalar("select concat('Machine:', m.MachineName, ' . Asset ID:', a.AssetID, ', ', k.MakeName, ', 950, 2019') from Asset a join Machine m on m.MachineID=a.MachineID join Make k on k.MakeID=a.MakeID where a.IDAsset=@p0", id)
+            Assert.Equal({label & " -33.870000", label & " -33.800000"}, pins)
+        Finally
+            Scalar("update SystemSetting set GPSIntegration=@p0", before)
+        End Try
     End Sub
 
     <Fact>

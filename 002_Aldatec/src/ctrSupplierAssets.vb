@@ -484,7 +484,7 @@ Public Class ctrSupplierAssets
 
       Dim machine As String = dr("MachineName").ToString
       Dim makeName As String = dr("MakeName").ToString
-      Dim model As String = dr("Model").ToString
+      Dim model As String = dr("ModelName").ToString
 
       If dr("Year") <= 1900 Then
         year = "N/A"
