@@ -1,5 +1,5 @@
-' Jobs 47, 48 and 50: stock per store, suppliers of an item, stock by barcode scan and the
-' inventory lookups, through the program's own forms (helpers in AssetTests.vb).
+' Jobs 47, 48 and 50: stock per store, suppliers and linked assets of an item, stock by barcode
+' scan and the inventory lookups, through the program's own forms (helpers in AssetTests.vb).
 <Collection("Assets")>
 Public Class InventoryTests
     Inherits FormAccess
@@ -38,6 +38,21 @@ Public Class InventoryTests
             Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcInventoryItem")).Single(Function(r) CInt(r("InventoryItemID")) = itemID)
             Assert.Equal(code, row("Code"))
             Assert.Equal(3.0, CDbl(row("StockQuantity")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AssetLinkedToAnItemIsListedOnItsForm()
+        LoginAsAdministrator()
+        Dim itemID = NewItem()
+        Dim assetID = NewAsset()
+        InventoryUtils.save_InventoryItemAsset(itemID, assetID.ToString())
+        ' The lookups the form refuses to open without.
+        Scalar("insert into InventoryType (Code, Description) values ('FLT', 'Filters'); insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each');" &
+               "insert into Manufacturer (ManufacturerName) values ('Ryco'); insert into Tax (TaxCode, TaxDescription, TaxPercentage) values ('GST', 'Goods and services', 10)")
+        Using dlg As New Aldatec.AddEditInventoryItemForm(Aldatec.AddEditInventoryItemForm.Operation.Edit, itemID)
+            dlg.Show()
+            Assert.Equal({assetID}, GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(dlg, "griInventoryAsset")).Select(Function(r) CInt(r("IDAsset"))))
         End Using
     End Sub
 

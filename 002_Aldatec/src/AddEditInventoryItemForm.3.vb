@@ -809,6 +809,7 @@ Partial Public Class AddEditInventoryItemForm
             ' The table is kept in mInventoryAsset as well as bound to the grid.
             mInventoryAsset = InventoryUtils.InventoryAsset(m_inventoryItemID)
 
+            Me.griInventoryAsset.DataMember = Nothing
             Me.griInventoryAsset.DataSource = mInventoryAsset
 
         Catch ex As Exception
