@@ -312,12 +312,12 @@ BEGIN
   SELECT p_FuelTypeID AS ID;
 END//
 
--- The reading before this fill is the asset's latest earlier log; ReadingCalc is the distance
--- (or hours) since it.
+-- The reading before this fill is the asset's latest earlier log (of the same time, one added before it);
+-- ReadingCalc is the distance (or hours) since it.
 CREATE OR REPLACE PROCEDURE `save_AssetFuelLog`(IN p_AssetFuelLogID BIGINT, IN p_AssetID BIGINT, IN p_FuelDate DATETIME, IN p_CurrentReading DECIMAL(19,4), IN p_Litres DECIMAL(19,4), IN p_TotalCost DECIMAL(19,4), IN p_FuelBrandId BIGINT, IN p_FuelTypeId BIGINT, IN p_userId INT)
 BEGIN
   DECLARE v_last DECIMAL(19,4);
-  SET v_last = (SELECT f.CurrentReading FROM AssetFuelLog f WHERE f.AssetID = p_AssetID AND f.FuelDate <= p_FuelDate AND f.AssetFuelLogID <> IFNULL(p_AssetFuelLogID, 0) ORDER BY f.FuelDate DESC, f.AssetFuelLogID DESC LIMIT 1);
+  SET v_last = (SELECT f.CurrentReading FROM AssetFuelLog f WHERE f.AssetID = p_AssetID AND f.AssetFuelLogID <> IFNULL(p_AssetFuelLogID, 0) AND (f.FuelDate < p_FuelDate OR f.FuelDate = p_FuelDate AND (IFNULL(p_AssetFuelLogID, 0) <= 0 OR f.AssetFuelLogID < p_AssetFuelLogID)) ORDER BY f.FuelDate DESC, f.AssetFuelLogID DESC LIMIT 1);
   IF IFNULL(p_AssetFuelLogID, 0) <= 0 THEN
     INSERT INTO `AssetFuelLog` (`AssetID`, `FuelDate`, `LastReading`, `CurrentReading`, `ReadingCalc`, `Litres`, `TotalCost`, `FuelBrandId`, `FuelTypeId`, `AddedBy`, `DateAdded`, `UpdatedBy`, `LastUpdated`)
     VALUES (p_AssetID, p_FuelDate, IFNULL(v_last, 0), p_CurrentReading, p_CurrentReading - IFNULL(v_last, p_CurrentReading), p_Litres, p_TotalCost, p_FuelBrandId, p_FuelTypeId, p_userId, NOW(), p_userId, NOW());

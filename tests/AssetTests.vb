@@ -108,6 +108,36 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub FuelLogListShowsTheAssetNumberOfEachLog()
+        LoginAsAdministrator()
+        Dim id = NewAsset()
+        Dim logID = AssetFuelLog.Save(New AssetFuelLog With {.AssetID = id, .FuelDate = Now, .CurrentReading = 500D, .Litres = 40D}, GlobalApp.UsUserID)
+        Using list As New Aldatec.ManageAssetFuelLogForm()
+            list.Show()
+            Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcFuelLog")).Single(Function(r) CLng(r("AssetFuelLogID")) = logID)
+            Assert.StartsWith(Scalar("select AssetID from Asset where IDAsset=@p0", id).ToString() & ", ", row("AssetName").ToString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FuelLogEditedTakesTheLogAddedBeforeItNotALaterOneOfTheSameTime()
+        LoginAsAdministrator()
+        Dim id = NewAsset()
+        Dim day = New Date(2024, 3, 1)
+        AssetFuelLog.Save(New AssetFuelLog With {.AssetID = id, .FuelDate = day.AddDays(-1), .CurrentReading = 1600D, .Litres = 50D}, GlobalApp.UsUserID)
+        Dim logID = AssetFuelLog.Save(New AssetFuelLog With {.AssetID = id, .FuelDate = day, .CurrentReading = 1650D, .Litres = 50D}, GlobalApp.UsUserID)
+        AssetFuelLog.Save(New AssetFuelLog With {.AssetID = id, .FuelDate = day, .CurrentReading = 1700D, .Litres = 50D}, GlobalApp.UsUserID)
+        Using dlg As New Aldatec.AddEditAssetFuelLogForm(Aldatec.AddEditAssetFuelLogForm.Operation.Edit, id, CInt(logID))
+            dlg.Show()
+            Press(dlg, "btnSave")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Dim saved = AssetFuelLog.GetObject(logID)
+        Assert.Equal(1600D, saved.LastReading.Value)
+        Assert.Equal(50D, saved.ReadingCalc.Value)
+    End Sub
+
+    <Fact>
     Public Sub FuelTypeAddedThroughItsDialogIsListedAndRefusedOnDeleteWhileALogUsesIt()
         LoginAsAdministrator()
         Dim name = Unique("Diesel")

@@ -27,7 +27,7 @@ Public Class AssetFuelLog
 
     ' The log rows with their asset (number, type, make, model, year), brand and type names.
     Private Const SelectWithDetails As String =
-        "select f.AssetFuelLogID, f.AssetID, a.AssetID as AssetName, m.MachineName, mk.MakeName, md.ModelName, a.Year, " &
+        "select f.AssetFuelLogID, f.AssetID as IDAsset, a.AssetID, m.MachineName, mk.MakeName, md.ModelName, a.Year, " &
         "f.FuelDate, f.LastReading, f.CurrentReading, f.ReadingCalc, f.Litres, f.TotalCost, b.FuelBrandName, t.FuelTypeName " &
         "from AssetFuelLog f left join Asset a on a.IDAsset = f.AssetID left join Machine m on m.MachineID = a.MachineID " &
         "left join Make mk on mk.MakeID = a.MakeID left join Model md on md.ModelID = a.ModelID " &
