@@ -258,6 +258,29 @@ Public Class UserViewTests
     End Sub
 
     <Fact>
+    Public Sub ViewSavedOrDeletedInTheLayoutsDialogIsListedUnderMyViews()
+        Dim name = "Mine " & Now.Ticks
+        Dim myViews = Function() Ctl(Of DevExpress.XtraBars.BarSubItem)(main, "MyViewsBarSubItem").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item.Caption).ToList()
+        OnDialog(Of SaveUserViewDialog)(Sub(d)
+                                            Ctl(Of Control)(d, "txtViewName").Text = name
+                                            Press(d, "btnSave")
+                                            d.Close()
+                                        End Sub)
+        Press(main, "LayoutsBarButtonItem")
+        Assert.Contains(name, myViews())
+        OnDialog(Of SaveUserViewDialog)(Sub(d)
+                                            Ctl(Of DevExpress.XtraEditors.ListBoxControl)(d, "lstViews").SelectedValue = UserViewExtended.SelectViewIDByName(GlobalApp.UsUserID, name, FormIDs.Main)
+                                            Answer(DialogResult.Yes)
+                                            Press(d, "btnDelete")
+                                            d.Close()
+                                        End Sub)
+        Press(main, "LayoutsBarButtonItem")
+        Assert.DoesNotContain(name, myViews())
+        Dim loader = Ctl(Of Threading.Thread)(main, "m_currentJobsThread")
+        While Not loader.Join(50) : Application.DoEvents() : End While
+    End Sub
+
+    <Fact>
     Public Sub PreferencesSaveTheDefaultViewAndTheWindowAppliesIt()
         Dim view = main.CurrentGrid.MainView
         CType(view, DevExpress.XtraGrid.Views.Grid.GridView).Columns("Description").Visible = False

@@ -532,6 +532,7 @@ Partial Public Class AldatecMain
                 ' ID, for saving under FormIDs.Main.
                 Dim ViewForm As New SaveUserViewDialog(MainShared.GetGridLayout(CurrentGrid.MainView), CInt(SelectedGridLayoutID), FormIDs.Main)
                 ViewForm.ShowDialog()
+                LoadMyViews()
             End If
         Catch ex As System.Exception
             LogError.Write("System error getting current booking grid layout.",
