@@ -117,6 +117,29 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub QueryScriptIsSavedInTheScriptsFolder()
+        Dim before = GlobalApp.AttachmentLocation
+        GlobalApp.AttachmentLocation = Path.Combine(Path.GetTempPath(), "files-" & Guid.NewGuid().ToString("N"))
+        Try
+            Using f As New Aldatec.QueryAnalyzerForm()
+                f.Show()
+                Ctl(Of Control)(f, "_memoExecuteScript").Text = "select 1"
+                ' Mono's own save dialog: the file name typed, then Save, and Yes to create the file.
+                OnDialog(Of Form)(Sub(d)
+                                      Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Ctl(Of Object)(d, "owner"))
+                                      part("fileNameComboBox").Text = "check.sql"
+                                      Answer(DialogResult.Yes)
+                                      part("openSaveButton").PerformClick()
+                                  End Sub)
+                Run(f, "btnSaveCommand_Click", f, EventArgs.Empty)
+            End Using
+            Assert.Equal("select 1", File.ReadAllText(Path.Combine(GlobalApp.AttachmentLocation, "Scripts", "check.sql")))
+        Finally
+            GlobalApp.AttachmentLocation = before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub QueryAnalyserRunsAQueryExportsItAndShowsErrors()
         Dim id = RK.NewJob("Analysed job")
         Dim f As New Aldatec.QueryAnalyzerForm()

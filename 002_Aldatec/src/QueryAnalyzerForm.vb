@@ -306,7 +306,7 @@ Public Class QueryAnalyzerForm
                 fileLocation.Length > 0) Then
 
                 'Scripts will be saved in the main file location directory in a folder called "Scripts\"
-                m_FileLocation = Path.GetFullPath(Path.Combine(fileLocation, "Scripts\"))
+                m_FileLocation = Path.GetFullPath(Path.Combine(fileLocation, "Scripts" & Path.DirectorySeparatorChar))
             End If
         Catch ex As Exception
 
