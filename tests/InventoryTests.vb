@@ -140,4 +140,45 @@ Public Class InventoryTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub RecordsAddedByThePlusButtonsAreSelected()
+        LoginAsAdministrator()
+        Dim code = Unique("N").Replace(" ", "")
+        Dim itemID = NewItem()
+        Dim typeID = CInt(SupplierType.save(New SupplierType With {.TypeName = code}, GlobalApp.UsUserID))
+        Dim countryID = NewID("insert into Country (CountryName) values ('Australia')")
+        ' The forms open with a message box while a list they fill is empty.
+        For Each insert In {"insert into InventoryType (Code, Description) values ('FLT', 'Filters')", "insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')",
+                         "insert into Manufacturer (ManufacturerName) values ('Donaldson')", "insert into Tax (TaxCode, TaxDescription, TaxPercentage) values ('GST', 'Goods and services', 10)",
+                         "insert into Store (StoreCode, StoreDescription, Active) values ('W1', 'Depot', 1)"}
+            Scalar(insert)
+        Next
+        Dim fill = Function(save As String, boxes As String()) New Action(Of Form)(
+            Sub(f)
+                For Each b In boxes
+                    Ctl(Of Control)(f, b).Text = code
+                Next
+                If TypeOf f Is Aldatec.AddEditSupplierForm Then
+                    Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueSupplierType").EditValue = typeID
+                    Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueCountry").EditValue = countryID
+                End If
+                Press(f, save)
+            End Sub)
+        Using item As New Aldatec.AddEditInventoryItemForm(Aldatec.AddEditInventoryItemForm.Operation.Add),
+              stock As New Aldatec.AddEditInventaryItemStock(Aldatec.AddEditInventaryItemStock.Operation.Add, itemID),
+              supplier As New Aldatec.AddEditInventaryItemSupplierForm(Aldatec.AddEditInventaryItemSupplierForm.Operation.Add, itemID)
+            Dim cases = {Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddInventoryType", fill("btnAdd", {"txtCode", "txtDescription"}), "lueInventoryItemTypes", "select InventoryTypeID from InventoryType where Code=@p0"),
+                         Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddUOM", fill("btnAdd", {"txtCode", "txtDescription"}), "lueUOMs", "select MeasureUnitID from MeasureUnit where MeasureUnitCode=@p0"),
+                         Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddManufacturer", fill("btnAdd", {"txtName"}), "lueManufacturer", "select ManufacturerID from Manufacturer where ManufacturerName=@p0"),
+                         Tuple.Create(Of Form, String, Action(Of Form), String, String)(stock, "btnAddStore", fill("btnAdd", {"txtCode", "txtDescription"}), "lueStores", "select StoreID from Store where StoreCode=@p0"),
+                         Tuple.Create(Of Form, String, Action(Of Form), String, String)(supplier, "btnAddSupplier", fill("btnAddEdit", {"txtLastName"}), "lueSupplier", "select SupplierID from Supplier where Name=@p0")}
+            For Each c In cases
+                c.Item1.Show()
+                OnDialog(c.Item3)
+                Press(c.Item1, c.Item2)
+                Assert.Equal(CInt(Scalar(c.Item5, code)), CInt(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(c.Item1, c.Item4).EditValue))
+            Next
+        End Using
+    End Sub
+
 End Class

@@ -106,6 +106,37 @@ Public Class JobTabTests
         End Using
     End Sub
 
+    ''' <summary>Double-clicks the first row of owner's grid; returns whether the dialog T opened.</summary>
+    Private Shared Function DoubleClickOpens(Of T As Form)(owner As Control) As Boolean
+        Dim opened = False
+        OnDialog(Of T)(Sub(f)
+                           opened = True
+                           f.Close()
+                       End Sub)
+        Run(Ctl(Of DevExpress.XtraGrid.GridControl)(owner, "gridMain").Controls.OfType(Of DataGridView)().First(), "OnDoubleClick", EventArgs.Empty)
+        Return opened
+    End Function
+
+    <Fact>
+    Public Sub DoubleClickingARowOpensItsDialog()
+        Dim jobId = CInt(NewJob(2, Today))
+        Dim itemId = NewID("insert into InventoryItem (Active, Code, Description) values (1, @p0, 'Filter')", Unique("F"))
+        NewID("insert into JobType (TypeCode, TypeDescription) values ('RP', @p0)", Unique("Repair"))
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
+        JobLabour.save(0, jobId, 0, GlobalApp.UsUserID, 1, 0, 0, 0, 0, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, "")
+        JobInventory.save(New JobInventory(Nothing) With {.JobID = jobId, .InventoryItemID = itemId}, GlobalApp.UsUserID)
+        JobNote.save(New JobNote With {.JobID = jobId, .Subject = "x", .Description = "y"}, GlobalApp.UsUserID)
+        Using instructions As New ctrJobInstruction(), labour As New ctrJobLabour(), inventory As New ctrJobInventory(), notes As New ctrJobNote(), types As New frmJobTypes()
+            instructions.InitMe(jobId, False) : labour.InitMe(jobId, False) : inventory.InitMe(jobId, False) : notes.InitMe(jobId, False)
+            types.Show()
+            Assert.True(DoubleClickOpens(Of AddEditJobInstruction)(instructions))
+            Assert.True(DoubleClickOpens(Of AddEditJobLabourForm)(labour))
+            Assert.True(DoubleClickOpens(Of AddEditJobInventoryForm)(inventory))
+            Assert.True(DoubleClickOpens(Of AddEditJobNote)(notes))
+            Assert.True(DoubleClickOpens(Of frmAddEditJobType)(types))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ReadOnlyTabsOfferNoAdd()
         Using ctr As New ctrJobNote()
@@ -170,6 +201,20 @@ Public Class JobFormTests
         Assert.Equal(jobId, refreshed)
         Assert.Equal("Checked", Job.GetObject(jobId).Description)
         Assert.Equal(1250D, Reading.getCurrentReading(idAsset))
+    End Sub
+
+    <Fact>
+    Public Sub EditedJobKeepsItsStreetType()
+        Dim street = Unique("Quarry")
+        Scalar("insert into UBDRef (StreetName, StreetType, Suburb, Page, Loc1, Loc2) values (@p0, 'Rd', 'Rockdale', '12', 'B', 4)", street)
+        Dim jobId = CInt(Job.Save(New Job With {.JobStatusID = 2, .JobPriorityID = 1, .DTSDate = Today, .IDAsset = NewAsset(), .Description = "start test", .StreetName = street, .StreetType = "Rd", .Suburb = "Rockdale"}, GlobalApp.UsUserID))
+        Using f As New frmJob(jobId, frmJob.Operation.Edit)
+            f.Show()
+            Dim description = Ctl(Of Control)(f, "txtDescription")
+            Pump(Function() description.Text = "start test")
+            Press(f, "btnAddUpdate")
+        End Using
+        Assert.Equal("Rd", Job.GetObject(jobId).StreetType)
     End Sub
 
     <Fact>

@@ -75,6 +75,25 @@ Public Class PortfolioTypeTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PortfolioTypeHeldByAnOperatorIsRefusedOnDelete()
+        LoginAsAdministrator()
+        Dim typeID As Integer
+        PortfolioType.InsertPortfolioType(Unique("Ticket"), GlobalApp.UsUserID, Now, {}, typeID, False, True, False, 0, False, True, False, "", False)
+        Dim labourerID = Labourer.Save(0, 0, 0, Unique("Operator"), "0411", "", GlobalApp.UsUserID)
+        OperatorPortfolio.InsertOperatorPortfolio(labourerID, typeID, "Crane ticket", "", "", Nothing, False, False, "", GlobalApp.UsUserID, Now, GlobalApp.UsUserID, {}, Nothing, 0, 0, 0, False, False, "", "", "", "", "", 0, False, False, 0)
+        Using list As New Aldatec.ManagePortfolioTypes()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvPortfolioTypes")
+            Dim handle = view.LocateByValue("PortfolioTypeID", typeID)
+            view.ClearSelection() : view.FocusedRowHandle = handle : view.SelectRow(handle)
+            Dim shown = Answer(DialogResult.OK, DialogResult.OK)
+            Run(list, "DeletePortfolioType")
+            Assert.Contains("used by 1 operators", shown(1))
+        End Using
+        Assert.Equal(1L, CLng(Scalar("select count(*) from PortfolioType where PortfolioTypeID=@p0", typeID)))
+    End Sub
+
 End Class
 
 Public Class BrokerTests
@@ -249,6 +268,54 @@ Public Class SupplierTests
             Dim row = GridRows(Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcSupplier")).Single(Function(r) r("Name").ToString() = "Hire Co " & tag)
             Assert.Equal("Plant " & tag, row("SupplierTypeName"))
             Assert.Equal("02 9000 0000", row("Phone"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IndividualSupplierIsSavedAsOneWithTheTypeAddedByThePlusButton()
+        LoginAsAdministrator()
+        Dim tag = Unique("Ann")
+        SupplierType.save(New SupplierType With {.TypeName = "Trade " & tag}, GlobalApp.UsUserID)
+        Dim supplierID As Integer
+        Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Add)
+            dlg.Show()
+            OnDialog(Of Aldatec.AddEditSupplierTypeForm)(Sub(f)
+                                                             Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtTypeName").Text = "Sole " & tag
+                                                             Press(f, "btnAddEdit")
+                                                         End Sub)
+            Press(dlg, "btnAddSupplierType")
+            Assert.Equal(CInt(Scalar("select SupplierTypeID from SupplierType where TypeName=@p0", "Sole " & tag)), CInt(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueSupplierType").EditValue))
+            Ctl(Of DevExpress.XtraEditors.CheckEdit)(dlg, "checkCompany").Checked = False
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtFirstName").Text = "Ann"
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtLastName").Text = tag
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueCountry").EditValue = NewID("insert into Country (CountryName) values ('Australia')")
+            Press(dlg, "btnAddEdit")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+            supplierID = dlg.CurrentSupplier.SupplierID
+        End Using
+        Assert.True(CBool(Scalar("select IsIndividual from Supplier where SupplierID=@p0", supplierID)))
+        Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Edit, supplierID)
+            dlg.Show()
+            Assert.False(Ctl(Of DevExpress.XtraEditors.CheckEdit)(dlg, "checkCompany").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SupplierWithAssetsOrLabourersIsRefusedOnDelete()
+        LoginAsAdministrator()
+        Dim withAsset = CInt(Scalar("select SupplierID from Asset where IDAsset=@p0", NewAsset()))
+        Dim withLabourer = CInt(Supplier.save(New Supplier With {.Name = Unique("Crew"), .Active = True}, GlobalApp.UsUserID))
+        Labourer.Save(0, withLabourer, 0, Unique("Rigger"), "0411", "", GlobalApp.UsUserID)
+        Using list As New Aldatec.ManageSupplierForm()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvSupplier")
+            For Each supplierID In {withAsset, withLabourer}
+                view.FocusedRowHandle = view.LocateByValue("SupplierID", supplierID)
+                Dim shown = Answer(DialogResult.Yes, DialogResult.OK)
+                Run(list, "DeleteSupplier")
+                Assert.Contains("in use", shown(1))
+                Assert.Equal(1L, CLng(Scalar("select count(*) from Supplier where SupplierID=@p0", supplierID)))
+            Next
         End Using
     End Sub
 

@@ -67,6 +67,7 @@ Public Class AddEditInventoryType
                 DevExpress.XtraEditors.XtraMessageBox.Show("There was an error when inserting the inventory type.", "Add inventory type", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 ' The caller can read InventoryTypeID and CurrentInventoryType after an OK result.
+                m_inventoryTypeInfo.InventoryTypeID = m_inventoryTypeID
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             End If

@@ -85,6 +85,7 @@ Public Class AddEditManufacturer
                 Exit Sub
             End If
 
+            m_manufacturerInfo.ManufacturerID = rowsAffected
             ' Set before closing so the caller's ShowDialog returns OK.
             DialogResult = DialogResult.OK
 

@@ -77,6 +77,7 @@ Public Class AddEditMeasureUnit
                 XtraMessageBox.Show("There was an error when inserting the measure unit.", "Add measure unit", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
+            m_measureUnitInfo.MeasureUnitID = result
 
             Me.DialogResult = DialogResult.OK
             Me.Close()

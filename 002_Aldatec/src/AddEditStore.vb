@@ -67,6 +67,7 @@ Public Class AddEditStore
             ' Only a positive result counts as saved. Zero or a negative value shows an error and
             ' keeps the dialog open with the typed values.
             If res > 0 Then
+                m_StoreInfo.StoreID = res
                 ' OK tells the caller it can read CurrentStore, which now holds the saved values.
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()

@@ -123,6 +123,7 @@ Public Class AddEditSupplierForm
                 Exit Sub
             Else
                 ' Callers read the saved data through CurrentSupplier after an OK result.
+                m_supplierInfo.SupplierID = m_supplierID
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             End If
@@ -178,6 +179,7 @@ Public Class AddEditSupplierForm
 
             supplierInfo.LastName = txtLastName.Text
             supplierInfo.FirstName = txtFirstName.Text
+            supplierInfo.IsIndividual = Not checkCompany.Checked
             If checkCompany.Checked Then
                 ' In company mode, txtFirstName is hidden but keeps its text. That text is still
                 ' stored as FirstName below.

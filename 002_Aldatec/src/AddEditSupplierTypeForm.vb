@@ -56,6 +56,7 @@ Public Class AddEditSupplierTypeForm
             Dim result As Long = SupplierType.save(m_supplierTypeInfo, GlobalApp.UsUserID)
             ' Save reports success with a positive value. Zero or less counts as a failure.
             If result > 0 Then
+                m_supplierTypeInfo.SupplierTypeID = result
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
                 Exit Sub

@@ -41,6 +41,10 @@ Public Class ManageSupplierForm
         If supplierID <= 0 Then Return
         If XtraMessageBox.Show("Are you sure you want to delete this record?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Return
         Try
+            If Supplier.countInUse(supplierID) > 0 Then
+                XtraMessageBox.Show("The supplier is in use and cannot be deleted.", "Delete supplier", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Return
+            End If
             Supplier.delete(supplierID)
             PopulateList()
         Catch ex As Exception

@@ -56,7 +56,7 @@ Public Class ctrJobInstruction
         End Using
     End Sub
 
-    Private Sub bbiEditJobInstruction_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEditJobInstruction.ItemClick, vwMain.DoubleClick
+    Private Sub bbiEditJobInstruction_ItemClick(sender As Object, e As EventArgs) Handles bbiEditJobInstruction.ItemClick, vwMain.DoubleClick
         Dim row As JobInstruction = TryCast(vwMain.GetFocusedRow(), JobInstruction)
         If row Is Nothing Then Return
         Using frm As New AddEditJobInstruction(AddEditJobInstruction.Operation.Edit, mJobId, row.SeqNo.GetValueOrDefault, row.JobInstructionID)

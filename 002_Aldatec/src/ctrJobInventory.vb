@@ -28,7 +28,7 @@ Public Class ctrJobInventory
         End Using
     End Sub
 
-    Private Sub bbiEditJobInventory_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEditJobInventory.ItemClick, vwMain.DoubleClick
+    Private Sub bbiEditJobInventory_ItemClick(sender As Object, e As EventArgs) Handles bbiEditJobInventory.ItemClick, vwMain.DoubleClick
         Dim row As DataRow = vwMain.GetDataRow(vwMain.FocusedRowHandle)
         If row Is Nothing Then Return
         Using frm As New AddEditJobInventoryForm(AddEditJobInventoryForm.Operation.Edit, mJobId, CInt(row("JobInventoryID")))

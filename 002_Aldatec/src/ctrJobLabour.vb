@@ -36,7 +36,7 @@ Public Class ctrJobLabour
         End Using
     End Sub
 
-    Private Sub bbiEditJobLabour_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEditJobLabour.ItemClick, vwMain.DoubleClick
+    Private Sub bbiEditJobLabour_ItemClick(sender As Object, e As EventArgs) Handles bbiEditJobLabour.ItemClick, vwMain.DoubleClick
         Dim row As DataRow = vwMain.GetDataRow(vwMain.FocusedRowHandle)
         If row Is Nothing Then Return
         Using frm As New AddEditJobLabourForm(mJobId, CInt(row("JobLabourID")))

@@ -28,7 +28,7 @@ Public Class ctrJobNote
         End Using
     End Sub
 
-    Private Sub bbiEditNote_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEditNote.ItemClick, vwMain.DoubleClick
+    Private Sub bbiEditNote_ItemClick(sender As Object, e As EventArgs) Handles bbiEditNote.ItemClick, vwMain.DoubleClick
         Dim row As DataRow = vwMain.GetDataRow(vwMain.FocusedRowHandle)
         If row Is Nothing Then Return
         Using frm As New AddEditJobNote(AddEditJobNote.Operation.Edit, mJobId, CInt(row("JobNoteID")))

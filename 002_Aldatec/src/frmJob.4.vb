@@ -193,6 +193,7 @@ Partial Public Class frmJob
                 Call StartThreadLoadJobPriorities()
                 Call LoadUsers()
                 Call LoadAssetTypes()
+                Call LoadStreetTypes()
 
                 ' m_operationType decides the whole setup: Add hides the reading update, and any
                 ' other value loads attachments and prestart images for m_jobID.

@@ -14,7 +14,7 @@ Public Class frmJobTypes
         RefreshMe()
     End Sub
 
-    Private Sub bbiEdit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick, vwMain.DoubleClick
+    Private Sub bbiEdit_ItemClick(sender As Object, e As EventArgs) Handles bbiEdit.ItemClick, vwMain.DoubleClick
         Dim row As DataRow = vwMain.GetDataRow(vwMain.FocusedRowHandle)
         If row Is Nothing Then Return
         Using frm As New frmAddEditJobType(CInt(row("JobTypeID")))

@@ -21,7 +21,12 @@ Public Class PortfolioTypeExtended
 
 	Public Shared Function SelectCountOperators(ByVal portfolioTypeID As Integer) As Integer
 
-		Return 0
+		Dim sln(0) As SqlParameter
+		sln(0) = New Data.SqlClient.SqlParameter("@Id", SqlDbType.Int, 4)
+		sln(0).Direction = ParameterDirection.Input
+		sln(0).Value = portfolioTypeID
+		Dim dta As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.Text, "select count(*) as sl from OperatorPortfolio where PortfolioTypeID=@Id", sln)
+		Return CInt(dta.Tables(0).Rows(0)("sl"))
 
 	End Function
 

@@ -343,6 +343,18 @@ Namespace DAL
         End Sub
 
         ''' <summary>
+        ''' The number of assets and labourers that belong to the supplier.
+        ''' </summary>
+        Public Shared Function countInUse(SupplierID As Int64) As Integer
+            Dim sqlParam(0) As SqlClient.SqlParameter
+            sqlParam(0) = New SqlClient.SqlParameter("@SupplierID", SqlDbType.BigInt)
+            sqlParam(0).Direction = ParameterDirection.Input
+            sqlParam(0).Value = SupplierID
+            Dim ds As DataSet = SqlHelper.ExecuteDataset(Aldatec.Library.Utils.ConnectionString, CommandType.Text, "select (select count(*) from Asset where SupplierID=@SupplierID) + (select count(*) from Labourer where SupplierID=@SupplierID) as sl", sqlParam)
+            Return CInt(ds.Tables(0).Rows(0)("sl"))
+        End Function
+
+        ''' <summary>
         ''' Always returns a list, which is empty when no supplier is linked to the item.
         ''' </summary>
         Public Shared Function SelectAll_ByInventoryItemID(InventoryItemID As Integer) As List(Of Supplier)
