@@ -344,3 +344,94 @@ Public Class JobTypeAndTemplateTests
     End Sub
 
 End Class
+
+' Jobs 7-11 and 19-21 on the main window as it is shown: the job area uncovered, the detail panel
+' at its designed height with its editors, a right-click that keeps the selected jobs and the quick
+' filter menus. The window is shown behind the licence check: its load handler is taken off and
+' the steps of its load run here, as in MainWindowTests.
+Public Class MainWindowJobAreaTests
+    Inherits FormAccess
+    Implements IDisposable
+
+    Private ReadOnly main As AldatecMain
+    Private ReadOnly view As DevExpress.XtraGrid.Views.Grid.GridView
+
+    Public Sub New()
+        LoginAsAdministrator()
+        TestDatabase.EnsureUserSettings()
+        NewJob(2, Today)
+        NewJob(3, Today)
+        GlobalApp.UsWindowState = "Normal"
+        GlobalApp.UsWidth = 1280
+        GlobalApp.UsHeight = 960
+        main = New AldatecMain()
+        main.GetType().GetEvent("Load").RemoveEventHandler(main, [Delegate].CreateDelegate(GetType(EventHandler), main, "Main_Load"))
+        Run(main, "LoadSettings")
+        main.Show()
+        Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+        WaitForLoaders()
+        view = CType(main.CurrentGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+    End Sub
+
+    ''' <summary>Pumps the window's messages until its job loader threads have ended.</summary>
+    Private Sub WaitForLoaders()
+        For Each name In {"m_currentJobsThread", "m_searchJobsThread", "m_currentGridJobsThread", "m_jobIdJobsThread", "m_assetJobsThread"}
+            Dim t = Ctl(Of Threading.Thread)(main, name)
+            While t IsNot Nothing AndAlso t.IsAlive
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WaitForLoaders()
+        For Each f In Application.OpenForms.OfType(Of frmDashboard)().ToList()
+            f.Dispose()
+        Next
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MdiClientDoesNotCoverTheJobArea()
+        Dim jobArea = Ctl(Of Control)(main, "SplitContainerControl1")
+        Assert.True(jobArea.Visible)
+        Assert.DoesNotContain(main.Controls.OfType(Of MdiClient)(), Function(c) c.Visible AndAlso c.Bounds.IntersectsWith(jobArea.Bounds))
+    End Sub
+
+    <Fact>
+    Public Sub DetailPanelKeepsItsDesignedHeight()
+        Assert.Equal(300, Ctl(Of DevExpress.XtraEditors.SplitContainerControl)(main, "SplitContainerControl2").SplitterPosition)
+        Assert.Equal(300, Ctl(Of Control)(main, "UicJobDetails1").Height)
+    End Sub
+
+    <Fact>
+    Public Sub DetailsTabEditorsKeepTheirDesignedWidth()
+        Dim detail = Ctl(Of Control)(main, "UicJobDetails1")
+        For Each name In {"txtlEstimatedDuration", "txtActualDuration", "txtEstimatedDowntime", "txtActualDowntime", "txtCurrentReading", "spJobReading"}
+            Assert.True(Ctl(Of Control)(detail, name).Width >= 50, name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnASelectedJobKeepsTheSelectedJobs()
+        Dim table = Ctl(Of DataGridView)(main.CurrentGrid, "Table")
+        view.ClearSelection()
+        view.SelectRow(0)
+        view.SelectRow(1)
+        Dim row = table.GetRowDisplayRectangle(1, False)
+        Run(table, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, row.X + row.Width \ 2, row.Y + row.Height \ 2, 0))
+        Ctl(Of DevExpress.XtraBars.PopupMenu)(main, "BookingGridPopupMenu").ClosePopup()
+        Assert.Equal({0, 1}, view.GetSelectedRows().OrderBy(Function(h) h).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub QuickFilterOffersTheJobsByPriorityAndByJobType()
+        Dim menus = Ctl(Of DevExpress.XtraBars.BarSubItem)(main, "QuickFilterBarSubItem").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item).OfType(Of DevExpress.XtraBars.BarSubItem)().ToList()
+        Dim byPriority = menus.Single(Function(m) m.Caption = "All Jobs By Priority")
+        Dim byType = menus.Single(Function(m) m.Caption = "All Jobs By Job Type")
+        Assert.Equal(JobPriority.getAll().Rows.Count, byPriority.ItemLinks.Count)
+        Assert.Equal(JobType.getAll().Rows.Count, byType.ItemLinks.Count)
+    End Sub
+
+End Class

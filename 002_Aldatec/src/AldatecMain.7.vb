@@ -58,7 +58,7 @@ Partial Public Class AldatecMain
                     ' The name suffix is the row position, so names stay unique even if two
                     ' priorities share a description. Example: the third row becomes
                     ' "bciFilter_All_Jobs_By_Priority_2".
-                    CheckItem.Name = String.Concat("bciFilter_", FilterType.All_Jobs_By_Priority.ToString(), "_", Index)
+                    CheckItem.Name = String.Concat("bciFilter_", FilterType.All_Jobs_By_Priority.ToString(), "_" & Index)
                     CheckItem.Visibility = BarItemVisibility.Always
                     ' The click handler reads the priority ID from Tag. The caption is only for
                     ' display.
@@ -103,7 +103,7 @@ Partial Public Class AldatecMain
                 For Each jobtyperow As DataRow In m_JobTypes.Rows
                     Dim CheckItem As New BarCheckItem
                     CheckItem.Caption = CType(jobtyperow.Item("TypeCode"), String)
-                    CheckItem.Name = String.Concat("bciFilter_", FilterType.All_Jobs_By_Job_Type.ToString(), "_", Index)
+                    CheckItem.Name = String.Concat("bciFilter_", FilterType.All_Jobs_By_Job_Type.ToString(), "_" & Index)
                     CheckItem.Visibility = BarItemVisibility.Always
                     CheckItem.Tag = jobtyperow.Item("JobTypeId")
                     AddHandler CheckItem.ItemClick, AddressOf FilterMenuItem_JobType_ItemClick

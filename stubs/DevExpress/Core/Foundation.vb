@@ -332,6 +332,17 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
         Public Property AllowFormSkin As Boolean = True
 
+        ''' <summary>The MDI client (IsMdiContainer) stands hidden while it holds no MDI child, so that it
+        ''' covers none of the form's docked controls.</summary>
+        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            Dim client = TryCast(e.Control, MdiClient)
+            If client Is Nothing Then Return
+            client.Visible = False
+            AddHandler client.ControlAdded, Sub(s, a) client.Visible = True
+            AddHandler client.ControlRemoved, Sub(s, a) client.Visible = client.Controls.Count > 0
+        End Sub
+
         Protected Overridable ReadOnly Property SupportAdvancedTitlePainting As Boolean
             Get
                 Return False

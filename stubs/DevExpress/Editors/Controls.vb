@@ -463,6 +463,7 @@ Namespace DevExpress.XtraEditors
         Private _fixedPanel As SplitFixedPanel = SplitFixedPanel.Panel1
         Private _splitterPosition As Integer = 100
         Private _visibility As SplitPanelVisibility = SplitPanelVisibility.Both
+        Private _dragged As Boolean
 
         Public Sub New()
             Panel1 = New SplitGroupPanel() With {.Dock = DockStyle.Fill}
@@ -470,7 +471,11 @@ Namespace DevExpress.XtraEditors
             _split.Panel1.Controls.Add(Panel1)
             _split.Panel2.Controls.Add(Panel2)
             Controls.Add(_split)
+            ' Only a user's drag (SplitterMoving, then SplitterMoved) sets the position, not the layout's moves.
+            AddHandler _split.SplitterMoving, Sub(s, e) _dragged = True
             AddHandler _split.SplitterMoved, Sub(s, e)
+                                                 If Not _dragged Then Return
+                                                 _dragged = False
                                                  _splitterPosition = CurrentPosition()
                                                  RaiseEvent SplitterPositionChanged(Me, EventArgs.Empty)
                                                  RaiseEvent SplitterMoved(Me, EventArgs.Empty)

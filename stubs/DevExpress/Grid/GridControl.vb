@@ -965,7 +965,9 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             _grid.TableMouseDown(e)
-            MyBase.OnMouseDown(e)
+            ' A right-click on a selected row keeps the selection.
+            Dim row = HitTest(e.X, e.Y).RowIndex
+            If e.Button <> MouseButtons.Right OrElse row < 0 OrElse Not Rows(row).Selected Then MyBase.OnMouseDown(e)
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)

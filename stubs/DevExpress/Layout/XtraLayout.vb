@@ -285,6 +285,9 @@ Namespace DevExpress.XtraLayout
                         End If
                     Case Else
                         If dist < 0 Then dist = 5
+                        ' The caption gives way before the control goes below its designed width (or half
+                        ' the item).
+                        tw = Math.Max(0, Math.Min(tw, inner.Width - dist - Math.Min(_design.Width, inner.Width \ 2)))
                         ctl = New Rectangle(inner.X, inner.Y, Math.Max(0, inner.Width - tw - dist), inner.Height)
                         Dim lineH = Math.Min(inner.Height, Math.Max(th, If(_control Is Nothing, th, Math.Min(_control.Height, 24))))
                         If loc = Locations.Right Then
