@@ -74,13 +74,18 @@ Public Class FormAccess
     End Function
 
     ''' <summary>
-    ''' Waits for a form's loader threads (its Thread fields) to finish: a loader stopped mid-load, by
-    ''' the form's next load or by disposing the form, shows an error box on its own thread.
+    ''' Waits, pumping the form's messages, for its loader threads (its Thread fields) to finish: a
+    ''' loader stopped mid-load, by the form's next load or by disposing the form, shows an error box
+    ''' on its own thread.
     ''' </summary>
     Public Shared Sub WaitForLoaders(form As Form)
+        Dim until = Now.AddSeconds(30)
         For Each f In form.GetType().GetFields(Any).Where(Function(x) x.FieldType Is GetType(Threading.Thread))
             Dim t = CType(f.GetValue(form), Threading.Thread)
-            If t IsNot Nothing AndAlso t.IsAlive Then t.Join(30000)
+            While t IsNot Nothing AndAlso t.IsAlive AndAlso Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
         Next
     End Sub
 

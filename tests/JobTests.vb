@@ -414,23 +414,12 @@ Public Class MainWindowJobAreaTests
         Run(main, "LoadSettings")
         main.Show()
         Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
-        WaitForLoaders()
+        WaitForLoaders(main)
         view = CType(main.CurrentGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
     End Sub
 
-    ''' <summary>Pumps the window's messages until its job loader threads have ended.</summary>
-    Private Sub WaitForLoaders()
-        For Each name In {"m_currentJobsThread", "m_searchJobsThread", "m_currentGridJobsThread", "m_jobIdJobsThread", "m_assetJobsThread"}
-            Dim t = Ctl(Of Threading.Thread)(main, name)
-            While t IsNot Nothing AndAlso t.IsAlive
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            End While
-        Next
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        WaitForLoaders()
+        WaitForLoaders(main)
         For Each f In Application.OpenForms.OfType(Of frmDashboard)().ToList()
             f.Dispose()
         Next

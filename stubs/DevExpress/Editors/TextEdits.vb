@@ -885,8 +885,8 @@ Namespace DevExpress.XtraEditors
         Inherits ButtonEdit
 
         Public Sub New()
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp))
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown))
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp) With {.Width = 10})
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown) With {.Width = 10})
             EditValue = 0D
             AddHandler MaskBox.KeyDown, AddressOf BoxKeyDown
             AddHandler MaskBox.MouseWheel, Sub(s, e) If Properties.AllowMouseWheel AndAlso Not Properties.ReadOnly Then DoSpin(If(e.Delta > 0, 1, -1))
