@@ -19,6 +19,7 @@ Public Class InventoryTests
         Dim code = Unique("AF")
         Dim typeID = NewID("insert into InventoryType (Code, Description) values ('FLT', 'Filters')")
         Dim unitID = NewID("insert into MeasureUnit (MeasureUnitCode, MeasureUnitDescription) values ('EA', 'Each')")
+        Scalar("insert into Manufacturer (ManufacturerName) values ('Ryco'); insert into Tax (TaxCode, TaxDescription, TaxPercentage) values ('GST', 'Goods and services', 10)")
         Dim itemID As Integer
         Using dlg As New Aldatec.AddEditInventoryItemForm(Aldatec.AddEditInventoryItemForm.Operation.Add)
             dlg.Show()
