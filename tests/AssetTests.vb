@@ -108,6 +108,24 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub AssetPanelTypeFilterOpensInAWindowOfItsOwnWithEveryTypeTicked()
+        LoginAsAdministrator()
+        NewAsset()
+        Using host As New Form(), panel As New Aldatec.ctrAsset()
+            host.Controls.Add(panel) : host.Show()
+            Run(panel, "LoadAssetType")
+            Press(panel, "cmdFilterAssetType")
+            Dim types = Ctl(Of DevExpress.XtraEditors.CheckedListBoxControl)(panel, "lstAssetType")
+            Assert.True(types.ItemCount > 1)
+            Assert.Equal(types.ItemCount, types.CheckedItems.Count)
+            Dim popup = types.FindForm()
+            Assert.True(popup IsNot host AndAlso popup.Visible)
+            Press(panel, "cmdFilterAssetTypeCancel")
+            Assert.False(popup.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FuelTypeAddedThroughItsDialogIsListedAndRefusedOnDeleteWhileALogUsesIt()
         LoginAsAdministrator()
         Dim name = Unique("Diesel")

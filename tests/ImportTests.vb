@@ -69,4 +69,24 @@ Public Class ImportTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ImportScreenShowsTheSheetOfTheSelectedTabAfterThePagesAreReordered()
+        Dim out = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        For Each name In {"Supplier Types", "PM Schedules"}
+            wb.CreateSheet(name).CreateRow(0).CreateCell(0).SetCellValue("Name")
+        Next
+        Using fs As New FileStream(out, FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Using f As New Aldatec.frmImport()
+            f.Show()
+            Run(f, "importExcel", out)
+            Application.DoEvents()
+            Dim tabs = Ctl(Of DevExpress.XtraTab.XtraTabControl)(f, "ctrSheets")
+            Assert.Equal("PM Schedules", tabs.SelectedTabPage.Text)
+            Assert.Equal({"PM Schedules"}, tabs.TabPages.Where(Function(p) p.Visible).Select(Function(p) p.Text).ToArray())
+        End Using
+    End Sub
+
 End Class

@@ -1,6 +1,6 @@
 ' Stand-in for the DevExpress WinForms suite (not available here): the pop-ups of bars - a
 ' PopupMenu shown as a ContextMenuStrip of its item links, and a PopupControlContainer whose
-' controls are shown in a drop-down - opened at a screen point and closed on request.
+' controls are shown in a borderless window - opened at a screen point and closed on request.
 Imports System.ComponentModel
 
 Namespace DevExpress.XtraBars
@@ -70,12 +70,14 @@ Namespace DevExpress.XtraBars
     End Class
 
     ''' <summary>A panel of controls that a drop-down button opens under itself. It stays hidden
-    ''' where the designer put it and is moved into the drop-down the first time it opens.</summary>
+    ''' where the designer put it and is moved into a borderless window the first time it opens;
+    ''' the window hides when it loses the focus.</summary>
     Public Class PopupControlContainer
         Inherits Control
         Implements ISupportInitialize, IPopupControl, IPopup
 
-        Private _dropDown As ToolStripDropDown
+        ''' <summary>A borderless window: Mono does not draw controls hosted in a ToolStripDropDown.</summary>
+        Private _dropDown As Form
 
         Public Sub New()
         End Sub
@@ -98,15 +100,22 @@ Namespace DevExpress.XtraBars
                 Dim size = Me.Size
                 If Parent IsNot Nothing Then Parent.Controls.Remove(Me)
                 Visible = True
-                Dim host As New ToolStripControlHost(Me) With {.AutoSize = False, .Size = size, .Margin = Padding.Empty, .Padding = Padding.Empty}
-                _dropDown = New ToolStripDropDown() With {.Padding = Padding.Empty}
-                _dropDown.Items.Add(host)
+                Dock = DockStyle.Fill
+                _dropDown = New Form() With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .ClientSize = size}
+                _dropDown.Controls.Add(Me)
+                AddHandler _dropDown.Deactivate, Sub() _dropDown.Hide()
             End If
-            _dropDown.Show(screenPoint)
+            _dropDown.Location = screenPoint
+            _dropDown.Show()
         End Sub
 
         Public Sub ClosePopup() Implements IPopup.ClosePopup
-            If _dropDown IsNot Nothing Then _dropDown.Close()
+            If _dropDown IsNot Nothing Then _dropDown.Hide()
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            MyBase.Dispose(disposing)
+            If disposing AndAlso _dropDown IsNot Nothing Then _dropDown.Dispose()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -531,7 +531,6 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Shows the rows again (after the DataSource, members or Items changed).</summary>
         Protected Overridable Sub Refill()
-            If _lock > 0 Then Return
             Dim keep = SelectedIndex
             _rows = New List(Of Object)
             If _dataSource IsNot Nothing Then
@@ -544,6 +543,7 @@ Namespace DevExpress.XtraEditors
             Else
                 _rows.AddRange(Items)
             End If
+            If IsUpdating Then Return
             InnerList.BeginUpdate()
             InnerList.Items.Clear()
             For Each r In _rows
@@ -552,6 +552,13 @@ Namespace DevExpress.XtraEditors
             InnerList.EndUpdate()
             If keep >= 0 AndAlso keep < InnerList.Items.Count AndAlso InnerList.SelectionMode <> SelectionMode.None Then InnerList.SelectedIndex = keep
         End Sub
+
+        ''' <summary>Between BeginUpdate and EndUpdate the rows are read but not yet shown.</summary>
+        Protected ReadOnly Property IsUpdating As Boolean
+            Get
+                Return _lock > 0
+            End Get
+        End Property
 
         Public ReadOnly Property ItemCount As Integer
             Get
@@ -674,6 +681,8 @@ Namespace DevExpress.XtraEditors
         Inherits BaseListBoxControl
 
         Private _updatingChecks As Boolean
+        ''' <summary>The ticks given between BeginUpdate and EndUpdate, by row, shown when the list is filled.</summary>
+        Private ReadOnly _ticksWhileUpdating As New Dictionary(Of Object, Boolean)
 
         Public Sub New()
             MyBase.New(New CheckedListBox())
@@ -709,13 +718,17 @@ Namespace DevExpress.XtraEditors
         Public Property CheckStyle As Object
 
         Protected Overrides Sub Refill()
-            Dim was = Enumerable.Range(0, Checked.Items.Count).Where(Function(i) Checked.GetItemChecked(i)).Select(Function(i) GetItem(i)).ToList()
+            Dim was = Checked.CheckedItems.Cast(Of Entry)().Select(Function(x) x.Row).ToList()
             MyBase.Refill()
+            If IsUpdating Then Return
             _updatingChecks = True
             For i = 0 To ItemCount - 1
                 Dim it = TryCast(GetItem(i), CheckedListBoxItem)
-                Checked.SetItemChecked(i, If(it IsNot Nothing, it.Checked, was.Contains(GetItem(i))))
+                Dim ticked As Boolean
+                If Not _ticksWhileUpdating.TryGetValue(GetItem(i), ticked) Then ticked = was.Contains(GetItem(i))
+                Checked.SetItemChecked(i, If(it IsNot Nothing, it.Checked, ticked))
             Next
+            _ticksWhileUpdating.Clear()
             _updatingChecks = False
         End Sub
 
@@ -732,7 +745,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Public Sub SetItemChecked(index As Integer, value As Boolean)
-            Checked.SetItemChecked(index, value)
+            If IsUpdating Then _ticksWhileUpdating(GetItem(index)) = value Else Checked.SetItemChecked(index, value)
             Dim it = TryCast(GetItem(index), CheckedListBoxItem)
             If it IsNot Nothing Then it.CheckState = If(value, CheckState.Checked, CheckState.Unchecked)
         End Sub

@@ -261,6 +261,10 @@ Namespace DevExpress.XtraTab
                     MyBase.TabPages.Insert(k, shown(k))
                 Next
                 If SelectedTab Is Nothing AndAlso MyBase.TabPages.Count > 0 Then SelectedIndex = 0
+                ' A page re-inserted at the selected index is not shown by the WinForms control itself.
+                For Each p As TabPage In MyBase.TabPages
+                    CType(p, Control).Visible = p Is SelectedTab
+                Next
             Finally
                 _syncing = False
             End Try
