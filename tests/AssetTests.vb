@@ -108,6 +108,45 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub FuelLogListShowsItsLogsUnderAssetTypeAndAssetGroupRowsThatCollapseAndTheAssetPanelExpandsAndCollapsesAll()
+        LoginAsAdministrator()
+        Dim id = NewAsset()
+        Dim type = CStr(Scalar("select m.MachineName from Asset a join Machine m on m.MachineID = a.MachineID where a.IDAsset=@p0", id))
+        For Each reading In {1000D, 1250D}
+            AssetFuelLog.Save(New AssetFuelLog With {.AssetID = id, .FuelDate = New Date(2024, 1, 1).AddDays(reading / 250), .CurrentReading = id + reading, .Litres = 60D}, GlobalApp.UsUserID)
+        Next
+        Using list As New Aldatec.ManageAssetFuelLogForm()
+            list.Show()
+            Application.DoEvents()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvFuelLog")
+            Dim table = Ctl(Of DevExpress.XtraGrid.GridControl)(list, "gcFuelLog").Controls.OfType(Of DataGridView)().First()
+            ' The asset type's group row, then the asset's, then its two logs, newest first.
+            Dim typeRow = Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetVisibleRowHandle(i)).Single(Function(h) view.IsGroupRow(h) AndAlso type.Equals(view.GetRowCellValue(h, "MachineName")))
+            Dim below = Enumerable.Range(view.GetVisibleIndex(typeRow) + 1, 3).Select(Function(i) view.GetVisibleRowHandle(i)).ToList()
+            Assert.True(view.IsGroupRow(below(0)))
+            Assert.Contains(CStr(Scalar("select m.MakeName from Asset a join Make m on m.MakeID = a.MakeID where a.IDAsset=@p0", id)), CStr(view.GetRowCellValue(below(0), "AssetName")))
+            Assert.Equal({id + 1250.0, id + 1000.0}, below.Skip(1).Select(Function(h) CDbl(view.GetDataRow(h)("CurrentReading"))).ToArray())
+            Assert.Equal({CStr(id + 1250), CStr(id + 1000)}, below.Skip(1).Select(Function(h) CStr(table(2, view.GetVisibleIndex(h)).Value)).ToArray())
+            ' A double-click on the type's group row hides its rows.
+            view.FocusedRowHandle = typeRow
+            Run(table, "OnDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+            Application.DoEvents()
+            Assert.Equal(-1, view.GetVisibleIndex(below(0)))
+            Assert.Equal(view.RowCount, table.Rows.Count)
+        End Using
+        Using host As New Form(), panel As New Aldatec.ctrAsset()
+            host.Controls.Add(panel) : host.Show()
+            Run(panel, "LoadAssetType")
+            Run(panel, "LoadAssets")
+            Dim grid = Ctl(Of DevExpress.XtraGrid.GridControl)(panel, "griList")
+            Press(panel, "bbiASCollapseAll")
+            Assert.Empty(GridRows(grid))
+            Press(panel, "bbiASExpandAll")
+            Assert.Contains(GridRows(grid), Function(r) CLng(r("IDAsset")) = id)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AssetPanelTypeFilterOpensInAWindowOfItsOwnWithEveryTypeTicked()
         LoginAsAdministrator()
         NewAsset()

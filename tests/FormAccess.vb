@@ -116,10 +116,10 @@ Public Class FormAccess
                      p(0), Unique("EX"), p(1), p(2), p(3), reading)
     End Function
 
-    ''' <summary>The data rows a grid shows, in its order.</summary>
+    ''' <summary>The data rows a grid shows, in its order (group rows left out).</summary>
     Public Shared Function GridRows(grid As DevExpress.XtraGrid.GridControl) As List(Of DataRow)
         Dim view = DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-        Return Enumerable.Range(0, view.RowCount).Select(Function(h) view.GetDataRow(h)).ToList()
+        Return Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetDataRow(view.GetVisibleRowHandle(i))).Where(Function(r) r IsNot Nothing).ToList()
     End Function
 
     ''' <summary>

@@ -1,7 +1,7 @@
 ' Stand-in for the DevExpress grid views (DevExpress.XtraGrid.Views.Base, not available here).
 ' A ColumnView holds the rows of its grid's DataSource: the list's rows that pass the filters,
-' in sort order. A row handle is a row's place in that order; the focused row and the selected
-' rows are kept here and shown by the grid's DataGridView.
+' in sort order. A row handle is a row's place in that order (a group row's handle is negative);
+' the focused row and the selected rows are kept here and shown by the grid's DataGridView.
 Imports System.ComponentModel
 Imports DevExpress.Data
 Imports DevExpress.XtraGrid.Columns

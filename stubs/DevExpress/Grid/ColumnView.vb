@@ -1,7 +1,7 @@
 ' Stand-in for the DevExpress column view (DevExpress.XtraGrid.Views.Base.ColumnView, not
-' available here): the rows of the grid's DataSource that pass the filters, in sort order, read
-' and written through the columns' field names; the focused and selected rows; editing, layout
-' and export.
+' available here): the rows of the grid's DataSource that pass the filters, in sort order, under
+' the group rows of the grouped columns, read and written through the columns' field names; the
+' focused and selected rows; editing, layout and export.
 Imports System.ComponentModel
 Imports DevExpress.Data
 Imports DevExpress.XtraGrid.Columns
@@ -15,6 +15,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _bindingList As IBindingList
         Private _props As PropertyDescriptorCollection
         Private ReadOnly _rows As New List(Of Integer)
+        Private ReadOnly _groups As New List(Of GroupRow)
+        Private ReadOnly _shown As New List(Of Integer)
+        Private ReadOnly _groupExpanded As New Dictionary(Of String, Boolean)
         Private _rowsDirty As Boolean = True
         Private _focused As Integer = GridControl.InvalidRowHandle
         Private ReadOnly _selected As New SortedSet(Of Integer)
@@ -116,7 +119,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Overridable Sub BestFitColumn(c As GridColumn)
             Dim f = If(GridControl IsNot Nothing, GridControl.Font, Control.DefaultFont)
             Dim w = TextRenderer.MeasureText(c.GetCaption(), f).Width + 20
-            For h = 0 To Math.Min(RowCount, 500) - 1
+            For h = 0 To Math.Min(DataRowCount, 500) - 1
                 w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(h, c), f).Width + 10)
             Next
             c.Width = Math.Max(c.MinWidth, w)
@@ -222,16 +225,18 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _rows.AddRange(sorted)
                 End If
             End If
+            BuildGroups()
             ' The focused row stays on the same data row when it is still shown.
             If focusedItem >= 0 AndAlso _rows.Contains(focusedItem) Then _focused = _rows.IndexOf(focusedItem)
             If _rows.Count = 0 Then
                 _focused = GridControl.InvalidRowHandle
-            ElseIf _focused = GridControl.InvalidRowHandle OrElse _focused < 0 Then
+            ElseIf _focused = GridControl.InvalidRowHandle OrElse _focused < 0 AndAlso GroupRowOf(_focused) Is Nothing Then
                 _focused = 0
             ElseIf _focused >= _rows.Count Then
                 _focused = _rows.Count - 1
             End If
-            _selected.RemoveWhere(Function(h) h >= _rows.Count)
+            _focused = ShownRowOf(_focused)
+            _selected.RemoveWhere(Function(h) Not IsValidRowHandle(h))
             If Not OptionsSelection.MultiSelect OrElse _selected.Count = 0 Then
                 _selected.Clear()
                 If _focused >= 0 Then _selected.Add(_focused)
@@ -275,6 +280,115 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return String.Compare(Convert.ToString(a), Convert.ToString(b), StringComparison.CurrentCultureIgnoreCase)
         End Function
 
+#Region "Groups"
+        ''' <summary>A group row: the data rows FirstRow to LastRow share the value of its column, and
+        ''' those of the group rows above it.</summary>
+        Friend Class GroupRow
+            Public Parent As GroupRow
+            Public Level As Integer
+            Public Column As GridColumn
+            Public Value As Object
+            Public Key As String
+            Public FirstRow As Integer
+            Public LastRow As Integer
+            Public Expanded As Boolean
+        End Class
+
+        ''' <summary>Makes the group rows of the sorted rows (handle -1 is the first, -2 the next, in
+        ''' the order shown) and the list of rows shown. A group stays expanded or collapsed across
+        ''' reloads; a new one is expanded with AutoExpandAllGroups.</summary>
+        Private Sub BuildGroups()
+            _groups.Clear()
+            Dim cols = SortInfo.Take(GroupCountCore).Select(Function(k) k.Column).ToList()
+            Dim open(cols.Count - 1) As GroupRow
+            For h = 0 To _rows.Count - 1
+                Dim changed = False
+                For level = 0 To cols.Count - 1
+                    Dim value = GetListValue(_rows(h), cols(level).FieldName)
+                    If Not changed AndAlso open(level) IsNot Nothing AndAlso CompareValues(open(level).Value, value) = 0 Then Continue For
+                    changed = True
+                    Dim g As New GroupRow With {.Parent = If(level = 0, Nothing, open(level - 1)), .Level = level, .Column = cols(level), .Value = value, .FirstRow = h}
+                    g.Key = If(g.Parent Is Nothing, "", g.Parent.Key & vbNullChar) & g.Column.FieldName & "=" & Convert.ToString(value)
+                    If Not _groupExpanded.TryGetValue(g.Key, g.Expanded) Then g.Expanded = OptionsBehavior.AutoExpandAllGroups
+                    _groups.Add(g)
+                    open(level) = g
+                Next
+                For Each g In open
+                    g.LastRow = h
+                Next
+            Next
+            BuildShownRows()
+        End Sub
+
+        Private Sub BuildShownRows()
+            _shown.Clear()
+            Dim gi = 0
+            Dim inner As GroupRow = Nothing
+            For h = 0 To _rows.Count - 1
+                While gi < _groups.Count AndAlso _groups(gi).FirstRow = h
+                    inner = _groups(gi)
+                    If GroupShown(inner) Then _shown.Add(-1 - gi)
+                    gi += 1
+                End While
+                If inner Is Nothing OrElse inner.Expanded AndAlso GroupShown(inner) Then _shown.Add(h)
+            Next
+        End Sub
+
+        Private Shared Function GroupShown(g As GroupRow) As Boolean
+            Return g.Parent Is Nothing OrElse g.Parent.Expanded AndAlso GroupShown(g.Parent)
+        End Function
+
+        ''' <summary>The group row of a handle, or Nothing for a data row or an invalid handle.</summary>
+        Friend Function GroupRowOf(rowHandle As Integer) As GroupRow
+            EnsureRows()
+            Dim i = -1 - rowHandle
+            Return If(rowHandle < 0 AndAlso i < _groups.Count, _groups(i), Nothing)
+        End Function
+
+        ''' <summary>The row that shows a row: itself, or the outermost collapsed group row around it.</summary>
+        Private Function ShownRowOf(rowHandle As Integer) As Integer
+            Dim shownBy = rowHandle
+            Dim g = GroupRowOf(rowHandle)
+            g = If(g Is Nothing, _groups.LastOrDefault(Function(x) x.FirstRow <= rowHandle AndAlso x.LastRow >= rowHandle), g.Parent)
+            While g IsNot Nothing
+                If Not g.Expanded Then shownBy = -1 - _groups.IndexOf(g)
+                g = g.Parent
+            End While
+            Return shownBy
+        End Function
+
+        ''' <summary>Expands or collapses group rows and shows the rows again; a focused row now hidden
+        ''' gives the focus to the group row that hides it.</summary>
+        Friend Sub SetGroupsExpanded(groups As IEnumerable(Of GroupRow), expanded As Boolean)
+            For Each g In groups
+                g.Expanded = expanded
+                _groupExpanded(g.Key) = expanded
+            Next
+            BuildShownRows()
+            LayoutChanged()
+            SetFocusedRowHandleCore(ShownRowOf(_focused), True)
+        End Sub
+
+        Friend ReadOnly Property GroupRows As List(Of GroupRow)
+            Get
+                EnsureRows()
+                Return _groups
+            End Get
+        End Property
+
+        ''' <summary>The handle of the row shown at a place (0 is the top row), or InvalidRowHandle.</summary>
+        Public Function GetVisibleRowHandle(rowVisibleIndex As Integer) As Integer
+            EnsureRows()
+            Return If(rowVisibleIndex >= 0 AndAlso rowVisibleIndex < _shown.Count, _shown(rowVisibleIndex), GridControl.InvalidRowHandle)
+        End Function
+
+        ''' <summary>The place a row is shown at, or -1 when it is hidden in a collapsed group.</summary>
+        Public Function GetVisibleIndex(rowHandle As Integer) As Integer
+            EnsureRows()
+            Return _shown.IndexOf(rowHandle)
+        End Function
+#End Region
+
         Friend Function FindProperty(fieldName As String) As PropertyDescriptor
             If _props Is Nothing OrElse String.IsNullOrEmpty(fieldName) Then Return Nothing
             Return _props.Find(fieldName, True)
@@ -292,26 +406,28 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return p.GetValue(_list(listIndex))
         End Function
 
-        ''' <summary>The number of rows shown.</summary>
+        ''' <summary>The number of rows shown: group rows and the data rows of expanded groups.</summary>
         Public ReadOnly Property RowCount As Integer
+            Get
+                EnsureRows()
+                Return _shown.Count
+            End Get
+        End Property
+
+        ''' <summary>The number of data rows, also those in collapsed groups: their handles are 0 to DataRowCount - 1.</summary>
+        Public ReadOnly Property DataRowCount As Integer
             Get
                 EnsureRows()
                 Return _rows.Count
             End Get
         End Property
 
-        Public ReadOnly Property DataRowCount As Integer
-            Get
-                Return RowCount
-            End Get
-        End Property
-
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
-            Return rowHandle >= 0 AndAlso rowHandle < RowCount
+            Return IsDataRow(rowHandle) OrElse GroupRowOf(rowHandle) IsNot Nothing
         End Function
 
         Public Function IsDataRow(rowHandle As Integer) As Boolean
-            Return IsValidRowHandle(rowHandle)
+            Return rowHandle >= 0 AndAlso rowHandle < DataRowCount
         End Function
 
         Friend Function GetRowHandle(dataSourceIndex As Integer) As Integer
@@ -322,7 +438,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>The data source item of a row (a DataRowView for a DataTable).</summary>
         Public Function GetRow(rowHandle As Integer) As Object
-            If Not IsValidRowHandle(rowHandle) Then Return Nothing
+            If Not IsDataRow(rowHandle) Then Return Nothing
             Return _list(_rows(rowHandle))
         End Function
 
@@ -340,8 +456,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(rowHandle, column.FieldName)
         End Function
 
+        ''' <summary>A data row's value; for a group row, the value of its group column.</summary>
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
-            If Not IsValidRowHandle(rowHandle) Then Return Nothing
+            Dim g = GroupRowOf(rowHandle)
+            If g IsNot Nothing Then Return If(String.Equals(g.Column.FieldName, fieldName, StringComparison.OrdinalIgnoreCase), g.Value, Nothing)
+            If Not IsDataRow(rowHandle) Then Return Nothing
             Return GetListValue(_rows(rowHandle), fieldName)
         End Function
 
@@ -392,7 +511,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>The first row whose field holds the value, or InvalidRowHandle.</summary>
         Public Function LocateByValue(fieldName As String, value As Object) As Integer
-            For h = 0 To RowCount - 1
+            For h = 0 To DataRowCount - 1
                 Dim v = GetRowCellValue(h, fieldName)
                 If Object.Equals(v, value) OrElse (v IsNot Nothing AndAlso value IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CompareValues(v, value) = 0) Then Return h
             Next
@@ -468,6 +587,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub SetFocusedRowHandleCore(value As Integer, fromCode As Boolean)
             EnsureRows()
             If value <> GridControl.NewItemRowHandle AndAlso Not IsValidRowHandle(value) Then value = If(_rows.Count = 0, GridControl.InvalidRowHandle, Math.Max(0, Math.Min(value, _rows.Count - 1)))
+            ' A row focused inside collapsed groups is shown: the groups are expanded.
+            If ShownRowOf(value) <> value Then SetGroupsExpanded(_groups.Where(Function(g) g.FirstRow <= value AndAlso g.LastRow >= value).ToList(), True)
             If value = _focused Then Return
             Dim old = _focused
             _focused = value
@@ -561,7 +682,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
-            If Not IsValidRowHandle(rowHandle) OrElse column Is Nothing Then Return ""
+            If Not IsDataRow(rowHandle) OrElse column Is Nothing Then Return ""
             Return GetDisplayTextCore(_rows(rowHandle), rowHandle, column)
         End Function
 
@@ -643,7 +764,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim cols = VisibleColumnsList.Where(Function(c) c.OptionsColumn.Printable <> DevExpress.Utils.DefaultBoolean.False).ToList()
             headers = cols.Select(Function(c) c.GetCaption()).ToList()
             Dim r As New List(Of String())
-            For h = 0 To RowCount - 1
+            For h = 0 To DataRowCount - 1
                 Dim hh = h
                 r.Add(cols.Select(Function(c) GetRowCellDisplayText(hh, c)).ToArray())
             Next

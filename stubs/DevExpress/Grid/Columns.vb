@@ -412,7 +412,7 @@ Namespace DevExpress.XtraGrid
         ''' <summary>The value over the rows the view shows now.</summary>
         Public Function Calculate(view As ColumnView) As Object
             Dim vals As New List(Of Object)
-            For h = 0 To view.RowCount - 1
+            For h = 0 To view.DataRowCount - 1
                 Dim v = view.GetRowCellValue(h, FieldName)
                 If v IsNot Nothing AndAlso Not IsDBNull(v) Then vals.Add(v)
             Next

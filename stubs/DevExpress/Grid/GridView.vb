@@ -1,6 +1,6 @@
 ' Stand-in for the DevExpress grid view (DevExpress.XtraGrid.Views.Grid, .ViewInfo and
-' .BandedGrid, not available here): the table view of a GridControl - its view options, the
-' events it raises while the grid paints and edits, and hit testing.
+' .BandedGrid, not available here): the table view of a GridControl - its view options, its group
+' rows expanded and collapsed, the events it raises while the grid paints and edits, and hit testing.
 Imports System.ComponentModel
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
@@ -219,18 +219,41 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
+        ''' <summary>True for a group row: its handle is negative, -1 for the first.</summary>
         Public Function IsGroupRow(rowHandle As Integer) As Boolean
-            Return False
+            Return GroupRowOf(rowHandle) IsNot Nothing
         End Function
 
         Public Sub ExpandAllGroups()
+            SetGroupsExpanded(GroupRows, True)
         End Sub
 
         Public Sub CollapseAllGroups()
+            SetGroupsExpanded(GroupRows, False)
         End Sub
 
         Public Sub ExpandGroupRow(rowHandle As Integer)
+            SetRowExpanded(rowHandle, True)
         End Sub
+
+        Public Function GetRowExpanded(rowHandle As Integer) As Boolean
+            Dim g = GroupRowOf(rowHandle)
+            Return g IsNot Nothing AndAlso g.Expanded
+        End Function
+
+        ''' <summary>Expands or collapses a group row; a data row's handle does nothing.</summary>
+        Public Sub SetRowExpanded(rowHandle As Integer, expanded As Boolean)
+            Dim g = GroupRowOf(rowHandle)
+            If g IsNot Nothing Then SetGroupsExpanded({g}, expanded)
+        End Sub
+
+        ''' <summary>The text of a group row, after GroupFormat: "[-] Asset Type: Loader", indented by its level.</summary>
+        Friend Function GetGroupRowText(rowHandle As Integer) As String
+            Dim g = GroupRowOf(rowHandle)
+            If g Is Nothing Then Return ""
+            Dim text = String.Format(GroupFormat.Replace("[#image]", ""), g.Column.GetCaption(), FormatCellValue(g.Value, g.Column, g.Column.ColumnEdit), "").Trim()
+            Return New String(" "c, 4 * g.Level) & If(g.Expanded, "[-] ", "[+] ") & text
+        End Function
 
         Public Overrides Function GetRowCellRepositoryItem(rowHandle As Integer, column As GridColumn) As DevExpress.XtraEditors.Repository.RepositoryItem
             Dim e As New CustomRowCellEditEventArgs(rowHandle, column, column.ColumnEdit)
@@ -343,7 +366,7 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         End Property
         Public ReadOnly Property InGroupRow As Boolean
             Get
-                Return False
+                Return InRow AndAlso RowHandle < 0 AndAlso RowHandle > DevExpress.XtraGrid.GridControl.AutoFilterRowHandle
             End Get
         End Property
         Public ReadOnly Property IsValid As Boolean
