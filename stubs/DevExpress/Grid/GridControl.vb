@@ -363,8 +363,8 @@ Namespace DevExpress.XtraGrid
                     If Table.Columns.Count > 0 Then
                         Dim checks = v.VisibleColumnsList.Select(Function(c) IsCheckColumn(v, c)).ToArray()
                         Dim rows As New List(Of DataGridViewRow)
-                        For h = 0 To v.RowCount - 1
-                            Dim r As New DataGridViewRow()
+                        For Each h In Enumerable.Range(0, v.RowCount).Select(Function(k) v.GetVisibleRowHandle(k))
+                            Dim r As New DataGridViewRow With {.Tag = h, .ReadOnly = h < 0}
                             r.CreateCells(Table)
                             For i = 0 To checks.Length - 1
                                 r.Cells(i).Value = CellValue(v, h, v.VisibleColumnsList(i), checks(i))
@@ -391,12 +391,13 @@ Namespace DevExpress.XtraGrid
         ''' <summary>Shows a row's values again after one changed.</summary>
         Friend Sub RefreshRow(h As Integer)
             Dim v = View
-            If _dirty OrElse v Is Nothing OrElse h < 0 OrElse h >= Table.Rows.Count OrElse h >= v.RowCount Then Return
+            Dim ri = RowIndexOf(h)
+            If _dirty OrElse v Is Nothing OrElse h < 0 OrElse ri < 0 OrElse ri >= Table.Rows.Count Then Return
             _syncing += 1
             Try
                 For i = 0 To Math.Min(Table.Columns.Count, v.VisibleColumnsList.Count) - 1
                     Dim c = v.VisibleColumnsList(i)
-                    Table.Rows(h).Cells(i).Value = CellValue(v, h, c, TypeOf Table.Columns(i) Is DataGridViewCheckBoxColumn)
+                    Table.Rows(ri).Cells(i).Value = CellValue(v, h, c, TypeOf Table.Columns(i) Is DataGridViewCheckBoxColumn)
                 Next
             Finally
                 _syncing -= 1
@@ -417,8 +418,7 @@ Namespace DevExpress.XtraGrid
         Private Sub ShowFocusCore()
             Dim v = View
             If v Is Nothing OrElse Table.Columns.Count = 0 Then Return
-            Dim h = v.FocusedRowHandle
-            If h = NewItemRowHandle Then h = Table.Rows.Count - 1
+            Dim h = RowIndexOf(v.FocusedRowHandle)
             If h >= 0 AndAlso h < Table.Rows.Count Then
                 Dim ci = If(v.FocusedColumn Is Nothing, -1, v.VisibleColumnsList.IndexOf(v.FocusedColumn))
                 If ci < 0 AndAlso Table.CurrentCell IsNot Nothing Then ci = Table.CurrentCell.ColumnIndex
@@ -452,13 +452,14 @@ Namespace DevExpress.XtraGrid
             If v Is Nothing Then Return
             Dim sel As New HashSet(Of Integer)(v.GetSelectedRows())
             For Each r As DataGridViewRow In Table.Rows
-                Dim s = sel.Contains(r.Index) AndAlso r.Tag Is Nothing
+                Dim s = sel.Contains(CInt(r.Tag))
                 If r.Selected <> s Then r.Selected = s
             Next
         End Sub
 
         Friend Sub MakeRowVisible(h As Integer)
             EnsurePresentation()
+            h = RowIndexOf(h)
             If h < 0 OrElse h >= Table.Rows.Count OrElse Table.Rows(h).Displayed Then Return
             Try
                 Table.FirstDisplayedScrollingRowIndex = h
@@ -537,7 +538,7 @@ Namespace DevExpress.XtraGrid
             If Not Table.Bounds.Contains(pt) Then Return hi
             Dim t = Table.HitTest(pt.X - Table.Left, pt.Y - Table.Top)
             If t.ColumnIndex >= 0 Then hi.Column = TryCast(Table.Columns(t.ColumnIndex).Tag, GridColumn)
-            If t.RowIndex >= 0 Then hi.RowHandle = If(Table.Rows(t.RowIndex).Tag Is Nothing, t.RowIndex, NewItemRowHandle)
+            If t.RowIndex >= 0 Then hi.RowHandle = RowHandleOf(t.RowIndex)
             Select Case t.Type
                 Case DataGridViewHitTestType.Cell : hi.HitTest = DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.RowCell
                 Case DataGridViewHitTestType.RowHeader : hi.HitTest = DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.RowIndicator
@@ -557,12 +558,12 @@ Namespace DevExpress.XtraGrid
         Friend Sub BeginCellEdit(h As Integer, c As GridColumn)
             Dim v = View
             EnsurePresentation()
-            If v Is Nothing OrElse h < 0 OrElse h >= v.RowCount Then Return
+            If v Is Nothing OrElse Not v.IsDataRow(h) Then Return
             If c Is Nothing Then c = v.VisibleColumnsList.FirstOrDefault(Function(x) v.CanEditCell(h, x))
             Dim ci = v.VisibleColumnsList.IndexOf(c)
             If ci < 0 OrElse ci >= Table.Columns.Count OrElse Not v.CanEditCell(h, c) Then Return
             If Not ShowItemEditor(v, h, c) Then
-                Table.CurrentCell = Table(ci, h)
+                Table.CurrentCell = Table(ci, RowIndexOf(h))
                 Table.BeginEdit(True)
             End If
         End Sub
@@ -576,7 +577,7 @@ Namespace DevExpress.XtraGrid
             If ed Is Nothing OrElse ed.GetType() Is GetType(DevExpress.XtraEditors.BaseEdit) Then Return False
             EndCellEdit(True)
             Dim ci = v.VisibleColumnsList.IndexOf(c)
-            ed.Bounds = Table.GetCellDisplayRectangle(ci, h, False)
+            ed.Bounds = Table.GetCellDisplayRectangle(ci, RowIndexOf(h), False)
             ed.EditValue = v.GetRowCellValue(h, c)
             _editor = ed
             _editorRow = h
@@ -642,17 +643,24 @@ Namespace DevExpress.XtraGrid
             v.AddNewRow()
             RefreshPresentation()
             Dim h = v.FocusedRowHandle
-            If h >= 0 AndAlso h < Table.Rows.Count AndAlso columnIndex < Table.Columns.Count Then
-                Table.CurrentCell = Table(columnIndex, h)
+            If h >= 0 AndAlso RowIndexOf(h) >= 0 AndAlso columnIndex < Table.Columns.Count Then
+                Table.CurrentCell = Table(columnIndex, RowIndexOf(h))
                 BeginCellEdit(h, TryCast(Table.Columns(columnIndex).Tag, GridColumn))
             End If
         End Sub
 #End Region
 
 #Region "Table events"
+        ''' <summary>The row handle a table row shows (kept in its Tag).</summary>
         Private Function RowHandleOf(rowIndex As Integer) As Integer
             If rowIndex < 0 OrElse rowIndex >= Table.Rows.Count Then Return InvalidRowHandle
-            Return If(Table.Rows(rowIndex).Tag Is Nothing, rowIndex, NewItemRowHandle)
+            Return CInt(Table.Rows(rowIndex).Tag)
+        End Function
+
+        ''' <summary>The table row that shows a row handle, or -1 (a row in a collapsed group).</summary>
+        Private Function RowIndexOf(h As Integer) As Integer
+            If h = NewItemRowHandle Then Return Table.Rows.Count - 1
+            Return If(View Is Nothing, -1, View.GetVisibleIndex(h))
         End Function
 
         Friend Sub TableCurrentCellChanged()
@@ -667,7 +675,7 @@ Namespace DevExpress.XtraGrid
 
         Friend Sub TableSelectionChanged()
             If _syncing > 0 OrElse View Is Nothing Then Return
-            View.SetSelectionFromGrid(Table.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) r.Tag Is Nothing).Select(Function(r) r.Index))
+            View.SetSelectionFromGrid(Table.SelectedRows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Tag)).Where(Function(h) h >= 0))
         End Sub
 
         Friend Sub TableHeaderClick(e As DataGridViewCellMouseEventArgs)
@@ -708,7 +716,7 @@ Namespace DevExpress.XtraGrid
                 Return
             End If
             Dim c = TryCast(Table.Columns(e.ColumnIndex).Tag, GridColumn)
-            If ShowItemEditor(v, e.RowIndex, c) Then
+            If ShowItemEditor(v, RowHandleOf(e.RowIndex), c) Then
                 e.Cancel = True
             ElseIf Not v.RaiseShowingEditor() Then
                 e.Cancel = True
@@ -786,6 +794,18 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
+        ''' <summary>Draws a group row as its text across the row, highlighted when focused.</summary>
+        Friend Sub TableRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
+            Dim gv = TryCast(_mainView, GridView)
+            Dim h = RowHandleOf(e.RowIndex)
+            If gv Is Nothing OrElse _dirty OrElse Not gv.IsGroupRow(h) Then Return
+            Dim r = Rectangle.FromLTRB(e.RowBounds.Left + If(Table.RowHeadersVisible, Table.RowHeadersWidth, 0), e.RowBounds.Top, e.RowBounds.Right, e.RowBounds.Bottom - 1)
+            Dim focused = h = gv.FocusedRowHandle
+            e.Graphics.FillRectangle(If(focused, SystemBrushes.Highlight, SystemBrushes.Control), r)
+            TextRenderer.DrawText(e.Graphics, gv.GetGroupRowText(h), Table.Font, r, If(focused, SystemColors.HighlightText, SystemColors.ControlText),
+                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
+        End Sub
+
         Private Function MouseArgsOf(e As MouseEventArgs) As DevExpress.Utils.DXMouseEventArgs
             Return New DevExpress.Utils.DXMouseEventArgs(e.Button, e.Clicks, e.X + Table.Left, e.Y + Table.Top, e.Delta)
         End Function
@@ -819,6 +839,9 @@ Namespace DevExpress.XtraGrid
             Dim m = TryCast(e, MouseEventArgs)
             Dim p = PointToClient(MousePosition)
             Dim a As EventArgs = If(m Is Nothing, New DevExpress.Utils.DXMouseEventArgs(MouseButtons.Left, 2, p.X, p.Y, 0), MouseArgsOf(m))
+            ' A double-click on a group row expands or collapses it.
+            Dim gv = TryCast(_mainView, GridView)
+            If gv IsNot Nothing AndAlso gv.IsGroupRow(gv.FocusedRowHandle) Then gv.SetRowExpanded(gv.FocusedRowHandle, Not gv.GetRowExpanded(gv.FocusedRowHandle))
             OnDoubleClick(a)
             If _mainView IsNot Nothing Then _mainView.RaiseDoubleClick(a)
         End Sub
@@ -957,6 +980,11 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
             If Not e.Handled Then _grid.TableCellPainting(e)
+        End Sub
+
+        Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
+            MyBase.OnRowPostPaint(e)
+            _grid.TableRowPostPaint(e)
         End Sub
 
         Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)
