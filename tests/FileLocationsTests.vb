@@ -36,25 +36,37 @@ Public Class SharepointLocationTests
     End Sub
 
     <Fact>
-    Public Sub SharepointConnectedOnTheGeneralSettingsPageIsKeptAsTheAttachmentLocation()
+    Public Sub SharepointConnectedOnTheGeneralSettingsPageIsKeptWithThePageAtOkAndNotAtCancel()
         IO.Directory.CreateDirectory(IO.Path.Combine(hosts.DataDir, "store", "graph.microsoft.com", "sites", "Works"))
         Scalar("update SharepointSetting set RefreshToken = ''")
+        ' The sign-in loads System.Web, whose configuration takes the place of the program's: the
+        ' program's is put back before each Connect.
+        Dim config = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetField("configSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        Dim programConfig = config.GetValue(Nothing)
         Try
-            Using dlg As New Aldatec.ViewSystemSettings()
-                dlg.Show()
-                Dim general = Ctl(Of Object)(dlg, "ctrSettingGeneral1")
-                Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(general, "cboFileLocationTypes").SelectedIndex = 1
-                Ctl(Of Control)(general, "txtSiteName").Text = "Works"
-                Ctl(Of Control)(general, "txtSharepointFolder").Text = "Files"
-                Dim said = Answer(DialogResult.OK)
-                Press(general, "cmdConnectFolder")
-                Assert.Contains("successfully", said.Single())
-                Press(dlg, "cmdOK")
-            End Using
-            Assert.Equal(_365.Attachment.DAL.FileLocations.FileLocationTypes.Sharepoint, SystemSetting.getFirstSetting().FileLocationType)
+            For Each button In {"cmdCancel", "cmdOK"}
+                config.SetValue(Nothing, programConfig)
+                Using dlg As New Aldatec.ViewSystemSettings()
+                    dlg.Show()
+                    Dim general = Ctl(Of Object)(dlg, "ctrSettingGeneral1")
+                    Ctl(Of Control)(general, "txtCompanyName").Text = "Works Pty"
+                    Ctl(Of Control)(general, "txtPhone").Text = "02 9999 0000"
+                    Ctl(Of Control)(general, "txtFax").Text = "02 9999 0001"
+                    Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(general, "cboFileLocationTypes").SelectedIndex = 1
+                    Ctl(Of Control)(general, "txtSiteName").Text = "Works"
+                    Ctl(Of Control)(general, "txtSharepointFolder").Text = "Files"
+                    Dim said = Answer(DialogResult.OK)
+                    Press(general, "cmdConnectFolder")
+                    Assert.Contains("successfully", said.Single())
+                    Press(dlg, button)
+                End Using
+                Dim stored = SystemSetting.getFirstSetting()
+                Assert.Equal(If(button = "cmdOK", _365.Attachment.DAL.FileLocations.FileLocationTypes.Sharepoint, _365.Attachment.DAL.FileLocations.FileLocationTypes.SharedServerFolder), stored.FileLocationType)
+                Assert.Equal(If(button = "cmdOK", "Works Pty", ""), stored.CompanyName)
+            Next
             Assert.Equal("Works", New _365.Attachment.DAL.FileLocations.Sharepoint(TestDatabase.ConnectionString).siteid)
         Finally
-            Scalar("update SystemSetting set FileLocationType = 0")
+            Scalar("update SystemSetting set FileLocationType = 0, CompanyName = '', Phone = NULL, Fax = NULL")
         End Try
     End Sub
 

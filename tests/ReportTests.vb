@@ -193,6 +193,16 @@ Public Class ReportTests
         Dim out = Path.GetTempFileName()
         Run(export, "ExportToCore", out, "txt")
         Assert.Contains("ANALYSED JOB", File.ReadAllText(out).ToUpper())
+        ' Export To XML: the file named in Mono's save dialog, then No to opening it.
+        Dim xml = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
+        OnDialog(Of Form)(Sub(d)
+                              Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Ctl(Of Object)(d, "owner"))
+                              part("fileNameComboBox").Text = xml
+                              Answer(DialogResult.No)
+                              part("openSaveButton").PerformClick()
+                          End Sub)
+        Press(f, "bbiExportToXML")
+        Assert.Contains("<DESCRIPTION>Analysed job</DESCRIPTION>", File.ReadAllText(xml))
 
         memo.Text = "select nothing from NoSuchTable"
         Run(f, "btnRunCommand_Click", f, EventArgs.Empty)

@@ -42,7 +42,6 @@ Public Class Sharepoint
             New SqlParameter("@RefreshToken", SqlDbType.NVarChar) With {.Value = refreshtoken},
             New SqlParameter("@SiteID", SqlDbType.NVarChar) With {.Value = siteid}}
         SqlHelper.ExecuteNonQuery(mConnStr, CommandType.StoredProcedure, "Sharepoint_Save", args)
-        SqlHelper.ExecuteNonQuery(mConnStr, CommandType.Text, "update SystemSetting set FileLocationType = @FileLocationType", New SqlParameter("@FileLocationType", SqlDbType.SmallInt) With {.Value = FileLocationTypes.Sharepoint})
     End Sub
 
     ''' <summary>

@@ -394,7 +394,19 @@ Public Class QueryAnalyzerForm
     End Sub
 
     Private Sub bbiExportToXML_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiExportToXML.ItemClick
+        If (Not gcResult Is Nothing) Then
+            Dim fileName As String = ExportTo.GetFileName( _
+                String.Format("*.{0}", "xml"), _
+                "XML document (*.xml)|*.xml")
 
+            If (String.IsNullOrEmpty(fileName) = False) Then
+                Try
+                    CType(gcResult.DataSource, DataSet).WriteXml(fileName)
+                    ExportTo.OpenExportedFile(fileName)
+                Catch
+                End Try
+            End If
+        End If
     End Sub
 
     Private Sub bbiExportToHTML_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiExportToHTML.ItemClick

@@ -272,7 +272,6 @@ Public Class ctrSettingGeneral
                 If shs.Connect Then
                     shs.save()
                     XtraMessageBox.Show("Connect to sharepoint successfully!", "Connect", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    mIsDirty = False
                     loDisConnect.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 End If
             Catch ex As Exception
