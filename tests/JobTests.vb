@@ -468,4 +468,17 @@ Public Class MainWindowJobAreaTests
         Assert.Equal(JobType.getAll().Rows.Count, byType.ItemLinks.Count)
     End Sub
 
+    <Fact>
+    Public Sub MyViewsListsTheSavedViewsOnceTheGridIsLoaded()
+        Dim name = Unique("Start")
+        Using dialog As New SaveUserViewDialog(MainShared.GetGridLayout(view), -1, FormIDs.Main)
+            dialog.Show()
+            Ctl(Of Control)(dialog, "txtViewName").Text = name
+            Press(dialog, "btnSave")
+        End Using
+        Run(main, "LoadBookingsByBookingTabPageLayout", AldatecMain.JobLayout.CurrentJobs)
+        WaitForLoaders(main)
+        Assert.Contains(name, Ctl(Of DevExpress.XtraBars.BarSubItem)(main, "MyViewsBarSubItem").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item.Caption))
+    End Sub
+
 End Class

@@ -255,6 +255,21 @@ Public Class PMTests
     End Sub
 
     <Fact>
+    Public Sub WorkspaceReloadRefreshesEveryCount()
+        Using dash As New Aldatec.frmDashboard()
+            dash.Show()
+            Application.DoEvents()
+            Job.Save(New Job With {.JobStatusID = 2, .JobPriorityID = 1, .DTSDate = Today, .DTFDate = Today.AddDays(-1), .Description = "Overdue"}, GlobalApp.UsUserID)
+            dash.ReloadMe()
+            Dim docs = Ctl(Of DevExpress.XtraBars.Docking2010.Views.Widget.WidgetView)(dash, "WidgetView1").Documents
+            For Each item In DashboardItem.getDashboardItems()
+                Dim widget = docs.Single(Function(d) CStr(d.Tag) = CStr(item.ItemType)).Control
+                Assert.Equal(String.Format("{0:#,##0}", item.ItemValue), Ctl(Of LabelControl)(widget, "LabelControl1").Text)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NoteAddedThroughTheNotesPanelIsListedForItsDay()
         Dim title = "Yard " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using host As New Form()

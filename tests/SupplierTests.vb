@@ -212,6 +212,18 @@ Public Class OperatorPortfolioTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WindowClosesAfterAClickInThePortfolioList()
+        LoginAsAdministrator()
+        Dim list As New Aldatec.ManageOperatorForm()
+        list.Show()
+        Dim table = Ctl(Of DevExpress.XtraGrid.GridControl)(Ctl(Of Aldatec.ctrPortfolio)(list, "ctrPortfolio1"), "gcPortfolio").Controls.OfType(Of DataGridView)().First()
+        table.Focus()
+        Run(table, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, table.ColumnHeadersHeight + 5, 0))
+        list.Dispose()
+        Assert.True(list.IsDisposed)
+    End Sub
+
 End Class
 
 Public Class SupplierContactTests

@@ -40,6 +40,7 @@ Partial Public Class AldatecMain
     Private Sub LoadBookingsByBookingTabPageLayout(ByVal layout As JobLayout)
         SetTabPageLayout(layout)
         GetJobs(JobDataSetType.CurrentJobs)
+        LoadMyViews()
     End Sub
 
     ''' <summary>

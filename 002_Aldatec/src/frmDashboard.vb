@@ -47,7 +47,7 @@ Public Class frmDashboard
             WidgetView1.BeginUpdate()
             m_DashboardItems = DashboardItem.getDashboardItems
 
-            For Each tmpWidgetDoc In StackGroup1.Items
+            For Each tmpWidgetDoc In WidgetView1.Documents
                 ' The workspace control is not a ctrWidget, so the cast below must never see it.
                 If Not (tmpWidgetDoc Is Me.docWorkSpace) Then
                     Dim passedWidget As Integer = CType(tmpWidgetDoc.Tag, Integer)

@@ -62,8 +62,9 @@ Namespace Global.Allocate365.Library
         Inherits DevExpress.XtraTab.XtraTabPage
         Public Sub New()
         End Sub
+        ' A tab page belongs to its tab control's controls only: in the form's components, the
+        ' form's Dispose would dispose it before its tab control.
         Public Sub New(container As System.ComponentModel.IContainer)
-            If container IsNot Nothing Then container.Add(Me)
         End Sub
         Public Property TranslationName As String = ""
     End Class
