@@ -600,6 +600,13 @@ CREATE TABLE IF NOT EXISTS `Store` (
   `UpdatedBy` INT NULL,
   `DateModified` DATETIME NULL
 );
+-- A store that stock or job inventory rows use is not deleted: the delete fails with an error.
+DELIMITER //
+CREATE OR REPLACE TRIGGER `Store_InUse` BEFORE DELETE ON `Store` FOR EACH ROW
+IF EXISTS (SELECT 1 FROM `InvStock` WHERE `StoreID` = OLD.`StoreID`) OR EXISTS (SELECT 1 FROM `JobInventory` WHERE `StoreID` = OLD.`StoreID`) THEN
+  SIGNAL SQLSTATE '23000' SET MESSAGE_TEXT = 'The store is used by stock or job inventory rows.';
+END IF//
+DELIMITER ;
 CREATE TABLE IF NOT EXISTS `Tax` (
   `TaxID` BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `TaxCode` VARCHAR(20) NULL,

@@ -31,6 +31,8 @@ Public Class InventoryTests
             Press(dlg, "btnAddEdit")
             Assert.True(dlg.CurrentInventoryItemAdded)
             itemID = CInt(dlg.CurrentInventoryItem.InventoryItemID)
+            Dim tabs = Ctl(Of Control)(dlg, "LayoutControl1").Controls.OfType(Of TabControl)().Single()
+            Assert.Equal({"Details", "Stores", "Suppliers", "Assets", "Jobs"}, tabs.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text))
         End Using
         Dim storeID = NewID("insert into Store (StoreCode, StoreDescription, Active) values (@p0, 'Depot', 1)", Unique("S"))
         InvStock.save(New InvStock With {.InventoryItemID = itemID, .StoreID = storeID, .StockQuantity = 3}, 1)
@@ -186,6 +188,7 @@ Public Class InventoryTests
             Dim cases = {Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddInventoryType", fill("btnAdd", {"txtCode", "txtDescription"}), "lueInventoryItemTypes", "select InventoryTypeID from InventoryType where Code=@p0"),
                          Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddUOM", fill("btnAdd", {"txtCode", "txtDescription"}), "lueUOMs", "select MeasureUnitID from MeasureUnit where MeasureUnitCode=@p0"),
                          Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddManufacturer", fill("btnAdd", {"txtName"}), "lueManufacturer", "select ManufacturerID from Manufacturer where ManufacturerName=@p0"),
+                         Tuple.Create(Of Form, String, Action(Of Form), String, String)(item, "btnAddTax", fill("btnAdd", {"txtCode", "txtDescription"}), "cboTax", "select TaxID from Tax where TaxCode=@p0"),
                          Tuple.Create(Of Form, String, Action(Of Form), String, String)(stock, "btnAddStore", fill("btnAdd", {"txtCode", "txtDescription"}), "lueStores", "select StoreID from Store where StoreCode=@p0"),
                          Tuple.Create(Of Form, String, Action(Of Form), String, String)(supplier, "btnAddSupplier", fill("btnAddEdit", {"txtLastName"}), "lueSupplier", "select SupplierID from Supplier where Name=@p0")}
             For Each c In cases
@@ -193,6 +196,27 @@ Public Class InventoryTests
                 OnDialog(c.Item3)
                 Press(c.Item1, c.Item2)
                 Assert.Equal(CInt(Scalar(c.Item5, code)), CInt(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(c.Item1, c.Item4).EditValue))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StoreUsedByStockOrAJobIsRefusedOnDelete()
+        LoginAsAdministrator()
+        Dim itemID = NewItem()
+        Dim withStock = NewID("insert into Store (StoreCode, StoreDescription, Active) values (@p0, 'Van', 1)", Unique("V"))
+        Dim withJob = NewID("insert into Store (StoreCode, StoreDescription, Active) values (@p0, 'Depot', 1)", Unique("D"))
+        InvStock.save(New InvStock With {.InventoryItemID = itemID, .StoreID = withStock, .StockQuantity = 6}, 1)
+        JobInventory.save(New JobInventory(Nothing) With {.JobID = CInt(NewJob(2, Today)), .InventoryItemID = itemID, .StoreID = withJob}, GlobalApp.UsUserID)
+        Using list As New Aldatec.ManageStoreForm()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvStore")
+            For Each storeID In {withStock, withJob}
+                view.FocusedRowHandle = view.LocateByValue("StoreID", storeID)
+                Dim shown = Answer(DialogResult.Yes, DialogResult.OK)
+                Press(list, "bbiDelete")
+                Assert.Contains("deleting selected store", shown(1))
+                Assert.Equal(1L, CLng(Scalar("select count(*) from Store where StoreID=@p0", storeID)))
             Next
         End Using
     End Sub

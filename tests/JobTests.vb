@@ -36,6 +36,23 @@ Public Class JobTabTests
     End Sub
 
     <Fact>
+    Public Sub EditedInstructionKeepsItsCosts()
+        Dim jobId = CInt(NewJob(2, Today))
+        JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect", .DateDueStart = Today, .TimeDueStart = Today.AddHours(8), .EstCost = 120, .ActCost = 95}, GlobalApp.UsUserID)
+        Using ctr As New ctrJobInstruction()
+            ctr.InitMe(jobId, False)
+            OnDialog(Of AddEditJobInstruction)(Sub(f)
+                                                   Ctl(Of Control)(f, "txtDescription").Text = "Inspect hoses"
+                                                   Press(f, "btnAddEdit")
+                                               End Sub)
+            Press(ctr, "bbiEditJobInstruction")
+        End Using
+        Dim saved = JobInstruction.getByJobID(jobId).Single()
+        Assert.Equal("Inspect hoses", saved.Description)
+        Assert.Equal({120D, 95D}, {saved.EstCost.Value, saved.ActCost.Value})
+    End Sub
+
+    <Fact>
     Public Sub InstructionsSavedAsTemplateAreLoadedIntoAnotherJobAfterItsOwn()
         Dim name = Unique("Service")
         Dim source = CInt(NewJob(2, Today))

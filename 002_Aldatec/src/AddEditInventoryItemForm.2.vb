@@ -251,16 +251,15 @@ Partial Public Class AddEditInventoryItemForm
     End Sub
 
     ''' <summary>
-    ''' Hides the store, supplier and job tabs when isEnabled is False; any error is ignored.
+    ''' Shows the store, supplier and job tabs when isEnabled is True and hides them when False;
+    ''' any error is ignored.
     ''' </summary>
     Private Sub EnableOrDisableTabs(ByVal isEnabled As Boolean)
         Try
-            If Not isEnabled Then
-                Me.tabStore.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
-                Me.tabSupplier.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
-                Me.tabJob.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
-
-            End If
+            Dim visibility = If(isEnabled, DevExpress.XtraLayout.Utils.LayoutVisibility.Always, DevExpress.XtraLayout.Utils.LayoutVisibility.Never)
+            Me.tabStore.Visibility = visibility
+            Me.tabSupplier.Visibility = visibility
+            Me.tabJob.Visibility = visibility
         Catch ex As Exception
 
         End Try

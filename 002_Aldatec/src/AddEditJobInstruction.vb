@@ -389,6 +389,9 @@ Public Class AddEditJobInstruction
                                 timeJobFinished.EditValue = m_jobInstructionInfo.TimeFinished.Value
                             End If
                         End If
+
+                        spEstCost.EditValue = m_jobInstructionInfo.EstCost
+                        spActCost.EditValue = m_jobInstructionInfo.ActCost
                     End If
 
                     ' Edit permission is checked only here, after the fields are filled. Add mode

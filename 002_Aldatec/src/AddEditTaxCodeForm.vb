@@ -46,6 +46,7 @@ Public Class AddEditTaxCodeForm
                 XtraMessageBox.Show("There was an error when inserting the tax code.", "Add tax code", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
+            Me.m_taxInfo.TaxID = id
 
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
