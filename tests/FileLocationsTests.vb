@@ -43,6 +43,7 @@ Public Class SharepointLocationTests
         ' program's is put back before each Connect.
         Dim config = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetField("configSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
         Dim programConfig = config.GetValue(Nothing)
+        Dim before = SystemSetting.getFirstSetting()
         Try
             For Each button In {"cmdCancel", "cmdOK"}
                 config.SetValue(Nothing, programConfig)
@@ -61,12 +62,12 @@ Public Class SharepointLocationTests
                     Press(dlg, button)
                 End Using
                 Dim stored = SystemSetting.getFirstSetting()
-                Assert.Equal(If(button = "cmdOK", _365.Attachment.DAL.FileLocations.FileLocationTypes.Sharepoint, _365.Attachment.DAL.FileLocations.FileLocationTypes.SharedServerFolder), stored.FileLocationType)
-                Assert.Equal(If(button = "cmdOK", "Works Pty", ""), stored.CompanyName)
+                Assert.Equal(If(button = "cmdOK", _365.Attachment.DAL.FileLocations.FileLocationTypes.Sharepoint, before.FileLocationType), stored.FileLocationType)
+                Assert.Equal(If(button = "cmdOK", "Works Pty", before.CompanyName), stored.CompanyName)
             Next
             Assert.Equal("Works", New _365.Attachment.DAL.FileLocations.Sharepoint(TestDatabase.ConnectionString).siteid)
         Finally
-            Scalar("update SystemSetting set FileLocationType = 0, CompanyName = '', Phone = NULL, Fax = NULL")
+            Scalar("update SystemSetting set FileLocationType = " & CInt(before.FileLocationType) & ", CompanyName = '" & before.CompanyName & "', Phone = NULL, Fax = NULL")
         End Try
     End Sub
 
