@@ -391,8 +391,8 @@ Public Class JobTypeAndTemplateTests
 End Class
 
 ' Jobs 7-11 and 19-21 on the main window as it is shown: the job area uncovered, the detail panel
-' at its designed height with its editors, a right-click that keeps the selected jobs and the quick
-' filter menus. The window is shown behind the licence check: its load handler is taken off and
+' at its designed height with its editors, a right-click that keeps the selected jobs, the record
+' counter, deleting selected jobs and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
 ' the steps of its load run here, as in MainWindowTests.
 Public Class MainWindowJobAreaTests
     Inherits FormAccess
@@ -457,6 +457,24 @@ Public Class MainWindowJobAreaTests
         Run(table, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, row.X + row.Width \ 2, row.Y + row.Height \ 2, 0))
         Ctl(Of DevExpress.XtraBars.PopupMenu)(main, "BookingGridPopupMenu").ClosePopup()
         Assert.Equal({0, 1}, view.GetSelectedRows().OrderBy(Function(h) h).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub RecordCounterCountsTheJobsNotTheirStatusGroups()
+        Assert.Equal("1 of " & GridRows(main.CurrentGrid).Count & " jobs in list", main.CurrentGrid.Controls.OfType(Of Label)().Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeletedJobsLeaveTheSelectionAndNoOtherJobIsSelected()
+        Dim ids = {NewJob(2, Today), NewJob(2, Today), NewJob(2, Today), NewJob(2, Today)}
+        Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
+        WaitForLoaders(main)
+        view.FocusedRowHandle = view.LocateByValue("JobID", CInt(ids(2)))
+        view.SelectRow(view.LocateByValue("JobID", CInt(ids(0))))
+        Answer(DialogResult.Yes)
+        Run(main, "DeleteJob", main.CurrentGrid)
+        Assert.Empty(GridRows(main.CurrentGrid).Where(Function(r) {ids(0), ids(2)}.Contains(CLng(r("JobID")))))
+        Assert.Equal({view.FocusedRowHandle}, view.GetSelectedRows())
     End Sub
 
     <Fact>

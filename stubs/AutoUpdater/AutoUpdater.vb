@@ -89,7 +89,12 @@ Namespace AutoUpdaterDotNET
                 If frm.ShowDialog() <> DialogResult.OK Then Return
             End Using
             Try
-                Process.Start(url)
+                Try
+                    Process.Start(url)
+                Catch ex As ComponentModel.Win32Exception
+                    ' Where shell execution can't open an address (Mono), xdg-open does.
+                    Process.Start(New ProcessStartInfo("xdg-open", """" & url & """") With {.UseShellExecute = False})
+                End Try
             Catch ex As Exception
                 MessageBox.Show("The update could not be opened: " & url & Environment.NewLine & ex.Message, "Update", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

@@ -179,6 +179,20 @@ Namespace DevExpress.XtraGrid.Views.Base
                e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then
                 _props = ListBindingHelper.GetListItemProperties(_list)
             End If
+            ' A deleted row leaves the selection; the rows below it move up a handle.
+            If e.ListChangedType = ListChangedType.ItemDeleted Then
+                Dim d = _rows.IndexOf(e.NewIndex)
+                If d >= 0 Then
+                    Dim kept = _selected.Where(Function(h) h <> d).Select(Function(h) If(h > d, h - 1, h)).ToList()
+                    _selected.Clear()
+                    _selected.UnionWith(kept)
+                    If _focused > d Then _focused -= 1
+                    _rows.RemoveAt(d)
+                End If
+                For i = 0 To _rows.Count - 1
+                    If _rows(i) > e.NewIndex Then _rows(i) -= 1
+                Next
+            End If
             ' Rows are read again when next asked for, or when the grid next shows them, so that
             ' filling a bound table row by row reads it once.
             _rowsDirty = True

@@ -339,6 +339,8 @@ Namespace DevExpress.XtraGrid
                         dc.SortMode = DataGridViewColumnSortMode.Programmatic
                         dc.ReadOnly = Not v.CanEditCell(0, c)
                         dc.Resizable = If(c.OptionsColumn.FixedWidth OrElse Not c.OptionsColumn.AllowSize, DataGridViewTriState.False, DataGridViewTriState.True)
+                        ' A grouped column shows only in its group rows, unless ShowGroupedColumns (banded views keep it).
+                        dc.Visible = gv Is Nothing OrElse gv.OptionsView.ShowGroupedColumns OrElse TypeOf gv Is DevExpress.XtraGrid.Views.BandedGrid.BandedGridView OrElse c.GroupIndex < 0
                         Select Case c.AppearanceCell.TextOptions.HAlignment
                             Case DevExpress.Utils.HorzAlignment.Center : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                             Case DevExpress.Utils.HorzAlignment.Far : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -423,6 +425,7 @@ Namespace DevExpress.XtraGrid
                 Dim ci = If(v.FocusedColumn Is Nothing, -1, v.VisibleColumnsList.IndexOf(v.FocusedColumn))
                 If ci < 0 AndAlso Table.CurrentCell IsNot Nothing Then ci = Table.CurrentCell.ColumnIndex
                 ci = Math.Max(0, Math.Min(ci, Table.Columns.Count - 1))
+                If Not Table.Columns(ci).Visible Then ci = Table.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).Select(Function(x) x.Index).DefaultIfEmpty(ci).First()
                 Try
                     If Table.CurrentCell Is Nothing OrElse Table.CurrentCell.RowIndex <> h OrElse Table.CurrentCell.ColumnIndex <> ci Then Table.CurrentCell = Table(ci, h)
                 Catch ex As InvalidOperationException
@@ -483,7 +486,7 @@ Namespace DevExpress.XtraGrid
             If _useNavigator AndAlso v IsNot Nothing Then
                 Dim fmt = EmbeddedNavigator.TextStringFormat
                 If fmt = "" Then fmt = DevExpress.XtraGrid.Localization.GridLocalizer.Active.GetLocalizedString(DevExpress.XtraGrid.Localization.GridStringId.NavigatorTextStringFormat)
-                parts.Add(String.Format(fmt, Math.Max(v.FocusedRowHandle, -1) + 1, v.RowCount))
+                parts.Add(String.Format(fmt, Math.Max(v.FocusedRowHandle, -1) + 1, v.DataRowCount))
             End If
             Dim gv = TryCast(_mainView, GridView)
             If gv IsNot Nothing AndAlso gv.OptionsView.ShowFooter Then
@@ -785,7 +788,7 @@ Namespace DevExpress.XtraGrid
             Dim cell = DirectCast(d.Cell, DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo)
             If a.Options.UseBackColor Then e.CellStyle.BackColor = a.BackColor
             If cell.CellValueRect <> cell.Bounds AndAlso TypeOf Table.Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn Then
-                e.PaintBackground(e.ClipBounds, (e.State And DataGridViewElementStates.Selected) <> 0)
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.SelectionBackground)
                 Dim selected = (e.State And DataGridViewElementStates.Selected) <> 0
                 TextRenderer.DrawText(e.Graphics, d.DisplayText, e.CellStyle.Font, cell.CellValueRect,
                                       If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
