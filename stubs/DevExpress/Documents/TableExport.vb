@@ -181,10 +181,10 @@ Namespace DevExpress.XtraPrinting
             If grid Is Nothing Then Return False
             Dim cols = grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(col) col.Visible).OrderBy(Function(col) col.DisplayIndex).ToList()
             headers = cols.Select(Function(col) col.HeaderText).ToList()
-            ' A group row of a grid control is written with its group text.
+            ' A group row of a grid control is written with its group text, without the drawn expander.
             Dim gv = TryCast(TryCast(grid.Parent, DevExpress.XtraGrid.GridControl)?.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             rows = grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Visible).
-                Select(Function(r) If(gv IsNot Nothing AndAlso TypeOf r.Tag Is Integer AndAlso gv.IsGroupRow(CInt(r.Tag)), {gv.GetGroupRowText(CInt(r.Tag))},
+                Select(Function(r) If(gv IsNot Nothing AndAlso TypeOf r.Tag Is Integer AndAlso gv.IsGroupRow(CInt(r.Tag)), {Text.RegularExpressions.Regex.Replace(gv.GetGroupRowText(CInt(r.Tag)), "^( *)\[[-+]\] ", "$1")},
                                       cols.Select(Function(col) Convert.ToString(r.Cells(col.Index).FormattedValue)).ToArray())).ToList()
             Return True
         End Function
