@@ -184,7 +184,7 @@ Namespace DevExpress.XtraPrinting
             ' A group row of a grid control is written with its group text, without the drawn expander.
             Dim gv = TryCast(TryCast(grid.Parent, DevExpress.XtraGrid.GridControl)?.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             rows = grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Visible).
-                Select(Function(r) If(gv IsNot Nothing AndAlso TypeOf r.Tag Is Integer AndAlso gv.IsGroupRow(CInt(r.Tag)), {Text.RegularExpressions.Regex.Replace(gv.GetGroupRowText(CInt(r.Tag)), "^( *)\[[-+]\] ", "$1")},
+                Select(Function(r) If(gv IsNot Nothing AndAlso TypeOf r.Tag Is Integer AndAlso gv.IsGroupRow(CInt(r.Tag)), {gv.GetGroupRowText(CInt(r.Tag), False)},
                                       cols.Select(Function(col) Convert.ToString(r.Cells(col.Index).FormattedValue)).ToArray())).ToList()
             Return True
         End Function

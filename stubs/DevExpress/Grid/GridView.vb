@@ -247,12 +247,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If g IsNot Nothing Then SetGroupsExpanded({g}, expanded)
         End Sub
 
-        ''' <summary>The text of a group row, after GroupFormat: "[-] Asset Type: Loader", indented by its level.</summary>
-        Friend Function GetGroupRowText(rowHandle As Integer) As String
+        ''' <summary>The text of a group row, after GroupFormat: "[-] Asset Type: Loader", indented by its level;
+        ''' without the drawn expander when withExpander is False.</summary>
+        Friend Function GetGroupRowText(rowHandle As Integer, Optional withExpander As Boolean = True) As String
             Dim g = GroupRowOf(rowHandle)
             If g Is Nothing Then Return ""
             Dim text = String.Format(GroupFormat.Replace("[#image]", ""), g.Column.GetCaption(), FormatCellValue(g.Value, g.Column, g.Column.ColumnEdit), "").Trim()
-            Return New String(" "c, 4 * g.Level) & If(g.Expanded, "[-] ", "[+] ") & text
+            Return New String(" "c, 4 * g.Level) & If(Not withExpander, "", If(g.Expanded, "[-] ", "[+] ")) & text
         End Function
 
         Public Overrides Function GetRowCellRepositoryItem(rowHandle As Integer, column As GridColumn) As DevExpress.XtraEditors.Repository.RepositoryItem
