@@ -67,7 +67,7 @@ Public Class SharepointLocationTests
             Next
             Assert.Equal("Works", New _365.Attachment.DAL.FileLocations.Sharepoint(TestDatabase.ConnectionString).siteid)
         Finally
-            Scalar("update SystemSetting set FileLocationType = " & CInt(before.FileLocationType) & ", CompanyName = '" & before.CompanyName & "', Phone = NULL, Fax = NULL")
+            Scalar("update SystemSetting set FileLocationType = @p0, CompanyName = @p1, Phone = NULL, Fax = NULL", CInt(before.FileLocationType), If(before.CompanyName, ""))
         End Try
     End Sub
 
