@@ -252,13 +252,14 @@ BEGIN
 END//
 
 -- A job made from an alert: the schedule's job type, status, priority, duration and description,
--- with its instructions, inventory and labour; the alert then leaves the alert list.
+-- with its instructions, inventory and labour; the alert then leaves the alert list. The job is
+-- added and updated by the system (user 0, no user), so the job form shows no added/updated caption.
 CREATE OR REPLACE PROCEDURE `spCreateJobFromAlert`(IN p_PMAlertId BIGINT, IN p_DTSDate DATETIME, IN p_DTSTime DATETIME, IN p_DTFDate DATETIME, IN p_DTFTime DATETIME)
 BEGIN
   DECLARE v_job BIGINT;
-  INSERT INTO Job (IDAsset, JobTypeId, JobStatusID, JobPriorityID, Description, EstDuration, DTSDate, DTSTime, DTFDate, DTFTime, PMAlertId, TimeOfJobReading, SupplierID, IsArchived, DateAdded, DateUpdated)
+  INSERT INTO Job (IDAsset, JobTypeId, JobStatusID, JobPriorityID, Description, EstDuration, DTSDate, DTSTime, DTFDate, DTFTime, PMAlertId, TimeOfJobReading, SupplierID, IsArchived, AddedBy, UpdatedBy, DateAdded, DateUpdated)
   SELECT al.IDAsset, s.JobTypeID, s.JobStatusID, s.JobPriorityID, CONCAT(s.PMName, IF(IFNULL(s.Description, '') = '', '', CONCAT('\n', s.Description))), s.EstDuration,
-    p_DTSDate, p_DTSTime, p_DTFDate, p_DTFTime, al.PMAlertId, a.Reading, a.SupplierID, 0, NOW(), NOW()
+    p_DTSDate, p_DTSTime, p_DTFDate, p_DTFTime, al.PMAlertId, a.Reading, a.SupplierID, 0, 0, 0, NOW(), NOW()
   FROM PMAlert al INNER JOIN PMSchedule s ON s.PMScheduleID = al.PMScheduleID LEFT JOIN Asset a ON a.IDAsset = al.IDAsset WHERE al.PMAlertId = p_PMAlertId;
   IF ROW_COUNT() > 0 THEN
     SET v_job = LAST_INSERT_ID();

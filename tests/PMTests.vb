@@ -199,6 +199,38 @@ Public Class PMTests
     End Sub
 
     <Fact>
+    Public Sub JobCreatedFromAnAlertOpensInTheJobFormWithItsSupplier()
+        Dim asset = NewAsset(0)
+        NewSchedule(asset, 1, 1, 2, 1, Today)
+        PMScheduleAlert.CreateAlerts()
+        Dim alert = OpenAlert(asset).Value
+        Using host As New Form()
+            Dim panel = AlertPanel(host)
+            FocusAlert(panel, alert)
+            OnDialog(Of Aldatec.frmCreateJobFromAlert)(Sub(f) Press(f, "btnAddUpdate"))
+            Press(panel, "cmdCreateJob")
+        End Using
+        Dim job = CInt(Scalar("select JobID from Job where PMAlertId=@p", P("@p", alert)))
+        Dim supplier = Scalar("select s.Name from Asset a inner join Supplier s on s.SupplierID = a.SupplierID where a.IDAsset=@a", P("@a", asset))
+        Dim boxes As New List(Of String)
+        Using f As New Aldatec.frmJob(job, Aldatec.frmJob.Operation.Edit)
+            Dim cbo = Ctl(Of LookUpEdit)(f, "cboSupplier")
+            Using OnDialog(Of Form)(Sub(d)
+                                        boxes.Add(d.Text)
+                                        d.DialogResult = DialogResult.OK
+                                    End Sub)
+                f.Show()
+                Dim wait = Stopwatch.StartNew()
+                While cbo.EditValue Is Nothing AndAlso boxes.Count = 0 AndAlso wait.ElapsedMilliseconds < 10000
+                    Application.DoEvents()
+                End While
+            End Using
+            Assert.Empty(boxes)
+            Assert.Equal(supplier, cbo.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AlertDismissedWithAReasonIsRemovedWithIt()
         Dim asset = NewAsset(0)
         NewSchedule(asset, 1, 1, 2, 1, Today)
