@@ -276,12 +276,17 @@ Namespace DevExpress.XtraLayout
                 Select Case loc
                     Case Locations.Top, Locations.Bottom
                         If dist < 0 Then dist = 3
-                        ctl = New Rectangle(inner.X, inner.Y, inner.Width, Math.Max(0, inner.Height - th - dist))
+                        ' In an item too short for both, its padding and then the caption's room give way before the
+                        ' control goes below its designed height or one line of its text (a text box's: font + 7).
+                        Dim need = If(_control Is Nothing, 0, Math.Min(_design.Height, _control.Font.Height + 7))
+                        If inner.Height < th + dist + need Then inner = New Rectangle(inner.X, r.Y, inner.Width, r.Height)
+                        Dim capH = Math.Max(0, Math.Min(th + dist, inner.Height - need))
+                        ctl = New Rectangle(inner.X, inner.Y, inner.Width, inner.Height - capH)
                         If loc = Locations.Top Then
-                            ctl.Y += th + dist
-                            ShowCaption(New Rectangle(inner.X, inner.Y, inner.Width, th + dist), ContentAlignment.BottomLeft)
+                            ctl.Y += capH
+                            ShowCaption(New Rectangle(inner.X, inner.Y, inner.Width, capH), ContentAlignment.BottomLeft)
                         Else
-                            ShowCaption(New Rectangle(inner.X, ctl.Bottom, inner.Width, th + dist), ContentAlignment.TopLeft)
+                            ShowCaption(New Rectangle(inner.X, ctl.Bottom, inner.Width, capH), ContentAlignment.TopLeft)
                         End If
                     Case Else
                         If dist < 0 Then dist = 5
