@@ -796,8 +796,17 @@ Namespace DevExpress.XtraEditors
     Public Class PopupBaseEdit
         Inherits ButtonEdit
 
-        Private _dropDown As ToolStripDropDown
+        Private _dropDown As PopupDropDown
         Private _closing As Boolean
+
+        ''' <summary>The popup's window. Under Mono, Close alone leaves the message loop sending the keys to it
+        ''' (and, once disposed, failing at the next click or modal dialog); it is closed as Escape closes it.</summary>
+        Private Class PopupDropDown
+            Inherits ToolStripDropDown
+            Public Sub CloseAndRelease()
+                If Not ProcessDialogKey(Keys.Escape) Then Close()
+            End Sub
+        End Class
 
         Public Sub New()
             AddHandler MaskBox.KeyDown, AddressOf PopupKeyDown
@@ -870,9 +879,16 @@ Namespace DevExpress.XtraEditors
             Dim size = CalcPopupSize(content)
             content.Size = size
             Dim host As New ToolStripControlHost(content) With {.AutoSize = False, .Margin = Padding.Empty, .Padding = Padding.Empty, .Size = size}
-            _dropDown = New ToolStripDropDown() With {.AutoSize = False, .Padding = Padding.Empty, .Margin = Padding.Empty, .Size = New Size(size.Width + 2, size.Height + 2)}
+            _dropDown = New PopupDropDown() With {.AutoSize = False, .Padding = Padding.Empty, .Margin = Padding.Empty, .Size = New Size(size.Width + 2, size.Height + 2)}
             _dropDown.Items.Add(host)
             AddHandler _dropDown.Closed, AddressOf DropDownClosed
+            ' The popup closes with the editor's form.
+            Dim form = FindForm()
+            If form IsNot Nothing Then
+                Dim formHidden As EventHandler = Sub(s, e) If Not form.Visible Then ClosePopupCore(False, EditValue, PopupCloseMode.Immediate)
+                AddHandler form.VisibleChanged, formHidden
+                AddHandler _dropDown.Closed, Sub(s, e) RemoveHandler form.VisibleChanged, formHidden
+            End If
             _dropDown.Show(Me, New Point(0, Height))
             RaiseEvent Popup(Me, EventArgs.Empty)
             Properties.RaisePopup(Me, EventArgs.Empty)
@@ -904,7 +920,7 @@ Namespace DevExpress.XtraEditors
             _dropDown = Nothing
             Try
                 RemoveHandler dd.Closed, AddressOf DropDownClosed
-                dd.Close()
+                dd.CloseAndRelease()
                 dd.Dispose()
             Finally
                 _closing = False
@@ -952,13 +968,15 @@ Namespace DevExpress.XtraEditors
 
         Private Sub BoxMouseDown(sender As Object, e As MouseEventArgs)
             If Properties.ReadOnly OrElse e.Button <> MouseButtons.Left Then Return
-            If Properties.TextEditStyle = TextEditStyles.DisableTextEditor OrElse Properties.ImmediatePopup Then
+            If Properties.TextEditStyle <> TextEditStyles.Standard OrElse Properties.ImmediatePopup Then
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
             End If
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso _dropDown IsNot Nothing Then
+                RemoveHandler _dropDown.Closed, AddressOf DropDownClosed
+                _dropDown.CloseAndRelease()
                 _dropDown.Dispose()
                 _dropDown = Nothing
             End If
@@ -969,21 +987,32 @@ Namespace DevExpress.XtraEditors
         Protected Function CreatePopupListView(columns As IList(Of String), showHeader As Boolean,
                                                  rows As IList(Of String()), selectedIndex As Integer,
                                                  onChoose As Action(Of Integer)) As ListView
-            Dim lv As New ListView() With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False,
-                                           .HeaderStyle = If(showHeader, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)}
+            Dim rowsShown = Math.Max(1, Math.Min(Math.Max(Properties.DropDownRows, 1), Math.Max(rows.Count, 1)))
+            ' Without a header, Mono shows a horizontal scroll bar with the vertical one: a list that scrolls keeps its header.
+            Dim lv As New ListView() With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False, .Font = Font,
+                                           .HeaderStyle = If(showHeader OrElse rows.Count > rowsShown, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)}
             For Each c In columns
                 lv.Columns.Add(c, Math.Max(60, Width \ Math.Max(1, columns.Count)))
             Next
             For Each r In rows
                 lv.Items.Add(New ListViewItem(r))
             Next
+            ' Sized from its first row, in the editor's font (the drop-down would give it its own larger one).
+            Dim first = If(lv.Items.Count > 0, lv.GetItemRect(0), New Rectangle(0, 0, 0, lv.Font.Height + 3))
+            lv.Size = New Size(Math.Max(Width, 60 * columns.Count), first.Top + rowsShown * first.Height + lv.Height - lv.ClientSize.Height)
+            ' The columns share the width inside the border and the scroll bar, in proportion to the widths they have.
+            AddHandler lv.HandleCreated, Sub()
+                                             Dim w = lv.ClientSize.Width - If(rows.Count > rowsShown, SystemInformation.VerticalScrollBarWidth, 0)
+                                             Dim total = Math.Max(1, lv.Columns.Cast(Of ColumnHeader)().Sum(Function(c) c.Width))
+                                             For Each c As ColumnHeader In lv.Columns
+                                                 c.Width = c.Width * w \ total
+                                             Next
+                                         End Sub
             If selectedIndex >= 0 AndAlso selectedIndex < lv.Items.Count Then
                 lv.Items(selectedIndex).Selected = True
                 lv.Items(selectedIndex).Focused = True
                 lv.EnsureVisible(selectedIndex)
             End If
-            Dim rowsShown = Math.Max(1, Math.Min(Math.Max(Properties.DropDownRows, 1), Math.Max(rows.Count, 1)))
-            lv.Size = New Size(Math.Max(Width, 60 * columns.Count), rowsShown * 18 + If(showHeader, 24, 6))
             AddHandler lv.MouseClick, Sub(s, e)
                                           Dim hit = lv.HitTest(e.Location)
                                           If hit.Item IsNot Nothing Then onChoose(hit.Item.Index)
@@ -1222,7 +1251,6 @@ Namespace DevExpress.XtraEditors
             Dim rows = items.Select(Function(i) New String() {p.GetItemText(i)}).ToList()
             Dim lv = CreatePopupListView(New String() {""}, False, rows, SelectedIndex,
                                          Sub(i) ClosePopupWithValue(p.GetItemValue(items(i))))
-            lv.Columns(0).Width = lv.Width - 22
             Return lv
         End Function
 

@@ -783,7 +783,6 @@ Namespace DevExpress.XtraEditors
                 _buttonControls.Add(b)
                 Controls.Add(b)
             Next
-            MaskBox.Visible = Properties.TextEditStyle <> TextEditStyles.HideTextEditor
             ResumeLayout()
         End Sub
 
