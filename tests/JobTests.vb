@@ -409,7 +409,7 @@ End Class
 
 ' Jobs 7-11 and 19-21 on the main window as it is shown: the job area uncovered, the detail panel
 ' at its designed height with its editors, a right-click that keeps the selected jobs, the record
-' counter, deleting selected jobs and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
+' counter, deleting selected jobs, a job grid whose rows just fill it and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
 ' the steps of its load run here, as in MainWindowTests.
 Public Class MainWindowJobAreaTests
     Inherits FormAccess
@@ -492,6 +492,26 @@ Public Class MainWindowJobAreaTests
         Run(main, "DeleteJob", main.CurrentGrid)
         Assert.Empty(GridRows(main.CurrentGrid).Where(Function(r) {ids(0), ids(2)}.Contains(CLng(r("JobID")))))
         Assert.Equal({view.FocusedRowHandle}, view.GetSelectedRows())
+    End Sub
+
+    <Fact>
+    Public Sub JobGridWhoseRowsJustFillItSettlesAndShowsThem()
+        main.Size = New Size(1296, 744)
+        Dim code = Unique("Fill")
+        Dim idAsset = CInt(Asset.save(New Asset With {.AssetID = code}, GlobalApp.UsUserID))
+        For i = 1 To 6
+            NewJob(2, Today, idAsset)
+        Next
+        Run(main, "SetSelectedLayoutToJobsGrid", "", 0)
+        Run(main, "GetBookingByAssetID", Today.AddDays(-1), Today.AddDays(1), code, SearchTextOptions.Equal)
+        ' With the designed columns, one status group row and six jobs just fill the grid; a grid that keeps redrawing is hidden after 10 s.
+        Dim table = Ctl(Of DataGridView)(main.CurrentGrid, "Table")
+        Dim until = Now.AddSeconds(10)
+        AddHandler table.Paint, Sub() If Now > until Then table.Hide()
+        WaitForLoaders(main)
+        Application.DoEvents()
+        Assert.True(table.Visible, "The job grid kept redrawing")
+        Assert.Equal(7, table.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Displayed))
     End Sub
 
     <Fact>

@@ -336,6 +336,8 @@ Namespace DevExpress.XtraGrid
                         dc.MinimumWidth = Math.Max(2, c.MinWidth)
                         dc.Width = Math.Max(dc.MinimumWidth, c.Width)
                         If autoWidth Then dc.FillWeight = Math.Max(1, Math.Min(c.Width, 1000))
+                        ' A fixed-width column keeps its width; the others share what is left.
+                        If autoWidth AndAlso c.OptionsColumn.FixedWidth Then dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
                         dc.SortMode = DataGridViewColumnSortMode.Programmatic
                         dc.ReadOnly = Not v.CanEditCell(0, c)
                         dc.Resizable = If(c.OptionsColumn.FixedWidth OrElse Not c.OptionsColumn.AllowSize, DataGridViewTriState.False, DataGridViewTriState.True)
@@ -354,6 +356,8 @@ Namespace DevExpress.XtraGrid
                         End If
                     Next
                     Table.AutoSizeColumnsMode = If(autoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+                    ' Filled columns need no horizontal bar; with one, rows that just fill the height would show and hide the bars for ever.
+                    Table.ScrollBars = If(autoWidth, ScrollBars.Vertical, ScrollBars.Both)
                     Table.MultiSelect = v.OptionsSelection.MultiSelect
                     If gv IsNot Nothing Then
                         Table.ColumnHeadersVisible = gv.OptionsView.ShowColumnHeaders
