@@ -178,7 +178,7 @@ Public Class PMTests
     End Sub
 
     <Fact>
-    Public Sub JobCreatedFromAnAlertTakesTheScheduleInstructionsAndTheAlertLeavesThePanel()
+    Public Sub JobCreatedFromAnAlertTakesTheScheduleInstructionsLeavesThePanelAndOpensWithItsSupplier()
         Dim asset = NewAsset(0)
         NewSchedule(asset, 1, 1, 2, 1, Today)
         PMScheduleAlert.CreateAlerts()
@@ -196,21 +196,6 @@ Public Class PMTests
         Dim job = CLng(Scalar("select JobID from Job where PMAlertId=@p and IDAsset=@a", P("@p", alert), P("@a", asset)))
         Assert.Equal("Change the oil", Scalar("select Description from JobInstruction where JobID=@j", P("@j", job)))
         Assert.Null(OpenAlert(asset))
-    End Sub
-
-    <Fact>
-    Public Sub JobCreatedFromAnAlertOpensInTheJobFormWithItsSupplier()
-        Dim asset = NewAsset(0)
-        NewSchedule(asset, 1, 1, 2, 1, Today)
-        PMScheduleAlert.CreateAlerts()
-        Dim alert = OpenAlert(asset).Value
-        Using host As New Form()
-            Dim panel = AlertPanel(host)
-            FocusAlert(panel, alert)
-            OnDialog(Of Aldatec.frmCreateJobFromAlert)(Sub(f) Press(f, "btnAddUpdate"))
-            Press(panel, "cmdCreateJob")
-        End Using
-        Dim job = CInt(Scalar("select JobID from Job where PMAlertId=@p", P("@p", alert)))
         Dim supplier = Scalar("select s.Name from Asset a inner join Supplier s on s.SupplierID = a.SupplierID where a.IDAsset=@a", P("@a", asset))
         Dim boxes As New List(Of String)
         Using f As New Aldatec.frmJob(job, Aldatec.frmJob.Operation.Edit)
