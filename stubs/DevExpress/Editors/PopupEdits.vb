@@ -919,9 +919,7 @@ Namespace DevExpress.XtraEditors
             Dim dd = _dropDown
             _dropDown = Nothing
             Try
-                RemoveHandler dd.Closed, AddressOf DropDownClosed
-                dd.CloseAndRelease()
-                dd.Dispose()
+                ReleaseDropDown(dd)
             Finally
                 _closing = False
             End Try
@@ -937,6 +935,12 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Puts an accepted popup value into EditValue.</summary>
         Protected Overridable Sub AcceptPopupValue(value As Object)
             EditValue = value
+        End Sub
+
+        Private Sub ReleaseDropDown(dd As PopupDropDown)
+            RemoveHandler dd.Closed, AddressOf DropDownClosed
+            dd.CloseAndRelease()
+            dd.Dispose()
         End Sub
 
         Private Sub DropDownClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
@@ -975,9 +979,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso _dropDown IsNot Nothing Then
-                RemoveHandler _dropDown.Closed, AddressOf DropDownClosed
-                _dropDown.CloseAndRelease()
-                _dropDown.Dispose()
+                ReleaseDropDown(_dropDown)
                 _dropDown = Nothing
             End If
             MyBase.Dispose(disposing)
@@ -988,9 +990,10 @@ Namespace DevExpress.XtraEditors
                                                  rows As IList(Of String()), selectedIndex As Integer,
                                                  onChoose As Action(Of Integer)) As ListView
             Dim rowsShown = Math.Max(1, Math.Min(Math.Max(Properties.DropDownRows, 1), Math.Max(rows.Count, 1)))
+            Dim scrolls = rows.Count > rowsShown
             ' Without a header, Mono shows a horizontal scroll bar with the vertical one: a list that scrolls keeps its header.
             Dim lv As New ListView() With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False, .Font = Font,
-                                           .HeaderStyle = If(showHeader OrElse rows.Count > rowsShown, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)}
+                                           .HeaderStyle = If(showHeader OrElse scrolls, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)}
             For Each c In columns
                 lv.Columns.Add(c, Math.Max(60, Width \ Math.Max(1, columns.Count)))
             Next
@@ -1002,7 +1005,7 @@ Namespace DevExpress.XtraEditors
             lv.Size = New Size(Math.Max(Width, 60 * columns.Count), first.Top + rowsShown * first.Height + lv.Height - lv.ClientSize.Height)
             ' The columns share the width inside the border and the scroll bar, in proportion to the widths they have.
             AddHandler lv.HandleCreated, Sub()
-                                             Dim w = lv.ClientSize.Width - If(rows.Count > rowsShown, SystemInformation.VerticalScrollBarWidth, 0)
+                                             Dim w = lv.ClientSize.Width - If(scrolls, SystemInformation.VerticalScrollBarWidth, 0)
                                              Dim total = Math.Max(1, lv.Columns.Cast(Of ColumnHeader)().Sum(Function(c) c.Width))
                                              For Each c As ColumnHeader In lv.Columns
                                                  c.Width = c.Width * w \ total
