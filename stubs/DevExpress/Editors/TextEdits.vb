@@ -270,6 +270,8 @@ Namespace DevExpress.XtraEditors.Repository
             If EditFormat.FormatString <> "" Then Return EditFormat.GetDisplayText(value)
             If Mask.EditMask <> "" AndAlso (Mask.IsNumeric OrElse Mask.IsDateTime) Then
                 Dim f = TryCast(value, IFormattable)
+                ' Decimal, the value typing gives, takes no whole-number format ("d"): under such a mask it is shown whole.
+                If Mask.IsNumeric AndAlso TypeOf value Is Decimal AndAlso Mask.EditMask.StartsWith("d", StringComparison.OrdinalIgnoreCase) Then f = Decimal.ToInt64(CDec(value))
                 If f IsNot Nothing Then Return f.ToString(Mask.EditMask, Nothing)
             End If
             If Mask.IsNumeric OrElse DisplayFormat.FormatString = "" Then Return Convert.ToString(value)
