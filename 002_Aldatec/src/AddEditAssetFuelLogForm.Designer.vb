@@ -56,10 +56,13 @@ Partial Class AddEditAssetFuelLogForm
         Me.lblType.Text = "Fuel Type:"
         Me.lueAsset.Location = New System.Drawing.Point(100, 20)
         Me.lueAsset.Name = "lueAsset"
+        Me.lueAsset.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.lueAsset.Size = New System.Drawing.Size(360, 20)
         Me.lueAsset.TabIndex = 0
         Me.dateFuel.Location = New System.Drawing.Point(100, 50)
         Me.dateFuel.Name = "dateFuel"
+        Me.dateFuel.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dateFuel.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.dateFuel.Size = New System.Drawing.Size(150, 20)
         Me.dateFuel.TabIndex = 1
         Me.spinReading.Location = New System.Drawing.Point(100, 80)
@@ -76,10 +79,12 @@ Partial Class AddEditAssetFuelLogForm
         Me.spinCost.TabIndex = 4
         Me.lueFuelBrand.Location = New System.Drawing.Point(100, 170)
         Me.lueFuelBrand.Name = "lueFuelBrand"
+        Me.lueFuelBrand.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.lueFuelBrand.Size = New System.Drawing.Size(150, 20)
         Me.lueFuelBrand.TabIndex = 5
         Me.lueFuelType.Location = New System.Drawing.Point(100, 200)
         Me.lueFuelType.Name = "lueFuelType"
+        Me.lueFuelType.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.lueFuelType.Size = New System.Drawing.Size(150, 20)
         Me.lueFuelType.TabIndex = 6
         Me.spinReading.EditValue = Nothing

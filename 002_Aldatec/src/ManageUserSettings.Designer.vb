@@ -38,6 +38,7 @@ Partial Class ManageUserSettings
         '
         Me.cboLayout.Location = New System.Drawing.Point(140, 18)
         Me.cboLayout.Name = "cboLayout"
+        Me.cboLayout.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.cboLayout.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
         Me.cboLayout.Size = New System.Drawing.Size(220, 22)
         Me.cboLayout.TabIndex = 1
@@ -54,6 +55,7 @@ Partial Class ManageUserSettings
         '
         Me.cboView.Location = New System.Drawing.Point(140, 48)
         Me.cboView.Name = "cboView"
+        Me.cboView.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.cboView.Properties.DisplayMember = "ViewName"
         Me.cboView.Properties.ValueMember = "UserViewId"
         Me.cboView.Properties.NullText = ""

@@ -118,6 +118,8 @@ Partial Class ReportsCenter
         '
         Me.dteFrom.Location = New System.Drawing.Point(100, 28)
         Me.dteFrom.Name = "dteFrom"
+        Me.dteFrom.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dteFrom.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.dteFrom.Size = New System.Drawing.Size(170, 20)
         Me.dteFrom.TabIndex = 0
         Me.dteFrom.Tag = "from"
@@ -132,6 +134,8 @@ Partial Class ReportsCenter
         '
         Me.dteTo.Location = New System.Drawing.Point(100, 56)
         Me.dteTo.Name = "dteTo"
+        Me.dteTo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dteTo.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.dteTo.Size = New System.Drawing.Size(170, 20)
         Me.dteTo.TabIndex = 1
         Me.dteTo.Tag = "to"
@@ -146,6 +150,8 @@ Partial Class ReportsCenter
         '
         Me.dteMonth.Location = New System.Drawing.Point(100, 84)
         Me.dteMonth.Name = "dteMonth"
+        Me.dteMonth.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dteMonth.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.dteMonth.Size = New System.Drawing.Size(170, 20)
         Me.dteMonth.TabIndex = 2
         Me.dteMonth.Tag = "month"
@@ -160,6 +166,7 @@ Partial Class ReportsCenter
         '
         Me.lueJobType.Location = New System.Drawing.Point(100, 112)
         Me.lueJobType.Name = "lueJobType"
+        Me.lueJobType.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.lueJobType.Properties.DisplayMember = "TypeDescription"
         Me.lueJobType.Properties.ValueMember = "JobTypeID"
         Me.lueJobType.Properties.NullText = "(all)"
@@ -177,6 +184,7 @@ Partial Class ReportsCenter
         '
         Me.lueAssetType.Location = New System.Drawing.Point(100, 140)
         Me.lueAssetType.Name = "lueAssetType"
+        Me.lueAssetType.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.lueAssetType.Properties.DisplayMember = "MachineName"
         Me.lueAssetType.Properties.ValueMember = "MachineID"
         Me.lueAssetType.Properties.NullText = "(all)"

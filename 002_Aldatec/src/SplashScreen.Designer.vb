@@ -51,6 +51,7 @@ Partial Class SplashScreen
         '
         Me.cboConnection.Location = New System.Drawing.Point(140, 18)
         Me.cboConnection.Name = "cboConnection"
+        Me.cboConnection.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.cboConnection.Size = New System.Drawing.Size(300, 22)
         Me.cboConnection.TabIndex = 1
         Me.cboConnection.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor

@@ -46,6 +46,8 @@ Partial Class ctrNotes
         '
         Me.dtNoteDate.Location = New System.Drawing.Point(3, 7)
         Me.dtNoteDate.Name = "dtNoteDate"
+        Me.dtNoteDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtNoteDate.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.dtNoteDate.Size = New System.Drawing.Size(100, 22)
         Me.dtNoteDate.TabIndex = 0
         '
@@ -123,6 +125,7 @@ Partial Class ctrNotes
         '
         'cboPriority
         '
+        Me.cboPriority.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.cboPriority.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Low", 0, 0), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Normal", 1, 1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("High", 2, 2)})
         Me.cboPriority.Name = "cboPriority"
         '
