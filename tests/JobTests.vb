@@ -188,7 +188,19 @@ Public Class JobFormTests
             Dim jobType = Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboJobType")
             Pump(Function() jobType.Properties.DataSource IsNot Nothing)
             jobType.EditValue = typeId
-            Ctl(Of DevExpress.XtraEditors.GridLookUpEdit)(f, "cboAsset").EditValue = idAsset
+            ' The asset is picked by a click on its row in the asset list, as the mouse clicks.
+            Dim asset = Ctl(Of DevExpress.XtraEditors.GridLookUpEdit)(f, "cboAsset")
+            asset.ShowPopup()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "vwAsset")
+            Dim table = Ctl(Of DataGridView)(view.GridControl, "Table")
+            Dim i = Enumerable.Range(0, table.Rows.Count).First(Function(r) CBool(view.GetRowCellValue(view.GetVisibleRowHandle(r), "IDAsset") = idAsset))
+            table.FirstDisplayedScrollingRowIndex = i
+            Dim row = table.GetRowDisplayRectangle(i, False)
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, row.Width \ 2, row.Y + row.Height \ 2, 0)
+            For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                Run(table, m, click)
+            Next
+            Pump(Function() Not asset.IsPopupOpen)
             Ctl(Of Control)(f, "txtDescription").Text = "Replace hoses"
             Press(f, "btnAddUpdate")
             Dim saved = Job.GetObject(f.GetBookingInfo.JobID)

@@ -20,7 +20,40 @@ Namespace DevExpress.XtraBars
         Inherits Component
         Implements ISupportInitialize, IPopupControl, IPopup
 
-        Private _menu As ContextMenuStrip
+        Private _menu As PopupMenuStrip
+
+        ''' <summary>The menu's window. While it is open, Escape or a mouse press outside it and its submenus
+        ''' closes it as Escape does (Mono misses both when the menu does not hold the keyboard); the
+        ''' press still goes on to its control.</summary>
+        Private Class PopupMenuStrip
+            Inherits ContextMenuStrip
+            Implements IMessageFilter
+            Protected Overrides Sub OnOpened(e As EventArgs)
+                MyBase.OnOpened(e)
+                Application.AddMessageFilter(Me)
+            End Sub
+            Protected Overrides Sub OnClosed(e As ToolStripDropDownClosedEventArgs)
+                Application.RemoveMessageFilter(Me)
+                MyBase.OnClosed(e)
+            End Sub
+            Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                Const WM_KEYDOWN = &H100, WM_LBUTTONDOWN = &H201, WM_RBUTTONDOWN = &H204
+                If m.Msg = WM_KEYDOWN AndAlso CInt(m.WParam) = Keys.Escape Then
+                    CloseAndRelease()
+                    Return True
+                End If
+                If m.Msg <> WM_LBUTTONDOWN AndAlso m.Msg <> WM_RBUTTONDOWN Then Return False
+                Dim d = TryCast(Control.FromChildHandle(m.HWnd), ToolStripDropDown)
+                While d IsNot Nothing AndAlso d IsNot Me
+                    d = If(d.OwnerItem Is Nothing, Nothing, TryCast(d.OwnerItem.Owner, ToolStripDropDown))
+                End While
+                If d Is Nothing Then CloseAndRelease()
+                Return False
+            End Function
+            Private Sub CloseAndRelease()
+                If Not ProcessDialogKey(Keys.Escape) Then Close()
+            End Sub
+        End Class
 
         Public Sub New()
             ItemLinks = New BarItemLinkCollection()
@@ -47,7 +80,7 @@ Namespace DevExpress.XtraBars
 
         ''' <summary>Opens the menu, made from the current links, at a screen point.</summary>
         Public Sub ShowPopup(screenPoint As Point) Implements IPopup.ShowPopup
-            If _menu Is Nothing OrElse _menu.IsDisposed Then _menu = New ContextMenuStrip()
+            If _menu Is Nothing OrElse _menu.IsDisposed Then _menu = New PopupMenuStrip()
             Dim host As New BarViewHost With {.InMenu = True}
             If Ribbon IsNot Nothing Then
                 host.Images = Ribbon.Images

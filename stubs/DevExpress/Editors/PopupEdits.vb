@@ -800,12 +800,23 @@ Namespace DevExpress.XtraEditors
         Private _closing As Boolean
 
         ''' <summary>The popup's window. Under Mono, Close alone leaves the message loop sending the keys to it
-        ''' (and, once disposed, failing at the next click or modal dialog); it is closed as Escape closes it.</summary>
+        ''' (and, once disposed, failing at the next click or modal dialog); it is closed as Escape closes it.
+        ''' While it is open, a mouse press outside the editor and the popup dismisses it (Mono's AutoClose
+        ''' misses clicks in the program); the press still goes on to its control.</summary>
         Private Class PopupDropDown
             Inherits ToolStripDropDown
+            Implements IMessageFilter
+            Public Editor As PopupBaseEdit
             Public Sub CloseAndRelease()
                 If Not ProcessDialogKey(Keys.Escape) Then Close()
             End Sub
+            Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                Const WM_LBUTTONDOWN = &H201, WM_RBUTTONDOWN = &H204
+                If m.Msg <> WM_LBUTTONDOWN AndAlso m.Msg <> WM_RBUTTONDOWN Then Return False
+                Dim c = Control.FromChildHandle(m.HWnd)
+                If Not (c Is Editor OrElse Editor.Contains(c) OrElse c Is Me OrElse Contains(c)) Then Editor.DropDownClosed(Me, Nothing)
+                Return False
+            End Function
         End Class
 
         Public Sub New()
@@ -879,7 +890,7 @@ Namespace DevExpress.XtraEditors
             Dim size = CalcPopupSize(content)
             content.Size = size
             Dim host As New ToolStripControlHost(content) With {.AutoSize = False, .Margin = Padding.Empty, .Padding = Padding.Empty, .Size = size}
-            _dropDown = New PopupDropDown() With {.AutoSize = False, .Padding = Padding.Empty, .Margin = Padding.Empty, .Size = New Size(size.Width + 2, size.Height + 2)}
+            _dropDown = New PopupDropDown() With {.Editor = Me, .AutoSize = False, .Padding = Padding.Empty, .Margin = Padding.Empty, .Size = New Size(size.Width + 2, size.Height + 2)}
             _dropDown.Items.Add(host)
             AddHandler _dropDown.Closed, AddressOf DropDownClosed
             ' The popup closes with the editor's form.
@@ -890,6 +901,7 @@ Namespace DevExpress.XtraEditors
                 AddHandler _dropDown.Closed, Sub(s, e) RemoveHandler form.VisibleChanged, formHidden
             End If
             _dropDown.Show(Me, New Point(0, Height))
+            Application.AddMessageFilter(_dropDown)
             RaiseEvent Popup(Me, EventArgs.Empty)
             Properties.RaisePopup(Me, EventArgs.Empty)
             OnPopupShown(content)
@@ -938,6 +950,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Private Sub ReleaseDropDown(dd As PopupDropDown)
+            Application.RemoveMessageFilter(dd)
             RemoveHandler dd.Closed, AddressOf DropDownClosed
             dd.CloseAndRelease()
             dd.Dispose()
@@ -1014,7 +1027,7 @@ Namespace DevExpress.XtraEditors
             If selectedIndex >= 0 AndAlso selectedIndex < lv.Items.Count Then
                 lv.Items(selectedIndex).Selected = True
                 lv.Items(selectedIndex).Focused = True
-                lv.EnsureVisible(selectedIndex)
+                If scrolls Then lv.EnsureVisible(selectedIndex)
             End If
             AddHandler lv.MouseClick, Sub(s, e)
                                           Dim hit = lv.HitTest(e.Location)

@@ -118,7 +118,8 @@ Namespace DevExpress.XtraEditors
             If h >= 0 Then view.FocusedRowHandle = h
             If ShowsFindPanel Then g.ShowFindPanel(True)
             AddHandler g.Table.CellMouseClick, Sub(s, e)
-                                                   If e.RowIndex >= 0 AndAlso e.Button = MouseButtons.Left Then Choose(view, view.GetVisibleRowHandle(e.RowIndex))
+                                                   ' Chosen once the grid has done with the click: choosing disposes the grid.
+                                                   If e.RowIndex >= 0 AndAlso e.Button = MouseButtons.Left Then g.BeginInvoke(New MethodInvoker(Sub() Choose(view, view.GetVisibleRowHandle(e.RowIndex))))
                                                End Sub
             AddHandler g.Table.KeyDown, Sub(s, e)
                                             If e.KeyCode = Keys.Enter Then
