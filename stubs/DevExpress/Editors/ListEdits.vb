@@ -855,6 +855,11 @@ Namespace DevExpress.XtraEditors
             Return Properties.GetDisplayText(EditValue)
         End Function
 
+        ''' <summary>The box can't be typed into: it shows the display text, focused or not.</summary>
+        Protected Overrides Function GetBoxText() As String
+            Return GetDisplayTextCore()
+        End Function
+
         Protected Overrides Function ParseText(text As String, ByRef ok As Boolean) As Object
             ok = False
             Return Nothing

@@ -621,9 +621,12 @@ Namespace DevExpress.XtraEditors
             RaiseEvent DateTimeChanged(Me, EventArgs.Empty)
         End Sub
 
+        ''' <summary>The drop-down's own font: the calendar takes it before the panel is sized from it.</summary>
+        Private Shared ReadOnly CalendarFont As Font = SystemFonts.MessageBoxFont
+
         ''' <summary>A month calendar on the current date; picking a day closes the popup with it (keeping the time of day).</summary>
         Protected Overrides Function CreatePopupControl() As Control
-            Dim cal As New MonthCalendar() With {.MaxSelectionCount = 1, .ShowToday = Properties.ShowToday, .ShowWeekNumbers = Properties.ShowWeekNumbers}
+            Dim cal As New MonthCalendar() With {.Font = CalendarFont, .MaxSelectionCount = 1, .ShowToday = Properties.ShowToday, .ShowWeekNumbers = Properties.ShowWeekNumbers}
             Dim cur = DateTime
             If cur <> DateTime.MinValue Then cal.SetDate(cur)
             If Properties.MinValue <> DateTime.MinValue Then cal.MinDate = Properties.MinValue

@@ -46,6 +46,7 @@ Namespace DevExpress.XtraBars.Docking
         Private Const CaptionHeight As Integer = 20
         Private _dock As DockingStyle = DockingStyle.Float
         Friend _weight As Integer
+        Private _captionFont As Font
 
         Public Sub New()
             AddHandler Appearance.Changed, Sub() If Appearance.BackColor <> Color.Empty Then BackColor = Appearance.BackColor
@@ -122,8 +123,14 @@ Namespace DevExpress.XtraBars.Docking
             If Panels.Count > 0 Then Return
             Dim head As New Rectangle(0, 0, Width, CaptionHeight)
             e.Graphics.FillRectangle(SystemBrushes.ActiveCaption, head)
-            TextRenderer.DrawText(e.Graphics, Text, New Font(Font, FontStyle.Bold), New Rectangle(4, 0, Width - 8, CaptionHeight), SystemColors.ActiveCaptionText,
+            If _captionFont Is Nothing Then _captionFont = New Font(Font, FontStyle.Bold)
+            TextRenderer.DrawText(e.Graphics, Text, _captionFont, New Rectangle(4, 0, Width - 8, CaptionHeight), SystemColors.ActiveCaptionText,
                                   TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _captionFont?.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
 
         Friend Function AllPanels() As IEnumerable(Of DockPanel)

@@ -95,6 +95,7 @@ Namespace DevExpress.XtraNavBar
         Private Const HeadHeight As Integer = 24
         Private Const ButtonHeight As Integer = 26
         Private _active As NavBarGroup
+        Private _captionFont As Font
 
         Public Sub New()
             Groups = New NavBarGroupCollection(Me)
@@ -140,8 +141,15 @@ Namespace DevExpress.XtraNavBar
         End Function
 
         Private Function CaptionFont(g As NavBarGroup) As Font
-            Return If(g.Appearance.HasFont, g.Appearance.Font, New Font(Font, FontStyle.Bold))
+            If g.Appearance.HasFont Then Return g.Appearance.Font
+            If _captionFont Is Nothing Then _captionFont = New Font(Font, FontStyle.Bold)
+            Return _captionFont
         End Function
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _captionFont?.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
