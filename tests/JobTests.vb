@@ -235,6 +235,45 @@ Public Class JobFormTests
     End Sub
 
     <Fact>
+    Public Sub LabourerPickedFromTheListIsSavedWithTheLabourLine()
+        Dim typeName = Unique("Mechanic")
+        Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "MEC", .Description = typeName, .HourlyRate = 95}, GlobalApp.UsUserID))
+        Dim name = Unique("Sam Spanner")
+        Dim labourerId = Labourer.Save(0, 0, typeId, name, "", "", GlobalApp.UsUserID)
+        Dim jobId = CInt(NewJob(2, Today, NewAsset()))
+        ' A click on a row of a lookup's list sets the value that row holds in the ValueMember column.
+        Dim pick = Sub(lookup As DevExpress.XtraEditors.LookUpEdit, column As String, text As String)
+                       Dim row = CType(lookup.Properties.DataSource, DataTable).AsEnumerable().Single(Function(r) CStr(r(column)) = text)
+                       lookup.EditValue = row(lookup.Properties.ValueMember)
+                   End Sub
+        Dim said As String = Nothing
+        Using f As New frmJob(jobId, frmJob.Operation.Edit)
+            f.Show()
+            Dim description = Ctl(Of Control)(f, "txtDescription")
+            Pump(Function() description.Text = "start test")
+            Ctl(Of DevExpress.XtraLayout.TabbedControlGroup)(f, "Tabs").SelectedTabPage = Ctl(Of DevExpress.XtraLayout.LayoutControlGroup)(f, "tabLabour")
+            OnDialog(Of AddEditJobLabourForm)(Sub(d)
+                                                  pick(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(d, "cboLabourType"), "Description", typeName)
+                                                  pick(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(d, "cboLabourer"), "Name", name)
+                                                  Ctl(Of DevExpress.XtraEditors.SpinEdit)(d, "txtEstimatedDuration").EditValue = 2D
+                                                  ' An error box is closed and its text kept; the dialog it leaves open is closed.
+                                                  Dim errorBox = OnDialog(Of Form)(Sub(box)
+                                                                                       said = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(box)))
+                                                                                       box.DialogResult = DialogResult.OK
+                                                                                   End Sub)
+                                                  Press(d, "btnAddEdit")
+                                                  errorBox.Dispose()
+                                                  If d.Visible Then d.Close()
+                                              End Sub)
+            Press(f, "bbiAddJobLabour")
+        End Using
+        Assert.True(said Is Nothing, said)
+        Dim saved = JobLabour.getByJobID(jobId).Single()
+        Assert.Equal(labourerId, saved.LabourerID)
+        Assert.Equal(190D, saved.EstimatedTotal.Value)
+    End Sub
+
+    <Fact>
     Public Sub DetailPanelShowsTheJobAndItsInstructionsTab()
         Dim jobId = CInt(NewJob(2, Today, NewAsset()))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
