@@ -55,12 +55,17 @@ Public Class FormAccess
         Dim texts As New List(Of String)
         Dim act As Action(Of Form) = Nothing
         act = Sub(f)
-                  texts.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))))
+                  texts.Add(BoxText(f))
                   f.DialogResult = results(texts.Count - 1)
                   If texts.Count < results.Length Then OnDialog(act)
               End Sub
         OnDialog(act)
         Return texts
+    End Function
+
+    ''' <summary>The texts a message box holds.</summary>
+    Public Shared Function BoxText(box As Form) As String
+        Return String.Join(" ", box.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(box)))
     End Function
 
     ''' <summary>Waits for a loader thread to fill a grid.</summary>

@@ -270,7 +270,7 @@ Public Class JobFormTests
                                                   Ctl(Of DevExpress.XtraEditors.SpinEdit)(d, "txtEstimatedDuration").EditValue = 2D
                                                   ' An error box is closed and its text kept; the dialog it leaves open is closed.
                                                   Dim errorBox = OnDialog(Of Form)(Sub(box)
-                                                                                       said = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(box)))
+                                                                                       said = BoxText(box)
                                                                                        box.DialogResult = DialogResult.OK
                                                                                    End Sub)
                                                   Press(d, "btnAddEdit")
