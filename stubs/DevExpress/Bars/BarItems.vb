@@ -386,7 +386,7 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property LinksPersistInfo As LinkPersistInfoCollection
 
         Friend Overrides Function CreateViewCore(link As BarItemLink, host As BarViewHost) As ToolStripItem
-            Dim v As ToolStripDropDownItem = If(host.InMenu, New ToolStripMenuItem(), CType(New ToolStripDropDownButton(), ToolStripDropDownItem))
+            Dim v As ToolStripDropDownItem = If(host.InMenu, New ToolStripMenuItem(), CType(New ToolStripDropDownButton() With {.DropDown = New PopupMenu.PopupMenuStrip()}, ToolStripDropDownItem))
             AddHandler v.Click, Sub() OnClick(link)
             host.AsMenu().Fill(v.DropDownItems, ItemLinks)
             Return v

@@ -22,10 +22,11 @@ Namespace DevExpress.XtraBars
 
         Private _menu As PopupMenuStrip
 
-        ''' <summary>The menu's window. While it is open, Escape or a mouse press outside it and its submenus
-        ''' closes it as Escape does (Mono misses both when the menu does not hold the keyboard); the
-        ''' press still goes on to its control.</summary>
-        Private Class PopupMenuStrip
+        ''' <summary>The menu's window, and the drop-down of a sub-menu on a bar or ribbon. While it is open,
+        ''' Escape or a mouse press outside it and its submenus closes it as Escape does (Mono misses both
+        ''' when the menu does not hold the keyboard); the press still goes on to its control. A press on
+        ''' the button that opened it is left to that button, which closes it.</summary>
+        Friend Class PopupMenuStrip
             Inherits ContextMenuStrip
             Implements IMessageFilter
             Protected Overrides Sub OnOpened(e As EventArgs)
@@ -47,7 +48,8 @@ Namespace DevExpress.XtraBars
                 While d IsNot Nothing AndAlso d IsNot Me
                     d = If(d.OwnerItem Is Nothing, Nothing, TryCast(d.OwnerItem.Owner, ToolStripDropDown))
                 End While
-                If d Is Nothing Then CloseAndRelease()
+                Dim onOwner = OwnerItem IsNot Nothing AndAlso Control.FromChildHandle(m.HWnd) Is OwnerItem.Owner AndAlso OwnerItem.Bounds.Contains(OwnerItem.Owner.PointToClient(Cursor.Position))
+                If d Is Nothing AndAlso Not onOwner Then CloseAndRelease()
                 Return False
             End Function
             Private Sub CloseAndRelease()
@@ -104,10 +106,11 @@ Namespace DevExpress.XtraBars
 
     ''' <summary>A panel of controls that a drop-down button opens under itself. It stays hidden
     ''' where the designer put it and is moved into a borderless window the first time it opens;
-    ''' the window hides when it loses the focus.</summary>
+    ''' the window hides when it loses the focus or, while it is shown, at a mouse press outside it
+    ''' (Mono misses the focus loss without a window manager); the press still goes on to its control.</summary>
     Public Class PopupControlContainer
         Inherits Control
-        Implements ISupportInitialize, IPopupControl, IPopup
+        Implements ISupportInitialize, IPopupControl, IPopup, IMessageFilter
 
         ''' <summary>A borderless window: Mono does not draw controls hosted in a ToolStripDropDown.</summary>
         Private _dropDown As Form
@@ -137,6 +140,7 @@ Namespace DevExpress.XtraBars
                 _dropDown = New Form() With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .ClientSize = size}
                 _dropDown.Controls.Add(Me)
                 AddHandler _dropDown.Deactivate, Sub() _dropDown.Hide()
+                AddHandler _dropDown.VisibleChanged, Sub() If _dropDown.Visible Then Application.AddMessageFilter(Me) Else Application.RemoveMessageFilter(Me)
             End If
             _dropDown.Location = screenPoint
             _dropDown.Show()
@@ -145,6 +149,13 @@ Namespace DevExpress.XtraBars
         Public Sub ClosePopup() Implements IPopup.ClosePopup
             If _dropDown IsNot Nothing Then _dropDown.Hide()
         End Sub
+
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Const WM_LBUTTONDOWN = &H201, WM_RBUTTONDOWN = &H204
+            Dim c = Control.FromChildHandle(m.HWnd)
+            If (m.Msg = WM_LBUTTONDOWN OrElse m.Msg = WM_RBUTTONDOWN) AndAlso c IsNot _dropDown AndAlso Not _dropDown.Contains(c) Then ClosePopup()
+            Return False
+        End Function
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             MyBase.Dispose(disposing)
