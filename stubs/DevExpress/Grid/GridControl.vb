@@ -114,6 +114,8 @@ Namespace DevExpress.XtraGrid
         Private _editor As DevExpress.XtraEditors.BaseEdit
         Private _editorRow As Integer
         Private _editorColumn As GridColumn
+        ''' <summary>Each row's RowStyle appearance, raised once per row draw and shared by its cells.</summary>
+        Private ReadOnly _rowStyles As New Dictionary(Of Integer, DevExpress.Utils.AppearanceObject)
 
         Public Sub New()
             Table = New GridTable(Me)
@@ -317,6 +319,7 @@ Namespace DevExpress.XtraGrid
         ''' <summary>Fills the table with the view's visible columns and rows.</summary>
         Friend Sub RefreshPresentation()
             _dirty = False
+            _rowStyles.Clear()
             EndCellEdit(False)
             _syncing += 1
             Try
@@ -399,6 +402,7 @@ Namespace DevExpress.XtraGrid
             Dim v = View
             Dim ri = RowIndexOf(h)
             If _dirty OrElse v Is Nothing OrElse h < 0 OrElse ri < 0 OrElse ri >= Table.Rows.Count Then Return
+            _rowStyles.Remove(h)
             _syncing += 1
             Try
                 For i = 0 To Math.Min(Table.Columns.Count, v.VisibleColumnsList.Count) - 1
@@ -756,8 +760,17 @@ Namespace DevExpress.XtraGrid
             Dim h = RowHandleOf(e.RowIndex)
             If h < 0 Then Return
             Dim c = TryCast(Table.Columns(e.ColumnIndex).Tag, GridColumn)
+            Dim r As DevExpress.Utils.AppearanceObject = Nothing
+            If Not _rowStyles.TryGetValue(h, r) Then
+                r = New DevExpress.Utils.AppearanceObject()
+                gv.RaiseRowStyle(h, r)
+                _rowStyles(h) = r
+            End If
             Dim a As New DevExpress.Utils.AppearanceObject()
-            gv.RaiseRowStyles(h, c, a)
+            If r.Options.UseBackColor Then a.BackColor = r.BackColor
+            If r.Options.UseForeColor Then a.ForeColor = r.ForeColor
+            If r.Options.UseFont Then a.Font = r.Font
+            gv.RaiseRowCellStyle(h, c, a)
             If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then e.CellStyle.BackColor = a.BackColor
             If a.Options.UseForeColor AndAlso Not a.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.ForeColor
             If a.Options.UseFont Then e.CellStyle.Font = a.Font
@@ -799,6 +812,10 @@ Namespace DevExpress.XtraGrid
                                       TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
                 e.Handled = True
             End If
+        End Sub
+
+        Friend Sub TableRowPrePaint(e As DataGridViewRowPrePaintEventArgs)
+            _rowStyles.Remove(RowHandleOf(e.RowIndex))
         End Sub
 
         ''' <summary>Draws a group row as its text across the row, highlighted when focused.</summary>
@@ -987,6 +1004,11 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
             If Not e.Handled Then _grid.TableCellPainting(e)
+        End Sub
+
+        Protected Overrides Sub OnRowPrePaint(e As DataGridViewRowPrePaintEventArgs)
+            MyBase.OnRowPrePaint(e)
+            _grid.TableRowPrePaint(e)
         End Sub
 
         Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)

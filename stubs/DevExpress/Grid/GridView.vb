@@ -266,8 +266,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
         End Sub
 
-        Friend Sub RaiseRowStyles(rowHandle As Integer, column As GridColumn, appearance As DevExpress.Utils.AppearanceObject)
+        Friend Sub RaiseRowStyle(rowHandle As Integer, appearance As DevExpress.Utils.AppearanceObject)
             RaiseEvent RowStyle(Me, New RowStyleEventArgs(rowHandle, appearance))
+        End Sub
+
+        Friend Sub RaiseRowCellStyle(rowHandle As Integer, column As GridColumn, appearance As DevExpress.Utils.AppearanceObject)
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(rowHandle, column, appearance, GetRowCellValue(rowHandle, column)))
         End Sub
 
