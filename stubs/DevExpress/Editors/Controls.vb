@@ -204,6 +204,23 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>The text; a button whose image stands in the middle (ImageLocation.MiddleCenter) shows the image alone.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return If(_paintingImageAlone, "", MyBase.Text)
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+        Private _paintingImageAlone As Boolean
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            _paintingImageAlone = ImageOptions.Location = ImageLocation.MiddleCenter AndAlso ImageOptions.GetImage() IsNot Nothing
+            MyBase.OnPaint(e)
+            _paintingImageAlone = False
+        End Sub
+
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
             If Not AllowFocus AndAlso Parent IsNot Nothing Then Parent.SelectNextControl(Me, True, True, True, True)

@@ -762,7 +762,7 @@ Namespace DevExpress.XtraEditors
                 For Each c In _buttonControls
                     Dim eb = CType(c.Tag, EditorButton)
                     c.Enabled = eb.Enabled AndAlso Not (Properties.ReadOnly AndAlso IsPopupButton(eb))
-                    c.Text = eb.DisplayCaption()
+                    c.Invalidate()
                 Next
                 Return
             End If
@@ -775,17 +775,26 @@ Namespace DevExpress.XtraEditors
             ' Docked controls are laid out from the last added, so the first button ends up outermost.
             For Each eb In Enumerable.Reverse(wanted)
                 Dim b As New Button() With {
-                    .Tag = eb, .Text = eb.DisplayCaption(), .Image = eb.ImageOptions.Image, .TabStop = False,
-                    .Width = If(eb.Width > 0, eb.Width, 20), .Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right),
+                    .Tag = eb, .Image = eb.ImageOptions.Image, .TabStop = False,
+                    .Width = If(eb.Width > 0, eb.Width, Math.Max(20, TextRenderer.MeasureText(eb.DisplayCaption(), Font).Width)), .Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right),
                     .FlatStyle = FlatStyle.Flat, .Margin = Padding.Empty, .Padding = Padding.Empty,
                     .Enabled = eb.Enabled AndAlso Not (Properties.ReadOnly AndAlso IsPopupButton(eb))}
                 b.FlatAppearance.BorderSize = 1
+                AddHandler b.Paint, AddressOf PaintCaption
                 AddHandler b.MouseDown, Sub(s, e) RaiseButtonPressed(CType(CType(s, Control).Tag, EditorButton))
                 AddHandler b.Click, Sub(s, e) PerformButtonClick(CType(CType(s, Control).Tag, EditorButton))
                 _buttonControls.Add(b)
                 Controls.Add(b)
             Next
             ResumeLayout()
+        End Sub
+
+        ''' <summary>Draws the button's caption centred: Mono draws a button's own text only where a whole line
+        ''' fits inside its border and padding, which a box about 20 px high leaves no room for.</summary>
+        Private Shared Sub PaintCaption(sender As Object, e As PaintEventArgs)
+            Dim c = CType(sender, Control)
+            TextRenderer.DrawText(e.Graphics, CType(c.Tag, EditorButton).DisplayCaption(), c.Font, c.ClientRectangle,
+                                  If(c.Enabled, c.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
         End Sub
 
         Protected Overridable Function IsPopupButton(b As EditorButton) As Boolean

@@ -631,9 +631,9 @@ Namespace DevExpress.XtraEditors
             If cur <> DateTime.MinValue Then cal.SetDate(cur)
             If Properties.MinValue <> DateTime.MinValue Then cal.MinDate = Properties.MinValue
             If Properties.MaxValue <> DateTime.MinValue Then cal.MaxDate = Properties.MaxValue
-            Dim panel As New Panel() With {.Size = New Size(cal.Size.Width, cal.Size.Height + 26)}
+            Dim panel As New Panel()
             cal.Dock = DockStyle.Top
-            Dim buttons As New FlowLayoutPanel() With {.Dock = DockStyle.Bottom, .Height = 26, .FlowDirection = FlowDirection.RightToLeft}
+            Dim buttons As New FlowLayoutPanel() With {.Font = CalendarFont, .Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft}
             If Properties.ShowClear Then
                 Dim clear As New Button() With {.Text = "Clear", .AutoSize = True}
                 AddHandler clear.Click, Sub(s, e) ClosePopupWithValue(Nothing)
@@ -642,6 +642,8 @@ Namespace DevExpress.XtraEditors
             Dim today As New Button() With {.Text = "Today", .AutoSize = True}
             AddHandler today.Click, Sub(s, e) ClosePopupWithValue(WithTime(Date.Today, cur))
             buttons.Controls.Add(today)
+            buttons.Height = today.PreferredSize.Height + today.Margin.Vertical + buttons.Padding.Vertical
+            panel.Size = New Size(cal.Size.Width, cal.Size.Height + buttons.Height)
             panel.Controls.Add(cal)
             panel.Controls.Add(buttons)
             AddHandler cal.DateSelected, Sub(s, e) ClosePopupWithValue(WithTime(e.Start, cur))
