@@ -460,7 +460,7 @@ End Class
 
 ' Jobs 7-11 and 19-21 on the main window as it is shown: the job area uncovered, the detail panel
 ' at its designed height with its editors, a right-click that keeps the selected jobs, the record
-' counter, deleting selected jobs, a job grid whose rows just fill it and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
+' counter, deleting selected jobs, a bulk change confirmed in its dialog, a job grid whose rows just fill it and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
 ' the steps of its load run here, as in MainWindowTests.
 Public Class MainWindowJobAreaTests
     Inherits FormAccess
@@ -543,6 +543,43 @@ Public Class MainWindowJobAreaTests
         Run(main, "DeleteJob", main.CurrentGrid)
         Assert.Empty(GridRows(main.CurrentGrid).Where(Function(r) {ids(0), ids(2)}.Contains(CLng(r("JobID")))))
         Assert.Equal({view.FocusedRowHandle}, view.GetSelectedRows())
+    End Sub
+
+    <Fact>
+    Public Sub BulkChangeIsConfirmedByAClickOnOKAfterItsListWasUsed()
+        Dim ids = {CInt(NewJob(2, Today)), CInt(NewJob(2, Today))}
+        Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
+        WaitForLoaders(main)
+        view.ClearSelection()
+        For Each id In ids
+            view.SelectRow(view.LocateByValue("JobID", id))
+        Next
+        Dim chosen = 0
+        OnDialog(Of DevExpress.XtraEditors.XtraMessageBoxForm)(
+            Sub(box)
+                ' The last priority is picked by a click on its row in the open list.
+                Dim edit = box.Content.Controls.OfType(Of DevExpress.XtraEditors.LookUpEdit)().Single()
+                edit.ShowPopup()
+                Dim dropDown = CType(GetType(DevExpress.XtraEditors.PopupBaseEdit).GetField("_dropDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(edit), ToolStripDropDown)
+                Dim list = CType(CType(dropDown.Items(0), ToolStripControlHost).Control, ListView)
+                Dim row = list.GetItemRect(list.Items.Count - 1)
+                Run(list, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, row.X + 5, row.Y + row.Height \ 2, 0))
+                chosen = CInt(edit.EditValue)
+                ' OK is pressed and released as the mouse does, through the dialog's message loop; a dialog still open after 5 s is closed.
+                Dim ok = CType(box.AcceptButton, Control)
+                Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
+                Dim msg = post.GetParameters()(1).ParameterType
+                Dim at As New IntPtr((ok.Height \ 2) << 16 Or ok.Width \ 2)
+                post.Invoke(Nothing, {ok.Handle, [Enum].ToObject(msg, &H201), New IntPtr(1), at})
+                post.Invoke(Nothing, {ok.Handle, [Enum].ToObject(msg, &H202), IntPtr.Zero, at})
+                Dim giveUp As New Timer With {.Interval = 5000, .Enabled = True}
+                AddHandler giveUp.Tick, Sub() box.Close()
+                AddHandler box.FormClosed, Sub() giveUp.Dispose()
+            End Sub)
+        Run(main, "bulkChange", main.CurrentGrid, "bulk_priority")
+        For Each id In ids
+            Assert.Equal(chosen, Job.GetObject(id).JobPriorityID)
+        Next
     End Sub
 
     <Fact>
