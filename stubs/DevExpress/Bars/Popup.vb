@@ -44,11 +44,12 @@ Namespace DevExpress.XtraBars
                     Return True
                 End If
                 If m.Msg <> WM_LBUTTONDOWN AndAlso m.Msg <> WM_RBUTTONDOWN Then Return False
-                Dim d = TryCast(Control.FromChildHandle(m.HWnd), ToolStripDropDown)
+                Dim c = Control.FromChildHandle(m.HWnd)
+                Dim d = TryCast(c, ToolStripDropDown)
                 While d IsNot Nothing AndAlso d IsNot Me
                     d = If(d.OwnerItem Is Nothing, Nothing, TryCast(d.OwnerItem.Owner, ToolStripDropDown))
                 End While
-                Dim onOwner = OwnerItem IsNot Nothing AndAlso Control.FromChildHandle(m.HWnd) Is OwnerItem.Owner AndAlso OwnerItem.Bounds.Contains(OwnerItem.Owner.PointToClient(Cursor.Position))
+                Dim onOwner = OwnerItem IsNot Nothing AndAlso c Is OwnerItem.Owner AndAlso OwnerItem.Bounds.Contains(OwnerItem.Owner.PointToClient(Cursor.Position))
                 If d Is Nothing AndAlso Not onOwner Then CloseAndRelease()
                 Return False
             End Function
