@@ -103,6 +103,30 @@ Public Class JobTabTests
     End Sub
 
     <Fact>
+    Public Sub LabourTypeAddedWithPlusIsChosenOnTheLine()
+        Dim name = Unique("Welder")
+        Dim chosen As Object = Nothing, rate As Decimal
+        Using ctr As New ctrJobLabour()
+            ctr.InitMe(CInt(NewJob(2, Today)), False)
+            OnDialog(Of AddEditJobLabourForm)(Sub(f)
+                                                  OnDialog(Of AddEditLabourTypeForm)(Sub(t)
+                                                                                         Ctl(Of Control)(t, "txtLabourTypeCode").Text = "WLD"
+                                                                                         Ctl(Of Control)(t, "txtLabourTypeDescription").Text = name
+                                                                                         Ctl(Of DevExpress.XtraEditors.SpinEdit)(t, "spinLabourTypeHourlyRate").Value = 120
+                                                                                         Press(t, "btnAddEdit")
+                                                                                     End Sub)
+                                                  Press(f, "btnAddLabourType")
+                                                  chosen = Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLabourType").EditValue
+                                                  rate = Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "txtEstimatedRate").Value
+                                                  f.Close()
+                                              End Sub)
+            Press(ctr, "bbiAddJobLabour")
+        End Using
+        Assert.Equal(CInt(Scalar("select LabourTypeID from LabourType where Description=@p0", name)), CInt(chosen))
+        Assert.Equal(120D, rate)
+    End Sub
+
+    <Fact>
     Public Sub NoteIsAddedAndDeleted()
         Dim jobId = CInt(NewJob(2, Today))
         Using ctr As New ctrJobNote()

@@ -65,6 +65,7 @@ Public Class AddEditAssetTypeForm
             ' The save returns the record's ID, and only a positive ID counts as success. On
             ' failure the dialog stays open so the user can retry or cancel.
             If machineID > 0 Then
+                m_machineInfo.MachineID = CInt(machineID)
                 DialogResult = DialogResult.OK
                 Me.Close()
             Else

@@ -77,6 +77,7 @@ Public Class AddEditLabourTypeForm
             ' A positive ID from save counts as success; zero or less leaves the dialog open so
             ' the user can retry.
             If (labourTypeID > 0) Then
+                m_labourTypeInfo.LabourTypeID = CInt(labourTypeID)
                 DialogResult = DialogResult.OK
                 Close()
             Else
