@@ -756,7 +756,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Private Sub RebuildButtons()
-            Dim wanted = Properties.Buttons.Where(Function(b) b.Visible).ToList()
+            Dim wanted = Properties.Buttons.Where(AddressOf IsShown).ToList()
             If wanted.Count = _buttonControls.Count AndAlso
                wanted.Select(Function(b) b).SequenceEqual(_buttonControls.Select(Function(c) CType(c.Tag, EditorButton))) Then
                 For Each c In _buttonControls
@@ -799,6 +799,11 @@ Namespace DevExpress.XtraEditors
 
         Protected Overridable Function IsPopupButton(b As EditorButton) As Boolean
             Return False
+        End Function
+
+        ''' <summary>Whether a button of Properties.Buttons is shown beside the box.</summary>
+        Protected Overridable Function IsShown(b As EditorButton) As Boolean
+            Return b.Visible
         End Function
 
         Private Sub RaiseButtonPressed(b As EditorButton)
@@ -895,8 +900,8 @@ Namespace DevExpress.XtraEditors
         Inherits ButtonEdit
 
         Public Sub New()
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp) With {.Width = 10})
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown) With {.Width = 10})
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp) With {.Width = 14})
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown) With {.Width = 14})
             EditValue = 0D
             AddHandler MaskBox.KeyDown, AddressOf BoxKeyDown
             AddHandler MaskBox.MouseWheel, Sub(s, e) If Properties.AllowMouseWheel AndAlso Not Properties.ReadOnly Then DoSpin(If(e.Delta > 0, 1, -1))
@@ -957,6 +962,11 @@ Namespace DevExpress.XtraEditors
         Private Sub DoSpin(direction As Integer)
             Value = Value + direction * Properties.Increment
         End Sub
+
+        ''' <summary>The designer's button, whatever its kind, is the spin pair already shown.</summary>
+        Protected Overrides Function IsShown(b As EditorButton) As Boolean
+            Return MyBase.IsShown(b) AndAlso Properties.Buttons.IndexOf(b) <> 2
+        End Function
 
         Protected Overrides Sub PerformButtonClick(button As EditorButton)
             MyBase.PerformButtonClick(button)

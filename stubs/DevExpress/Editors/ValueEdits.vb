@@ -671,8 +671,8 @@ Namespace DevExpress.XtraEditors
         Inherits ButtonEdit
 
         Public Sub New()
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp))
-            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown))
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp) With {.Width = 14})
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown) With {.Width = 14})
             EditValue = Date.Today
             AddHandler MaskBox.KeyDown, Sub(s, e)
                                             If Properties.ReadOnly Then Return
@@ -730,6 +730,11 @@ Namespace DevExpress.XtraEditors
             Time = If(onHour, t.AddHours(direction), t.AddMinutes(direction))
             MaskBox.SelectionStart = Math.Min(caret, MaskBox.Text.Length)
         End Sub
+
+        ''' <summary>The designer's button, whatever its kind, is the spin pair already shown.</summary>
+        Protected Overrides Function IsShown(b As EditorButton) As Boolean
+            Return MyBase.IsShown(b) AndAlso Properties.Buttons.IndexOf(b) <> 2
+        End Function
 
         Protected Overrides Sub PerformButtonClick(button As EditorButton)
             MyBase.PerformButtonClick(button)

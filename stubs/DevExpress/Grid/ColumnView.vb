@@ -726,8 +726,13 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>True when a cell of the row and column may be edited.</summary>
         Public Function CanEditCell(rowHandle As Integer, column As GridColumn) As Boolean
+            Return CanShowEditor(rowHandle, column) AndAlso Not column.OptionsColumn.ReadOnly
+        End Function
+
+        ''' <summary>True when the cell's editor may open; in a ReadOnly column it opens read-only.</summary>
+        Friend Function CanShowEditor(rowHandle As Integer, column As GridColumn) As Boolean
             If column Is Nothing OrElse Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly Then Return False
-            If Not column.OptionsColumn.AllowEdit OrElse column.OptionsColumn.ReadOnly Then Return False
+            If Not column.OptionsColumn.AllowEdit Then Return False
             Dim p = FindProperty(column.FieldName)
             Return p IsNot Nothing AndAlso Not p.IsReadOnly
         End Function

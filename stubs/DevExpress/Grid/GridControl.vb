@@ -342,7 +342,8 @@ Namespace DevExpress.XtraGrid
                         ' A fixed-width column keeps its width; the others share what is left.
                         If autoWidth AndAlso c.OptionsColumn.FixedWidth Then dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
                         dc.SortMode = DataGridViewColumnSortMode.Programmatic
-                        dc.ReadOnly = Not v.CanEditCell(0, c)
+                        ' A ReadOnly column still opens its editor, read-only; check boxes stay as they are.
+                        dc.ReadOnly = Not v.CanShowEditor(0, c) OrElse (check AndAlso Not v.CanEditCell(0, c))
                         dc.Resizable = If(c.OptionsColumn.FixedWidth OrElse Not c.OptionsColumn.AllowSize, DataGridViewTriState.False, DataGridViewTriState.True)
                         ' A grouped column shows only in its group rows, unless ShowGroupedColumns (banded views keep it).
                         dc.Visible = gv Is Nothing OrElse gv.OptionsView.ShowGroupedColumns OrElse TypeOf gv Is DevExpress.XtraGrid.Views.BandedGrid.BandedGridView OrElse c.GroupIndex < 0
@@ -572,7 +573,7 @@ Namespace DevExpress.XtraGrid
             If v Is Nothing OrElse Not v.IsDataRow(h) Then Return
             If c Is Nothing Then c = v.VisibleColumnsList.FirstOrDefault(Function(x) v.CanEditCell(h, x))
             Dim ci = v.VisibleColumnsList.IndexOf(c)
-            If ci < 0 OrElse ci >= Table.Columns.Count OrElse Not v.CanEditCell(h, c) Then Return
+            If ci < 0 OrElse ci >= Table.Columns.Count OrElse Not v.CanShowEditor(h, c) Then Return
             If Not ShowItemEditor(v, h, c) Then
                 Table.CurrentCell = Table(ci, RowIndexOf(h))
                 Table.BeginEdit(True)
@@ -586,6 +587,7 @@ Namespace DevExpress.XtraGrid
             If Not v.RaiseShowingEditor() Then Return True
             Dim ed = item.CreateEditor()
             If ed Is Nothing OrElse ed.GetType() Is GetType(DevExpress.XtraEditors.BaseEdit) Then Return False
+            If Not v.CanEditCell(h, c) Then ed.Properties.ReadOnly = True
             EndCellEdit(True)
             Dim ci = v.VisibleColumnsList.IndexOf(c)
             ed.Bounds = Table.GetCellDisplayRectangle(ci, RowIndexOf(h), False)
@@ -621,6 +623,7 @@ Namespace DevExpress.XtraGrid
             Dim v = View
             If v Is Nothing Then Return
             If _editor IsNot Nothing Then
+                If _editor.Properties.ReadOnly Then Return
                 If Not Object.Equals(v.GetRowCellValue(_editorRow, _editorColumn), _editor.EditValue) Then v.SetRowCellValue(_editorRow, _editorColumn, _editor.EditValue)
             ElseIf Table.IsCurrentCellInEditMode Then
                 Table.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -735,7 +738,12 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Friend Sub TableEditingControlShowing()
-            If View IsNot Nothing Then View.RaiseShownEditor()
+            Dim v = View
+            If v Is Nothing Then Return
+            ' The table's own text box opens read-only in a ReadOnly column.
+            Dim box = TryCast(Table.EditingControl, TextBoxBase)
+            If box IsNot Nothing Then box.ReadOnly = Not v.CanEditCell(RowHandleOf(Table.CurrentCell.RowIndex), TryCast(Table.Columns(Table.CurrentCell.ColumnIndex).Tag, GridColumn))
+            v.RaiseShownEditor()
         End Sub
 
         Friend Sub TableCellValueChanged(e As DataGridViewCellEventArgs)
