@@ -87,6 +87,23 @@ Public Class CommsTests
     End Sub
 
     <Fact>
+    Public Sub AttachmentIsRemovedWithTheDeleteButtonOfItsFileNameCell()
+        Dim file = Path.Combine(Path.GetTempPath(), Unique("attachment") & ".txt")
+        IO.File.WriteAllText(file, "x")
+        Using host As New Form(), mail As New ctrEmail()
+            host.Controls.Add(mail)
+            mail.InitMe(0, EmailAttachmentSources.FromFiles, "", New List(Of String) From {file})
+            host.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(mail, "vwFile")
+            view.FocusedColumn = view.Columns("filename")
+            view.ShowEditor()
+            Dim editor = CType(view.ActiveEditor, ButtonEdit)
+            editor.PerformClick(editor.Properties.Buttons.Single(Function(b) CStr(b.Tag) = "delete"))
+            Assert.Equal(0, view.RowCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CommunicationLogListsTheMessagesSentInItsDates()
         Dim jobId = NewJob(2, Today)
         Dim msg = MyMessage.CreateMessage(jobId, 0, "log" & jobId & "@example.com", "Logged message", MessageTypeExt.SupplierEmail, True, "Subject")(0)
