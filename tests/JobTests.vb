@@ -291,6 +291,8 @@ Public Class JobFormTests
             OnDialog(Of AddEditJobLabourForm)(Sub(d)
                                                   pick(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(d, "cboLabourType"), "Description", typeName)
                                                   pick(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(d, "cboLabourer"), "Name", name)
+                                                  Ctl(Of DevExpress.XtraEditors.DateEdit)(d, "dateDueStart").DateTime = Today
+                                                  Ctl(Of DevExpress.XtraEditors.TimeEdit)(d, "timeDueStart").Time = Today.AddHours(7.5)
                                                   Ctl(Of DevExpress.XtraEditors.SpinEdit)(d, "txtEstimatedDuration").EditValue = 2D
                                                   ' An error box is closed and its text kept; the dialog it leaves open is closed.
                                                   Dim errorBox = OnDialog(Of Form)(Sub(box)
@@ -307,6 +309,7 @@ Public Class JobFormTests
         Dim saved = JobLabour.getByJobID(jobId).Single()
         Assert.Equal(labourerId, saved.LabourerID)
         Assert.Equal(190D, saved.EstimatedTotal.Value)
+        Assert.Equal(New TimeSpan(9, 30, 0), saved.TimeDueFinish.Value.TimeOfDay)
     End Sub
 
     <Fact>

@@ -299,7 +299,7 @@ Public Class AddEditJobLabourForm
         If Me.timeDueStart.Time <> Nothing Then
             ' Rebuilt from date parts without milliseconds. For example, a 08:00 start plus 2.5
             ' hours gives 10:30.
-            Dim sdt As New DateTime(Me.dateDueStart.DateTime.Year, Me.dateDueStart.DateTime.Month, Me.dateDueStart.DateTime.Day, Me.dateDueStart.DateTime.Hour, Me.dateDueStart.DateTime.Minute, Me.dateDueStart.DateTime.Second)
+            Dim sdt As New DateTime(Me.dateDueStart.DateTime.Year, Me.dateDueStart.DateTime.Month, Me.dateDueStart.DateTime.Day, Me.timeDueStart.Time.Hour, Me.timeDueStart.Time.Minute, Me.timeDueStart.Time.Second)
             ' Only the time of day reaches timeDueFinish. For example, 22:00 plus 3 hours shows
             ' 01:00 while dateDueFinish keeps its date.
             timeDueFinish.Time = sdt.AddHours(dur)
