@@ -768,10 +768,12 @@ Namespace DevExpress.XtraEditors
             End If
             SuspendLayout()
             For Each c In _buttonControls
+                If c.Parent IsNot Me AndAlso c.Parent IsNot Nothing Then c.Parent.Dispose()
                 Controls.Remove(c)
                 c.Dispose()
             Next
             _buttonControls.Clear()
+            Dim pair As TableLayoutPanel = Nothing
             ' Docked controls are laid out from the last added, so the first button ends up outermost.
             For Each eb In Enumerable.Reverse(wanted)
                 Dim b As New Button() With {
@@ -784,7 +786,19 @@ Namespace DevExpress.XtraEditors
                 AddHandler b.MouseDown, Sub(s, e) RaiseButtonPressed(CType(CType(s, Control).Tag, EditorButton))
                 AddHandler b.Click, Sub(s, e) PerformButtonClick(CType(CType(s, Control).Tag, EditorButton))
                 _buttonControls.Add(b)
-                Controls.Add(b)
+                ' The up/down pair stands stacked in one button's width, up over down.
+                If eb.Kind = ButtonPredefines.SpinUp OrElse eb.Kind = ButtonPredefines.SpinDown Then
+                    If pair Is Nothing Then
+                        pair = New TableLayoutPanel() With {.Width = b.Width, .Dock = b.Dock, .RowCount = 2, .ColumnCount = 1, .Margin = Padding.Empty}
+                        pair.RowStyles.Add(New RowStyle(SizeType.Percent, 50))
+                        pair.RowStyles.Add(New RowStyle(SizeType.Percent, 50))
+                        Controls.Add(pair)
+                    End If
+                    b.Dock = DockStyle.Fill
+                    pair.Controls.Add(b, 0, If(eb.Kind = ButtonPredefines.SpinUp, 0, 1))
+                Else
+                    Controls.Add(b)
+                End If
             Next
             ResumeLayout()
         End Sub

@@ -134,11 +134,12 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property CalendarTimeEditing As DefaultBoolean
         Public Property CalendarView As Object
         Public Property FirstDayOfWeek As DayOfWeek = DayOfWeek.Sunday
-        Public Property NullDate As Object
+        ''' <summary>The value that shows as empty text.</summary>
+        Public Property NullDate As Object = DateTime.MinValue
 
         ''' <summary>The text the user edits: the edit mask's format when set, else the edit format.</summary>
         Public Overrides Function GetEditText(value As Object) As String
-            If value Is Nothing OrElse IsDBNull(value) Then Return ""
+            If value Is Nothing OrElse IsDBNull(value) OrElse Object.Equals(value, NullDate) Then Return ""
             If TypeOf value Is DateTime Then
                 If Mask.EditMask <> "" Then Return CDate(value).ToString(Mask.EditMask)
                 If EditFormat.FormatString <> "" Then Return CDate(value).ToString(EditFormat.FormatString)
@@ -147,7 +148,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         Public Overrides Function GetDisplayText(value As Object) As String
-            If value Is Nothing OrElse IsDBNull(value) Then Return NullText
+            If value Is Nothing OrElse IsDBNull(value) OrElse Object.Equals(value, NullDate) Then Return NullText
             If Mask.UseMaskAsDisplayFormat AndAlso Mask.EditMask <> "" AndAlso TypeOf value Is DateTime Then Return CDate(value).ToString(Mask.EditMask)
             Return DisplayFormat.GetDisplayText(value)
         End Function

@@ -606,7 +606,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If value = _focused Then Return
             Dim old = _focused
             _focused = value
-            If fromCode AndAlso _selectionLevel = 0 Then
+            ' Code, or a click or arrow key without Ctrl or Shift, selects the row it focuses.
+            If (fromCode OrElse (Control.ModifierKeys And (Keys.Control Or Keys.Shift)) = Keys.None) AndAlso _selectionLevel = 0 Then
                 _selected.Clear()
                 If value >= 0 Then _selected.Add(value)
             End If
