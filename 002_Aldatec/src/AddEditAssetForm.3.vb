@@ -557,11 +557,12 @@ Partial Public Class AddEditAssetForm
             Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
             If dt Is Nothing Then dt = CreateFuelLogDataSource()
 
-            Dim FuelLogForm As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, m_ID)
-            ' The modal form does the saving; the list is reloaded only on OK.
-            If FuelLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                LoadDetail_Logs()
-            End If
+            Using FuelLogForm As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, m_ID)
+                ' The modal form does the saving; the list is reloaded only on OK.
+                If FuelLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    LoadDetail_Logs()
+                End If
+            End Using
 
             dt.Dispose()
             dt = Nothing
@@ -589,10 +590,11 @@ Partial Public Class AddEditAssetForm
                     Integer.TryParse(CStr(gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")), assetFuelLogID)
                     If assetFuelLogID > 0 Then
 
-                        Dim fuelLogForm As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, m_ID, assetFuelLogID)
-                        If fuelLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                            LoadDetail_Logs()
-                        End If
+                        Using fuelLogForm As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, m_ID, assetFuelLogID)
+                            If fuelLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                                LoadDetail_Logs()
+                            End If
+                        End Using
                     End If
                     ' Only the first selected row is handled; a row without a valid ID opens
                     ' nothing.
