@@ -49,12 +49,13 @@ Public Class AddEditAssetTypeForm
             m_machineInfo = New Library.Machine(Nothing)
             m_machineInfo.MachineName = txtMachine.Text
             m_machineInfo.Abbreviation = txtAbbreviation.Text
-            ' A blank or non-numeric display order is saved as 0 instead of being rejected, so it
-            ' never blocks the save.
-            If String.IsNullOrEmpty(txtDisplayOrder.Text) OrElse Not IsNumeric(txtDisplayOrder.Text) Then
+            ' A blank display order, or one that is not a whole number in integer range, is saved
+            ' as 0 instead of being rejected, so it never blocks the save.
+            Dim displayOrder As Integer
+            If String.IsNullOrEmpty(txtDisplayOrder.Text) OrElse Not Integer.TryParse(txtDisplayOrder.Text, displayOrder) Then
                 m_machineInfo.DisplayOrder = 0
             Else
-                m_machineInfo.DisplayOrder = Integer.Parse(txtDisplayOrder.Text)
+                m_machineInfo.DisplayOrder = displayOrder
             End If
 
             m_machineInfo.LastUpdated = Now
@@ -93,10 +94,11 @@ Public Class AddEditAssetTypeForm
 
             m_machineInfo.MachineName = txtMachine.Text
             m_machineInfo.Abbreviation = txtAbbreviation.Text
-            If String.IsNullOrEmpty(txtDisplayOrder.Text) OrElse Not IsNumeric(txtDisplayOrder.Text) Then
+            Dim displayOrder As Integer
+            If String.IsNullOrEmpty(txtDisplayOrder.Text) OrElse Not Integer.TryParse(txtDisplayOrder.Text, displayOrder) Then
                 m_machineInfo.DisplayOrder = 0
             Else
-                m_machineInfo.DisplayOrder = Integer.Parse(txtDisplayOrder.Text)
+                m_machineInfo.DisplayOrder = displayOrder
             End If
 
             m_machineInfo.LastUpdated = Now
