@@ -84,7 +84,10 @@ Public Class AddEditInstruction
                 Exit Sub
             End If
 
-            m_instructionInfo = New Instruction
+            ' An instruction already stored by an earlier try is saved again rather than inserted anew.
+            If m_instructionInfo Is Nothing OrElse m_instructionInfo.InstructionID <= 0 Then
+                m_instructionInfo = New Instruction
+            End If
             ' FormIsValid only checks that the text is not empty. A value CInt cannot convert
             ' throws and is reported through the Catch block.
             m_instructionInfo.SeqNo = CInt(Me.txtSeqNo.Text)
