@@ -256,7 +256,7 @@ Public Class AddEditInventaryItemStock
     ''' </summary>
     Private Sub AddStore()
         'show the add new store window as a dialog
-        Dim addEditForm As New AddEditStore(AddEditStore.Operation.Add)
+        Using addEditForm As New AddEditStore(AddEditStore.Operation.Add)
 
         If addEditForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'get the newly added store
@@ -268,6 +268,7 @@ Public Class AddEditInventaryItemStock
                 lueStores.EditValue = newStore.StoreID
             End If
         End If
+        End Using
     End Sub
 #End Region
 
