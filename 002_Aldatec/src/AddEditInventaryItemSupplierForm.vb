@@ -404,7 +404,7 @@ Public Class AddEditInventaryItemSupplierForm
     ''' <remarks></remarks>
     Private Sub AddSupplier()
 
-        Dim frm As New AddEditSupplierForm(AddEditSupplierForm.Operation.Add)
+        Using frm As New AddEditSupplierForm(AddEditSupplierForm.Operation.Add)
 
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim custSupplierInfo As DAL.Supplier = frm.CurrentSupplier
@@ -418,6 +418,7 @@ Public Class AddEditInventaryItemSupplierForm
                 lueSupplier.EditValue = custSupplierInfo.SupplierID
             End If
         End If
+        End Using
 
     End Sub
 
