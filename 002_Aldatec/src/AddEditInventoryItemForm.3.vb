@@ -46,6 +46,7 @@ Partial Public Class AddEditInventoryItemForm
 
             Dim frm As AddEditInventaryItemStock = New AddEditInventaryItemStock(AddEditInventaryItemStock.Operation.Add, m_inventoryItemID)
             Dim retVal = frm.ShowDialog()
+            frm.Dispose()
 
             If retVal = DialogResult.OK Then
                 LoadInventoryItemStock()
@@ -84,6 +85,7 @@ Partial Public Class AddEditInventoryItemForm
 
                         Dim frm As AddEditInventaryItemStock = New AddEditInventaryItemStock(AddEditInventaryItemStock.Operation.Edit, m_inventoryItemID, invStockID)
                         Dim retVal = frm.ShowDialog()
+                        frm.Dispose()
 
                         ' The stock grid is reloaded only when the stock form returns OK. A
                         ' cancelled edit leaves the grid as it was.
@@ -334,6 +336,7 @@ Partial Public Class AddEditInventoryItemForm
 
             Dim frm As AddEditInventaryItemSupplierForm = New AddEditInventaryItemSupplierForm(AddEditInventaryItemSupplierForm.Operation.Add, m_inventoryItemID)
             Dim retVal = frm.ShowDialog()
+            frm.Dispose()
 
             If retVal = DialogResult.OK Then
                 LoadInventoryItemSuppliers(m_inventoryItemID)
@@ -370,6 +373,7 @@ Partial Public Class AddEditInventoryItemForm
 
                         Dim frm As AddEditInventaryItemSupplierForm = New AddEditInventaryItemSupplierForm(AddEditInventaryItemSupplierForm.Operation.Edit, m_inventoryItemID, inventoryItemSupplierId)
                         Dim retVal = frm.ShowDialog()
+                        frm.Dispose()
 
                         If retVal = DialogResult.OK Then
                             LoadInventoryItemSuppliers(m_inventoryItemID)
