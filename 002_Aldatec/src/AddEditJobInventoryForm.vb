@@ -18,6 +18,11 @@ Public Class AddEditJobInventoryForm
     ''' The actual quantity as loaded. UpdateStock subtracts only the change from this value.
     ''' </summary>
     Private m_initialActualQty As Double
+    ''' <summary>
+    ''' The store and inventory item as loaded, so their stock can be returned when the line moves.
+    ''' </summary>
+    Private m_initialStoreID As Integer?
+    Private m_initialInventoryItemID As Integer
 
 #End Region
 
@@ -264,13 +269,14 @@ Public Class AddEditJobInventoryForm
     End Sub
 
     ''' <summary>
-    ''' For an item with no stores, this returns before touching the lookup, so any earlier data
-    ''' source stays in place.
+    ''' For an item with no stores, this clears the lookup and its selection and returns.
     ''' </summary>
     Private Sub LoadStores(ByVal inventoryItemID As Integer)
         Try
             Dim stores As List(Of Store) = Store.getAllByInventoryID(inventoryItemID)
             If stores Is Nothing OrElse stores.Count = 0 Then
+                lueStores.Properties.DataSource = Nothing
+                lueStores.EditValue = Nothing
                 Return
             End If
 
@@ -324,6 +330,9 @@ Public Class AddEditJobInventoryForm
                 Return
             End If
 
+            m_initialStoreID = m_jobInventoryInfo.StoreID
+            m_initialInventoryItemID = m_jobInventoryInfo.InventoryItemID
+
             lueInventoryItem.EditValue = m_jobInventoryInfo.InventoryItemID
             ' The store list is filled by the item change above, so the saved store can only be
             ' selected after it.
@@ -362,11 +371,13 @@ Public Class AddEditJobInventoryForm
             If m_selectedInventoryItemID <= 0 Then Return True
 
             Dim qtyOnStock As Double = CDbl(0)
-            ' Stock is read by item ID only. The selected store is not passed.
-            If Not InvStock.LoadInventoryItemQtyOnStock(m_selectedInventoryItemID, qtyOnStock) Then
+            ' Stock is read for the selected store and item.
+            Dim itemStocks As List(Of InvStock) = InvStock.getByStoreAndInventoryId(m_jobInventoryInfo.StoreID.Value, m_selectedInventoryItemID)
+            If itemStocks Is Nothing Then
                 XtraMessageBox.Show("There was an error and the stock item was not retrieved.", "Retrieve item stock", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Return True
             End If
+            If itemStocks.Count > 0 Then qtyOnStock = CDbl(itemStocks(0).StockQuantity)
 
             'if the estimated quantity is greater than the stock on hand
             Dim estimatedQuantity As Double = CDbl(0)
@@ -474,6 +485,12 @@ Public Class AddEditJobInventoryForm
         Try
             'the stock should be updated only if the actual quantity has suffered changes
             If jobInventoryInfo.ActualQty.HasValue Then actualQty = jobInventoryInfo.ActualQty.Value
+            ' When the line moved to another store or item, the old one gets its quantity back and
+            ' the new one is charged the full actual quantity.
+            If m_initialStoreID.HasValue AndAlso (m_initialStoreID.Value <> jobInventoryInfo.StoreID.Value OrElse m_initialInventoryItemID <> jobInventoryInfo.InventoryItemID) Then
+                If initialActualQty <> 0 Then ReturnStock(m_initialStoreID.Value, m_initialInventoryItemID, initialActualQty)
+                initialActualQty = 0
+            End If
             ' A missing actual quantity counts as 0. In Add mode the baseline is also 0, so the
             ' whole actual quantity is taken from stock.
             Dim difference As Object = actualQty - initialActualQty
@@ -499,6 +516,16 @@ Public Class AddEditJobInventoryForm
         Catch ex As Exception
             LogError.Write("System error updating inventory item stock.", "Inventory item stock - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Stop, HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
+    End Sub
+
+    Private Sub ReturnStock(ByVal storeID As Integer, ByVal inventoryItemID As Integer, ByVal qty As Double)
+        Dim itemStocks As List(Of InvStock) = InvStock.getByStoreAndInventoryId(storeID, inventoryItemID)
+        If itemStocks Is Nothing OrElse itemStocks.Count = 0 Then
+            XtraMessageBox.Show("There was an error and the stock was not updated!", "Update Stock", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Return
+        End If
+        Dim itemStock As InvStock = itemStocks(0)
+        InvStock.updateStockQty(itemStock.InvStockID, CDbl(itemStock.StockQuantity + qty))
     End Sub
 
     ''' <summary>
