@@ -43,7 +43,7 @@ Partial Public Class AddEditSiteAddress
                 contact.SiteAddressID = m_siteAddressID
                 contact.Email = CStr(row("email"))
                 contact.Tmp_id = CStr(row("TMP_ID"))
-                contact.Id = CLng(row("ID"))
+                If Not DBNull.Value.Equals(row("ID")) Then contact.Id = CLng(row("ID"))
                 frm.Edit(contact)
             End If
             If frm.ShowDialog() = DialogResult.OK Then addOrUpdateContact(frm.contact)
@@ -61,9 +61,9 @@ Partial Public Class AddEditSiteAddress
                 If Not DBNull.Value.Equals(row("id")) Then
                     ' The database delete runs before the row leaves the table.
                     If Not DBNull.Value.Equals(row("id")) Then SiteAddressContact.deleteContactByID(CLng(row("id")))
-                    m_Contacts.Rows.Remove(row)
-                    m_Contacts.AcceptChanges()
                 End If
+                m_Contacts.Rows.Remove(row)
+                m_Contacts.AcceptChanges()
             End If
         End If
     End Sub
@@ -95,11 +95,11 @@ Partial Public Class AddEditSiteAddress
                                 ' it fills.
                                 Dim componentType As String = component.types(0)
                                 If componentType.ToLower() = "street_number" Then
-                                    streetNo = component.short_name
+                                    streetNo = streetNo & IIf(streetNo.Length > 0, "/", "") & component.short_name
                                 ElseIf componentType.ToLower() = "subpremise" Then
-                                    ' The unit is prefixed only when street_number came earlier in
+                                    ' The unit is prefixed when street_number came earlier in
                                     ' the list, e.g. "12" then subpremise "3" gives "3/12"; a
-                                    ' street_number arriving later replaces the whole value.
+                                    ' street_number arriving later is appended after the unit.
                                     streetNo = component.short_name & IIf(streetNo.Length > 0, "/", "") & streetNo
                                 ElseIf componentType.ToLower() = "route" Then
                                     cboStreetName.Text = component.long_name
