@@ -305,7 +305,7 @@ Public Class AddEditSupplierForm
     End Sub
 
     Private Sub AddSupplierType()
-        Dim addEditFormSupplierType As New AddEditSupplierTypeForm(AddEditSupplierTypeForm.Operation.Add)
+        Using addEditFormSupplierType As New AddEditSupplierTypeForm(AddEditSupplierTypeForm.Operation.Add)
         If addEditFormSupplierType.ShowDialog() = DialogResult.OK Then
             Dim supplierTypeInfo As SupplierType = addEditFormSupplierType.CurrentSupplierType
             ' In a one-line If, both statements after Then run only when a type came back. The
@@ -313,6 +313,7 @@ Public Class AddEditSupplierForm
             ' selected.
             If supplierTypeInfo IsNot Nothing Then LoadSupplierTypes() : lueSupplierType.EditValue = supplierTypeInfo.SupplierTypeID
         End If
+        End Using
     End Sub
 
     Private Sub LoadCountry()
@@ -380,6 +381,7 @@ Public Class AddEditSupplierForm
             Dim dTable As DataTable = DAL.State.statesByCountry(countryId)
 
             lueState.Properties.DataSource = dTable
+            lueState.EditValue = Nothing
             lueState.Properties.ValueMember = "StateID"
             lueState.Properties.DisplayMember = "StateName"
 
