@@ -95,7 +95,7 @@ Public Class AddOrAssociateStore
         Try
 
             ' Calls add / edit dialog to add store and refresh add/associate form
-            Dim dialog As New AddEditStore(AddEditStore.Operation.Add)
+            Using dialog As New AddEditStore(AddEditStore.Operation.Add)
 
             If dialog.ShowDialog() = DialogResult.OK Then
                 Dim newStore As Store = dialog.CurrentStore
@@ -109,6 +109,7 @@ Public Class AddOrAssociateStore
                     lueStores.EditValue = newStore.StoreID
                 End If
             End If
+            End Using
 
             ' Sets check box to associate store.  Checked event triggers setting on other check box to add store.  
             Me.chkAssociateExistingStore.Checked = True
