@@ -208,7 +208,7 @@ Public Class AddReadingForm
 
 
             'Check if new reading entered is less then the last reading available or not
-            If (Not m_lastReadingInfo Is Nothing) Then
+            If (Not m_lastReadingInfo Is Nothing AndAlso m_lastReadingInfo.ReadingID <> m_readingInfo.ReadingID) Then
 
                 If (m_readingInfo.ReadingValue < m_lastReadingInfo.ReadingValue) Then
 
@@ -221,6 +221,7 @@ Public Class AddReadingForm
                 Else
 
                     'Update new reading
+                    m_readingInfo.IsCurrent = True
                     Reading.Save(m_readingInfo, GlobalApp.UsUserID)
 
                     'Update current asset reading
@@ -244,6 +245,7 @@ Public Class AddReadingForm
 
             Else
                 'Update new reading
+                m_readingInfo.IsCurrent = True
                 Reading.Save(m_readingInfo, GlobalApp.UsUserID)
 
                 'Update current asset reading
@@ -254,7 +256,7 @@ Public Class AddReadingForm
                                     False)
 
                 'Update last reading
-                If Not m_lastReadingInfo Is Nothing Then
+                If Not m_lastReadingInfo Is Nothing AndAlso m_lastReadingInfo.ReadingID <> m_readingInfo.ReadingID Then
                     m_lastReadingInfo.IsCurrent = False
                     Reading.updateCurrent(m_lastReadingInfo.ReadingID, m_lastReadingInfo.IsCurrent)
                 End If
@@ -328,7 +330,13 @@ Public Class AddReadingForm
             End If
 
         Catch ex As Exception
-
+            LogError.Write("System error initializing reading form.",
+                            "Initializing reading form - operation was interrupted due to a system error.",
+                            "Please check the error below and try again.",
+                            ex,
+                            MessageBoxButtons.OK,
+                            MessageBoxIcon.Error,
+                            HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
     End Sub
 
@@ -407,6 +415,10 @@ Public Class AddReadingForm
 
                 'Set asset value
                 glueAsset.EditValue = m_currentAssetInfo.IDAsset
+
+                'Disable asset type and asset drop down lists
+                glueAssetType.Enabled = False
+                glueAsset.Enabled = False
 
                 'Set reading value
                 txtReading.Text = m_readingInfo.ReadingValue
