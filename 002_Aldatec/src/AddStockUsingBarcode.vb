@@ -50,10 +50,16 @@ Public Class AddStockUsingBarcode
             End If
 
             If choice = Windows.Forms.DialogResult.Yes Then
-                If Not Save() Then
+                Try
+                    If Not Save() Then
+                        e.Cancel = True
+                        Return
+                    End If
+                Catch ex As Exception
+                    XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                     Return
-                End If
+                End Try
             End If
         End If
         m_data = Nothing
@@ -66,8 +72,8 @@ Public Class AddStockUsingBarcode
         m_data.AcceptChanges()
         Dim id As Long = 0
         ' Rows are saved one at a time. A failure throws at that row, leaving earlier rows saved
-        ' and every row still in the grid.
-        For Each row As DataRow In m_data.Rows
+        ' and removed from the grid, and the remaining rows still in the grid.
+        For Each row As DataRow In m_data.Select()
             Dim item As New InvStock
             item.InventoryItemID = CInt(row("InventoryItemID"))
             item.StoreID = CInt(row("StoreID"))
@@ -78,6 +84,7 @@ Public Class AddStockUsingBarcode
             If Not id > 0 Then
                 Throw New Exception("Cannot save Inv Stock")
             End If
+            m_data.Rows.Remove(row)
             item = Nothing
         Next
         Return True
