@@ -216,7 +216,7 @@ Partial Public Class AldatecMain
             For Each i As Integer In rows
                 Try
                     Dim row As DataRow = view.GetDataRow(i)
-                    If row Is Nothing Then Return
+                    If row Is Nothing Then Continue For
                     ' Each JobId is kept once, so selecting several rows of the same job prints
                     ' its worksheet once.
                     If Not jobIDList.Contains(row("JobId")) Then
@@ -291,7 +291,9 @@ Partial Public Class AldatecMain
 
                     End If
 
-                Catch
+                Catch ex As Exception
+                    If Not closeWF Is Nothing Then closeWF()
+                    DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
 
@@ -448,7 +450,7 @@ Partial Public Class AldatecMain
             For Each i As Integer In rows
                 Try
                     row = view.GetDataRow(i)
-                    If row Is Nothing Then Return
+                    If row Is Nothing Then Continue For
 
                     bookingID = row("JobId")
 
@@ -483,7 +485,9 @@ Partial Public Class AldatecMain
                     End If
 
 
-                Catch
+                Catch ex As Exception
+                    If Not closeWF Is Nothing Then closeWF()
+                    DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
 
@@ -544,7 +548,7 @@ Partial Public Class AldatecMain
 
             If (hitInfo.InRowCell) Then
                 If (hitInfo.Column.Name <> "colIconWarning") Then
-                    e.Info = m_lastInfoToolTip
+                    e.Info = Nothing
                 Else
                     ' The tooltip is rebuilt only when the hovered cell changes, so staying on one
                     ' cell returns the same info object.
