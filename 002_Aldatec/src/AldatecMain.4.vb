@@ -71,6 +71,7 @@ Partial Public Class AldatecMain
     ''' </summary>
     Public ReadOnly Property CurrentBookingID() As Integer
         Get
+            If CurrentGrid Is Nothing Then Return 0
             Dim Grid As GridView = TryCast(CurrentGrid.MainView, GridView)
             If Grid IsNot Nothing Then
                 For Each iIndex As Integer In Grid.GetSelectedRows
@@ -88,6 +89,7 @@ Partial Public Class AldatecMain
     ''' </summary>
     Public ReadOnly Property CurrentCustomerName() As String
         Get
+            If CurrentGrid Is Nothing Then Return String.Empty
             Dim Grid As GridView = TryCast(CurrentGrid.MainView, GridView)
             If Grid IsNot Nothing Then
                 For Each iIndex As Integer In Grid.GetSelectedRows
@@ -214,6 +216,8 @@ Partial Public Class AldatecMain
             LockControls(False)
             m_OperationProcessing = False
         Catch ex As Exception
+            LockControls(False)
+            m_OperationProcessing = False
             LogError.Write("System error loading controls.", "Loading controls was not finished due to a system error.", "Please check the error below and try again.", ex)
         End Try
     End Sub
@@ -485,7 +489,7 @@ Partial Public Class AldatecMain
                             item = TryCast(childLink.Item, DevExpress.XtraBars.BarCheckItem)
                             If item IsNot Nothing AndAlso item.Caption.Equals(filterType) Then
                                 item.Checked = True
-                            Else
+                            ElseIf item IsNot Nothing Then
                                 item.Checked = False
                             End If
                         Next
@@ -562,6 +566,7 @@ Partial Public Class AldatecMain
                         Next
                         bookingTable.AcceptChanges()
                     Catch
+                        Throw
                     Finally
                         aView.EndDataUpdate()
                     End Try
