@@ -83,7 +83,7 @@ Partial Public Class AldatecMain
                     edit.EditValue = priority_id
                 Else
                     If edit.EditValue Is Nothing Then
-                        edit.EditValue = dtPriority.Rows(0)("id")
+                        edit.EditValue = dtPriority.Rows(0)("JobPriorityID")
                     End If
                 End If
             ElseIf mode = "bulk_status" Then
@@ -101,12 +101,8 @@ Partial Public Class AldatecMain
                 edit.Properties.TextEditStyle = TextEditStyles.DisableTextEditor
                 Dim dtStatus As DataTable = JobStatus.getAll()
                 edit.Properties.DataSource = dtStatus
-                If priority_id > 0 Then
-                    edit.EditValue = priority_id
-                Else
-                    If edit.EditValue Is Nothing Then
-                        edit.EditValue = dtStatus.Rows(0)("id")
-                    End If
+                If edit.EditValue Is Nothing Then
+                    edit.EditValue = dtStatus.Rows(0)("JobStatusID")
                 End If
             ElseIf mode = "bulk_jobtype" Then
                 msgbox.Caption = String.Format("Change Job Type ({0} jobs)", list_id.Count)
@@ -123,12 +119,8 @@ Partial Public Class AldatecMain
                 edit.Properties.TextEditStyle = TextEditStyles.DisableTextEditor
                 Dim dt As DataTable = JobType.getAll()
                 edit.Properties.DataSource = dt
-                If priority_id > 0 Then
-                    edit.EditValue = priority_id
-                Else
-                    If edit.EditValue Is Nothing Then
-                        edit.EditValue = dt.Rows(0)("id")
-                    End If
+                If edit.EditValue Is Nothing Then
+                    edit.EditValue = dt.Rows(0)("JobTypeID")
                 End If
             ElseIf mode = "bulk_startdate" Then
                 msgbox.Caption = String.Format("Change Start Date ({0} jobs)", list_id.Count)
@@ -241,6 +233,8 @@ Partial Public Class AldatecMain
             LoadAlert()
             showDetail(CurrentGrid.MainView, True)
         Catch ex As Exception
+            Errors.LogError.Write(ex)
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
