@@ -219,6 +219,7 @@ Partial Public Class AldatecMain
 
     Private Sub GetJobsByIDJob()
         Try
+            If Not checkJobPermission() Then Exit Sub
 
             ' This reads m_SearchByJobID and writes into the grid that CreateNewJobGrid has just
             ' assigned to m_BookingsGrid.
@@ -232,6 +233,7 @@ Partial Public Class AldatecMain
 
     Private Sub GetJobsByAsset()
         Try
+            If Not checkJobPermission() Then Exit Sub
 
             ' With no asset filter set, nothing loads and nothing is shown. Empty dates throw on
             ' .Value and are logged.
@@ -503,7 +505,7 @@ Partial Public Class AldatecMain
                     ' jobsDS is passed ByVal, so setting it to Nothing clears only this local
                     ' reference. Callers that also dispose it in a Using block call Dispose a
                     ' second time.
-                    jobsDS.Dispose()
+                    If jobsDS IsNot Nothing Then jobsDS.Dispose()
                     jobsDS = Nothing
 
                 Catch ex As Exception
