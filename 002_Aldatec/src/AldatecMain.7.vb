@@ -342,8 +342,7 @@ Partial Public Class AldatecMain
 
             If NewInput.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Input that is not numeric leaves the dialog without running a search.
-                If IsNumeric(NewInput.InputText) Then
-                    Integer.TryParse(NewInput.InputText, m_SearchByJobID)
+                If IsNumeric(NewInput.InputText) AndAlso Integer.TryParse(NewInput.InputText, m_SearchByJobID) Then
                     GetJobs(JobDataSetType.JobID)
                 End If
             End If
@@ -402,13 +401,18 @@ Partial Public Class AldatecMain
                 Dim fullpath As String = ExportTo.GetFileName(String.Format("*.{0}", "pdf"), "PDF document (*.pdf)|*.pdf")
 
                 If Not String.IsNullOrEmpty(fullpath) Then
-                    ' A failed export or failed open of the file is ignored without any message.
+                    ' A failed export or failed open of the file is reported to the user.
                     Try
                         link1.PrintingSystemBase.ExportToPdf(fullpath)
                         ExportTo.OpenExportedFile(fullpath)
-                    Catch
+                    Catch ex As Exception
+                        LogError.Write("System error exporting to PDF.",
+                                 "Exporting to PDF was not finished due to a system error.",
+                                 "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
                     End Try
                 End If
+                link1.Dispose()
+                ps.Dispose()
 
             End If
         End If
@@ -530,8 +534,9 @@ Partial Public Class AldatecMain
 
                 ' The dialog receives the grid's current layout together with the selected layout
                 ' ID, for saving under FormIDs.Main.
-                Dim ViewForm As New SaveUserViewDialog(MainShared.GetGridLayout(CurrentGrid.MainView), CInt(SelectedGridLayoutID), FormIDs.Main)
-                ViewForm.ShowDialog()
+                Using ViewForm As New SaveUserViewDialog(MainShared.GetGridLayout(CurrentGrid.MainView), CInt(SelectedGridLayoutID), FormIDs.Main)
+                    ViewForm.ShowDialog()
+                End Using
                 LoadMyViews()
             End If
         Catch ex As System.Exception
@@ -714,8 +719,10 @@ Partial Public Class AldatecMain
 
         'ManageUserSettings
         Dim PreferanceForm As ManageUserSettings = New ManageUserSettings
+        Dim dlgResult As Windows.Forms.DialogResult = PreferanceForm.ShowDialog
+        PreferanceForm.Dispose()
 
-        If PreferanceForm.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If dlgResult = Windows.Forms.DialogResult.OK Then
             'retrieve user setting
             m_userSetting = UserSetting.CurrentUserSettings()
             If Not m_userSetting Is Nothing Then
