@@ -603,9 +603,9 @@ Partial Public Class AldatecMain
                             ' GPS Data".
                             If pos IsNot Nothing Then
 
-                                Dim frm As New _365.Maps.frmJobMap(ds, pos.latitude, pos.longitude, strAddress, ModelHeadline)
-                                frm.ShowDialog()
-                                frm = Nothing
+                                Using frm As New _365.Maps.frmJobMap(ds, pos.latitude, pos.longitude, strAddress, ModelHeadline)
+                                    frm.ShowDialog()
+                                End Using
 
                             Else
                                 XtraMessageBox.Show("There is no GPS Data", "No Data", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
