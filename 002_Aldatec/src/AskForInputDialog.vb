@@ -23,7 +23,7 @@ Public Class AskForInputDialog
 
     Public Property HideSearch() As Boolean
         Get
-            Return Me.layoutSearch.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
+            Return Me.layoutSearch.Visibility <> DevExpress.XtraLayout.Utils.LayoutVisibility.Always
         End Get
         Set(ByVal value As Boolean)
             If value Then
