@@ -78,8 +78,10 @@ Public Class MainShared
                 sWriter.Close()
                 sWriter.Dispose()
             End If
-            CType(View, GridView).OptionsCustomization.CustomizationFormSearchBoxVisible = True
-            CType(View, GridView).OptionsCustomization.AdvancedCustomizationFormSortMode = CustomizationFormSortMode.Alphabetical
+            If TypeOf View Is GridView Then
+                CType(View, GridView).OptionsCustomization.CustomizationFormSearchBoxVisible = True
+                CType(View, GridView).OptionsCustomization.AdvancedCustomizationFormSortMode = CustomizationFormSortMode.Alphabetical
+            End If
 
 
         End Try
