@@ -106,11 +106,12 @@ Public Class ManageAssetFuelLogForm
                         If strAssetFuelLogID IsNot Nothing AndAlso Integer.TryParse(CStr(strAssetFuelLogID), lngAssetFuelLogID) Then
                             Dim xAssetFuelLog As AssetFuelLog = AssetFuelLog.GetObject(lngAssetFuelLogID)
                             If xAssetFuelLog IsNot Nothing Then
-                                Dim frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), lngAssetFuelLogID)
+                                Using frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), lngAssetFuelLogID)
                                 If frmEditAsset.ShowDialog() = DialogResult.OK Then
                                     'Reload 
                                     PopulateListBox()
                                 End If
+                                End Using
                             End If
                         End If
                         Exit For
@@ -167,10 +168,11 @@ Public Class ManageAssetFuelLogForm
     End Sub
 
     Private Sub bbiAdd_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
-        Dim frmAddAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, -1)
+        Using frmAddAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, -1)
         If frmAddAsset.ShowDialog = DialogResult.OK Then
             PopulateListBox()
         End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick
