@@ -123,6 +123,8 @@ Public Class ManageAssetsForm
                 End If
             End Using
             BindAssetsGridToDataSource(dt)
+        Catch ex As ThreadAbortException
+            ' A newer load replaced this one. The abort is rethrown when this block ends.
         Catch ex As Exception
             LogError.Write("System error loading assets details.", _
                 "Loading assets details - operation was interrupted due to a system error.", _
@@ -160,12 +162,13 @@ Public Class ManageAssetsForm
 
     ''' <summary>
     ''' Opens the edit dialog once for each selected row that has a positive IDAsset. The list
-    ''' reloads after each dialog closed with OK.
+    ''' reloads once after the dialogs if any of them closed with OK.
     ''' </summary>
     Private Sub DisplayEditForm()
         Dim _assetID As Integer
         Dim idxArray As Integer()
         Dim frmEditAsset As Aldatec.AddEditAssetForm
+        Dim reload As Boolean = False
         Try
             ' Double-click also comes through here, so it follows the button state set by
             ' ControlPermission.
@@ -187,10 +190,12 @@ Public Class ManageAssetsForm
                         frmEditAsset.Edit(_assetID)
 
                         If frmEditAsset.ShowDialog() = DialogResult.OK Then
-                            LoadAllAssetsUsingThread()
+                            reload = True
                         End If
+                        frmEditAsset.Dispose()
                     End If
                 Next
+                If reload Then LoadAllAssetsUsingThread()
             End If
         Catch ex As Exception
             LogError.Write("System error showing edit asset form.", _
@@ -234,11 +239,12 @@ Public Class ManageAssetsForm
     ''' this button.
     ''' </summary>
     Private Sub bbiAdd_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
-        Dim frmEditAsset As New AddEditAssetForm()
+        Using frmEditAsset As New AddEditAssetForm()
 
-        If frmEditAsset.ShowDialog() = DialogResult.OK Then
-            LoadAllAssetsUsingThread()
-        End If
+            If frmEditAsset.ShowDialog() = DialogResult.OK Then
+                LoadAllAssetsUsingThread()
+            End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick
@@ -257,6 +263,9 @@ Public Class ManageAssetsForm
             idxArray = Me.gvAssets.GetSelectedRows()
             If idxArray.Length > 0 Then
                 _assetID = 0
+                ' Highest handles first, so removing a row leaves the remaining handles valid.
+                Array.Sort(idxArray)
+                Array.Reverse(idxArray)
                 For Each idx As Integer In idxArray
                     _assetID = 0
                     Integer.TryParse(Me.gvAssets.GetRowCellValue(idx, Me.colIDAsset), _assetID)
