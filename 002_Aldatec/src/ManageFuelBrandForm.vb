@@ -85,7 +85,7 @@ Public Class ManageFuelBrandForm
 
         Try
             'Retrieve fuel brandID from data table
-            Using dt As DataTable = TryCast(gcFuelBrand.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelBrand.DataSource, DataTable)
                 If dt Is Nothing Then
                     Exit Sub
                 End If
@@ -109,7 +109,6 @@ Public Class ManageFuelBrandForm
                     'Open single record
                     Exit For
                 Next
-            End Using
         Catch ex As Exception
             Errors.LogError.Write("System error updating fuel brands.", _
              "Updating fuel brands - operation was interrupted due to a system error.", _
@@ -129,7 +128,7 @@ Public Class ManageFuelBrandForm
 
         Try
             'Retrieve fuel brand ID from data table
-            Using dt As DataTable = TryCast(gcFuelBrand.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelBrand.DataSource, DataTable)
                 If dt Is Nothing Then
                     Exit Sub
                 End If
@@ -177,7 +176,6 @@ Public Class ManageFuelBrandForm
                     'Only 1 row is selected at this time.
                     Exit For
                 Next
-            End Using
         Catch ex As Exception
             Errors.LogError.Write("System error deleting selected fuel brand.", _
              "Deleting selected fuel brand - operation was interrupted due to a system error.", _
