@@ -62,7 +62,7 @@ Public Class ManageFuelTypeForm
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcFuelType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelType.DataSource, DataTable)
                 If dt Is Nothing Then Exit Sub
 
                 ' Only the first selected row is handled, because the loop always exits after one
@@ -72,14 +72,14 @@ Public Class ManageFuelTypeForm
                     Dim ftID As Integer = -1
                     ' A null or non-integer ID is skipped without any message.
                     If Not FuelTypeID Is Nothing AndAlso Integer.TryParse(FuelTypeID, ftID) Then
-                        Dim f As New AddEditFuelType(AddEditFuelType.Operation.Edit, ftID)
-                        If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                            Me.PopulateListBox()
-                        End If
+                        Using f As New AddEditFuelType(AddEditFuelType.Operation.Edit, ftID)
+                            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                                Me.PopulateListBox()
+                            End If
+                        End Using
                     End If
                     Exit For
                 Next
-            End Using
         Catch ex As Exception
             LogError.Write("System error updating fuel types.", _
                     "Updating fuel types - operation was interrupted due to a system error.", _
@@ -90,7 +90,7 @@ Public Class ManageFuelTypeForm
 
     Private Sub DeleteFuelType()
         Try
-            Using dt As DataTable = TryCast(gcFuelType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelType.DataSource, DataTable)
                 If dt Is Nothing Then Exit Sub
 
                 ' Only the first selected row is deleted, even when several are selected.
@@ -119,7 +119,6 @@ Public Class ManageFuelTypeForm
                     End If
                     Exit For
                 Next
-            End Using
         Catch ex As Exception
             LogError.Write("System error deleting selected fuel type.", _
                     "Deleting selected fuel type - operation was interrupted due to a system error.", _
@@ -143,10 +142,11 @@ Public Class ManageFuelTypeForm
     End Sub
 
     Private Sub bbiAdd_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
-        Dim f As New AddEditFuelType(AddEditFuelType.Operation.Add)
-        If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.PopulateListBox()
-        End If
+        Using f As New AddEditFuelType(AddEditFuelType.Operation.Add)
+            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Me.PopulateListBox()
+            End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick
