@@ -119,10 +119,11 @@ Public Class ManageInstructionTemplatesForm
                 Dim cv As Object = gvTemplates.GetRowCellValue(r, "JitID")
                 Dim value As Integer
                 If cv IsNot Nothing AndAlso Int32.TryParse(cv, value) Then
-                    Dim editForm As New AddEditJobInstructionTemplateForm(AddEditJobInstructionTemplateForm.Operation.Edit, value)
-                    If editForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        GetTemplates()
-                    End If
+                    Using editForm As New AddEditJobInstructionTemplateForm(AddEditJobInstructionTemplateForm.Operation.Edit, value)
+                        If editForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                            GetTemplates()
+                        End If
+                    End Using
                 End If
                 Exit For
             Next
@@ -256,6 +257,7 @@ Public Class ManageInstructionTemplatesForm
                     editForm.ShowDialog()
                     GetTemplates()
                     Call ControlBttStatus()
+                    editForm.Dispose()
                     editForm = Nothing
                 End If
                 Exit For
@@ -343,6 +345,7 @@ Public Class ManageInstructionTemplatesForm
             If DBNull.Value.Equals(r("Description")) OrElse r("Description").ToString.Trim.Length = 0 Then
                 rCount += 1
             Else
+                rCount = 0
                 If Not DBNull.Value.Equals(r("Template Name")) AndAlso r("Template Name").ToString.Trim.Length > 0 Then
                     templateName = r("Template Name").ToString
                     assetType = r("Asset Type").ToString
@@ -413,6 +416,8 @@ Public Class ManageInstructionTemplatesForm
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
+                If excelReader IsNot Nothing Then excelReader.Close()
+                excelReader = Nothing
                 If stream IsNot Nothing Then stream.Close()
                 stream = Nothing
             End Try
