@@ -188,13 +188,14 @@ Public Class ManageInventoryItemsForm
                     ' The cell value is converted to text before parsing. An ID that does not
                     ' parse skips the edit without a message.
                     If Integer.TryParse(value, ID) Then
-                        Dim addEditForm As New AddEditInventoryItemForm(AddEditInventoryItemForm.Operation.Edit, ID)
+                        Using addEditForm As New AddEditInventoryItemForm(AddEditInventoryItemForm.Operation.Edit, ID)
                         ' The list is reloaded only when the dialog returns OK; cancelling leaves
                         ' the grid as it was.
                         If addEditForm.ShowDialog() = DialogResult.OK Then
                             GetInventoryItems()
 
                         End If
+                        End Using
                     End If
                 End If
                 ' Only the first selected row is edited; the loop always exits after one pass.
@@ -291,10 +292,11 @@ Public Class ManageInventoryItemsForm
 
     Private Sub bbiAdd_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
         ' The grid reloads only when the add dialog returns OK.
-        Dim addEditForm As New AddEditInventoryItemForm(AddEditInventoryItemForm.Operation.Add)
+        Using addEditForm As New AddEditInventoryItemForm(AddEditInventoryItemForm.Operation.Add)
         If addEditForm.ShowDialog() = DialogResult.OK Then
             GetInventoryItems()
         End If
+        End Using
 
     End Sub
 
@@ -388,8 +390,9 @@ Public Class ManageInventoryItemsForm
 #End Region
 
     Private Sub cmdScanInv_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdScanInv.ItemClick
-        Dim frm = New AddStockUsingBarcode
+        Using frm = New AddStockUsingBarcode
         frm.ShowDialog()
+        End Using
         ' The list is refreshed whatever the dialog result, since scanning may have changed stock
         ' quantities. PerformClick runs bbiRefresh_ItemClick, which reloads the grid.
         bbiRefresh.PerformClick()
