@@ -82,11 +82,12 @@ Public Class ManageInventoryTypeForm
 
             If selectedRow Is Nothing Then Exit Sub
 
-            Dim f As New AddEditInventoryType(AddEditInventoryType.Operation.Edit, CType(selectedRow("InventoryTypeID"), Integer))
+            Using f As New AddEditInventoryType(AddEditInventoryType.Operation.Edit, CType(selectedRow("InventoryTypeID"), Integer))
 
-            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                PopulateListBox(CLng(selectedRow("InventoryTypeID")))
-            End If
+                If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    PopulateListBox(CLng(selectedRow("InventoryTypeID")))
+                End If
+            End Using
         Catch ex As Exception
             LogError.Write("System error updating inventory type.", "Updating inventory type - operation was interrupted due to a system error.",
             "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -143,13 +144,14 @@ Public Class ManageInventoryTypeForm
 
     Private Sub bbiAdd_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
 
-        Dim f As New AddEditInventoryType(AddEditInventoryType.Operation.Add)
-        If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' An ID of 0 or less means no saved type to show.
-            If f.InventoryTypeID > 0 Then
-                PopulateListBox(f.InventoryTypeID)
+        Using f As New AddEditInventoryType(AddEditInventoryType.Operation.Add)
+            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' An ID of 0 or less means no saved type to show.
+                If f.InventoryTypeID > 0 Then
+                    PopulateListBox(f.InventoryTypeID)
+                End If
             End If
-        End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick
