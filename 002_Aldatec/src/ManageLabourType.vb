@@ -77,7 +77,7 @@ Public Class ManageLabourType
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcLabourType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcLabourType.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     Dim selectedRow As Integer
                     Dim arrSelected() As Integer = gvLabourType.GetSelectedRows()
@@ -97,7 +97,6 @@ Public Class ManageLabourType
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write(ex.Message + vbNewLine + ex.StackTrace)
             XtraMessageBox.Show("System error updating selected labour type.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -106,7 +105,7 @@ Public Class ManageLabourType
 
     Private Sub DeleteLabourType()
         Try
-            Using dt As DataTable = TryCast(gcLabourType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcLabourType.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     Dim selectedRow As Integer
                     Dim arrSelected() As Integer = gvLabourType.GetSelectedRows()
@@ -141,7 +140,6 @@ Public Class ManageLabourType
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write(ex.Message + vbNewLine + ex.StackTrace)
             XtraMessageBox.Show("System error deleting selected labour type.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
