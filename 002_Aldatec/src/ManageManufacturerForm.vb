@@ -109,12 +109,13 @@ Public Class ManageManufacturerForm
                         If Integer.TryParse(oId, iId) Then
 
                             'set defaults
-                            Dim dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Edit, iId)
-                            ' The list is reloaded only on OK. Cancelling the dialog leaves it as
-                            ' shown.
-                            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                                PopulateListBox()
-                            End If
+                            Using dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Edit, iId)
+                                ' The list is reloaded only on OK. Cancelling the dialog leaves it as
+                                ' shown.
+                                If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                                    PopulateListBox()
+                                End If
+                            End Using
                         End If
                     End If
                     ' Only the first selected row is edited, even when several rows are selected.
@@ -215,12 +216,13 @@ Public Class ManageManufacturerForm
     Private Sub bbiAdd_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
 
         'Display add dialog
-        Dim dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Add)
-        ' The list is reloaded only on OK, so cancelling the add dialog costs no database round
-        ' trip.
-        If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            PopulateListBox()
-        End If
+        Using dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Add)
+            ' The list is reloaded only on OK, so cancelling the add dialog costs no database round
+            ' trip.
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                PopulateListBox()
+            End If
+        End Using
 
     End Sub
 
