@@ -60,7 +60,7 @@ Public Class ManageMeasureUnitForm
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcMeasureUnit.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcMeasureUnit.DataSource, DataTable)
                 If Not dt Is Nothing Then
                     ' Only the first selected row is edited because the loop exits after one pass.
                     ' Unlike delete, there is no check that the ID is positive.
@@ -70,18 +70,18 @@ Public Class ManageMeasureUnitForm
                         Dim selectedMeasureUnitID As Integer = -1
                         If Not MeasureUnitID Is Nothing Then
                             If Int32.TryParse(MeasureUnitID, selectedMeasureUnitID) Then
-                                Dim editMeasureUnit As AddEditMeasureUnit = New AddEditMeasureUnit(AddEditMeasureUnit.Operation.Edit, selectedMeasureUnitID)
+                                Using editMeasureUnit As AddEditMeasureUnit = New AddEditMeasureUnit(AddEditMeasureUnit.Operation.Edit, selectedMeasureUnitID)
                                 ' The list is reloaded only when the dialog returns OK, so
                                 ' cancelling leaves the grid as it was.
                                 If editMeasureUnit.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                     PopulateListBox()
                                 End If
+                                End Using
                             End If
                         End If
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             Library.Errors.LogError.Write(ex.Message + ControlChars.NewLine + ex.StackTrace)
             XtraMessageBox.Show("System error updating selected measure unit.", "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
@@ -90,7 +90,7 @@ Public Class ManageMeasureUnitForm
 
     Private Sub DeleteMeasureUnit()
         Try
-            Using dt As DataTable = TryCast(gcMeasureUnit.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcMeasureUnit.DataSource, DataTable)
                 If Not dt Is Nothing Then
                     Dim rowHandles() As Integer = gvMeasureUnit.GetSelectedRows()
                     For Each rowHandle As Integer In rowHandles
@@ -117,7 +117,6 @@ Public Class ManageMeasureUnitForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             Library.Errors.LogError.Write(ex.Message + ControlChars.NewLine + ex.StackTrace)
             XtraMessageBox.Show("System error deleting selected measure unit.", "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
@@ -138,10 +137,11 @@ Public Class ManageMeasureUnitForm
     Private Sub bbiAdd_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAdd.ItemClick
         ' There is no permission check here; Add relies on the button being disabled by
         ' ControlPermission.
-        Dim addMeasureUnit As AddEditMeasureUnit = New AddEditMeasureUnit(AddEditMeasureUnit.Operation.Add)
-        If addMeasureUnit.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            PopulateListBox()
-        End If
+        Using addMeasureUnit As AddEditMeasureUnit = New AddEditMeasureUnit(AddEditMeasureUnit.Operation.Add)
+            If addMeasureUnit.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                PopulateListBox()
+            End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiEdit.ItemClick
