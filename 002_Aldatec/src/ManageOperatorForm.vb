@@ -250,11 +250,11 @@ Public Class ManageOperatorForm
 
 
     Public Sub LoadDetail()
+        ' LoadDetail is raised by FocusedRowChanged, RowCountChanged and DataSourceChanged,
+        ' and loading the detail can fire these again. This flag drops nested calls, and
+        ' Finally clears it even when a load throws.
+        If mIsLoadDetail Then Return
         Try
-            ' LoadDetail is raised by FocusedRowChanged, RowCountChanged and DataSourceChanged,
-            ' and loading the detail can fire these again. This flag drops nested calls, and
-            ' Finally clears it even when a load throws.
-            If mIsLoadDetail Then Return
             mIsLoadDetail = True
             Dim labourerID As Integer = SelectedLabourerID
             LoadOperatorAttachments(labourerID)
