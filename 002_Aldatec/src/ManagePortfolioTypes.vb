@@ -43,11 +43,12 @@ Public Class ManagePortfolioTypes
     End Sub
 
     Private Sub AddPortfolioType()
-        Dim frmLI As New AddEditPortfolioType()
+        Using frmLI As New AddEditPortfolioType()
 
-        If frmLI.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            LoadPortfolioTypes()
-        End If
+            If frmLI.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                LoadPortfolioTypes()
+            End If
+        End Using
 
     End Sub
 
@@ -67,10 +68,11 @@ Public Class ManagePortfolioTypes
                     ' A missing or non-numeric ID leaves i at 0, and that row is skipped.
                     Integer.TryParse(gvPortfolioTypes.GetRowCellValue(selectionRowHandle, colPortfolioTypeID), i)
                     If i > 0 Then
-                        Dim frmLI As New AddEditPortfolioType(i)
-                        If frmLI.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                            LoadPortfolioTypes()
-                        End If
+                        Using frmLI As New AddEditPortfolioType(i)
+                            If frmLI.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                                LoadPortfolioTypes()
+                            End If
+                        End Using
                     End If
                 Next
             End If
@@ -90,9 +92,10 @@ Public Class ManagePortfolioTypes
                     i = 0
                     Integer.TryParse(gvPortfolioTypes.GetRowCellValue(selectionRowHandle, colPortfolioTypeID), i)
                     If i > 0 Then
-                        Dim frm As New AddEditPortfolioType(i)
-                        frm.SetViewOnly()
-                        frm.ShowDialog()
+                        Using frm As New AddEditPortfolioType(i)
+                            frm.SetViewOnly()
+                            frm.ShowDialog()
+                        End Using
                     End If
                 Next
             End If
@@ -109,6 +112,8 @@ Public Class ManagePortfolioTypes
             If (sel.Length > 0) Then
                 Dim i As Integer = 0
                 Dim strDescription As String = String.Empty
+                Array.Sort(sel)
+                Array.Reverse(sel)
 
                 For Each selectionRowHandle As Integer In sel
                     i = 0
