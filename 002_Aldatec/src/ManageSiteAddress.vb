@@ -127,12 +127,12 @@ Public Class ManageSiteAddress
             Dim SelectedSiteAddressRow As DataRow = vwSiteAddress.GetDataRow(vwSiteAddress.FocusedRowHandle)
             If SelectedSiteAddressRow Is Nothing Then Exit Sub
             Dim SiteAddressID As Integer = CInt(SelectedSiteAddressRow("SiteAddressID"))
-            Dim dlg As New AddEditSiteAddress
-            dlg.Edit(SiteAddressID)
-            If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
-                LoadSiteAddressByID(SiteAddressID)
-            End If
-            dlg.Dispose()
+            Using dlg As New AddEditSiteAddress
+                dlg.Edit(SiteAddressID)
+                If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    LoadSiteAddressByID(SiteAddressID)
+                End If
+            End Using
         Catch ex As Exception
             Errors.LogError.Write(ex.Message & vbCrLf & ex.StackTrace, ex)
             DevExpress.XtraEditors.XtraMessageBox.Show("System error showing edit site address form!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
