@@ -55,7 +55,7 @@ Public Class ManageSupplierTypeForm
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcSupplierType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcSupplierType.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     ' Only the first selected row is edited; the Exit For below stops the loop
                     ' after one pass.
@@ -71,7 +71,6 @@ Public Class ManageSupplierTypeForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write(ex.Message & vbNewLine & ex.StackTrace)
             XtraMessageBox.Show("System error updating selected supplier type.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -80,7 +79,7 @@ Public Class ManageSupplierTypeForm
 
     Private Sub DeleteSupplierType()
         Try
-            Using dt As DataTable = TryCast(gcSupplierType.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcSupplierType.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each rowHandle As Integer In gvSupplierType.GetSelectedRows()
                         Dim value As Object = gvSupplierType.GetRowCellValue(rowHandle, "SupplierTypeID")
@@ -111,7 +110,6 @@ Public Class ManageSupplierTypeForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write(ex.Message & vbNewLine & ex.StackTrace)
             XtraMessageBox.Show("System error deleting selected supplier type.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
