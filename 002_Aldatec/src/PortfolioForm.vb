@@ -469,6 +469,8 @@ Public Class PortfolioForm
                 Return False
             End If
 
+            errorProvider.SetError(cboPortfolioType, String.Empty)
+
             'Verify the name
             errorProvider.SetError(txtName, String.Empty)
             ' A name made only of spaces passes this check.
@@ -798,9 +800,12 @@ Public Class PortfolioForm
             ' this record's files.
             FileAttachment1.SourceType = _365.Attachment.DAL.SourceType.Portfolio
             Call FileAttachment1.LoadAttachments(m_operatorPortfolioID)
-        Catch
+        Catch ex As Exception
+            Aldatec.Library.Errors.LogError.Write(ex.Message & vbCrLf & ex.StackTrace, ex)
+            DevExpress.XtraEditors.XtraMessageBox.Show("System error loading portfolio form.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
         Finally
-            mIsLoading = True
+            mIsLoading = False
             Cursor.Current = Cursors.Default
         End Try
     End Sub
