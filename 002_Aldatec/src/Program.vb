@@ -67,6 +67,10 @@ Module Program
 
 
     Private Sub CurrentDomain_UnhandledThredException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        ' Once the main window is made, its own ThreadException handler logs and shows the error.
+        If FormObjectsModule.MainForm IsNot Nothing Then Return
+        System.Diagnostics.Trace.TraceError(e.Exception.ToString())
+        System.Windows.Forms.MessageBox.Show(e.Exception.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 
 
     End Sub
