@@ -88,7 +88,6 @@ Public Class SearchJobInstructionTemplate
             cboMachine.Properties.ValueMember = "MachineID"
             cboMachine.Properties.DisplayMember = "MachineName"
             cboMachine.EditValue = m_assetTypeID
-            cboMachine.EditValue = -1
 
         Catch ex As System.Exception
             LogError.Write("System error loading asset types.", "Loading asset types - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -110,7 +109,7 @@ Public Class SearchJobInstructionTemplate
                 cboJobType.Properties.DataSource = types
                 cboJobType.Properties.DisplayMember = "TypeDescription"
                 cboJobType.Properties.ValueMember = "JobTypeID"
-                cboJobType.EditValue = -1
+                cboJobType.EditValue = m_jobTypeID
             End If
             types = Nothing
         Catch ex As Exception
