@@ -62,11 +62,13 @@ Public Class ctrAlert
             If gridAlert.InvokeRequired Then
                 gridAlert.BeginInvoke(m_invoker)
             Else
-                gridAlert.Invoke(m_invoker)
+                ' Already on the UI thread, the bind runs at once; it needs no window handle, so it
+                ' also works before the main window is first shown.
+                m_invoker()
             End If
 
         Catch ex As Exception
-
+            Errors.LogError.Write("System error loading alerts.", "Loading alert list was not finished due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
         Finally
             m_isInprogress = False
 
@@ -158,7 +160,7 @@ Public Class ctrAlert
                 Return
             End If
 
-            Dim fm As New frmCreateJobFromAlert
+            Using fm As New frmCreateJobFromAlert
             If fm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Job.createJobFromAlert(CLng(row("PMAlertId")), fm.DTSDate, fm.DTSTime, fm.DTFDate, fm.DTFTime)
                 ' The row leaves the local table only after the job call returns, which avoids a
@@ -167,6 +169,7 @@ Public Class ctrAlert
 
                 RaiseEvent refreshJob()
             End If
+            End Using
 
 
         Catch ex As Exception
@@ -181,9 +184,9 @@ Public Class ctrAlert
         End If
 
         ' Cancelling the dialog leaves the loaded alert unsaved.
-        Dim alertObj As PMAlert = PMAlert.GetObject(CLng(row("PMAlertId")))
         Try
-            Dim obj As New frmEnterLongNote(500, "Remove Maintenance Reason", "")
+            Dim alertObj As PMAlert = PMAlert.GetObject(CLng(row("PMAlertId")))
+            Using obj As New frmEnterLongNote(500, "Remove Maintenance Reason", "")
             If obj.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 alertObj.RemovedBy = GlobalApp.UsUserID
                 alertObj.RemovedDate = Now
@@ -194,7 +197,7 @@ Public Class ctrAlert
                 m_data.Rows.Remove(row)
                 RaiseEvent refreshJob()
             End If
-            obj = Nothing
+            End Using
 
         Catch ex As Exception
             Errors.LogError.Write("System error removing job.", "Removing job operation was not finished due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
