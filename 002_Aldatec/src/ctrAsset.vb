@@ -145,8 +145,16 @@ Public Class ctrAsset
             Dim machIds = ""
             ' When every type is checked, no ID list is built, so the query is not narrowed by
             ' type. This also covers the first load, because LoadAssetType checks every item.
-            If lstAssetType.CheckedItems.Count <> lstAssetType.ItemCount Then
-                machIds = getSelectedMachineIDs()
+            ' The checked list is read on the UI thread.
+            Dim readFilter As New MethodInvoker(Sub()
+                                                    If lstAssetType.CheckedItems.Count <> lstAssetType.ItemCount Then
+                                                        machIds = getSelectedMachineIDs()
+                                                    End If
+                                                End Sub)
+            If lstAssetType.InvokeRequired Then
+                lstAssetType.Invoke(readFilter)
+            Else
+                readFilter()
             End If
             mData = Library.Asset.getAssetForMainScreen(machIds, 0)
             ' From the worker thread the bind is queued with BeginInvoke. When called on the UI
@@ -231,6 +239,7 @@ Public Class ctrAsset
 
                 ' Only one load thread at a time; a Refresh click while a load is running does
                 ' nothing.
+                mIsLoading = True
                 Dim t As New Thread(m_GetDataThread)
                 t.IsBackground = True
                 t.Name = "Load Assets Thread"
