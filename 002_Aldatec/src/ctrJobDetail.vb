@@ -70,6 +70,7 @@ Public Class ctrJobDetail
             If mJobId > 0 Then LoadJobDetails()
 
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -151,12 +152,12 @@ Public Class ctrJobDetail
         bbiDeleteJobLabour.Enabled = Security.HasDeletePermission("JobLabour", 0)
 
         tabpInventory.PageVisible = Security.HasViewPermission("JobInventory", 0)
-        bbiAddJobInventory.Enabled = Security.HasAddPermission("JobLabour", 0)
-        bbiDeleteJobInventory.Enabled = Security.HasDeletePermission("JobLabour", 0)
+        bbiAddJobInventory.Enabled = Security.HasAddPermission("JobInventory", 0)
+        bbiDeleteJobInventory.Enabled = Security.HasDeletePermission("JobInventory", 0)
 
         tabpNotesJournal.PageVisible = Security.HasViewPermission("JobNote", 0)
-        bbiAddNote.Enabled = Security.HasAddPermission("JobLabour", 0)
-        bbiDeleteNote.Enabled = Security.HasDeletePermission("JobLabour", 0)
+        bbiAddNote.Enabled = Security.HasAddPermission("JobNote", 0)
+        bbiDeleteNote.Enabled = Security.HasDeletePermission("JobNote", 0)
     End Sub
 
     Public Sub ResetMe()
@@ -272,6 +273,7 @@ Public Class ctrJobDetail
 
             End Select
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
     Private mIsFirst As Boolean = True
