@@ -176,7 +176,7 @@ Public Class ctrSecurityUser
                             oTable.Rows.Remove(drw)
                             oTable.AcceptChanges()
                         Else
-                            XtraMessageBox.Show("Can not delete the selected user as they are saved against information in @UserId that can not be deleted.", "Delete User", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            XtraMessageBox.Show("Can not delete the selected user as they are saved against other information that can not be deleted.", "Delete User", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         End If
                     Catch ex As Exception
