@@ -23,7 +23,6 @@ Partial Public Class SecurityTests
             states.SetRowCellValue(states.LocateByValue("StateName", "Victoria"), "DefaultSelect", True)
             Dim worksheet = Ctl(Of DevExpress.XtraTab.XtraTabPage)(page("EmailTemplates"), "tabSupplierWorksheet").Controls(0)
             Ctl(Of TextEdit)(worksheet, "txtSubject").Text = subject
-            ' The page counts as edited when its content changes (the subject box alone does not mark it).
             Ctl(Of MemoEdit)(worksheet, "txtContent").Text = "Dear supplier, " & subject
             Dim integration = page("Integration")
             Ctl(Of CheckEdit)(integration, "chkConnect365").Checked = True

@@ -79,8 +79,8 @@ Partial Public Class ctrSettingEmailTemplates_SupplierWorksheet
             If dtSetting.Rows.Count > 0 Then
                 If Not DBNull.Value.Equals(dtSetting.Rows(0)("SupplierWorksheetEmailSubject")) Then
                     txtSubject.Text = dtSetting.Rows(0)("SupplierWorksheetEmailSubject").ToString
-                    ' The subject box is not wired to TextChanged, so this call is what drops the
-                    ' subject's tags from the list. Each call checks only the sender's own text.
+                    ' This call drops the tags used in the subject or content from the list. Each
+                    ' call checks the text of both boxes.
                     txtSupplierWorksheetEmail_TextChanged(txtSubject, Nothing)
                 Else
                     txtSubject.Text = ""
@@ -177,7 +177,7 @@ Partial Public Class ctrSettingEmailTemplates_SupplierWorksheet
 
     End Sub
 
-    Private Sub txtSupplierWorksheetEmail_TextChanged(sender As Object, e As EventArgs) Handles txtContent.TextChanged
+    Private Sub txtSupplierWorksheetEmail_TextChanged(sender As Object, e As EventArgs) Handles txtContent.TextChanged, txtSubject.TextChanged
         'is resposible to remove tags from datasouce
         Try
             mIsDirty = True
@@ -189,6 +189,7 @@ Partial Public Class ctrSettingEmailTemplates_SupplierWorksheet
             ElseIf TypeOf sender Is DevExpress.XtraEditors.TextEdit Then
                 MessageText = CType(sender, DevExpress.XtraEditors.TextEdit).Text
             End If
+            MessageText = txtSubject.Text & vbCrLf & txtContent.Text
 
             Dim griWorksheetDatasource = TryCast(griWorksheet.DataSource, DataTable)
 
