@@ -40,6 +40,7 @@ Public Class ctrSettingGPS
         If Me.mIsLoaded = False OrElse Me.mIsDirty = False Then Exit Sub
         '- Save GPS XML 
         Dim xmlGPS As String = GetXMLForGPSIntegration()
+        If String.IsNullOrEmpty(xmlGPS) Then Exit Sub
         Aldatec.Library.DAL.SystemSetting.saveGPSTab(xmlGPS)
         Me.mIsDirty = False
     End Sub
@@ -112,6 +113,7 @@ Public Class ctrSettingGPS
             End If
             lstProv = Nothing
         Catch ex As Exception
+            Aldatec.Library.Errors.LogError.Write("System error loading gps providers.", "Loading gps providers - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, Aldatec.Library.Errors.HandledExceptionManager.UserErrorDefaultButton.[Default])
         End Try
     End Sub
 
@@ -197,6 +199,7 @@ Public Class ctrSettingGPS
                 dt.Columns.Add("note", GetType(String))
                 ' The DataTable column names must match the FieldName values of the four grid
                 ' columns (id, rego, name, note), or the cells stay blank.
+                Me.vwVehicles.Columns("rego").GroupIndex = -1
                 Me.layoutVehicles.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Dim item As GPSProviderItem = CType(Me.cboGPSProvider.EditValue, GPSProviderItem)
 
