@@ -32,10 +32,9 @@ Public Class ctrSettingLocation
         If Not mIsLoaded Then Exit Sub
         If Not mIsDirty Then Exit Sub
 
-        SaveStates()
-
-        ' SaveStates logs its own errors, so the flag is cleared even after a failed save.
+        ' Cleared before saving; SaveStates logs its own errors and sets the flag again after a failed save.
         mIsDirty = False
+        SaveStates()
 
     End Sub
     Private Sub bindCountry()
@@ -86,6 +85,7 @@ Public Class ctrSettingLocation
             State.setDefaultState(DefaultStateID)
 
         Catch ex As Exception
+            mIsDirty = True
             LogError.Write("System error saving default state information.", "Saving default state information - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
     End Sub
@@ -108,8 +108,8 @@ Public Class ctrSettingLocation
 
     Private Sub cboCountry_EditValueChanged(sender As Object, e As EventArgs) Handles cboCountry.EditValueChanged
         If cboCountry.EditValue IsNot Nothing Then
-            ' Changing the country does not set mIsDirty, so it is saved only together with a
-            ' state edit.
+            ' Changing the country sets mIsDirty, so it is saved even without a state edit.
+            mIsDirty = True
             LoadStates(CInt(cboCountry.EditValue))
         Else
             If Me.griState.DataSource IsNot Nothing Then CType(Me.griState.DataSource, DataTable).Rows.Clear()
