@@ -107,7 +107,7 @@ Public Class ctrSettingTemplate
                 smsTextBox.Text += fieldRow("Name").ToString()
                 fieldRow.Delete()
             End If
-        ElseIf TypeOf sender Is MemoEdit Then
+        ElseIf TypeOf sender Is TextEdit Then
             Dim smsTextBox As TextEdit = TryCast(sender, TextEdit)
             If Not fieldRow Is Nothing AndAlso Not smsTextBox Is Nothing Then
                 smsTextBox.Text += fieldRow("Name").ToString()
@@ -174,7 +174,11 @@ Public Class ctrSettingTemplate
                         End If
                     End If
                 Catch ex As Exception
-
+                    LogError.Write("System error opening worksheet template.",
+                                   "Opening worksheet template - operation was interrupted due to a system error.",
+                                   "Please check the error below and try again.",
+                                   ex, MessageBoxButtons.OK, MessageBoxIcon.Hand,
+                                   HandledExceptionManager.UserErrorDefaultButton.Default)
                 End Try
 
             End If
@@ -224,7 +228,12 @@ Public Class ctrSettingTemplate
 
             File.WriteAllText(tmpPath, content)
             Library.Utils.OpenWithDefaultProgram(tmpPath)
-        Catch
+        Catch ex As Exception
+            LogError.Write("System error viewing worksheet tags.",
+                           "Viewing worksheet tags - operation was interrupted due to a system error.",
+                           "Please check the error below and try again.",
+                           ex, MessageBoxButtons.OK, MessageBoxIcon.Hand,
+                           HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
     End Sub
 
