@@ -301,7 +301,7 @@ Public Class ctrSupplierAssets
 
             If fleetAsset IsNot Nothing Then
               ' In this branch only a year of 0 becomes "N/A".
-              If Not String.IsNullOrEmpty(dr("Year")) AndAlso dr("Year") IsNot DBNull.Value AndAlso Int32.Parse(dr("Year")) <> 0 Then
+              If dr("Year") IsNot DBNull.Value AndAlso Not String.IsNullOrEmpty(dr("Year").ToString()) AndAlso Int32.Parse(dr("Year").ToString()) <> 0 Then
                 year = dr("Year").ToString()
               Else
                 year = "N/A"
@@ -422,6 +422,7 @@ Public Class ctrSupplierAssets
             f = New AddEditAssetForm
           End If
           f.Edit(dr("IDAsset"))
+          RemoveHandler f.IWasSaved, AddressOf AddEditSupplierMachineForm_save
           AddHandler f.IWasSaved, AddressOf AddEditSupplierMachineForm_save
           f.Show()
           f.BringToFront()
