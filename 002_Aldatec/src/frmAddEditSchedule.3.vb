@@ -263,7 +263,7 @@ Partial Public Class frmAddEditSchedule
         Dim firstStartUnit As Long
         firstStartUnit = 0
         ' The trigger unit must parse to a number above 0. Non-numeric text parses as 0 and fails.
-        Long.TryParse(spTriggerUnit.EditValue.ToString, firstStartUnit)
+        If spTriggerUnit.EditValue IsNot Nothing Then Long.TryParse(spTriggerUnit.EditValue.ToString, firstStartUnit)
         If firstStartUnit <= 0 Then
             errorProvider.SetError(spTriggerUnit, "Please select trigger unit.")
             spTriggerUnit.Focus()
@@ -275,7 +275,7 @@ Partial Public Class frmAddEditSchedule
                 OrElse (cboTriggerType.EditValue = 5 AndAlso cboFrequency.EditValue <> 5) Then
                 errorProvider.SetError(cboTriggerType, "Unit of meter type and frequency must be the same.")
                 spTriggerUnit.Focus()
-
+                Return False
             End If
         End If
 
