@@ -64,7 +64,7 @@ Public Class frmAddEditScheduleInstruction
         ' failing field is flagged.
         errorProvider.ClearErrors()
         ' Sequence must be 1 or more. The spinner starts at 0, so an untouched entry is rejected.
-        If Convert.ToInt16(spSequence.EditValue) <= 0 Then
+        If Convert.ToDecimal(spSequence.EditValue) > Int16.MaxValue OrElse Convert.ToDecimal(spSequence.EditValue) < Int16.MinValue OrElse Convert.ToInt16(spSequence.EditValue) <= 0 Then
             spSequence.Focus()
             errorProvider.SetError(spSequence, "Please enter the sequence")
             Exit Sub
@@ -76,7 +76,10 @@ Public Class frmAddEditScheduleInstruction
         End If
 
         ' Add mode writes onto the object created in OnFormLoad, and Edit mode onto the object
-        ' passed to the constructor.
+        ' passed to the constructor, or onto a new one when none was passed.
+        If m_CurrentObject Is Nothing Then
+            m_CurrentObject = New Library.PMInstruction
+        End If
         m_CurrentObject.SeqNo = Convert.ToInt16(spSequence.EditValue)
         m_CurrentObject.Description = txtText.Text
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
