@@ -167,7 +167,8 @@ Public Class frmAddEditSiteAddressContact
             End If
          End If
       Catch ex As Exception
-
+         btnAddEdit.Enabled = False
+         LogError.Write("System error loading customer contact details.", "Loading customer contact details was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
       Finally
          ' Runs even when loading exits early, so the flag is always cleared.
          mIsLoading = False
