@@ -53,7 +53,7 @@ Public Class frmCreateJobFromAlert
         ' A DateTime compared to Nothing is compared to DateTime.MinValue, so an unset start time
         ' skips the finish-time adjustment.
         If Me.timeJobStartTime.Time <> Nothing Then
-            If Me.timeJobFinishTime.Time = Nothing OrElse Me.timeJobFinishTime.Time < Me.timeJobStartTime.Time Then
+            If Me.timeJobFinishTime.Time = Nothing OrElse (Me.dateJobFinishDate.DateTime.Date.Equals(Me.dateJobStartDate.DateTime.Date) AndAlso Me.timeJobFinishTime.Time < Me.timeJobStartTime.Time) Then
                 Me.timeJobFinishTime.Time = Me.timeJobStartTime.Time
             End If
 
