@@ -64,7 +64,7 @@ Public Class frmDashboard
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show("The dashboard could not be refreshed: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' In Finally so the view resumes updating even when a lookup or cast throws.
             WidgetView1.EndUpdate()
