@@ -16,7 +16,7 @@ Public Class frmEnterLongNote
         Me.Text = formTitle
         Me.txtText.Text = defaultstring
         Me.txtText.Properties.MaxLength = maxlenght
-        Me.txtCharactersLeftDescription.Text = maxlenght
+        Me.txtCharactersLeftDescription.Text = maxlenght - Me.txtText.Text.Length
     End Sub
 
     Protected Overrides Sub OnShown(e As EventArgs)
