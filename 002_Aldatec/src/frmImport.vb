@@ -23,11 +23,11 @@ Public Class frmImport
             lof.Filter = "Excel or text files|*.xls;*.xlsx;*.txt;*.csv"
             If (lof.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                Select Case Path.GetExtension(lof.FileName)
+                Select Case Path.GetExtension(lof.FileName).ToLower
                     Case ".xls", ".xlsx"
                         importExcel(lof.FileName)
                     Case ".csv", ".txt"
-                        ProcessImportCSV_TAB(lof.FileName, Path.GetExtension(lof.FileName))
+                        ProcessImportCSV_TAB(lof.FileName, Path.GetExtension(lof.FileName).ToLower)
                 End Select
             End If
             lof = Nothing
@@ -320,6 +320,7 @@ Public Class frmImport
     ''' loaded. Its first result table must have a "name" column.
     ''' </summary>
     Private Sub getSupportTables()
+        Try
         Dim s As New SQLService(m_SQLCnn)
         s.Reset()
         s.AddParameter("@mode", SqlDbType.VarChar, "SUPPORT_TABLES")
@@ -329,6 +330,10 @@ Public Class frmImport
         s = Nothing
 
         m_SupportImportTables = ds.Tables(0)
+        Catch ex As Exception
+            m_SupportImportTables = New DataTable()
+            m_SupportImportTables.Columns.Add("name", GetType(String))
+        End Try
 
     End Sub
 
@@ -422,11 +427,11 @@ Public Class frmImport
             lof.Filter = "Excel or text files|*.xls;*.xlsx;*.txt;*.csv"
             If (lof.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                Select Case Path.GetExtension(lof.FileName)
+                Select Case Path.GetExtension(lof.FileName).ToLower
                     Case ".xls", ".xlsx"
                         importExcel(lof.FileName)
                     Case ".csv", ".txt"
-                        ProcessImportCSV_TAB(lof.FileName, Path.GetExtension(lof.FileName))
+                        ProcessImportCSV_TAB(lof.FileName, Path.GetExtension(lof.FileName).ToLower)
                 End Select
             End If
             lof = Nothing
