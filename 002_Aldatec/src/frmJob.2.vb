@@ -35,6 +35,7 @@ Partial Public Class frmJob
             ' Inserting at index 0 puts the typed street at the top of the list. It is added to
             ' the table already bound, so a later rebind of the box drops it.
             table.Rows.InsertAt(_newDataRow, 0)
+            e.Handled = True
         End If
     End Sub
 
