@@ -287,7 +287,7 @@ Partial Public Class frmJob
                 imgList_PrestartImages.Gallery.Groups.Add(group)
             End If
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
