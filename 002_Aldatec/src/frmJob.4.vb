@@ -565,6 +565,7 @@ Partial Public Class frmJob
             cboRequestedBy.Properties.ValueMember = "UserID"
             cboRequestedBy.Properties.DisplayMember = "UserName"
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
