@@ -123,6 +123,8 @@ Partial Public Class frmJob
             errorProvider.SetError(dateJobFinished, "Please enter finish date.")
             dateJobFinished.Focus()
             Return False
+        Else
+            errorProvider.SetError(dateJobFinished, String.Empty)
         End If
 
         Return True
@@ -565,14 +567,14 @@ Partial Public Class frmJob
             If Not Aldatec.Library.NewSecurity.Security.HasViewPermission("JobInventory") Then
                 tabInventory.Visibility = LayoutVisibility.Never
             Else
-                bbiAddJobInventory.Enabled = Aldatec.Library.NewSecurity.Security.HasAddPermission("JobLabour")
-                bbiDeleteJobInventory.Enabled = Aldatec.Library.NewSecurity.Security.HasDeletePermission("JobLabour")
+                bbiAddJobInventory.Enabled = Aldatec.Library.NewSecurity.Security.HasAddPermission("JobInventory")
+                bbiDeleteJobInventory.Enabled = Aldatec.Library.NewSecurity.Security.HasDeletePermission("JobInventory")
             End If
             If Not Aldatec.Library.NewSecurity.Security.HasViewPermission("JobNote") Then
                 tabNote.Visibility = LayoutVisibility.Never
             Else
-                bbiAddNote.Enabled = Aldatec.Library.NewSecurity.Security.HasAddPermission("JobLabour")
-                bbiDeleteNote.Enabled = Aldatec.Library.NewSecurity.Security.HasDeletePermission("JobLabour")
+                bbiAddNote.Enabled = Aldatec.Library.NewSecurity.Security.HasAddPermission("JobNote")
+                bbiDeleteNote.Enabled = Aldatec.Library.NewSecurity.Security.HasDeletePermission("JobNote")
             End If
 
             ' NEW JOB SETUP
@@ -587,9 +589,10 @@ Partial Public Class frmJob
                 dtFinishDate.DateTime = dtStartDate.DateTime
             End If
 
-            ' The cursor is restored only on success. The Catch does not reset it.
+            ' The cursor is restored on success here and in the Catch on error.
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Errors.LogError.Write("System error loading booking.",
                                   "Job was not loaded due to a system error.",
                                   "Please check the error below and try again.",
