@@ -468,7 +468,7 @@ Partial Public Class frmJob
                         If (item.types IsNot Nothing AndAlso item.types.Count > 0) Then
                             Select Case item.types.Item(0).ToLower
                                 Case "street_number"
-                                    strNumber = item.short_name
+                                    strNumber = IIf(strNumber.Length > 0, strNumber & "/", "") & item.short_name
                                 Case "subpremise"
                                     ' A subpremise is prefixed onto a street number already read.
                                     ' For example, subpremise "3" after street number "12" gives
@@ -481,7 +481,7 @@ Partial Public Class frmJob
                                     ' the rest becomes the street. For example, "Main St" gives
                                     ' street "Main" and type "St".
                                     splitItems.AddRange(item.short_name.Split(" "c))
-                                    If (splitItems.Count > 0) Then
+                                    If (splitItems.Count > 1) Then
                                         Me.cboStreetType.EditValue = splitItems(splitItems.Count - 1)
                                         splitItems.RemoveAt(splitItems.Count - 1)
                                         Me.cboStreet.EditValue = String.Join(" ", splitItems.ToArray)
