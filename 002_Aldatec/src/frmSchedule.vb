@@ -59,7 +59,7 @@ Public Class frmSchedule
             closewf()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            closewf()
+            If cmdView.Enabled Then closewf()
         End Try
     End Sub
     ''' <summary>
