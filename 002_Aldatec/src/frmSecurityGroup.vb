@@ -25,7 +25,7 @@ Public Class frmSecurityGroup
             chkEnable.Checked = True
             LoaduserGroup()
             LoadPermission()
-            If Not m_HasEdit Then
+            If Not m_HasAdd Then
                 LockForm()
             End If
         Catch ex As Exception
@@ -228,6 +228,7 @@ Public Class frmSecurityGroup
             Next
             userTable.AcceptChanges()
         End If
+        frm.Dispose()
         frm = Nothing
         Exit Sub
 
@@ -350,7 +351,7 @@ Public Class frmSecurityGroup
 
 
                 Dim dr As DataRow = viewPermission.GetDataRow(viewPermission.FocusedRowHandle)
-                Dim permission As Integer = dr("AvailablePermissionBits")
+                Dim permission As Integer = AvailableBits(dr)
                 If (functionPerm And permission) <> functionPerm Then
                     e.Cancel = True
                 End If
@@ -382,7 +383,7 @@ Public Class frmSecurityGroup
                 Dim ibit As Integer = cboPer.GetSelectedDataRow("BitwiseValue")
                 ' Only functions whose available bits include the selected permission are changed,
                 ' which matches the greyed cells.
-                If (ibit And CInt(row("AvailablePermissionBits"))) = ibit Then
+                If (ibit And AvailableBits(row)) = ibit Then
                     row(cboPer.EditValue) = If(chkGrantDenied.Checked, True, False)
                 End If
             Next
@@ -408,7 +409,7 @@ Public Class frmSecurityGroup
             For Each row As DataRow In table.Rows
                 For Each perm As DataRow In m_Permissions.Rows
                     Dim ibit As Integer = perm("BitwiseValue")
-                    If (ibit And CInt(row("AvailablePermissionBits"))) = ibit Then
+                    If (ibit And AvailableBits(row)) = ibit Then
                         row(perm("code")) = True
                     End If
                 Next
@@ -437,7 +438,7 @@ Public Class frmSecurityGroup
             For Each row As DataRow In table.Rows
                 For Each perm As DataRow In m_Permissions.Rows
                     Dim ibit As Integer = perm("BitwiseValue")
-                    If (ibit And CInt(row("AvailablePermissionBits"))) = ibit Then
+                    If (ibit And AvailableBits(row)) = ibit Then
                         row(perm("code")) = False
                     End If
                 Next
@@ -453,4 +454,9 @@ Public Class frmSecurityGroup
             griPermission.EndUpdate()
         End Try
     End Sub
+
+    Private Function AvailableBits(ByVal row As DataRow) As Integer
+        If DBNull.Value.Equals(row("AvailablePermissionBits")) Then Return 0
+        Return CInt(row("AvailablePermissionBits"))
+    End Function
 End Class
