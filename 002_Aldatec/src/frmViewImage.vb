@@ -26,8 +26,9 @@ Public Class frmViewImage
     End Sub
 
     Private Sub BaseButton1_Click(sender As Object, e As EventArgs) Handles BaseButton1.Click
+        Dim report As XtraReport = Nothing
         Try
-            Dim report As New XtraReport()
+            report = New XtraReport()
             report.PaperName = "Letter"
             Dim picture As New XRPictureBox
             picture.Image = PictureEdit1.Image
@@ -58,6 +59,10 @@ Public Class frmViewImage
             System.GC.Collect()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If report IsNot Nothing Then
+                report.Dispose()
+            End If
         End Try
     End Sub
 
