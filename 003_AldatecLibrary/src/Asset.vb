@@ -364,8 +364,11 @@ Public Class Asset
         ' 999999 seconds is about 277 hours, so a large log is not cut off by the default
         ' 30-second bulk copy timeout.
         bc.BulkCopyTimeout = 999999
-        bc.WriteToServer(ds.Tables(0))
-        bc.Close()
+        Try
+            bc.WriteToServer(ds.Tables(0))
+        Finally
+            bc.Close()
+        End Try
         bc = Nothing
 
         ' Import asset fuel log
