@@ -80,7 +80,7 @@ Public Class Note
     Public Shared Function Save(ByVal obj As Note, ByVal userid As Integer) As Integer
 
         Dim p(6) As SqlParameter
-        p(0) = New SqlParameter("@NoteID", SqlDbType.Int, 4)
+        p(0) = New SqlParameter("@NoteID", SqlDbType.BigInt)
         p(0).Direction = ParameterDirection.Input
         p(0).Value = obj.NoteID
         p(1) = New SqlParameter("@NoteDate", SqlDbType.DateTime)
