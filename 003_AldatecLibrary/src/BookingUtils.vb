@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Public Class BookingUtils
     ''' <summary>
     ''' Returns an empty string when the config key is blank or loading fails; exceptions are
-    ''' swallowed, so callers cannot tell a failure from having no template.
+    ''' traced and not rethrown, so callers cannot tell a failure from having no template.
     ''' </summary>
     Public Shared Function getReminderTemplate(ByVal BookingID As Integer) As String
         Dim html As String = ""
@@ -16,7 +16,7 @@ Public Class BookingUtils
                 html = Utils.LoadHTML(String.Format(URL, BookingID))
             End If
         Catch ex As Exception
-
+            System.Diagnostics.Trace.TraceError("getReminderTemplate failed for booking {0}: {1}", BookingID, ex.ToString())
         End Try
         Return html
     End Function
