@@ -152,14 +152,14 @@ Public Class ConfigFileMethods
   End Function
 
   ''' <summary>
-  ''' This is a case-sensitive prefix test on each ';'-separated segment. A segment matches only
-  ''' if it begins exactly with checkpart.
+  ''' This is a case-insensitive prefix test on each ';'-separated segment. A segment matches only
+  ''' if, after leading whitespace, it begins with checkpart.
   ''' </summary>
   Private Function hasPart(cnn As String, checkpart As String) As Boolean
     Dim part() As String = cnn.Split(New Char() {";"c})
 
     For Each p As String In part
-      If p.StartsWith(checkpart) Then
+      If p.TrimStart().StartsWith(checkpart, System.StringComparison.OrdinalIgnoreCase) Then
         Return True
       End If
     Next
