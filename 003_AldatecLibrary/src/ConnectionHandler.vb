@@ -44,6 +44,9 @@ Public Class ConnectionHandler
             response.GetResponseStream().Close()
         Catch wex As WebException
             Dim ifError As String = wex.Message
+            If wex.Response IsNot Nothing Then
+                wex.Response.Close()
+            End If
             retVal = False
         Catch ex As Exception
             Dim err As String = ex.Message
