@@ -130,6 +130,10 @@ Public Class BookingMessage
                                             strt = n
                                             Exit For
                                         End If
+                                        If ss.Substring(n, 1) = "]" Then
+                                            strt = -1
+                                            Exit For
+                                        End If
                                     Next n
                                     If strt >= 0 Then Exit For
                                 End If
