@@ -299,8 +299,11 @@ Public Class BookingTagsTranslation
             Try
                 Dim img As Image = Aldatec.Library.Utils.ConvertBytes2Image(imageBytes)
                 If img IsNot Nothing Then
-                    Dim imgResize As Image = Aldatec.Library.Utils.ResizeImage(img, New Size(ImageWidth, ImageHeight), True)
-                    replaceAnImageTagInRFTDocument(Tag.ToUpper, {DirectCast(imgResize, Bitmap)}, RTFDocument)
+                    Using img
+                        ' The resized copy stays undisposed: the document holds it until it is saved or exported.
+                        Dim imgResize As Image = Aldatec.Library.Utils.ResizeImage(img, New Size(ImageWidth, ImageHeight), True)
+                        replaceAnImageTagInRFTDocument(Tag.ToUpper, {DirectCast(imgResize, Bitmap)}, RTFDocument)
+                    End Using
                 Else
                     replaceATagInRFTDocument(Tag.ToUpper, "", RTFDocument)
                 End If
@@ -318,8 +321,11 @@ Public Class BookingTagsTranslation
             Try
                 Dim img As Image = Aldatec.Library.Utils.convertBased642Image(ImageString)
                 If img IsNot Nothing Then
-                    Dim imgResize As Image = Aldatec.Library.Utils.ResizeImage(img, New Size(ImageWidth, ImageHeight), True)
-                    replaceAnImageTagInRFTDocument(Tag.ToUpper, {DirectCast(imgResize, Bitmap)}, RTFDocument)
+                    Using img
+                        ' The resized copy stays undisposed: the document holds it until it is saved or exported.
+                        Dim imgResize As Image = Aldatec.Library.Utils.ResizeImage(img, New Size(ImageWidth, ImageHeight), True)
+                        replaceAnImageTagInRFTDocument(Tag.ToUpper, {DirectCast(imgResize, Bitmap)}, RTFDocument)
+                    End Using
                 Else
                     replaceATagInRFTDocument(Tag.ToUpper, "", RTFDocument)
                 End If
@@ -405,6 +411,7 @@ Public Class BookingTagsTranslation
                             Next
                         Next
                     End If
+                    subdoc.ReplaceAll(String.Format("[{0}]", tag), String.Empty, SearchOptions.WholeWord)
                     For Each subshape As DevExpress.XtraRichEdit.API.Native.Shape In subdoc.Shapes
                         If subshape.ShapeFormat IsNot Nothing AndAlso subshape.ShapeFormat.TextBox IsNot Nothing Then
                             Dim subsubdoc As DevExpress.XtraRichEdit.API.Native.SubDocument = DirectCast(subshape.ShapeFormat.TextBox.Document, DevExpress.XtraRichEdit.API.Native.SubDocument)
@@ -416,6 +423,7 @@ Public Class BookingTagsTranslation
                                     Next
                                 Next
                             End If
+                            subsubdoc.ReplaceAll(String.Format("[{0}]", tag), String.Empty, SearchOptions.WholeWord)
                         End If
                     Next
                 End If
@@ -677,9 +685,9 @@ Public Class BookingTagsTranslation
                 End If
 
                 If isHTMLEnable AndAlso col("isHTML") Then
-                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertHtmlText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()))
+                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertHtmlText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
                 Else
-                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()))
+                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
                 End If
 
 
