@@ -154,7 +154,7 @@ Public Class Country
 		params(0).Value = CountryID
 
 		Try
-			SqlHelper.ExecuteScalar(Aldatec.Library.Utils.ConnectionString(), CommandType.StoredProcedure, "Country_Update", params)
+			SqlHelper.ExecuteScalar(Aldatec.Library.Utils.ConnectionString(), CommandType.StoredProcedure, "Country_Delete", params)
 			Return 0
 		Catch ex As Exception
             Aldatec.Library.Errors.LogError.Write(ex.Message() & vbCrLf & ex.StackTrace())
