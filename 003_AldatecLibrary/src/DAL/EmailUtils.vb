@@ -113,7 +113,8 @@ Public Class EmailUtils
     ''' </summary>
     Public Shared Function SendEmail(client As SmtpClient, Content As String, sendTo As String, Subject As String, Optional cc As String = "", Optional SendFromEmail As String = "info@sender.example", Optional SendFromName As String = "Allocate365", Optional ByVal Files() As String = Nothing, Optional Attachments As List(Of Attachment) = Nothing, Optional returnError As Boolean = False) As Boolean
         Try
-            Dim msg As New MailMessage()
+            Using msg As New MailMessage()
+            Try
             msg.From = New MailAddress(SendFromEmail, SendFromName)
 
             ' Commas and semicolons both separate addresses and blank entries are skipped, so "a;
@@ -167,6 +168,15 @@ Public Class EmailUtils
             ' seconds.
             Thread.Sleep(1000)
             Return True
+            Finally
+                ' Attachments supplied by the caller stay open for the caller to dispose.
+                If Attachments IsNot Nothing Then
+                    For Each data As Attachment In Attachments
+                        msg.Attachments.Remove(data)
+                    Next
+                End If
+            End Try
+            End Using
         Catch ex As Exception
             If returnError Then
                 Throw ex
