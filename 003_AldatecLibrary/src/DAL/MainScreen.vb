@@ -166,7 +166,7 @@ Public Class BookingSearchFunctions
     ''' </summary>
     Public Shared Function SearchBookingID(ByVal JobID As Long) As DataSet
         Dim arParams(0) As SqlParameter
-        arParams(0) = New SqlParameter("@JobID", SqlDbType.BigInt, JobID)
+        arParams(0) = New SqlParameter("@JobID", SqlDbType.BigInt)
         arParams(0).Direction = ParameterDirection.Input
         arParams(0).Value = JobID
 
