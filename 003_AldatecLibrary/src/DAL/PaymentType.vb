@@ -151,7 +151,7 @@ Namespace DAL
 
 
             Try
-                SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "PaymentType_Update", params)
+                SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "PaymentType_Delete", params)
                 Return 0
             Catch ex As Exception
                 LogError.Write(ex.Message & vbCrLf & ex.StackTrace)
