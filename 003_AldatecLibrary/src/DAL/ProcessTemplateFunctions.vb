@@ -66,11 +66,12 @@ Public Class ProcessTemplateFunctions
             End If
 
 
+            Dim richEditControl1 As DevExpress.XtraRichEdit.RichEditControl = Nothing
             Try
                 Using fs As New FileStream(TemplateFilePath, FileMode.Create, FileAccess.Write)
                     fs.Write(bytes, 0, bytes.Length)
                 End Using
-                Dim richEditControl1 As New DevExpress.XtraRichEdit.RichEditControl()
+                richEditControl1 = New DevExpress.XtraRichEdit.RichEditControl()
                 richEditControl1.BeginUpdate()
                 richEditControl1.LoadDocument(TemplateFilePath)
 
@@ -97,6 +98,7 @@ Public Class ProcessTemplateFunctions
                 ' The inner and outer handlers differ only in their log prefix. This separates
                 ' file and render failures from failures in the template lookup.
                 Aldatec.Library.Errors.LogError.Write("TEMPLATE WORKSHEET ERROR :: " & ex.ToString)
+                If richEditControl1 IsNot Nothing Then richEditControl1.Dispose()
                 Return "ERROR:" & ex.Message
             End Try
         Catch ex As Exception
