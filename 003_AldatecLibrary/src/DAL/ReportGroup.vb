@@ -140,7 +140,7 @@ Public Class ReportGroup
         Parameters(1).Direction = ParameterDirection.InputOutput
         Parameters(1).Value = ReportGroupID
         Try
-            SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "Report_Insert", Parameters)
+            SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "ReportGroup_Insert", Parameters)
             ' The new ID is read back from the InputOutput parameter. If it comes back NULL, CInt
             ' throws, the method returns -1, and ReportGroupID keeps its input value.
             ReportGroupID = CInt(Parameters(1).Value)
