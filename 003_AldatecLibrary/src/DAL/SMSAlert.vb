@@ -7,7 +7,7 @@ Namespace DAL
 
     ''' <summary>
     ''' Maps one row of the SMSAlert stored procedures, recording a booking, when the alert was
-    ''' sent, and who sent it. Every method here drops exceptions without logging them.
+    ''' sent, and who sent it. Methods here catch exceptions rather than throw them.
     ''' </summary>
     Public Class SMSAlert
 
@@ -36,11 +36,11 @@ Namespace DAL
         Public Shared Function SelectAllSMSAlert() As DataSet
 
             Try
-                ' Any failure returns Nothing, and nothing is recorded about why.
+                ' Any failure returns Nothing, and the exception is written to the trace.
                 Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "SMSAlert_SelectAll", Nothing)
                 Return ds
             Catch ex As Exception
-
+                System.Diagnostics.Trace.TraceError(ex.ToString())
             End Try
             Return Nothing
         End Function
@@ -73,20 +73,20 @@ Namespace DAL
 
             Try
                 Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "SMSAlert_Select", params)
-                ' No match and a dropped error both return Nothing, so callers cannot tell them
+                ' No match and a traced error both return Nothing, so callers cannot tell them
                 ' apart. Only the first row is used.
                 If ds Is Nothing Then Return Nothing
                 If ds.Tables.Count < 1 Then Return Nothing
                 If ds.Tables(0).Rows.Count < 1 Then Return Nothing
                 Return New SMSAlert(ds.Tables(0).Rows(0))
             Catch ex As Exception
-
+                System.Diagnostics.Trace.TraceError(ex.ToString())
             End Try
             Return Nothing
         End Function
 
         ''' <summary>
-        ''' 0 means no exception was raised and -1 means one was dropped. The scalar result is
+        ''' 0 means no exception was raised and -1 means one was traced. The scalar result is
         ''' ignored.
         ''' </summary>
         Public Shared Function UpdateSMSAlert(SMSAlertID As Integer, BookingID As Integer, DateSent As DateTime, SentBy As Integer, UpdateVer As Byte()) As Integer
@@ -121,7 +121,7 @@ Namespace DAL
                 SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "SMSAlert_Update", params)
                 Return 0
             Catch ex As Exception
-
+                System.Diagnostics.Trace.TraceError(ex.ToString())
             End Try
             Return -1 'indicates failure
         End Function
@@ -145,7 +145,7 @@ Namespace DAL
 
 
             Try
-                SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "SMSAlert_Update", params)
+                SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "SMSAlert_Delete", params)
                 Return 0
             Catch ex As Exception
 
@@ -191,7 +191,7 @@ Namespace DAL
                 SMSAlertID = params(4).Value
                 Return 0
             Catch ex As Exception
-
+                System.Diagnostics.Trace.TraceError(ex.ToString())
             End Try
             Return -1 'indicate error
         End Function
