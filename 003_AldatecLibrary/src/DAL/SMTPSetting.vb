@@ -285,6 +285,7 @@ Namespace DAL
                         Else
                             useSSL = False
                         End If
+                        s.SSL = If(useSSL, 1, 0)
                     ElseIf ch = "smtpbcccustomer" Then
                         Dim BCCCustomer As Boolean = False
                         If (Not String.IsNullOrEmpty(mXMLElement.ChildNodes(i).InnerText) AndAlso Boolean.TryParse(mXMLElement.ChildNodes(i).InnerText, BCCCustomer)) Then
