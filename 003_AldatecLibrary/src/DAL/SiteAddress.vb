@@ -284,6 +284,7 @@ Public Class SiteAddress
         m_Name = CType(Data("Name"), String)
 
         m_CustomerID = 0
+        If Not DBNull.Value.Equals(Data("CustomerID")) Then m_CustomerID = CType(Data("CustomerID"), Integer)
         ' A NULL here leaves the field initializer's default ("", 0 or False).
         If Not TypeOf Data("IsLot") Is DBNull Then m_IsLot = CType(Data("IsLot"), Boolean)
         If Not TypeOf Data("StreetNum") Is DBNull Then m_StreetNum = CType(Data("StreetNum"), String)
@@ -365,6 +366,9 @@ Public Class SiteAddress
             m_EX_Notes = CType(Data("EX_Notes"), String)
         End If
         m_EX_PriceListId = 0
+        If Not DBNull.Value.Equals(Data("EX_PriceListId")) Then
+            m_EX_PriceListId = CType(Data("EX_PriceListId"), Long)
+        End If
         m_EX_ContractualTravelTime = 0
         If Not DBNull.Value.Equals(Data("EX_ContractualTravelTime")) Then
             m_EX_ContractualTravelTime = CType(Data("EX_ContractualTravelTime"), Decimal)
