@@ -209,7 +209,7 @@ Public Partial Class [State]
 
         Try
 
-            Dim SqlResult As Object = SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "State_Update", arParams)
+            Dim SqlResult As Object = SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "State_Delete", arParams)
 
             Return 0
 
