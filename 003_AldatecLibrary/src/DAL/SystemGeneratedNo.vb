@@ -5,7 +5,7 @@ Namespace DAL
     Public Class SystemGeneratedNo
 
         ''' <summary>
-        ''' Returns -1 on any failure; the exception is neither logged nor rethrown.
+        ''' Returns -1 on any failure; the exception is written to the trace but not rethrown.
         ''' </summary>
         Public Shared Function GetNextWorkOrderNumber() As Integer
             Dim WorkOrderNumber As Integer
@@ -19,6 +19,7 @@ Namespace DAL
                 ' output makes CInt throw, which also gives -1.
                 Return CInt(sqlParam(0).Value)
             Catch ex As Exception
+                System.Diagnostics.Trace.TraceError("GetNextWorkOrderNumber failed: " & ex.ToString())
             End Try
             Return -1
         End Function
