@@ -242,7 +242,7 @@ Public Class UBDRef
 		Try
 			' 0 means only that no exception was raised. The scalar result is discarded, so it
 			' does not show that a row was found or removed.
-			SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "UBDRef_Update", params)
+			SqlHelper.ExecuteScalar(Utils.ConnectionString, CommandType.StoredProcedure, "UBDRef_Delete", params)
 			Return 0
 		Catch ex As Exception
 			Errors.LogError.Write(ex.Message & vbNewLine & ex.StackTrace, ex)
