@@ -210,7 +210,7 @@ Namespace DAL
                 Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, "select isnull(Port,0) as Port from [UserSetting] where   UserID=@UserID", params)
                 If ds.Tables(0).Rows.Count > 0 Then
 
-                    Return Not ds.Tables(0).Rows.Item(0)("Port")
+                    Return CInt(ds.Tables(0).Rows.Item(0)("Port"))
                 End If
 
             Catch
