@@ -258,7 +258,7 @@ Namespace DAL
         Private _bookingId As Long
         Private _supplierContactID As Long
         Private _reading1 As Double
-        Private _reading2 As Double?
+        Private _reading2 As Double
         Private _name As String
         Private _date As String
         Private _startTime As String
