@@ -613,6 +613,7 @@ Public Class GridExUtils
 
                 If (drJob.Table.Columns.Contains("SupplierName") AndAlso dt.Columns.Contains("SupplierName")) Then row("SupplierName") = drJob("SupplierName")
                 If (drJob.Table.Columns.Contains("SupplierSuburb") AndAlso dt.Columns.Contains("SupplierSuburb")) Then row("SupplierSuburb") = drJob("SupplierSuburb")
+                If (drJob.Table.Columns.Contains("JobLocation") AndAlso dt.Columns.Contains("JobLocation")) Then row("JobLocation") = drJob("JobLocation")
                 If (drJob.Table.Columns.Contains("LeadMechanic") AndAlso dt.Columns.Contains("LeadMechanic")) Then row("LeadMechanic") = drJob("LeadMechanic")
 
                 If (drJob.Table.Columns.Contains("SupplierId") AndAlso dt.Columns.Contains("SupplierId")) Then row("SupplierId") = drJob("SupplierId")
