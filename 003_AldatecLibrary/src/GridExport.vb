@@ -39,6 +39,10 @@ Public Class GridExport
     ''' shown only if ExportToCore returns without an exception.
     ''' </summary>
     Private Sub ExportTo(ByVal ext As String, ByVal filter As String)
+        If IsNothing(MainView) Then
+            ShowExportErrorMessage()
+            Return
+        End If
         Dim fileName As String = GetFileName(String.Format("*.{0}", ext), filter)
         If Not String.IsNullOrEmpty(fileName) Then
             Try
