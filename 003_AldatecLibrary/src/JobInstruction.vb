@@ -81,7 +81,7 @@ Public Class JobInstruction
 	Public Shared Function Save(obj As JobInstruction, userId As Long) As Long
 		Dim cmd__1 = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobInstructionID}
 		Dim cmd__2 = New SqlParameter("@JobID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobID}
-		Dim cmd__3 = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = obj.SeqNo}
+		Dim cmd__3 = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = If(obj.SeqNo.HasValue, CObj(obj.SeqNo.Value), DBNull.Value)}
 		Dim cmd__4 = New SqlParameter("@Description", SqlDbType.NVarChar, 200) With {.Direction = ParameterDirection.Input, .Value = obj.Description}
 		' A null parameter Value makes ADO.NET send no value for the parameter, so unset nullable
 		' fields are sent as DBNull to store SQL NULL.
