@@ -214,7 +214,7 @@ Public Class JobLabour
         ' error.
         prmArr(19) = New SqlClient.SqlParameter("@PO", SqlDbType.VarChar, 50)
         prmArr(19).Direction = ParameterDirection.Input
-        prmArr(19).Value = PO
+        prmArr(19).Value = If(PO Is Nothing, CObj(DBNull.Value), PO)
         Dim DS = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "save_JobLabour", prmArr)
         Return CLng(DS.Tables(0).Rows(0)("ID"))
     End Function
