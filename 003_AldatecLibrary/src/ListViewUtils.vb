@@ -38,6 +38,7 @@ Public Class ListViewUtils
         Next subItem
 
         'Select the moved item so focus/bounding rectangle follows it
+        .Items(sel).Selected = False
         .Items(sel + 1).Selected = True
       End If
       .Refresh()
