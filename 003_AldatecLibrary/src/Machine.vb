@@ -134,7 +134,7 @@ Public Class Machine
         params(4).Value = obj.HasSizes
         params(5) = New SqlParameter("@DisplayOrder", SqlDbType.Int)
         params(5).Direction = ParameterDirection.Input
-        params(5).Value = obj.DisplayOrder
+        params(5).Value = If(obj.DisplayOrder.HasValue, CObj(obj.DisplayOrder.Value), DBNull.Value)
         params(6) = New SqlParameter("@userId", SqlDbType.Int)
         params(6).Direction = ParameterDirection.Input
         params(6).Value = userId
