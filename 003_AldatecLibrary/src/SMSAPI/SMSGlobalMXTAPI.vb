@@ -77,14 +77,14 @@ Namespace SMSAPI
             End Try
 
             ' Any failure getting or reading the response, including HTTP error statuses raised as
-            ' WebException, returns "" instead of throwing.
+            ' WebException, reaches the caller.
             Try
                 response = DirectCast(request.GetResponse(), HttpWebResponse)
                 reader = New StreamReader(response.GetResponseStream())
                 Dim result As String = reader.ReadToEnd
                 Return result
             Catch ex As Exception
-
+                Throw
             Finally
                 If response IsNot Nothing Then response.Close()
             End Try
@@ -92,7 +92,7 @@ Namespace SMSAPI
         End Function
 
         ''' <summary>
-        ''' Unlike SendSMS, errors from both the request and the response propagate to the caller.
+        ''' As in SendSMS, errors from both the request and the response propagate to the caller.
         ''' </summary>
         Public Shared Function GetCreditsviaSMSGlobal(ByVal AccountName As String, ByVal AccountPassword As String) As String
             Dim request As HttpWebRequest
