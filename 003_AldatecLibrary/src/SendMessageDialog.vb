@@ -156,7 +156,7 @@ Public Class SendMessageDialog
     ''' Sends every queued message in order, one at a time. Each message gets a final status and one
     ''' progress step. The dialog result becomes OK only when no message failed.
     ''' </summary>
-    Private Async Sub SendMessages()
+    Private Sub SendMessages()
         Try
             ' Exit Sub still runs the Finally below, so SendCompleted is raised even when there is
             ' nothing to send.
@@ -176,7 +176,7 @@ Public Class SendMessageDialog
                     If msg.SentTo IsNot Nothing Then recipient = msg.SentTo(0).Address
                     counter += 1
                     setMessageCount(String.Format("{0}/{1}", counter, m_Messages.Count))
-                    isSent = False
+                    isSent = msg.isSent
                     ' Continue For still runs the Finally block, so a message that was already
                     ' sent also advances the progress bar by one.
                     If msg.isSent Then Continue For
@@ -195,7 +195,7 @@ Public Class SendMessageDialog
                             If Not useUserID > 0 Then useUserID = GlobalApp.UsUserID
                             Dim emailer As New EmailUtils(useUserID)
                             If emailer.isSTMPReady() Then
-                                Dim sendResult As String = Await emailer.SendEmail(msg)
+                                Dim sendResult As String = emailer.SendEmail(msg).GetAwaiter().GetResult()
                                 ' An empty result means success. Any returned text leaves the
                                 ' message unsent without raising an error.
                                 If sendResult.Length = 0 Then
@@ -260,6 +260,7 @@ Public Class SendMessageDialog
                     ' AddMessage.
                     If Not isSent Then
                         failedCount += 1
+                        m_SentError.Add(msg)
                         SetStatus("Failed")
                     Else
                         SetStatus("Sent")
