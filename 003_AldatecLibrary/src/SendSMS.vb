@@ -65,8 +65,9 @@ Public Class SendSMS
             Dim _sms = New Aldatec.Library.SMS
             If String.IsNullOrEmpty(_sms.ProviderId) Then Throw New Exception("NO SMS Provider")
 
-            ' One request is made per recipient. ErrString is overwritten each time, so only
-            ' the last recipient's response decides success and is saved.
+            ' One request is made per recipient. The first response containing "BAD" is kept;
+            ' otherwise the last recipient's response decides success and is saved.
+            Dim _failedResponse As String = Nothing
             For Each _mobile In Message.SentToAsList
                 If _sms.ProviderId = enuSMSServices.SMSGLOBAL.ToString Then
                     ErrString = SMSGlobalAPI.SendSMS(Message.SentFrom.Address, _sms.SMSUsername, _sms.SMSPassword, _mobile, Message.Content)
@@ -91,10 +92,14 @@ Public Class SendSMS
                 Else
                     Throw New Exception("SMS Provider Not Supported")
                 End If
+                If _failedResponse Is Nothing AndAlso ErrString IsNot Nothing AndAlso ErrString.Contains("BAD") Then
+                    _failedResponse = ErrString
+                End If
             Next
+            If _failedResponse IsNot Nothing Then ErrString = _failedResponse
 
             issuccessful = True
-            ' Success unless the last response contains "BAD". An empty or Nothing response
+            ' Success unless any response contains "BAD". An empty or Nothing response
             ' counts as success.
             If ErrString IsNot Nothing Then
                 If ErrString.Contains("BAD") Then
