@@ -42,7 +42,7 @@ Public Class User
             Next row
             Return GI
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -83,7 +83,7 @@ Public Class User
             End If
             Return New User(ds.Tables(0).Rows(0))
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
