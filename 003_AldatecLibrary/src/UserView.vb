@@ -92,7 +92,7 @@ Public Class UserView
         params(2).Value = obj.Layout
         params(3) = New SqlParameter("@UserID", SqlDbType.Int)
         params(3).Direction = ParameterDirection.Input
-        params(3).Value = obj.UserID
+        params(3).Value = UserId
         Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "save_UserView", params)
         Return CLng(ds.Tables(0).Rows(0)("ID"))
     End Function
