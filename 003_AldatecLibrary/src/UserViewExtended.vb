@@ -116,8 +116,8 @@ Public Class UserViewExtended
     End Function
 
     ''' <summary>
-    ''' Looks up the id by exact user, form and name. It returns 0 both when no row matches and when
-    ''' the query throws, so a failed lookup looks the same as a missing view.
+    ''' Looks up the id by exact user, form and name. It returns 0 when no row matches; when the
+    ''' query throws, the exception is passed on to the caller.
     ''' </summary>
     Public Shared Function SelectViewIDByName(ByVal userID As Integer, ByVal viewName As String, ByVal formID As FormIDs) As Integer
 
@@ -126,7 +126,7 @@ Public Class UserViewExtended
             p(0) = New SqlParameter("@UserID", SqlDbType.Int)
             p(0).Direction = System.Data.ParameterDirection.Input
             p(0).Value = userID
-            p(1) = New SqlParameter("@viewName", SqlDbType.VarChar)
+            p(1) = New SqlParameter("@viewName", SqlDbType.NVarChar)
             p(1).Direction = System.Data.ParameterDirection.Input
             p(1).Value = viewName
             p(2) = New SqlParameter("@formID", SqlDbType.Int)
@@ -140,7 +140,7 @@ Public Class UserViewExtended
             Return 0
 
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
 
     End Function
