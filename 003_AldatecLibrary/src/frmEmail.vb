@@ -65,7 +65,7 @@ Public Class frmEmail
                 XtraTabControl1.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
             End If
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             XtraTabControl1.EndUpdate()
         End Try
@@ -219,7 +219,7 @@ Public Class frmEmail
                     ' LabourerId comes from the job's messages that list this address. If several
                     ' do, the last one wins. If none match, it stays 0.
                     For Each m As MyMessage In m_objMsgs
-                        If m.JobId = JobId Then
+                        If m.JobId = JobId AndAlso m.SentTo IsNot Nothing Then
                             For Each mb As MailboxAddress In m.SentTo
                                 If mb.Address.Trim() = strEmail.Trim() Then
                                     LabourerId = m.LabourerId
@@ -255,7 +255,7 @@ Public Class frmEmail
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             cmdSend.Enabled = True
         End Try
