@@ -153,6 +153,7 @@ Public Class SiteAddressTests
         Dim p = Function() New SqlClient.SqlParameter("@s", siteID)
         Assert.Equal("12 B4", Scalar("select UBDRef from SiteAddress where SiteAddressID=@s", p()))
         Assert.Equal("Site Manager", Scalar("select Name from SiteAddressContact where SiteAddressID=@s", p()))
+        Scalar("update SiteAddress set EX_PriceListId=7 where SiteAddressID=@s", p())
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Edit(siteID)
             dlg.Show()
@@ -161,6 +162,7 @@ Public Class SiteAddressTests
             Press(dlg, "btnAddEdit")
         End Using
         Assert.Equal("9", Scalar("select StreetNum from SiteAddress where SiteAddressID=@s", p()))
+        Assert.Equal(7L, CLng(Scalar("select EX_PriceListId from SiteAddress where SiteAddressID=@s", p())))
 
         Scalar("insert into Job (SiteAddressID) values (@s)", p())
         Using list As New Aldatec.ManageSiteAddress(False)
