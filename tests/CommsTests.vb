@@ -18,7 +18,7 @@ Public Class CommsTests
         LoginAsAdministrator()
         For Each key In {"SMSAPI.SMSBroadcast|api.smsbroadcast.com.au/api-adv.php", "ConnectionCheck.Address|www.google.com.au", "AutoUpdate.Address|update.example",
                          "Helpdesk.Tickets|helpdesk.example/tickets.xml", "Bugsnag.Endpoint|notify.bugsnag.com",
-                         "SMSAPI.SMSGlobal|api.smsglobal.com/http-api.php", "SMSAPI.TextMagic|rest.textmagic.com/api/v2", "SMSAPI.MessageMedia|api.messagemedia.com/v1", "SMSAPI.Clickatel|api.clickatell.com/http",
+                         "SMSAPI.SMSGlobal|api.smsglobal.com/http-api.php", "SMSAPI.SMSGlobalMXT|api.smsglobal.com/v2/sms", "SMSAPI.TextMagic|rest.textmagic.com/api/v2", "SMSAPI.MessageMedia|api.messagemedia.com/v1", "SMSAPI.Clickatel|api.clickatell.com/http",
                          "SMSAPI.OneSignal|onesignal.com/api/v1"}
             saved(key.Split("|"c)(0)) = SetAppSetting(key.Split("|"c)(0), hosts.Base & "/" & key.Split("|"c)(1))
         Next
@@ -154,7 +154,7 @@ Public Class CommsTests
     Public Sub EachSmsProviderIsCalledThroughItsWebApiAndItsAnswerIsLogged()
         ' Provider, its name at the stand-in, then what its answer holds with one credit left and with none.
         For Each provider In {"SMSGLOBAL|smsglobal|OK: 0|Insufficient credit", "TEXTMAGIC|textmagic|""messageId""|Insufficient balance",
-                              "MESSAGEMEDIA|messagemedia|queued|Insufficient credit", "CLICKATEL|clickatell|ID: |No Credit Left"}
+                              "MESSAGEMEDIA|messagemedia|queued|Insufficient credit", "CLICKATEL|clickatell|ID: |No Credit Left", "SMSGLOBALMXT|smsglobal|processing|(402)"}
             Dim f = provider.Split("|"c), account = "sms" & Now.Ticks
             Dim credit = Path.Combine(hosts.DataDir, "credits", f(1) & "-" & account & ".txt")
             Directory.CreateDirectory(Path.GetDirectoryName(credit))
