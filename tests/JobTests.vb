@@ -370,6 +370,27 @@ Public Class JobFormTests
     End Sub
 
     <Fact>
+    Public Sub InventoryLineMovedToAnotherStoreGivesTheFirstStoreItsStockBack()
+        Dim jobId = CInt(NewJob(2, Today))
+        Dim itemId = NewID("insert into InventoryItem (Active, Code, Description, Cost) values (1, @p0, 'Belt', 8)", Unique("B"))
+        Dim stores = {Unique("Van"), Unique("Depot")}.Select(Function(s) NewID("insert into Store (StoreCode, StoreDescription, Active) values ('S', @p0, 1)", s)).ToArray()
+        Dim stockIds = stores.Select(Function(s) NewID("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 10)", itemId, s)).ToArray()
+        Using ctr As New ctrJobInventory()
+            ctr.InitMe(jobId, False)
+            For Each storeId In stores
+                OnDialog(Of AddEditJobInventoryForm)(Sub(f)
+                                                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueInventoryItem").EditValue = itemId
+                                                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueStores").EditValue = storeId
+                                                         Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 4
+                                                         Press(f, "btnAddEdit")
+                                                     End Sub)
+                Press(ctr, If(storeId = stores(0), "bbiAddJobInventory", "bbiEditJobInventory"))
+            Next
+        End Using
+        Assert.Equal({10.0, 6.0}, stockIds.Select(Function(s) InvStock.GetObject(s).StockQuantity))
+    End Sub
+
+    <Fact>
     Public Sub AssociatingAStoreOffersOnlyStoresWithoutStockOfTheItem()
         Dim itemId = NewID("insert into InventoryItem (Active, Code, Description) values (1, @p0, 'Filter')", Unique("F"))
         Dim held = NewID("insert into Store (StoreCode, StoreDescription, Active) values ('A', @p0, 1)", Unique("Held"))
