@@ -315,6 +315,22 @@ Public Class SupplierTests
     End Sub
 
     <Fact>
+    Public Sub SupplierMovedToAnotherCountryDropsTheOldCountrysState()
+        LoginAsAdministrator()
+        Dim stateID = CInt(Scalar("select min(StateID) from State"))
+        Dim supplierID = CInt(Supplier.save(New Supplier With {.Name = Unique("Freight"), .Active = True, .SupplierTypeID = CInt(SupplierType.save(New SupplierType With {.TypeName = Unique("Cartage")}, GlobalApp.UsUserID)),
+                                                               .State = stateID, .Country = CInt(Scalar("select CountryID from State where StateID=@p0", stateID))}, GlobalApp.UsUserID))
+        Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Edit, supplierID)
+            dlg.Show()
+            Assert.Equal(stateID, CInt(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueState").EditValue))
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueCountry").EditValue = NewID("insert into Country (CountryName) values ('New Zealand')")
+            Press(dlg, "btnAddEdit")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Equal(0, CInt(Scalar("select ifnull(State, 0) from Supplier where SupplierID=@p0", supplierID)))
+    End Sub
+
+    <Fact>
     Public Sub SupplierWithAssetsOrLabourersIsRefusedOnDelete()
         LoginAsAdministrator()
         Dim withAsset = CInt(Scalar("select SupplierID from Asset where IDAsset=@p0", NewAsset()))
