@@ -631,6 +631,23 @@ Public Class MainWindowJobAreaTests
     End Sub
 
     <Fact>
+    Public Sub BulkStatusChangeOffersAStatusNotTheJobsPriority()
+        Dim ids = {CInt(NewJob(2, Today)), CInt(NewJob(2, Today))}
+        Scalar("update Job set JobPriorityID=3 where JobID in (@p0, @p1)", ids(0), ids(1))
+        Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
+        WaitForLoaders(main)
+        view.ClearSelection()
+        For Each id In ids
+            view.SelectRow(view.LocateByValue("JobID", id))
+        Next
+        Answer(DialogResult.OK)
+        Run(main, "bulkChange", main.CurrentGrid, "bulk_status")
+        For Each id In ids
+            Assert.Equal(CInt(JobStatus.getAll().Rows(0)("JobStatusID")), Job.GetObject(id).JobStatusID)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub JobGridWhoseRowsJustFillItSettlesAndShowsThem()
         main.Size = New Size(1296, 744)
         Dim code = Unique("Fill")
