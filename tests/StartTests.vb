@@ -200,6 +200,22 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AssetSearchShowsNoJobsToAUserWithoutJobView()
+        Dim code = "NV" & Now.Ticks
+        NewJob(2, Today, CInt(Asset.save(New Asset With {.AssetID = code}, GlobalApp.UsUserID)))
+        LoadJobs()
+        Dim name = Unique("u")
+        Scalar("insert into [User] (UserName, FullName, AccountLocked, IsAdministrator) values (@p0, @p0, 0, 0)", name)
+        GlobalApp.UsUserID = CInt(Scalar("select UserID from [User] where UserName=@p0", name))
+        Dim texts = Answer(DialogResult.OK)
+        Run(main, "GetBookingByAssetID", Today.AddDays(-1), Today.AddDays(1), code, SearchTextOptions.Equal)
+        WaitForLoaders(main)
+        Application.DoEvents()
+        Assert.Contains("permission to view jobs", Assert.Single(texts))
+        Assert.Empty(GridRows(main.CurrentGrid))
+    End Sub
+
+    <Fact>
     Public Sub StatusQuickFilterKeepsOnlyThatStatusAndAllJobsRestores()
         Dim scheduled = NewJob(2, Today)
         Dim started = NewJob(3, Today)
