@@ -97,7 +97,7 @@ Public Class ManageAssetFuelLogForm
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
                         Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
@@ -117,7 +117,6 @@ Public Class ManageAssetFuelLogForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error updating asset fuel log.", _
                  "Updating asset fuel log - operation was interrupted due to a system error.", _
@@ -128,7 +127,7 @@ Public Class ManageAssetFuelLogForm
 
     Private Sub DeleteAssetFuelLog()
         Try
-            Using dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
                         Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
@@ -145,7 +144,6 @@ Public Class ManageAssetFuelLogForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error deleting selected asset fuel log.", _
                  "Deleting selected asset fuel log - operation was interrupted due to a system error.", _
