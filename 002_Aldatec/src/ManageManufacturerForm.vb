@@ -93,7 +93,7 @@ Public Class ManageManufacturerForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
 
                 'exit if invalid datasource
                 If dt Is Nothing Then Exit Sub
@@ -122,7 +122,6 @@ Public Class ManageManufacturerForm
                     Exit For
                 Next
 
-            End Using
 
         Catch ex As Exception
             LogError.Write("System error updating manufacturer.", "Updating manufacturer - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -138,7 +137,7 @@ Public Class ManageManufacturerForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
 
                 'exit if invalid datasource
                 If dt Is Nothing Then Exit Sub
@@ -167,7 +166,6 @@ Public Class ManageManufacturerForm
                     Exit For
                 Next
 
-            End Using
 
         Catch ex As Exception
             LogError.Write("System error deleting selected manufacturer.", "Deleting selected manufacturer - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
