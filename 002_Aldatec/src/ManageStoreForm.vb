@@ -73,7 +73,7 @@ Public Class ManageStoreForm
         Try
             ' Only the first selected row is edited. A row whose StoreID cannot be parsed as an
             ' integer is skipped.
-            Using dt As DataTable = TryCast(gcStore.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcStore.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     Dim selectedRows As Int32() = gvStore.GetSelectedRows()
 
@@ -93,7 +93,6 @@ Public Class ManageStoreForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error updating store.", "Updating store - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
@@ -102,7 +101,7 @@ Public Class ManageStoreForm
     Private Sub DeleteStore()
         Try
             ' Only the first selected row is considered, and only a positive StoreID is deleted.
-            Using dt As DataTable = TryCast(gcStore.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcStore.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     Dim selectedRows As Int32() = gvStore.GetSelectedRows()
 
@@ -128,7 +127,6 @@ Public Class ManageStoreForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error deleting selected store.", "Deleting selected store - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand, HandledExceptionManager.UserErrorDefaultButton.Default)
         End Try
