@@ -81,7 +81,7 @@ Public Class ManageTaxCodeForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcTaxCodes.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcTaxCodes.DataSource, DataTable)
 
                 If Not dt Is Nothing Then
 
@@ -109,7 +109,6 @@ Public Class ManageTaxCodeForm
                         Exit For
                     Next
                 End If
-            End Using
 
         Catch ex As Exception
             Library.Errors.LogError.Write("System error updating tax code.", "Updating tax code - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, Library.Errors.HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -121,7 +120,7 @@ Public Class ManageTaxCodeForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcTaxCodes.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcTaxCodes.DataSource, DataTable)
 
                 If Not dt Is Nothing Then
 
@@ -154,7 +153,6 @@ Public Class ManageTaxCodeForm
                         Exit For
                     Next
                 End If
-            End Using
 
         Catch ex As Exception
             Library.Errors.LogError.Write("System error deleting selected tax code.", "Deleting selected tax code - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, Library.Errors.HandledExceptionManager.UserErrorDefaultButton.Default)
