@@ -55,6 +55,19 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub InstructionTemplatesAfterBlankSeparatorRowsAreImported()
+        Dim name = "Imported " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim blank = {"", "", "", "", ""}
+        Dim out = Sheet("Templates", {"Template Name", "Asset Type", "Job Type", "SEQ", "Description"},
+                         {name & "A", "", "", "1", "Drain oil"}, blank, blank, blank, {name & "B", "", "", "1", "Grease pins"}, blank, blank, blank, {name & "C", "", "", "1", "Check tyres"})
+        Dim f As New Aldatec.ManageInstructionTemplatesForm()
+        f.Show()
+        Run(f, "importExcel", out)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM JobInstructionTemplate WHERE TemplateName = @p0", name & "C")))
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub GenericImportMapsTheSheetToItsTableAndImportsTheRows()
         Dim name = "Imported type " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim out = Sheet("Supplier Types", {"Type Name", "Color"}, {name, "Red"})
