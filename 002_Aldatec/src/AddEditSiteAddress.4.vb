@@ -104,13 +104,11 @@ Partial Public Class AddEditSiteAddress
                                 ElseIf componentType.ToLower() = "route" Then
                                     cboStreetName.Text = component.long_name
                                     Dim parts As New List(Of String)
-                                    ' Split always returns at least one element, so the name set
-                                    ' from long_name is always replaced. The last word of
-                                    ' short_name becomes the street type and the rest the name,
-                                    ' e.g. "Smith St" gives type "St" and name "Smith"; a one-word
-                                    ' route leaves the name empty.
+                                    ' The last word of short_name becomes the street type and the
+                                    ' rest the name, e.g. "Smith St" gives type "St" and name
+                                    ' "Smith"; a one-word route keeps the name set from long_name.
                                     parts.AddRange(component.short_name.Split(" "c))
-                                    If parts.Count > 0 Then
+                                    If parts.Count > 1 Then
                                         cboStreetType.EditValue = parts(parts.Count - 1)
                                         parts.RemoveAt(parts.Count - 1)
                                         cboStreetName.Text = String.Join(" ", parts.ToArray())
