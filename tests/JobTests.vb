@@ -313,6 +313,27 @@ Public Class JobFormTests
     End Sub
 
     <Fact>
+    Public Sub InventoryAndNoteButtonsFollowTheirOwnRightsNotTheLabourRights()
+        ' A user with every labour right but only the view right on jobs, inventory and notes.
+        Dim uid = NewID("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, '', @p0, 0, 0)", Unique("u")), gid = 0
+        Library.NewSecurity.Security.SaveGroup(gid, Unique("group"), 1, 1)
+        Scalar("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
+        Scalar("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, case Name when 'JobLabour' then 15 else 1 end from Sec_FunctionAreas where Name in ('Job', 'JobLabour', 'JobInventory', 'JobNote')", gid)
+        GlobalApp.UsUserID = uid
+        GlobalApp.isAdministrator = False
+        Using f As New frmJob(), detail As New ctrJobDetail()
+            f.Show()
+            detail.InitMe(0, True)
+            For Each screen As Object In {f, detail}
+                Assert.True(Ctl(Of DevExpress.XtraBars.BarItem)(screen, "bbiAddJobLabour").Enabled)
+                For Each item In {"bbiAddJobInventory", "bbiDeleteJobInventory", "bbiAddNote", "bbiDeleteNote"}
+                    Assert.False(Ctl(Of DevExpress.XtraBars.BarItem)(screen, item).Enabled, item)
+                Next
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DetailPanelShowsTheJobAndItsInstructionsTab()
         Dim jobId = CInt(NewJob(2, Today, NewAsset()))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
