@@ -313,6 +313,27 @@ Public Class JobFormTests
     End Sub
 
     <Fact>
+    Public Sub InventoryAndNoteButtonsFollowTheirOwnRightsNotTheLabourRights()
+        ' A user with every labour right but only the view right on jobs, inventory and notes.
+        Dim uid = NewID("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, '', @p0, 0, 0)", Unique("u")), gid = 0
+        Library.NewSecurity.Security.SaveGroup(gid, Unique("group"), 1, 1)
+        Scalar("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
+        Scalar("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, case Name when 'JobLabour' then 15 else 1 end from Sec_FunctionAreas where Name in ('Job', 'JobLabour', 'JobInventory', 'JobNote')", gid)
+        GlobalApp.UsUserID = uid
+        GlobalApp.isAdministrator = False
+        Using f As New frmJob(), detail As New ctrJobDetail()
+            f.Show()
+            detail.InitMe(0, True)
+            For Each screen As Object In {f, detail}
+                Assert.True(Ctl(Of DevExpress.XtraBars.BarItem)(screen, "bbiAddJobLabour").Enabled)
+                For Each item In {"bbiAddJobInventory", "bbiDeleteJobInventory", "bbiAddNote", "bbiDeleteNote"}
+                    Assert.False(Ctl(Of DevExpress.XtraBars.BarItem)(screen, item).Enabled, item)
+                Next
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DetailPanelShowsTheJobAndItsInstructionsTab()
         Dim jobId = CInt(NewJob(2, Today, NewAsset()))
         JobInstruction.Save(New JobInstruction(Nothing) With {.JobID = jobId, .SeqNo = 1, .Description = "Inspect"}, GlobalApp.UsUserID)
@@ -367,6 +388,27 @@ Public Class JobFormTests
             Dim row = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(ctr, "vwMain").GetDataRow(0)
             Assert.Equal({5.0, 62.5}, {CDbl(row("ActualQty")), CDbl(row("ActualTotal"))})
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub InventoryLineMovedToAnotherStoreGivesTheFirstStoreItsStockBack()
+        Dim jobId = CInt(NewJob(2, Today))
+        Dim itemId = NewID("insert into InventoryItem (Active, Code, Description, Cost) values (1, @p0, 'Belt', 8)", Unique("B"))
+        Dim stores = {Unique("Van"), Unique("Depot")}.Select(Function(s) NewID("insert into Store (StoreCode, StoreDescription, Active) values ('S', @p0, 1)", s)).ToArray()
+        Dim stockIds = stores.Select(Function(s) NewID("insert into InvStock (InventoryItemID, StoreID, StockQuantity) values (@p0, @p1, 10)", itemId, s)).ToArray()
+        Using ctr As New ctrJobInventory()
+            ctr.InitMe(jobId, False)
+            For Each storeId In stores
+                OnDialog(Of AddEditJobInventoryForm)(Sub(f)
+                                                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueInventoryItem").EditValue = itemId
+                                                         Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "lueStores").EditValue = storeId
+                                                         Ctl(Of DevExpress.XtraEditors.TextEdit)(f, "txtActQuantity").EditValue = 4
+                                                         Press(f, "btnAddEdit")
+                                                     End Sub)
+                Press(ctr, If(storeId = stores(0), "bbiAddJobInventory", "bbiEditJobInventory"))
+            Next
+        End Using
+        Assert.Equal({10.0, 6.0}, stockIds.Select(Function(s) InvStock.GetObject(s).StockQuantity))
     End Sub
 
     <Fact>
@@ -606,6 +648,23 @@ Public Class MainWindowJobAreaTests
         Run(main, "bulkChange", main.CurrentGrid, "bulk_priority")
         For Each id In ids
             Assert.Equal(chosen, Job.GetObject(id).JobPriorityID)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BulkStatusChangeOffersAStatusNotTheJobsPriority()
+        Dim ids = {CInt(NewJob(2, Today)), CInt(NewJob(2, Today))}
+        Scalar("update Job set JobPriorityID=3 where JobID in (@p0, @p1)", ids(0), ids(1))
+        Run(main, "bbiRefresh_ItemClick", Nothing, Nothing)
+        WaitForLoaders(main)
+        view.ClearSelection()
+        For Each id In ids
+            view.SelectRow(view.LocateByValue("JobID", id))
+        Next
+        Answer(DialogResult.OK)
+        Run(main, "bulkChange", main.CurrentGrid, "bulk_status")
+        For Each id In ids
+            Assert.Equal(CInt(JobStatus.getAll().Rows(0)("JobStatusID")), Job.GetObject(id).JobStatusID)
         Next
     End Sub
 

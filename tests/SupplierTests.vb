@@ -153,6 +153,7 @@ Public Class SiteAddressTests
         Dim p = Function() New SqlClient.SqlParameter("@s", siteID)
         Assert.Equal("12 B4", Scalar("select UBDRef from SiteAddress where SiteAddressID=@s", p()))
         Assert.Equal("Site Manager", Scalar("select Name from SiteAddressContact where SiteAddressID=@s", p()))
+        Scalar("update SiteAddress set EX_PriceListId=7 where SiteAddressID=@s", p())
         Using dlg As New Aldatec.AddEditSiteAddress()
             dlg.Edit(siteID)
             dlg.Show()
@@ -161,6 +162,7 @@ Public Class SiteAddressTests
             Press(dlg, "btnAddEdit")
         End Using
         Assert.Equal("9", Scalar("select StreetNum from SiteAddress where SiteAddressID=@s", p()))
+        Assert.Equal(7L, CLng(Scalar("select EX_PriceListId from SiteAddress where SiteAddressID=@s", p())))
 
         Scalar("insert into Job (SiteAddressID) values (@s)", p())
         Using list As New Aldatec.ManageSiteAddress(False)
@@ -310,6 +312,22 @@ Public Class SupplierTests
             dlg.Show()
             Assert.False(Ctl(Of DevExpress.XtraEditors.CheckEdit)(dlg, "checkCompany").Checked)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SupplierMovedToAnotherCountryDropsTheOldCountrysState()
+        LoginAsAdministrator()
+        Dim stateID = CInt(Scalar("select min(StateID) from State"))
+        Dim supplierID = CInt(Supplier.save(New Supplier With {.Name = Unique("Freight"), .Active = True, .SupplierTypeID = CInt(SupplierType.save(New SupplierType With {.TypeName = Unique("Cartage")}, GlobalApp.UsUserID)),
+                                                               .State = stateID, .Country = CInt(Scalar("select CountryID from State where StateID=@p0", stateID))}, GlobalApp.UsUserID))
+        Using dlg As New Aldatec.AddEditSupplierForm(Aldatec.AddEditSupplierForm.Operation.Edit, supplierID)
+            dlg.Show()
+            Assert.Equal(stateID, CInt(Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueState").EditValue))
+            Ctl(Of DevExpress.XtraEditors.LookUpEdit)(dlg, "lueCountry").EditValue = NewID("insert into Country (CountryName) values ('New Zealand')")
+            Press(dlg, "btnAddEdit")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Equal(0, CInt(Scalar("select ifnull(State, 0) from Supplier where SupplierID=@p0", supplierID)))
     End Sub
 
     <Fact>

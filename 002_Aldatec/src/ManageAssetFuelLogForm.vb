@@ -97,7 +97,7 @@ Public Class ManageAssetFuelLogForm
 
     Private Sub DisplayEditForm()
         Try
-            Using dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
                         Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
@@ -106,17 +106,17 @@ Public Class ManageAssetFuelLogForm
                         If strAssetFuelLogID IsNot Nothing AndAlso Integer.TryParse(CStr(strAssetFuelLogID), lngAssetFuelLogID) Then
                             Dim xAssetFuelLog As AssetFuelLog = AssetFuelLog.GetObject(lngAssetFuelLogID)
                             If xAssetFuelLog IsNot Nothing Then
-                                Dim frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), lngAssetFuelLogID)
+                                Using frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), lngAssetFuelLogID)
                                 If frmEditAsset.ShowDialog() = DialogResult.OK Then
                                     'Reload 
                                     PopulateListBox()
                                 End If
+                                End Using
                             End If
                         End If
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error updating asset fuel log.", _
                  "Updating asset fuel log - operation was interrupted due to a system error.", _
@@ -127,7 +127,7 @@ Public Class ManageAssetFuelLogForm
 
     Private Sub DeleteAssetFuelLog()
         Try
-            Using dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
                         Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
@@ -144,7 +144,6 @@ Public Class ManageAssetFuelLogForm
                         Exit For
                     Next
                 End If
-            End Using
         Catch ex As Exception
             LogError.Write("System error deleting selected asset fuel log.", _
                  "Deleting selected asset fuel log - operation was interrupted due to a system error.", _
@@ -167,10 +166,11 @@ Public Class ManageAssetFuelLogForm
     End Sub
 
     Private Sub bbiAdd_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
-        Dim frmAddAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, -1)
+        Using frmAddAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Add, -1)
         If frmAddAsset.ShowDialog = DialogResult.OK Then
             PopulateListBox()
         End If
+        End Using
     End Sub
 
     Private Sub bbiEdit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEdit.ItemClick

@@ -93,7 +93,7 @@ Public Class ManageManufacturerForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
 
                 'exit if invalid datasource
                 If dt Is Nothing Then Exit Sub
@@ -109,19 +109,19 @@ Public Class ManageManufacturerForm
                         If Integer.TryParse(oId, iId) Then
 
                             'set defaults
-                            Dim dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Edit, iId)
-                            ' The list is reloaded only on OK. Cancelling the dialog leaves it as
-                            ' shown.
-                            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                                PopulateListBox()
-                            End If
+                            Using dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Edit, iId)
+                                ' The list is reloaded only on OK. Cancelling the dialog leaves it as
+                                ' shown.
+                                If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                                    PopulateListBox()
+                                End If
+                            End Using
                         End If
                     End If
                     ' Only the first selected row is edited, even when several rows are selected.
                     Exit For
                 Next
 
-            End Using
 
         Catch ex As Exception
             LogError.Write("System error updating manufacturer.", "Updating manufacturer - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -137,7 +137,7 @@ Public Class ManageManufacturerForm
 
         Try
 
-            Using dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
+            Dim dt As DataTable = TryCast(gcManufacturer.DataSource, DataTable)
 
                 'exit if invalid datasource
                 If dt Is Nothing Then Exit Sub
@@ -166,7 +166,6 @@ Public Class ManageManufacturerForm
                     Exit For
                 Next
 
-            End Using
 
         Catch ex As Exception
             LogError.Write("System error deleting selected manufacturer.", "Deleting selected manufacturer - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Default)
@@ -215,12 +214,13 @@ Public Class ManageManufacturerForm
     Private Sub bbiAdd_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdd.ItemClick
 
         'Display add dialog
-        Dim dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Add)
-        ' The list is reloaded only on OK, so cancelling the add dialog costs no database round
-        ' trip.
-        If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            PopulateListBox()
-        End If
+        Using dlg As New AddEditManufacturer(AddEditManufacturer.Operation.Add)
+            ' The list is reloaded only on OK, so cancelling the add dialog costs no database round
+            ' trip.
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                PopulateListBox()
+            End If
+        End Using
 
     End Sub
 
