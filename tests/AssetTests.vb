@@ -1,4 +1,4 @@
-' Jobs 36-43 and 45: assets, readings, asset types, makes and models, fuel log, fuel brands and
+' Assets, readings, asset types, makes and models, fuel log, fuel brands and
 ' types, and the portfolio control, through the program's own forms.
 <Collection("Assets")>
 Public Class AssetTests

@@ -56,8 +56,8 @@ Public Class HostStandInFixture
     End Sub
 End Class
 
-' Job 18 (attachments of a job, in a shared folder or the file-storage web API) and jobs 24, 53 and
-' 80 (GPS providers, the map of a position or of a supplier asset's movements, the GPS settings
+' Attachments of a job (in a shared folder or the file-storage web API) and the GPS (providers,
+' the map of a position or of a supplier asset's movements, the GPS settings
 ' page), against the host stand-in.
 Public Class AttachmentTests
     Inherits FormAccess

@@ -4,7 +4,7 @@ Imports System.Threading
 Imports Aldatec.Library.SMSUtils
 Imports DevExpress.XtraEditors
 
-' Jobs 23, 68, 69 and 86 to 89: mailing a worksheet, the communication log, SMS, the support ticket,
+' Mailing a worksheet, the communication log, SMS, the support ticket,
 ' the update check, the internet status and error reporting, against the host stand-in.
 Public Class CommsTests
     Inherits FormAccess

@@ -20,7 +20,7 @@ Public Class SharepointTokenTests
 
 End Class
 
-' Job 77: SharePoint chosen and connected on the settings page's General tab, against the host
+' SharePoint chosen and connected on the settings page's General tab, against the host
 ' stand-in (a class of its own: after the SharePoint sign-in, SetAppSetting no longer reaches the
 ' process's configuration).
 Public Class SharepointLocationTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Microsoft.ApplicationBlocks.Data
 Imports DevExpress.XtraPrinting
 
-' Jobs 35, 44, 63: imports from Excel sheets.
+' Imports from Excel sheets.
 Public Class ImportTests
     Inherits FormAccess
 

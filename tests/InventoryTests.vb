@@ -1,4 +1,4 @@
-' Jobs 47, 48 and 50: stock per store, suppliers and linked assets of an item, stock by barcode
+' Stock per store, suppliers and linked assets of an item, stock by barcode
 ' scan and the inventory lookups, through the program's own forms (helpers in AssetTests.vb).
 <Collection("Assets")>
 Public Class InventoryTests

@@ -1,6 +1,6 @@
 Imports Aldatec
 
-' Jobs 11-20, 58 and 62: the job panel and form, the instruction, labour, inventory and note tabs
+' The job panel and form, the instruction, labour, inventory and note tabs
 ' with their dialogs, deleting and bulk-changing jobs, job sub-types and instruction templates.
 Public Class JobTabTests
     Inherits FormAccess
@@ -527,7 +527,7 @@ Public Class JobTypeAndTemplateTests
 
 End Class
 
-' Jobs 7-11 and 19-21 on the main window as it is shown: the job area uncovered, the detail panel
+' The main window as it is shown: the job area uncovered, the detail panel
 ' at its designed height with its editors, a right-click that keeps the selected jobs, the record
 ' counter, deleting selected jobs, a bulk change confirmed in its dialog, a job grid whose rows just fill it and the quick filter menus. The window is shown behind the licence check: its load handler is taken off and
 ' the steps of its load run here, as in MainWindowTests.

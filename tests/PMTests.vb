@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors
 
-' Jobs 27-34, 70 and 71: PM schedules and their template, the alerts they raise and what is done
+' PM schedules and their template, the alerts they raise and what is done
 ' with them, the schedule view, the workspace and the notes journal, through the program's own
 ' forms and controls.
 Public Class PMTests

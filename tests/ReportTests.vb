@@ -21,7 +21,7 @@ Friend NotInheritable Class RK
 
 End Class
 
-' Jobs 21, 22, 25, 26, 49, 66, 67: printing, reports, export and the query analyser.
+' Printing, reports, export and the query analyser.
 Public Class ReportTests
     Inherits FormAccess
 

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraEditors
 
-' Jobs 76-83: the system settings dialog and its pages (the GPS page goes with the GPS jobs). Apart
+' The system settings dialog and its pages (the GPS page goes with the GPS jobs). Apart
 ' from SecurityTests.vb, as the dialog builds only when all its pages do.
 Partial Public Class SecurityTests
 

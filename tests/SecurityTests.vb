@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
 Imports Aldatec.Library.NewSecurity
 
-' Jobs 72-84: users, groups and permissions, the function areas, the own password, the system
+' Users, groups and permissions, the function areas, the own password, the system
 ' settings and the SMTP account, through the program's own forms.
 Partial Public Class SecurityTests
     Inherits FormAccess

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Jobs 2 and 3: the connection list of the settings file and the login.
+' The connection list of the settings file and the login.
 Public Class SettingsFileTests
 
     Private ReadOnly configFile As String = Path.Combine(GlobalApp.XmlConnectionFilePath, GlobalApp.XmlConnectionFileName)
@@ -53,7 +53,7 @@ Public Class LoginTests
 
 End Class
 
-' Jobs 1 and 2: the start form lists the settings file's connections and keeps a new one.
+' The start form lists the settings file's connections and keeps a new one.
 Public Class SplashScreenTests
     Inherits FormAccess
 
@@ -83,7 +83,7 @@ Public Class SplashScreenTests
         IO.File.Delete(configFile)
     End Sub
 
-    ' Job 5: the first start, on a settings file without user settings (as start.sh writes it). A
+    ' The first start, on a settings file without user settings (as start.sh writes it). A
     ' login's main window ends the program at the licence check, so the test saves what the login
     ' saves and runs the window's LoadSettings behind the check.
     <Fact>
@@ -108,7 +108,7 @@ Public Class SplashScreenTests
 
 End Class
 
-' Job 4: the seeded settings carry no licence, so the main window's check refuses to run (in a
+' The seeded settings carry no licence, so the main window's check refuses to run (in a
 ' class of its own: the refusal ends the application's message loops).
 Public Class LicenceTests
     Inherits FormAccess
@@ -126,7 +126,7 @@ Public Class LicenceTests
 
 End Class
 
-' Jobs 5 to 9 and 88: the main window behind the licence check. The tests create it and run the
+' The main window behind the licence check. The tests create it and run the
 ' steps of its load and the handlers of its menus themselves.
 Public Class MainWindowTests
     Inherits FormAccess
@@ -244,7 +244,7 @@ Public Class MainWindowTests
 
 End Class
 
-' Jobs 10 and 75: saved views of the job grid and the user's preferences.
+' Saved views of the job grid and the user's preferences.
 Public Class UserViewTests
     Inherits FormAccess
     Implements IDisposable

@@ -1,4 +1,4 @@
-' Jobs 52-55, 59-61, 64 and 65: suppliers, their assets and contacts, supplier types, operator
+' Suppliers, their assets and contacts, supplier types, operator
 ' portfolios, portfolio types, brokers and site addresses, through the program's own forms.
 Public MustInherit Class SitesFormTest
     Inherits FormAccess
@@ -413,7 +413,7 @@ Public Class SupplierRibbonTests
 
 End Class
 
-' Jobs 56 and 57: labour types and labourers, each refused on delete while a job's labour uses it.
+' Labour types and labourers, each refused on delete while a job's labour uses it.
 Public Class LabourTests
     Inherits SitesFormTest
 
