@@ -157,7 +157,7 @@ END//
 DELIMITER ;
 
 -- Area F, the procedures written from their callers (Lib/DAL/Supplier.vb, Lib/DAL/SupplierContact.vb,
--- Lib/Labourer.vb, Lib/DAL/SiteAddress.vb, Lib/DAL/siteaddress.2.vb, Lib/DAL/PortfolioTypeExtended.vb
+-- Lib/Labourer.vb, Lib/DAL/SiteAddress.vb, Lib/DAL/SiteAddressContact.vb, Lib/DAL/PortfolioTypeExtended.vb
 -- and the forms that use them). Labourers are the operators (contacts) of a supplier.
 DELIMITER //
 

@@ -1,6 +1,69 @@
 Partial Class AddEditSiteAddress
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Friend WithEvents btnAddEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkLot As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtSiteName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtStreetNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtUbdRef As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboState As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cboSuburb As DevExpress.XtraEditors.MRUEdit
+    Friend WithEvents cboStreetName As DevExpress.XtraEditors.MRUEdit
+    Friend WithEvents cboStreetType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents errorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents cboSecondStreet As DevExpress.XtraEditors.MRUEdit
+    Friend WithEvents chkCorner As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents memoNotes As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents checkAutoAdd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents pnlJobLocation As System.Windows.Forms.Panel
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabDetail As Allocate365.Library.BaseXtraTabPage
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtPostalCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSiteJobNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents spEstimatedTravelTime As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cmdMap As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents loCornerStreetName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem13 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem15 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem16 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tabExtra As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabContacts As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents griContact As DevExpress.XtraGrid.GridControl
+    Friend WithEvents vwContact As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents tabDocument As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents FileAttachment1 As _365.Attachment.ctrFileAttachment
+    Friend WithEvents StandaloneBarDockControl1 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents cmdAddContact As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdEditContact As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdDeleteContact As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents spEXMinium130 As DevExpress.XtraEditors.SpinEdit
     Friend WithEvents txtEXNote As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents dtEX_End As DevExpress.XtraEditors.TimeEdit
     Friend WithEvents dtEX_Start As DevExpress.XtraEditors.TimeEdit

@@ -1,6 +1,70 @@
 Partial Class AddEditInventoryItemForm
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Friend WithEvents errorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents btnAddEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents bbiDeleteModel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEditModel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents txtBarcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnAddUOM As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lueUOMs As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnAddManufacturer As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lueManufacturer As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnAddInventoryType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lueInventoryItemTypes As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents memoComments As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtQtyOnStock As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents peItemImage As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents memoDescription As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboTax As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnAddTax As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtPictureFileName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCost As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents chkActive As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents StandaloneBarDockControl1 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents bbiAddInvStock As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEditInvStock As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDeleteInvStock As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiRefreshInvStock As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcInvStock As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gcJobs As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJobs As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colIconStatus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepItemImageComboStatus As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents colIconWarning As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepItemImageComboWarning As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents colJobID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colJobPriorityID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colStatusCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colStartDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colStartTime As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTypeCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAsset As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDescription As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colReference As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPriorityDescription As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents bgvInvStock As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents colInvStockID As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colStoreID As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colStoreCode As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colStoreDescription As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colBinLocation As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colStockQuantity As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colMaximumQuantity As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colMinimumQuantity As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colReorderQuantity As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand1 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand2 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents colQtyOnOrder As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
     Friend WithEvents bbiAddSupplier As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents bbiEditSupplier As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents bbiDeleteSupplier As DevExpress.XtraBars.BarButtonItem
