@@ -39,8 +39,8 @@ Public Class JobInstruction
 	''' read.
 	''' </summary>
 	Public Shared Function GetObject(JobInstructionID As Long) As JobInstruction
-		Dim cmd__1 = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
-		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, "select * from JobInstruction where JobInstructionID=@JobInstructionID ", cmd__1, Nothing)
+		Dim jobInstructionIDParam = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
+		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, "select * from JobInstruction where JobInstructionID=@JobInstructionID ", jobInstructionIDParam, Nothing)
 		If ds.Tables(0).Rows.Count > 0 Then Return New JobInstruction(ds.Tables(0).Rows(0)) Else Return Nothing
 	End Function
 
@@ -50,8 +50,8 @@ Public Class JobInstruction
 	''' </summary>
 	Public Shared Function getByJobID(JobID As Long) As List(Of JobInstruction)
 		Dim l = New List(Of JobInstruction)
-		Dim cmd__1 = New SqlParameter("@JobID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobID}
-		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, "select * from JobInstruction where JobID=@JobID ", cmd__1, Nothing)
+		Dim jobIDParam = New SqlParameter("@JobID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobID}
+		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.Text, "select * from JobInstruction where JobID=@JobID ", jobIDParam, Nothing)
 		For Each row As DataRow In ds.Tables(0).Rows : l.Add(New JobInstruction(row)) : Next row
 		Return l
 	End Function
@@ -60,8 +60,8 @@ Public Class JobInstruction
 	''' Deleting an ID that does not exist affects zero rows and raises no error.
 	''' </summary>
 	Public Shared Sub delete(JobInstructionID As Long)
-		Dim cmd__1 = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
-		Dim ds = SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, "delete from JobInstruction where JobInstructionID=@JobInstructionID ", cmd__1)
+		Dim jobInstructionIDParam = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
+		Dim ds = SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, "delete from JobInstruction where JobInstructionID=@JobInstructionID ", jobInstructionIDParam)
 	End Sub
 
 	''' <summary>
@@ -69,9 +69,9 @@ Public Class JobInstruction
 	''' means one call per instruction that moves.
 	''' </summary>
 	Public Shared Sub updateSequence(JobInstructionID As Long, SeqNo As Integer)
-		Dim cmd__1 = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
-		Dim cmd__2 = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = SeqNo}
-		Dim ds = SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, "update JobInstruction set SeqNo=@SeqNo where JobInstructionID=@JobInstructionID ", cmd__1, cmd__2)
+		Dim jobInstructionIDParam = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = JobInstructionID}
+		Dim seqNoParam = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = SeqNo}
+		Dim ds = SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, "update JobInstruction set SeqNo=@SeqNo where JobInstructionID=@JobInstructionID ", jobInstructionIDParam, seqNoParam)
 	End Sub
 
 	''' <summary>
@@ -79,46 +79,46 @@ Public Class JobInstruction
 	''' procedure returns no row, Rows(0) throws.
 	''' </summary>
 	Public Shared Function Save(obj As JobInstruction, userId As Long) As Long
-		Dim cmd__1 = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobInstructionID}
-		Dim cmd__2 = New SqlParameter("@JobID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobID}
-		Dim cmd__3 = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = If(obj.SeqNo.HasValue, CObj(obj.SeqNo.Value), DBNull.Value)}
-		Dim cmd__4 = New SqlParameter("@Description", SqlDbType.NVarChar, 200) With {.Direction = ParameterDirection.Input, .Value = obj.Description}
+		Dim jobInstructionIDParam = New SqlParameter("@JobInstructionID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobInstructionID}
+		Dim jobIDParam = New SqlParameter("@JobID", SqlDbType.BigInt) With {.Direction = ParameterDirection.Input, .Value = obj.JobID}
+		Dim seqNoParam = New SqlParameter("@SeqNo", SqlDbType.Int) With {.Direction = ParameterDirection.Input, .Value = If(obj.SeqNo.HasValue, CObj(obj.SeqNo.Value), DBNull.Value)}
+		Dim descriptionParam = New SqlParameter("@Description", SqlDbType.NVarChar, 200) With {.Direction = ParameterDirection.Input, .Value = obj.Description}
 		' A null parameter Value makes ADO.NET send no value for the parameter, so unset nullable
 		' fields are sent as DBNull to store SQL NULL.
-		Dim cmd__5 = New SqlParameter("@DateDueStart", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.DateDueStart.HasValue Then cmd__5.Value = obj.DateDueStart.Value Else cmd__5.Value = DBNull.Value
+		Dim dateDueStartParam = New SqlParameter("@DateDueStart", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.DateDueStart.HasValue Then dateDueStartParam.Value = obj.DateDueStart.Value Else dateDueStartParam.Value = DBNull.Value
 
 		' Date and time are kept as separate DateTime values, and each is sent as a full DateTime.
-		Dim cmd__6 = New SqlParameter("@TimeDueStart", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.TimeDueStart.HasValue Then cmd__6.Value = obj.TimeDueStart.Value Else cmd__6.Value = DBNull.Value
+		Dim timeDueStartParam = New SqlParameter("@TimeDueStart", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.TimeDueStart.HasValue Then timeDueStartParam.Value = obj.TimeDueStart.Value Else timeDueStartParam.Value = DBNull.Value
 
-		Dim cmd__7 = New SqlParameter("@DateStarted", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.DateStarted.HasValue Then cmd__7.Value = obj.DateStarted.Value Else cmd__7.Value = DBNull.Value
+		Dim dateStartedParam = New SqlParameter("@DateStarted", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.DateStarted.HasValue Then dateStartedParam.Value = obj.DateStarted.Value Else dateStartedParam.Value = DBNull.Value
 
-		Dim cmd__8 = New SqlParameter("@TimeStarted", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.TimeStarted.HasValue Then cmd__8.Value = obj.TimeStarted.Value Else cmd__8.Value = DBNull.Value
+		Dim timeStartedParam = New SqlParameter("@TimeStarted", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.TimeStarted.HasValue Then timeStartedParam.Value = obj.TimeStarted.Value Else timeStartedParam.Value = DBNull.Value
 
-		Dim cmd__9 = New SqlParameter("@DateDueFinish", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.DateDueFinish.HasValue Then cmd__9.Value = obj.DateDueFinish.Value Else cmd__9.Value = DBNull.Value
+		Dim dateDueFinishParam = New SqlParameter("@DateDueFinish", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.DateDueFinish.HasValue Then dateDueFinishParam.Value = obj.DateDueFinish.Value Else dateDueFinishParam.Value = DBNull.Value
 
-		Dim cmd__10 = New SqlParameter("@TimeDueFinish", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.TimeDueFinish.HasValue Then cmd__10.Value = obj.TimeDueFinish.Value Else cmd__10.Value = DBNull.Value
+		Dim timeDueFinishParam = New SqlParameter("@TimeDueFinish", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.TimeDueFinish.HasValue Then timeDueFinishParam.Value = obj.TimeDueFinish.Value Else timeDueFinishParam.Value = DBNull.Value
 
-		Dim cmd__11 = New SqlParameter("@DateFinished", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.DateFinished.HasValue Then cmd__11.Value = obj.DateFinished.Value Else cmd__11.Value = DBNull.Value
+		Dim dateFinishedParam = New SqlParameter("@DateFinished", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.DateFinished.HasValue Then dateFinishedParam.Value = obj.DateFinished.Value Else dateFinishedParam.Value = DBNull.Value
 
-		Dim cmd__12 = New SqlParameter("@TimeFinished", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
-		If obj.TimeFinished.HasValue Then cmd__12.Value = obj.TimeFinished.Value Else cmd__12.Value = DBNull.Value
+		Dim timeFinishedParam = New SqlParameter("@TimeFinished", SqlDbType.DateTime) With {.Direction = ParameterDirection.Input}
+		If obj.TimeFinished.HasValue Then timeFinishedParam.Value = obj.TimeFinished.Value Else timeFinishedParam.Value = DBNull.Value
 
 		' Both cost fields follow the same rule: no value is stored as NULL, not 0.
-		Dim cmd__13 = New SqlParameter("@EstCost", SqlDbType.Decimal) With {.Direction = ParameterDirection.Input}
-		If obj.EstCost.HasValue Then cmd__13.Value = obj.EstCost.Value Else cmd__13.Value = DBNull.Value
+		Dim estCostParam = New SqlParameter("@EstCost", SqlDbType.Decimal) With {.Direction = ParameterDirection.Input}
+		If obj.EstCost.HasValue Then estCostParam.Value = obj.EstCost.Value Else estCostParam.Value = DBNull.Value
 
-		Dim cmd__14 = New SqlParameter("@ActCost", SqlDbType.Decimal) With {.Direction = ParameterDirection.Input}
-		If obj.ActCost.HasValue Then cmd__14.Value = obj.ActCost.Value Else cmd__14.Value = DBNull.Value
+		Dim actCostParam = New SqlParameter("@ActCost", SqlDbType.Decimal) With {.Direction = ParameterDirection.Input}
+		If obj.ActCost.HasValue Then actCostParam.Value = obj.ActCost.Value Else actCostParam.Value = DBNull.Value
 
 
-		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "save_JobInstruction", cmd__1, cmd__2, cmd__3, cmd__4, cmd__5, cmd__6, cmd__7, cmd__8, cmd__9, cmd__10, cmd__11, cmd__12, cmd__13, cmd__14)
+		Dim ds = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "save_JobInstruction", jobInstructionIDParam, jobIDParam, seqNoParam, descriptionParam, dateDueStartParam, timeDueStartParam, dateStartedParam, timeStartedParam, dateDueFinishParam, timeDueFinishParam, dateFinishedParam, timeFinishedParam, estCostParam, actCostParam)
 		Return ds.Tables(0).Rows(0)("id")
 	End Function
 End Class
