@@ -627,7 +627,7 @@ Public Class BookingTagsTranslation
             'Align text in column
             If row("Alignment").ToString().Length > 0 Then
                 pp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateParagraphs(header)
-                pp.Alignment = DirectCast(getTableCellAlignment(row("Alignment").ToString()), DevExpress.XtraRichEdit.API.Native.ParagraphAlignment)
+                pp.Alignment = getTableCellAlignment(row("Alignment").ToString())
                 DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateParagraphs(pp)
             End If
 
@@ -706,7 +706,7 @@ Public Class BookingTagsTranslation
                 'align cell
                 If col("CellAlignment").ToString().Length > 0 Then
                     pp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateParagraphs(data)
-                    pp.Alignment = DirectCast(getTableCellAlignment(col("CellAlignment").ToString()), DevExpress.XtraRichEdit.API.Native.ParagraphAlignment)
+                    pp.Alignment = getTableCellAlignment(col("CellAlignment").ToString())
                     DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateParagraphs(pp)
                 End If
 
