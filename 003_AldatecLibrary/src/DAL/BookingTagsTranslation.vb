@@ -100,7 +100,7 @@ Public Class BookingTagsTranslation
         Try
             For Each shape As DevExpress.XtraRichEdit.API.Native.Shape In doc.Shapes
                 If shape.ShapeFormat IsNot Nothing AndAlso shape.ShapeFormat.TextBox IsNot Nothing Then
-                    Dim subDoc1 As DevExpress.XtraRichEdit.API.Native.SubDocument = DirectCast(shape.ShapeFormat.TextBox.Document, DevExpress.XtraRichEdit.API.Native.SubDocument)
+                    Dim subDoc1 As DevExpress.XtraRichEdit.API.Native.SubDocument = shape.ShapeFormat.TextBox.Document
                     ' A text box document is not a Document, so this recursive call skips the
                     ' header/footer step even though the flag defaults to True.
                     replaceATagInRFTDocument(tag, ReplaceText, subDoc1)
@@ -401,7 +401,7 @@ Public Class BookingTagsTranslation
         For Each shape As DevExpress.XtraRichEdit.API.Native.Shape In doc.Shapes
             Try
                 If shape.ShapeFormat IsNot Nothing AndAlso shape.ShapeFormat.TextBox IsNot Nothing Then
-                    Dim subdoc As DevExpress.XtraRichEdit.API.Native.SubDocument = DirectCast(shape.ShapeFormat.TextBox.Document, DevExpress.XtraRichEdit.API.Native.SubDocument)
+                    Dim subdoc As DevExpress.XtraRichEdit.API.Native.SubDocument = shape.ShapeFormat.TextBox.Document
 
                     searchResults = subdoc.FindAll(String.Format("[{0}]", tag), SearchOptions.WholeWord)
                     If searchResults.Length > 0 Then
@@ -414,7 +414,7 @@ Public Class BookingTagsTranslation
                     subdoc.ReplaceAll(String.Format("[{0}]", tag), String.Empty, SearchOptions.WholeWord)
                     For Each subshape As DevExpress.XtraRichEdit.API.Native.Shape In subdoc.Shapes
                         If subshape.ShapeFormat IsNot Nothing AndAlso subshape.ShapeFormat.TextBox IsNot Nothing Then
-                            Dim subsubdoc As DevExpress.XtraRichEdit.API.Native.SubDocument = DirectCast(subshape.ShapeFormat.TextBox.Document, DevExpress.XtraRichEdit.API.Native.SubDocument)
+                            Dim subsubdoc As DevExpress.XtraRichEdit.API.Native.SubDocument = subshape.ShapeFormat.TextBox.Document
                             searchResults = subsubdoc.FindAll(String.Format("[{0}]", tag), SearchOptions.WholeWord)
                             If searchResults.Length > 0 Then
                                 For Each r As DocumentRange In searchResults
@@ -490,7 +490,7 @@ Public Class BookingTagsTranslation
         '3. we will get data relate to this table tag
         '3.0 check the tag is exist
 
-        Dim searchResults() As DocumentRange = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).FindAll(String.Format("[{0}]", tag), SearchOptions.WholeWord)
+        Dim searchResults() As DocumentRange = rc.FindAll(String.Format("[{0}]", tag), SearchOptions.WholeWord)
 
         If searchResults.Length > 0 Then
             '4. Build table
@@ -512,7 +512,7 @@ Public Class BookingTagsTranslation
                 ' below.
                 Dim tbBegin As DocumentPosition = searchResults(0).Start
 
-                Dim tb1 As Table = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).Tables.Create(tbBegin, tbRow, tbCol, DevExpress.XtraRichEdit.API.Native.AutoFitBehaviorType.FixedColumnWidth)
+                Dim tb1 As Table = rc.Tables.Create(tbBegin, tbRow, tbCol, DevExpress.XtraRichEdit.API.Native.AutoFitBehaviorType.FixedColumnWidth)
                 Try
                     ' BeginUpdate batches the changes. EndUpdate is in Finally so the table always
                     ' leaves update mode, even when formatting fails.
@@ -536,7 +536,7 @@ Public Class BookingTagsTranslation
         End If
         ' This runs whether or not a table was built, so the tag is removed even when there are no
         ' data rows or building the table failed.
-        DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).ReplaceAll(String.Format("[{0}]", tag), String.Empty, SearchOptions.WholeWord)
+        rc.ReplaceAll(String.Format("[{0}]", tag), String.Empty, SearchOptions.WholeWord)
     End Sub
     Private Shared Sub processTableBorders(ByRef tb As DevExpress.XtraRichEdit.API.Native.Table, tbConfig As DataTable)
         tb.TableLayout = DevExpress.XtraRichEdit.API.Native.TableLayoutType.Fixed
@@ -602,33 +602,33 @@ Public Class BookingTagsTranslation
         For i As Integer = 0 To tbConfig.Rows.Count - 1
             Dim row As DataRow = tbConfig.Rows(i)
             If enableFontSize Then DataFontSize = row("fontSize")
-            header = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertSingleLineText(tb(0, inserPos).Range.[Start], row("DisplayName").ToString())
+            header = rc.InsertSingleLineText(tb(0, inserPos).Range.[Start], row("DisplayName").ToString())
             ' Character formatting is applied when bold or italic is set, or whenever a fontSize
             ' column exists.
             If row("isBold") Or row("isItalic") Or enableFontSize Then
-                cp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateCharacters(header)
+                cp = rc.BeginUpdateCharacters(header)
                 cp.Bold = CBool(row("isBold"))
                 cp.Italic = CBool(row("isItalic"))
                 ' A font size of zero leaves the inherited size.
                 If enableFontSize AndAlso DataFontSize <> 0 Then cp.FontSize = DataFontSize
 
-                DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateCharacters(cp)
+                rc.EndUpdateCharacters(cp)
             End If
             'column width of header
             ColumnWidth = 0
             Single.TryParse(row("ColumnWidth").ToString(), ColumnWidth)
             If ColumnWidth > 0 Then
-                DirectCast(tb.Rows.First.Cells(inserPos), DevExpress.XtraRichEdit.API.Native.TableCell).PreferredWidthType = DevExpress.XtraRichEdit.API.Native.WidthType.Fixed
+                tb.Rows.First.Cells(inserPos).PreferredWidthType = DevExpress.XtraRichEdit.API.Native.WidthType.Fixed
                 ' ColumnWidth is in inches; for example, 1.5 becomes 450 document units of 1/300
                 ' inch each. Only the header-row cell gets the width. Zero, negative or unparsable
                 ' values keep the default width.
-                DirectCast(tb.Rows.First.Cells(inserPos), DevExpress.XtraRichEdit.API.Native.TableCell).PreferredWidth = DevExpress.Office.Utils.Units.InchesToDocumentsF(ColumnWidth)
+                tb.Rows.First.Cells(inserPos).PreferredWidth = DevExpress.Office.Utils.Units.InchesToDocumentsF(ColumnWidth)
             End If
             'Align text in column
             If row("Alignment").ToString().Length > 0 Then
-                pp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateParagraphs(header)
+                pp = rc.BeginUpdateParagraphs(header)
                 pp.Alignment = getTableCellAlignment(row("Alignment").ToString())
-                DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateParagraphs(pp)
+                rc.EndUpdateParagraphs(pp)
             End If
 
 
@@ -679,15 +679,15 @@ Public Class BookingTagsTranslation
                     ' A failed decode leaves imgWidth as Nothing and the cell empty. An image cell
                     ' never receives text.
                     If imgWidth IsNot Nothing Then
-                        DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).Images.Insert(tb(y + 1, x).Range.Start, imgWidth)
+                        rc.Images.Insert(tb(y + 1, x).Range.Start, imgWidth)
                     End If
                     Continue For
                 End If
 
                 If isHTMLEnable AndAlso col("isHTML") Then
-                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertHtmlText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
+                    data = rc.InsertHtmlText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
                 Else
-                    data = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).InsertText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
+                    data = rc.InsertText(tb(y + 1, x).Range.[Start], row(col("fieldName").ToString()).ToString())
                 End If
 
 
@@ -696,18 +696,18 @@ Public Class BookingTagsTranslation
                 If enableFontSize Then dataFontSize = col("fontSize")
 
                 If col("isCellBold") Or col("isCellItalic") Or enableFontSize Then
-                    cp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateCharacters(data)
+                    cp = rc.BeginUpdateCharacters(data)
                     cp.Bold = CBool(col("isCellBold"))
                     cp.Italic = CBool(col("isCellItalic"))
                     If dataFontSize <> 0 Then cp.FontSize = dataFontSize
 
-                    DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateCharacters(cp)
+                    rc.EndUpdateCharacters(cp)
                 End If
                 'align cell
                 If col("CellAlignment").ToString().Length > 0 Then
-                    pp = DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).BeginUpdateParagraphs(data)
+                    pp = rc.BeginUpdateParagraphs(data)
                     pp.Alignment = getTableCellAlignment(col("CellAlignment").ToString())
-                    DirectCast(rc, DevExpress.XtraRichEdit.API.Native.SubDocument).EndUpdateParagraphs(pp)
+                    rc.EndUpdateParagraphs(pp)
                 End If
 
 
