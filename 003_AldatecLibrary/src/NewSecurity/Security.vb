@@ -124,26 +124,26 @@ Namespace NewSecurity
             ' The in-memory path runs only when both tables are supplied. If only one is passed,
             ' the check goes to the database.
             If allUserPermisions IsNot Nothing AndAlso PermissionList IsNot Nothing Then
-                Dim temp1 = 0
+                Dim permissionValue = 0
                 ' Only the first row whose Code matches is used. If the code is unknown, access is
                 ' denied rather than allowed.
                 Dim row = PermissionList.Select("Code='" & pCode & "'")
                 If row.Length = 0 Then Return False
                 ' This throws if BitwiseValue is DBNull or not a number.
-                temp1 = CInt(row(0)("BitwiseValue"))
+                permissionValue = CInt(row(0)("BitwiseValue"))
 
-                Dim temp2 = 0
+                Dim functionPermissions = 0
                 ' If the user has no row for this function, access is denied. The table must have
                 ' FunctionName and PermissionBitWise columns.
                 row = allUserPermisions.Select("FunctionName='" & fname & "'")
                 If row.Length = 0 Then Return False
-                temp2 = CInt(row(0)("PermissionBitWise"))
+                functionPermissions = CInt(row(0)("PermissionBitWise"))
 
                 ' A function's bit mask must contain every bit of the permission's value, not just
                 ' one of them. With PermissionBitWise 13 (1101b) and BitwiseValue 4, 13 And 4 = 4,
                 ' so this is True. With BitwiseValue 6, 13 And 6 = 4, which is not 6, so this is
                 ' False.
-                val = (temp2 And temp1) = temp1
+                val = (functionPermissions And permissionValue) = permissionValue
                 Return val
             Else
                 ' This path always checks GlobalApp.UsUserID, never a passed-in user.
