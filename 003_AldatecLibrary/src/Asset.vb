@@ -316,8 +316,8 @@ Public Class Asset
             ' FuelDate. Day and month order follow the current culture.
             Dim fuelDate As Date? = Nothing
             If (Not DBNull.Value.Equals(sourceRow("Date"))) Then
-                Dim tmpDateExpired As Date
-                If Date.TryParse(sourceRow("Date"), tmpDateExpired) Then fuelDate = tmpDateExpired
+                Dim parsedDate As Date
+                If Date.TryParse(sourceRow("Date"), parsedDate) Then fuelDate = parsedDate
             End If
             If Not fuelDate.HasValue Then fuelDate = Now.Date
             row("FuelDate") = fuelDate
