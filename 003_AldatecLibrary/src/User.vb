@@ -34,13 +34,13 @@ Public Class User
     ''' Selects all User(s) (SQL Stored Procedure: User_SelectAll)
     ''' </summary>
     Public Shared Function SelectAllAsListUser() As List(Of User)
-        Dim GI As New List(Of User)
+        Dim userList As New List(Of User)
         Try
             Dim ds As DataSet = SqlHelper.ExecuteDataset(Utils.ConnectionString, CommandType.StoredProcedure, "User_SelectAll")
             For Each row As DataRow In ds.Tables(0).Rows
-                GI.Add(New User(row))
+                userList.Add(New User(row))
             Next row
-            Return GI
+            Return userList
         Catch ex As Exception
             Throw
         End Try
