@@ -308,10 +308,10 @@ Public Class SendMessageDialog
         Me.setMessageCount(String.Format("{0} messages", m_Messages.Count))
         ' A new worker is created on every start. Its completion handler closes and disposes the
         ' dialog.
-        Dim mYourBackgroundTask As New BackgroundWorker
-        AddHandler mYourBackgroundTask.DoWork, AddressOf DoWorkEventHandler
-        AddHandler mYourBackgroundTask.RunWorkerCompleted, AddressOf RunWorkerCompleted
-        mYourBackgroundTask.RunWorkerAsync()
+        Dim backgroundTask As New BackgroundWorker
+        AddHandler backgroundTask.DoWork, AddressOf DoWorkEventHandler
+        AddHandler backgroundTask.RunWorkerCompleted, AddressOf RunWorkerCompleted
+        backgroundTask.RunWorkerAsync()
 
     End Sub
     Private Sub ChangeImageType(ByVal type As SMSUtils.MessageType)
