@@ -317,13 +317,13 @@ Namespace SMSUtils
       m_MessageID = Guid.NewGuid().ToString()
     End Sub
 
-    Private m_type1 As DAL.MessageTypeExt
+    Private m_typeExt As DAL.MessageTypeExt
     Property MsgTypeExt As DAL.MessageTypeExt
       Get
-        Return m_type1
+        Return m_typeExt
       End Get
       Set(value As DAL.MessageTypeExt)
-        m_type1 = value
+        m_typeExt = value
       End Set
     End Property
   End Class
