@@ -75,11 +75,10 @@ Public Class ProcessTemplateFunctions
                 richEditControl1.BeginUpdate()
                 richEditControl1.LoadDocument(TemplateFilePath)
 
-                Dim bookingId As Long = JobId
                 Dim whsEmail As BookingMessage = Nothing
                 ' whsEmail is passed as Nothing, and tags are translated straight into the loaded
                 ' document for this job.
-                BookingTagsTranslation.Translate(bookingId, whsEmail, richEditControl1.Document, False)
+                BookingTagsTranslation.Translate(JobId, whsEmail, richEditControl1.Document, False)
 
                 richEditControl1.EndUpdate()
                 ' The template copy is deleted only on this path. An exception thrown earlier
