@@ -15,16 +15,16 @@ Public Class MachineAttachmentExtended
     Public Shared Function DeleteAllMachineAttachment(ByVal AttachmentID As Integer) As DataLayerResult
 
         ' initialize the parameters collection
-        Dim sln(0) As SqlParameter
-        sln(0) = New SqlParameter("@AttachmentID", SqlDbType.Int, 0)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = AttachmentID
+        Dim params(0) As SqlParameter
+        params(0) = New SqlParameter("@AttachmentID", SqlDbType.Int, 0)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = AttachmentID
 
         Try
 
             ' The scalar result is discarded. Any exception, including a connection failure, is
             ' logged and turned into StoredProcFailure rather than passed to the caller.
-            SqlHelper.ExecuteScalar(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_DeleteAll", sln)
+            SqlHelper.ExecuteScalar(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_DeleteAll", params)
             Return DataLayerResult.Success
 
         Catch ex As Exception
@@ -38,14 +38,14 @@ Public Class MachineAttachmentExtended
     Public Shared Function DeleteAllMachineAttachmentByMachineID(ByVal MachineID As Integer) As DataLayerResult
 
         ' initialize the parameters collection
-        Dim sln(0) As SqlParameter
-        sln(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = MachineID
+        Dim params(0) As SqlParameter
+        params(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = MachineID
 
         Try
 
-            SqlHelper.ExecuteScalar(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_DeleteAll_ByMachineID", sln)
+            SqlHelper.ExecuteScalar(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_DeleteAll_ByMachineID", params)
             Return DataLayerResult.Success
 
         Catch ex As Exception
@@ -60,14 +60,14 @@ Public Class MachineAttachmentExtended
 
 
         ' initialize the parameters collection
-        Dim sln(0) As SqlParameter
-        sln(0) = New SqlParameter("@AttachmentID", SqlDbType.Int, 0)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = AttachmentID
+        Dim params(0) As SqlParameter
+        params(0) = New SqlParameter("@AttachmentID", SqlDbType.Int, 0)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = AttachmentID
 
         Try
 
-            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByAttachmentID", sln)
+            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByAttachmentID", params)
             Return MachineDetails
 
         Catch ex As Exception
@@ -85,14 +85,14 @@ Public Class MachineAttachmentExtended
 
 
         ' initialize the parameters collection
-        Dim sln(0) As SqlParameter
-        sln(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = MachineID
+        Dim params(0) As SqlParameter
+        params(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = MachineID
 
         Try
 
-            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByMachineID", sln)
+            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByMachineID", params)
             Return MachineDetails
 
         Catch ex As Exception
@@ -136,14 +136,14 @@ Public Class MachineAttachmentExtended
     Public Shared Function SelectAllMachineByMachineIDWithName(ByVal MachineID As Integer) As DataSet
 
         ' initialize the parameters collection
-        Dim sln(0) As SqlParameter
-        sln(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = MachineID
+        Dim params(0) As SqlParameter
+        params(0) = New SqlParameter("@MachineID", SqlDbType.Int, 0)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = MachineID
 
         Try
 
-            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByMachineIDWithName", sln)
+            Dim MachineDetails As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "MachineAttachment_SelectAll_ByMachineIDWithName", params)
             Return MachineDetails
 
         Catch ex As Exception

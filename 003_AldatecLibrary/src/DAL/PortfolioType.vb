@@ -117,15 +117,15 @@ Public Class PortfolioType
     ''' is discarded.
     ''' </summary>
     Public Shared Sub UpdateOrd(displayOrder As Integer, id As Long)
-        Dim pmet(1) As SqlParameter
-        pmet(0) = New SqlParameter("@Id", SqlDbType.BigInt)
-        pmet(0).Direction = ParameterDirection.Input
-        pmet(0).Value = id
-        pmet(1) = New SqlParameter("@displayOrder", SqlDbType.Int)
-        pmet(1).Direction = ParameterDirection.Input
-        pmet(1).Value = displayOrder
+        Dim params(1) As SqlParameter
+        params(0) = New SqlParameter("@Id", SqlDbType.BigInt)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = id
+        params(1) = New SqlParameter("@displayOrder", SqlDbType.Int)
+        params(1).Direction = ParameterDirection.Input
+        params(1).Value = displayOrder
 
-        SqlHelper.ExecuteNonQuery(ConnectionString, CommandType.Text, "update PortfolioType set displayOrder=@displayOrder where PortfolioTypeID=@Id", pmet)
+        SqlHelper.ExecuteNonQuery(ConnectionString, CommandType.Text, "update PortfolioType set displayOrder=@displayOrder where PortfolioTypeID=@Id", params)
     End Sub
     ''' <summary>
     ''' Returns the raw DataSet with no Try, so database errors reach the caller, unlike the list

@@ -14,20 +14,20 @@ Public Class Schedule
     ''' comes back.
     ''' </summary>
     Public Shared Function getToolTip(ByVal color As String, ByVal Id As Integer, ByVal d_ As Date) As String
-        Dim sln(3) As SqlParameter
-        sln(0) = New Data.SqlClient.SqlParameter("@color", SqlDbType.VarChar)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = color
-        sln(1) = New Data.SqlClient.SqlParameter("@Id", SqlDbType.Int)
-        sln(1).Direction = ParameterDirection.Input
-        sln(1).Value = Id
-        sln(2) = New Data.SqlClient.SqlParameter("@FromDate", SqlDbType.DateTime)
-        sln(2).Direction = ParameterDirection.Input
-        sln(2).Value = d_
-        sln(3) = New Data.SqlClient.SqlParameter("@mode", SqlDbType.VarChar)
-        sln(3).Direction = ParameterDirection.Input
-        sln(3).Value = "tooltip"
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "ProcSchedule", sln)
+        Dim params(3) As SqlParameter
+        params(0) = New Data.SqlClient.SqlParameter("@color", SqlDbType.VarChar)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = color
+        params(1) = New Data.SqlClient.SqlParameter("@Id", SqlDbType.Int)
+        params(1).Direction = ParameterDirection.Input
+        params(1).Value = Id
+        params(2) = New Data.SqlClient.SqlParameter("@FromDate", SqlDbType.DateTime)
+        params(2).Direction = ParameterDirection.Input
+        params(2).Value = d_
+        params(3) = New Data.SqlClient.SqlParameter("@mode", SqlDbType.VarChar)
+        params(3).Direction = ParameterDirection.Input
+        params(3).Value = "tooltip"
+        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "ProcSchedule", params)
         If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
             ' Any further rows are ignored, and a DBNull value becomes an empty string through
             ' ToString.
@@ -38,19 +38,19 @@ Public Class Schedule
     End Function
 
     Public Shared Function SelectAllSchedule(ByVal SelectedMachineIDs As String, ByVal fromDate As Date, ByVal ToDate As Date) As DataSet
-        Dim sln(2) As SqlParameter
+        Dim params(2) As SqlParameter
         ' All machine IDs go through as one string, and ProcSchedule does the splitting.
-        sln(0) = New Data.SqlClient.SqlParameter("@SelectMachineIDs", SqlDbType.VarChar)
-        sln(0).Direction = ParameterDirection.Input
-        sln(0).Value = SelectedMachineIDs
-        sln(1) = New Data.SqlClient.SqlParameter("@FromDate", SqlDbType.DateTime)
-        sln(1).Direction = ParameterDirection.Input
-        sln(1).Value = fromDate
-        sln(2) = New Data.SqlClient.SqlParameter("@ToDate", SqlDbType.DateTime)
-        sln(2).Direction = ParameterDirection.Input
-        sln(2).Value = ToDate
+        params(0) = New Data.SqlClient.SqlParameter("@SelectMachineIDs", SqlDbType.VarChar)
+        params(0).Direction = ParameterDirection.Input
+        params(0).Value = SelectedMachineIDs
+        params(1) = New Data.SqlClient.SqlParameter("@FromDate", SqlDbType.DateTime)
+        params(1).Direction = ParameterDirection.Input
+        params(1).Value = fromDate
+        params(2) = New Data.SqlClient.SqlParameter("@ToDate", SqlDbType.DateTime)
+        params(2).Direction = ParameterDirection.Input
+        params(2).Value = ToDate
 
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "ProcSchedule", sln)
+        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConnectionString, CommandType.StoredProcedure, "ProcSchedule", params)
         Return ds
 
     End Function
@@ -60,10 +60,10 @@ Public Class Schedule
     ''' machine appears once however many assets it has.
     ''' </summary>
     Public Shared Function SelectValidAssetType() As DataTable
-        Dim sln As String
+        Dim sql As String
         Dim ds As DataSet
-        sln = "select v.MachineID, v.MachineName from Machine v where exists(select 1 from Asset k where k.MachineID=v.MachineID)"
-        ds = SqlHelper.ExecuteDataset(ConnectionString, CommandType.Text, sln, Nothing)
+        sql = "select v.MachineID, v.MachineName from Machine v where exists(select 1 from Asset k where k.MachineID=v.MachineID)"
+        ds = SqlHelper.ExecuteDataset(ConnectionString, CommandType.Text, sql, Nothing)
         ' Assigning to the function name sets the return value.
         SelectValidAssetType = ds.Tables(0)
     End Function
