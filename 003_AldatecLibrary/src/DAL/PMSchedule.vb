@@ -189,17 +189,17 @@ Namespace DAL
             sqlParams(0).Direction = ParameterDirection.Input
             sqlParams(0).Value = PMScheduleID
 
-            Dim sqlXoa As String = ""
+            Dim sqlDelete As String = ""
             If PMInstructionIDs.Length > 0 Then
                 Dim allParams As New List(Of SqlParameter)(sqlParams)
-                sqlXoa = "delete from PMInstruction where PMScheduleID =@PMScheduleID and PMInstructionID not in (" & BuildIdParameters(PMInstructionIDs, allParams) & ")"
+                sqlDelete = "delete from PMInstruction where PMScheduleID =@PMScheduleID and PMInstructionID not in (" & BuildIdParameters(PMInstructionIDs, allParams) & ")"
                 ' Swaps in the longer array so the @KeepID values are sent. The first array holds
                 ' only @PMScheduleID.
                 sqlParams = allParams.ToArray()
             Else
-                sqlXoa = "delete from PMInstruction where PMScheduleID =@PMScheduleID "
+                sqlDelete = "delete from PMInstruction where PMScheduleID =@PMScheduleID "
             End If
-            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlXoa, sqlParams)
+            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlDelete, sqlParams)
         End Sub
 
         ''' <summary>
@@ -239,15 +239,15 @@ Namespace DAL
             sqlParams(0).Direction = ParameterDirection.Input
             sqlParams(0).Value = PMScheduleID
 
-            Dim sqlXoa As String = ""
+            Dim sqlDelete As String = ""
             If InventoryItemIDs.Length > 0 Then
                 Dim allParams As New List(Of SqlParameter)(sqlParams)
-                sqlXoa = "delete from PMInventory where PMScheduleID =@PMScheduleID and InventoryItemID not in (" & BuildIdParameters(InventoryItemIDs, allParams) & ")"
+                sqlDelete = "delete from PMInventory where PMScheduleID =@PMScheduleID and InventoryItemID not in (" & BuildIdParameters(InventoryItemIDs, allParams) & ")"
                 sqlParams = allParams.ToArray()
             Else
-                sqlXoa = "delete from PMInventory where PMScheduleID =@PMScheduleID "
+                sqlDelete = "delete from PMInventory where PMScheduleID =@PMScheduleID "
             End If
-            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlXoa, sqlParams)
+            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlDelete, sqlParams)
         End Sub
 
         ''' <summary>
@@ -260,15 +260,15 @@ Namespace DAL
             sqlParams(0).Direction = ParameterDirection.Input
             sqlParams(0).Value = PMScheduleID
 
-            Dim sqlXoa As String = ""
+            Dim sqlDelete As String = ""
             If LabourerIDs.Length > 0 Then
                 Dim allParams As New List(Of SqlParameter)(sqlParams)
-                sqlXoa = "delete from PMLabour where PMScheduleID =@PMScheduleID and LabourerID not in (" & BuildIdParameters(LabourerIDs, allParams) & ")"
+                sqlDelete = "delete from PMLabour where PMScheduleID =@PMScheduleID and LabourerID not in (" & BuildIdParameters(LabourerIDs, allParams) & ")"
                 sqlParams = allParams.ToArray()
             Else
-                sqlXoa = "delete from PMLabour where PMScheduleID =@PMScheduleID "
+                sqlDelete = "delete from PMLabour where PMScheduleID =@PMScheduleID "
             End If
-            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlXoa, sqlParams)
+            SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.Text, sqlDelete, sqlParams)
         End Sub
 
         Public Shared Sub save_PMInventory(ByVal PMScheduleID As Long, obj As PMSchedule_PMInventory)
