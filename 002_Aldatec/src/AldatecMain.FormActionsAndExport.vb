@@ -66,7 +66,7 @@ Partial Public Class AldatecMain
                     AddHandler CheckItem.ItemClick, AddressOf FilterMenuItem_JobPriority_ItemClick
                     BarManager1.Items.Add(CheckItem)
 
-                    CType(result, BarCustomContainerItem).ItemLinks.Add(CheckItem)
+                    result.ItemLinks.Add(CheckItem)
 
                     Index = Index + 1
                 Next
@@ -109,7 +109,7 @@ Partial Public Class AldatecMain
                     AddHandler CheckItem.ItemClick, AddressOf FilterMenuItem_JobType_ItemClick
                     BarManager1.Items.Add(CheckItem)
 
-                    CType(result, BarCustomContainerItem).ItemLinks.Add(CheckItem)
+                    result.ItemLinks.Add(CheckItem)
 
                     Index = Index + 1
                 Next
@@ -131,7 +131,7 @@ Partial Public Class AldatecMain
     ''' </summary>
     Private Sub ResetFilterMenuCheckedItems()
         Try
-            For Each clink As BarItemLink In CType(QuickFilterBarSubItem, BarCustomContainerItem).ItemLinks
+            For Each clink As BarItemLink In QuickFilterBarSubItem.ItemLinks
 
                 Dim checkitem As BarCheckItem = TryCast(clink.Item, BarCheckItem)
                 If Not checkitem Is Nothing Then
@@ -140,7 +140,7 @@ Partial Public Class AldatecMain
                     'check if this item is a containeritem
                     Dim subitem As BarSubItem = TryCast(clink.Item, BarSubItem)
                     If Not subitem Is Nothing Then
-                        For Each subclink As BarItemLink In CType(subitem, BarCustomContainerItem).ItemLinks
+                        For Each subclink As BarItemLink In subitem.ItemLinks
                             checkitem = TryCast(subclink.Item, BarCheckItem)
                             If Not checkitem Is Nothing Then
                                 checkitem.Checked = False
@@ -231,7 +231,7 @@ Partial Public Class AldatecMain
         Dim didx As Integer
 
         For didx = 0 To rowCount - 1
-            Dim dataRowView As DataRow = CType(view.GetDataRow(SelectedRows(didx)), DataRow)
+            Dim dataRowView As DataRow = view.GetDataRow(SelectedRows(didx))
             listOfDataRowView.Add(dataRowView)
         Next
         Return listOfDataRowView

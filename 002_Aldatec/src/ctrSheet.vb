@@ -352,7 +352,7 @@ Public Class ctrSheet
                 Dim bFound As Boolean = False
                 For Each xnNode As Xml.XmlElement In xnlList
                     If xnNode.GetType Is GetType(Xml.XmlElement) Then
-                        xnSubExcludes = CType(xnNode, Xml.XmlElement)
+                        xnSubExcludes = xnNode
                         xAttr = xnSubExcludes.GetAttribute("ID")
                         ' IDs are compared numerically, so "7" and "7.0" match.
                         If xAttr <> Nothing AndAlso CDbl(xAttr) = sID Then

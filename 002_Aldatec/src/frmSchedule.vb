@@ -41,7 +41,7 @@ Public Class frmSchedule
             Dim strValue As String = ""
             ' Checked MachineID values are joined with commas; checking IDs 3, 7 and 12 gives
             ' "3,7,12".
-            For Each vl As Integer In CType(cboAssetType.Properties.GetItems.GetCheckedValues(), List(Of Object))
+            For Each vl As Integer In cboAssetType.Properties.GetItems.GetCheckedValues()
                 strValue = strValue & (IIf(strValue <> "", ",", "") & vl)
             Next
             If strValue = "" Then
