@@ -11,20 +11,20 @@ Partial Public Class AddEditAssetForm
     Private Sub DeleteFuelLog()
         Try
             ' Only the first selected row is acted on, because Exit For leaves the loop after it.
-            Dim objHandles() As Integer = Me.gvFuelLog.GetSelectedRows
+            Dim rowHandles() As Integer = Me.gvFuelLog.GetSelectedRows
 
-            If objHandles.Length > 0 Then
-                Dim _SchID As Integer = 0
-                For Each ss As Integer In objHandles
+            If rowHandles.Length > 0 Then
+                Dim fuelLogID As Integer = 0
+                For Each rowHandle As Integer In rowHandles
                     ' TryParse sets the ID to 0 when the cell is empty or not a number, so such a
                     ' row is skipped with no prompt.
-                    Integer.TryParse(gvFuelLog.GetRowCellValue(ss, "AssetFuelLogID"), _SchID)
-                    If _SchID > 0 Then
+                    Integer.TryParse(gvFuelLog.GetRowCellValue(rowHandle, "AssetFuelLogID"), fuelLogID)
+                    If fuelLogID > 0 Then
                         ' Answering No leaves everything unchanged.
                         If DevExpress.XtraEditors.XtraMessageBox.Show("Are you sure you want to delete selected fuel log?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
-                        Dim job = AssetFuelLog.GetObject(_SchID)
-                        If job IsNot Nothing Then
-                            AssetFuelLog.delete(job.AssetFuelLogID)
+                        Dim fuelLog = AssetFuelLog.GetObject(fuelLogID)
+                        If fuelLog IsNot Nothing Then
+                            AssetFuelLog.delete(fuelLog.AssetFuelLogID)
                             ' The grid is reloaded so the deleted row disappears.
                             LoadDetail_Logs()
                         Else

@@ -227,14 +227,14 @@ Partial Public Class AldatecMain
             Return Nothing
         End If
         Dim rowCount = SelectedRows.Length
-        Dim listOfDataRowView As New List(Of DataRow)
+        Dim selectedDataRows As New List(Of DataRow)
         Dim didx As Integer
 
         For didx = 0 To rowCount - 1
-            Dim dataRowView As DataRow = view.GetDataRow(SelectedRows(didx))
-            listOfDataRowView.Add(dataRowView)
+            Dim row As DataRow = view.GetDataRow(SelectedRows(didx))
+            selectedDataRows.Add(row)
         Next
-        Return listOfDataRowView
+        Return selectedDataRows
     End Function
 
     Private Sub AddChangeBookingOperatorOrMachine(currentNode As TreeNode, grid As GridControl, currentRow As DataRow)

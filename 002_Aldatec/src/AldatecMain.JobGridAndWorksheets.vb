@@ -41,10 +41,10 @@ Partial Public Class AldatecMain
                                 If Not dropHitInfo Is Nothing Then
                                     ' A drop on empty space or a group row gives no data row and
                                     ' changes nothing.
-                                    Dim bookindRow As DataRow = dropView.GetDataRow(dropHitInfo.RowHandle)
+                                    Dim bookingRow As DataRow = dropView.GetDataRow(dropHitInfo.RowHandle)
 
-                                    If Not bookindRow Is Nothing Then
-                                        AddChangeBookingOperatorOrMachine(selectedNode, gridControl, bookindRow)
+                                    If Not bookingRow Is Nothing Then
+                                        AddChangeBookingOperatorOrMachine(selectedNode, gridControl, bookingRow)
                                     End If
                                 End If
                             End If
