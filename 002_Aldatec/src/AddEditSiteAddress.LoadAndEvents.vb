@@ -88,15 +88,9 @@ Partial Public Class AddEditSiteAddress
             Me.checkAutoAdd.Checked = address.AutoAdd
             Me.txtPostalCode.Text = address.PostalCode
 
-            'Bug 10351: MTCE - PM Scheduling Times
             spEstimatedTravelTime.Value = address.EstimatedTravelTime
 
-            '-----End Bug 10351
-
-            'Bug  19410 Additional Fields for Site Address
-
             chkArchive.Checked = address.S_isArchive
-            'BUG id:24307 Include Non-Working Days at a site address
             Me.chkAssetAlwaysAvailable.Checked = address.AssetAlwaysAvailable
             Me.chkStandownNonWorkingDay.Checked = address.StandDownNonWorkingDays
             ' WorkingDays is a bit mask with Monday as 1 and each later day doubling, up to Sunday
@@ -109,10 +103,8 @@ Partial Public Class AddEditSiteAddress
             Me.chkFri.Checked = (address.WorkingDays And 16) = 16
             Me.chkSat.Checked = (address.WorkingDays And 32) = 32
             Me.chkSun.Checked = (address.WorkingDays And 64) = 64
-            'End BUG id:24307
 
             showExtratab(address)
-            'End bug 19410 addition fields for siteAddress 
             Return
         Catch exp As Exception
             ' Fields assigned before the error keep their values; the rest keep whatever they held

@@ -229,7 +229,7 @@ Public Class ctrSupplierAssets
     If f.ShowDialog = Windows.Forms.DialogResult.OK Then
       ' Reload list of Asset Type
       BindMachineType(True, f.SelectedMachineId)
-      ' Now reload data //Bug 3385
+      ' Now reload data
       getSupplierAssets(CInt(f.Id))
     End If
     f.Dispose()
@@ -677,7 +677,7 @@ Public Class ctrSupplierAssets
       If XtraMessageBox.Show("Are you sure want to duplicate this Asset?", "Duplicate", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = DialogResult.Yes Then
         ' allocate new number
         Dim newID As Integer = Library.Asset.Duplicate(dr("IDAsset"), Library.GlobalApp.UsUserID)
-        ' Now reload data //Bug 3385
+        ' Now reload data
         getSupplierAssets(newID)
 
       End If
