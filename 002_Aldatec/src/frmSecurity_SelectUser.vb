@@ -98,10 +98,8 @@ Public Class frmSecurity_SelectUser
     Public ReadOnly Property SelectedUser() As DataRow()
         Get
             Dim dt As DataTable
-            Dim dr() As DataRow
             dt = Me.griGroupUser.DataSource
-            dr = dt.Select("chk=1")
-            Return dr
+            Return dt.Select("chk=1")
         End Get
     End Property
 
