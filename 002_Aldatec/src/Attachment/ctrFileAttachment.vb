@@ -57,7 +57,7 @@ Namespace Global._365.Attachment
             SourceId = id
             mPending.Clear()
             mRows.Rows.Clear()
-            Dim list = Aldatec.Library.DAL.FileAttachmentExtended.SelectAllAttachmentsByTypeAndID(CInt(SourceType), CInt(id))
+            Dim list = Aldatec.Library.DAL.FileAttachmentExtended.SelectAllAttachmentsByTypeAndID(SourceType, CInt(id))
             If list IsNot Nothing Then
                 For Each fa In list
                     Dim sizes As DataSet = Aldatec.Library.DAL.AttachmentSizeExtended.SelectAttachmentSizesByAttachmentID(fa.FileAttachmentId)
