@@ -534,7 +534,7 @@ Partial Public Class AldatecMain
 
                 ' The dialog receives the grid's current layout together with the selected layout
                 ' ID, for saving under FormIDs.Main.
-                Using ViewForm As New SaveUserViewDialog(MainShared.GetGridLayout(CurrentGrid.MainView), CInt(SelectedGridLayoutID), FormIDs.Main)
+                Using ViewForm As New SaveUserViewDialog(MainShared.GetGridLayout(CurrentGrid.MainView), SelectedGridLayoutID, FormIDs.Main)
                     ViewForm.ShowDialog()
                 End Using
                 LoadMyViews()
