@@ -88,7 +88,7 @@ Public Class MainShared
     End Sub
     Public Shared Function GetGridLayout(ByVal View As BaseView) As String
         Dim memStr As New MemoryStream
-        Dim sWriter As New StreamReader(memStr)
+        Dim sReader As New StreamReader(memStr)
 
         Try
             ' StoreAllOptions makes the saved text carry the view options as well as the
@@ -97,16 +97,16 @@ Public Class MainShared
 
             View.SaveLayoutToStream(memStr)
             memStr.Position = 0
-            Return sWriter.ReadToEnd
+            Return sReader.ReadToEnd
         Catch
         Finally
             If memStr IsNot Nothing Then
                 memStr.Close()
                 memStr.Dispose()
             End If
-            If sWriter IsNot Nothing Then
-                sWriter.Close()
-                sWriter.Dispose()
+            If sReader IsNot Nothing Then
+                sReader.Close()
+                sReader.Dispose()
             End If
         End Try
 
