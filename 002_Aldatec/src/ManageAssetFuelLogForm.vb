@@ -100,13 +100,13 @@ Public Class ManageAssetFuelLogForm
             Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
-                        Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
-                        Dim lngAssetFuelLogID As Integer = -1
+                        Dim assetFuelLogIDValue As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
+                        Dim assetFuelLogID As Integer = -1
 
-                        If strAssetFuelLogID IsNot Nothing AndAlso Integer.TryParse(CStr(strAssetFuelLogID), lngAssetFuelLogID) Then
-                            Dim xAssetFuelLog As AssetFuelLog = AssetFuelLog.GetObject(lngAssetFuelLogID)
+                        If assetFuelLogIDValue IsNot Nothing AndAlso Integer.TryParse(CStr(assetFuelLogIDValue), assetFuelLogID) Then
+                            Dim xAssetFuelLog As AssetFuelLog = AssetFuelLog.GetObject(assetFuelLogID)
                             If xAssetFuelLog IsNot Nothing Then
-                                Using frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), lngAssetFuelLogID)
+                                Using frmEditAsset As New AddEditAssetFuelLogForm(AddEditAssetFuelLogForm.Operation.Edit, CInt(xAssetFuelLog.AssetID), assetFuelLogID)
                                 If frmEditAsset.ShowDialog() = DialogResult.OK Then
                                     'Reload 
                                     PopulateListBox()
@@ -130,12 +130,12 @@ Public Class ManageAssetFuelLogForm
             Dim dt As DataTable = TryCast(gcFuelLog.DataSource, DataTable)
                 If dt IsNot Nothing Then
                     For Each iRow As Integer In gvFuelLog.GetSelectedRows()
-                        Dim strAssetFuelLogID As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
-                        Dim lngAssetFuelLogID As Integer = -1
-                        If strAssetFuelLogID IsNot Nothing AndAlso Integer.TryParse(CStr(strAssetFuelLogID), lngAssetFuelLogID) Then
-                            If lngAssetFuelLogID > 0 Then
+                        Dim assetFuelLogIDValue As Object = gvFuelLog.GetRowCellValue(iRow, "AssetFuelLogID")
+                        Dim assetFuelLogID As Integer = -1
+                        If assetFuelLogIDValue IsNot Nothing AndAlso Integer.TryParse(CStr(assetFuelLogIDValue), assetFuelLogID) Then
+                            If assetFuelLogID > 0 Then
                                 If XtraMessageBox.Show("Are you sure you want to delete selected asset fuel log: ?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                                    AssetFuelLog.delete(lngAssetFuelLogID)
+                                    AssetFuelLog.delete(assetFuelLogID)
                                     gvFuelLog.DeleteRow(iRow)
                                     Exit Sub
                                 End If

@@ -78,10 +78,10 @@ Public Class ManageStoreForm
                     Dim selectedRows As Int32() = gvStore.GetSelectedRows()
 
                     For Each rowIdx As Int32 In selectedRows
-                        Dim intStoreID As Object = gvStore.GetRowCellValue(rowIdx, "StoreID")
+                        Dim storeIDValue As Object = gvStore.GetRowCellValue(rowIdx, "StoreID")
                         Dim id As Integer = -1
 
-                        If (intStoreID IsNot Nothing) AndAlso (Integer.TryParse(CType(intStoreID, String), id)) Then
+                        If (storeIDValue IsNot Nothing) AndAlso (Integer.TryParse(CType(storeIDValue, String), id)) Then
                             Dim frm As New AddEditStore(AddEditStore.Operation.Edit, id)
 
                             ' The list is reloaded only when the edit dialog returns OK, so
@@ -106,10 +106,10 @@ Public Class ManageStoreForm
                     Dim selectedRows As Int32() = gvStore.GetSelectedRows()
 
                     For Each rowIdx As Int32 In selectedRows
-                        Dim intStoreId As Object = gvStore.GetRowCellValue(rowIdx, "StoreID")
+                        Dim storeIDValue As Object = gvStore.GetRowCellValue(rowIdx, "StoreID")
                         Dim id As Integer = -1
 
-                        If (intStoreId IsNot Nothing) AndAlso (Integer.TryParse(CType(intStoreId, String), id)) Then
+                        If (storeIDValue IsNot Nothing) AndAlso (Integer.TryParse(CType(storeIDValue, String), id)) Then
                             If id > 0 Then
                                 Dim resp As DialogResult = XtraMessageBox.Show("Are you sure you want to delete selected store: " & gvStore.GetRowCellValue(rowIdx, "StoreCode").ToString() & "?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                 If resp = Windows.Forms.DialogResult.Yes Then
