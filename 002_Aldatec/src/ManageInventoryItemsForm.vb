@@ -222,8 +222,8 @@ Public Class ManageInventoryItemsForm
                         If XtraMessageBox.Show("Are you sure you want to delete inventory item: " + gvInventoryItem.GetRowCellValue(rowHandle, "Description").ToString + "?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                             ' Any JobInventory record for this item blocks the delete. A Nothing
                             ' result counts as no usage.
-                            Dim steps As List(Of Library.JobInventory) = Library.JobInventory.getByInventoryItemId(ID)
-                            If (steps IsNot Nothing AndAlso steps.Count > 0) Then
+                            Dim jobInventories As List(Of Library.JobInventory) = Library.JobInventory.getByInventoryItemId(ID)
+                            If (jobInventories IsNot Nothing AndAlso jobInventories.Count > 0) Then
                                 XtraMessageBox.Show("An item can not be deleted if it is part of a job. " _
                                                     + Environment.NewLine + "The item can be set to inactive if it is no longer in use!", _
                                                     "Item part of a job", _

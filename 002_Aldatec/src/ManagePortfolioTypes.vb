@@ -138,9 +138,9 @@ Public Class ManagePortfolioTypes
                             ' grid's NoOfOperators column. A type that gained operators since the
                             ' grid loaded is still refused. Returning here also stops any
                             ' remaining selected rows.
-                            Dim iCountLetters As Integer = DAL.PortfolioTypeExtended.SelectCountOperators(i)
-                            If iCountLetters > 0 Then
-                                XtraMessageBox.Show("This portfolio type is used by " & iCountLetters.ToString() & " operators. It cannot be deleted!", "Delete portfolio type", MessageBoxButtons.OK, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+                            Dim iCountOperators As Integer = DAL.PortfolioTypeExtended.SelectCountOperators(i)
+                            If iCountOperators > 0 Then
+                                XtraMessageBox.Show("This portfolio type is used by " & iCountOperators.ToString() & " operators. It cannot be deleted!", "Delete portfolio type", MessageBoxButtons.OK, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                                 Return
                             End If
 
