@@ -406,10 +406,10 @@ Public Class ManageInstructionTemplatesForm
                     bulkCopy.WriteToServer(result)
 
                     Dim parameters As SqlParameter() = New SqlParameter(1) {}
-                    Dim intUserId As New SqlParameter("@UserId", SqlDbType.Int)
-                    intUserId.Direction = ParameterDirection.Input
-                    intUserId.Value = GlobalApp.UsUserID
-                    parameters(0) = intUserId
+                    Dim importUserId As New SqlParameter("@UserId", SqlDbType.Int)
+                    importUserId.Direction = ParameterDirection.Input
+                    importUserId.Value = GlobalApp.UsUserID
+                    parameters(0) = importUserId
                     SqlHelper.ExecuteScalar(GlobalApp.ConnectionString, CommandType.StoredProcedure, "spImportTemplates", parameters)
                     GetTemplates()
                 End If

@@ -96,9 +96,9 @@ Public Class SubmitTicket
             sendFileRequest.ContentLength = requestFileBytes.Length                ' length of data we send
             ' The authentication header will be appened to the request's header collection
             Dim authenticationHeader As String = _user & ":" & _password
-            Dim x As New CredentialCache()
-            x.Add(New Uri(_linkToRESTWebService), "Basic", New System.Net.NetworkCredential(_user, _password))
-            sendFileRequest.Credentials = x
+            Dim credentials As New CredentialCache()
+            credentials.Add(New Uri(_linkToRESTWebService), "Basic", New System.Net.NetworkCredential(_user, _password))
+            sendFileRequest.Credentials = credentials
             sendFileRequest.Headers.Add("Authorization", "Basic " + Convert.ToBase64String((New System.Text.ASCIIEncoding).GetBytes(authenticationHeader)))
             ' HTTP POST is done here
             Using sendFileRequestStream As Stream = sendFileRequest.GetRequestStream()
