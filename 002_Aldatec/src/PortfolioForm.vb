@@ -117,8 +117,7 @@ Public Class PortfolioForm
     ''' Broker values are the "Id" column, and the company name is shown.
     ''' </summary>
     Private Sub bindBroker()
-        Dim ds As DataTable = Aldatec.Library.DAL.Broker.getBroker()
-        cboBroker.Properties.DataSource = ds
+        cboBroker.Properties.DataSource = Aldatec.Library.DAL.Broker.getBroker()
     End Sub
 
     Private Sub ShowFromVerification()

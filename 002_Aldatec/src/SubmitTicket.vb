@@ -85,7 +85,6 @@ Public Class SubmitTicket
         Cursor.Current = Cursors.WaitCursor
         If Not IsFormValid() Then Exit Sub
         Try
-            Dim strResponse As String = String.Empty
             Dim xmlRequest As String = GenerateRequest()
             Dim requestFileBytes As Byte() = System.Text.UTF8Encoding.UTF8.GetBytes(xmlRequest)
             ' configure the request object
@@ -109,7 +108,6 @@ Public Class SubmitTicket
                 'set the response status
                 SetTicketCreationResponse(sendFileResponse)
             End Using
-            strResponse = String.Empty
             sendFileRequest = Nothing
         Catch ex As Exception
             LogError.Write(ex.Message & ControlChars.NewLine & ex.StackTrace)
