@@ -654,7 +654,7 @@ Public Class PortfolioForm
                 ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Customer Then
                     labourerID = 0
                     supplierContactId = 0
-                    customerID = CType(m_CustomerID, Long)
+                    customerID = m_CustomerID
                     machineId = 0
                 End If
 
