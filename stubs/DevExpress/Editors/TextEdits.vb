@@ -758,7 +758,7 @@ Namespace DevExpress.XtraEditors
         Private Sub RebuildButtons()
             Dim wanted = Properties.Buttons.Where(AddressOf IsShown).ToList()
             If wanted.Count = _buttonControls.Count AndAlso
-               wanted.Select(Function(b) b).SequenceEqual(_buttonControls.Select(Function(c) CType(c.Tag, EditorButton))) Then
+               wanted.SequenceEqual(_buttonControls.Select(Function(c) CType(c.Tag, EditorButton))) Then
                 For Each c In _buttonControls
                     Dim eb = CType(c.Tag, EditorButton)
                     c.Enabled = eb.Enabled AndAlso Not (Properties.ReadOnly AndAlso IsPopupButton(eb))
