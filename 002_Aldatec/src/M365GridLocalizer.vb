@@ -6,14 +6,12 @@ Public Class M365GridLocalizer
 
     'Override method from base class
     Public Overrides Function GetLocalizedString(ByVal id As GridStringId) As String
-        Dim res As String = ""
         Select Case id
             ' Ids 39 and 40 are matched by number and share the caption text.
             Case GridStringId.CustomizationCaption, CType(39, GridStringId), CType(40, GridStringId)
                 Return "Customisation"
         End Select
         ' Any other id keeps the default grid text.
-        res = MyBase.GetLocalizedString(id)
-        Return res
+        Return MyBase.GetLocalizedString(id)
     End Function
 End Class
