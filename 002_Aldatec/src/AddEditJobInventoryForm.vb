@@ -500,14 +500,8 @@ Public Class AddEditJobInventoryForm
             End If
 
             'retrieve inventory item stock
-            Dim itemStocks As List(Of InvStock) = InvStock.getByStoreAndInventoryId(jobInventoryInfo.StoreID.Value, jobInventoryInfo.InventoryItemID)
-            If itemStocks Is Nothing OrElse itemStocks.Count = 0 Then
-                XtraMessageBox.Show("There was an error and the stock was not updated!", "Update Stock", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-                Return
-            End If
-
-            ' Only the first stock row returned for this store and item is adjusted.
-            Dim itemStock As InvStock = itemStocks(0)
+            Dim itemStock As InvStock = GetStoreStock(jobInventoryInfo.StoreID.Value, jobInventoryInfo.InventoryItemID)
+            If itemStock Is Nothing Then Return
             itemStock.StockQuantity = CDbl(itemStock.StockQuantity - difference)
             ' Negative stock is only warned about; the new quantity is still written.
             If itemStock.StockQuantity < 0 Then XtraMessageBox.Show("Stock on the current store is negative!", "Negative stock", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -519,14 +513,22 @@ Public Class AddEditJobInventoryForm
     End Sub
 
     Private Sub ReturnStock(ByVal storeID As Integer, ByVal inventoryItemID As Integer, ByVal qty As Double)
+        Dim itemStock As InvStock = GetStoreStock(storeID, inventoryItemID)
+        If itemStock IsNot Nothing Then InvStock.updateStockQty(itemStock.InvStockID, CDbl(itemStock.StockQuantity + qty))
+    End Sub
+
+    ''' <summary>
+    ''' The stock row of the item in the store; only the first row returned is adjusted. Without
+    ''' one, the user is told and Nothing is returned.
+    ''' </summary>
+    Private Function GetStoreStock(ByVal storeID As Integer, ByVal inventoryItemID As Integer) As InvStock
         Dim itemStocks As List(Of InvStock) = InvStock.getByStoreAndInventoryId(storeID, inventoryItemID)
         If itemStocks Is Nothing OrElse itemStocks.Count = 0 Then
             XtraMessageBox.Show("There was an error and the stock was not updated!", "Update Stock", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-            Return
+            Return Nothing
         End If
-        Dim itemStock As InvStock = itemStocks(0)
-        InvStock.updateStockQty(itemStock.InvStockID, CDbl(itemStock.StockQuantity + qty))
-    End Sub
+        Return itemStocks(0)
+    End Function
 
     ''' <summary>
     ''' Clearing the buttons removes the dropdown arrows as well as making the fields read-only. The
