@@ -324,9 +324,7 @@ Public Class frmSecurityGroup
             Integer.TryParse(e.Column.Tag.ToString, functionPerm)
             Dim permission As Integer = 0
             Dim dr As DataRow = viewPermission.GetDataRow(e.RowHandle)
-            If dr IsNot Nothing AndAlso Not DBNull.Value.Equals(dr("AvailablePermissionBits")) Then
-                permission = dr("AvailablePermissionBits")
-            End If
+            If dr IsNot Nothing Then permission = AvailableBits(dr)
             If (functionPerm And permission) = functionPerm Then
             Else
                 e.Appearance.BackColor = Color.DarkGray
