@@ -204,9 +204,7 @@ Public Class MainWindowTests
         Dim code = "NV" & Now.Ticks
         NewJob(2, Today, CInt(Asset.save(New Asset With {.AssetID = code}, GlobalApp.UsUserID)))
         LoadJobs()
-        Dim name = Unique("u")
-        Scalar("insert into [User] (UserName, FullName, AccountLocked, IsAdministrator) values (@p0, @p0, 0, 0)", name)
-        GlobalApp.UsUserID = CInt(Scalar("select UserID from [User] where UserName=@p0", name))
+        GlobalApp.UsUserID = NewID("insert into [User] (UserName, FullName, AccountLocked, IsAdministrator) values (@p0, @p0, 0, 0)", Unique("u"))
         Dim texts = Answer(DialogResult.OK)
         Run(main, "GetBookingByAssetID", Today.AddDays(-1), Today.AddDays(1), code, SearchTextOptions.Equal)
         WaitForLoaders(main)
