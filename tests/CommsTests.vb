@@ -192,6 +192,8 @@ Public Class CommsTests
     <Fact>
     Public Sub SupportTicketIsPostedAsXmlWithBasicAuthentication()
         Dim description = "Pump <" & Now.Ticks & "> leaks"
+        Dim account = "desk" & Now.Ticks & "@helpdesk.example:" & Utils.ReadConfig("Helpdesk.Password")
+        saved("Helpdesk.User") = SetAppSetting("Helpdesk.User", account.Split(":"c)(0))
         Using f As New Aldatec.SubmitTicket()
             f.Show()
             Ctl(Of ComboBoxEdit)(f, "comboPriority").SelectedIndex = 3
@@ -201,7 +203,7 @@ Public Class CommsTests
         End Using
         Dim ticket = Received(Path.Combine("store", "helpdesk.example", "tickets"), System.Security.SecurityElement.Escape(description))
         Assert.Contains("<priority-id>3</priority-id>", ticket)
-        Assert.Contains("Authorization: Basic ", Received("requests", System.Security.SecurityElement.Escape(description)))
+        Assert.Contains("Authorization: Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(account)), Received("requests", System.Security.SecurityElement.Escape(description)))
     End Sub
 
     ''' <summary>Keeps what the update check posts to the window's thread (the offer) instead of running it.</summary>

@@ -25,8 +25,8 @@ Public Class SubmitTicket
     End Class
 
     Private _linkToRESTWebService As String = If(Utils.ReadConfig("Helpdesk.Tickets") <> "", Utils.ReadConfig("Helpdesk.Tickets"), "http://helpdesk.example/tickets.xml")
-    Private _user As String = "support.user@helpdesk.example"
-    Private _password As String = "<password>"
+    Private _user As String = Utils.ReadConfig("Helpdesk.User")
+    Private _password As String = Utils.ReadConfig("Helpdesk.Password")
     Private _collapsedHeight As Integer
 
     Public Sub New()
