@@ -67,6 +67,7 @@ Partial Public Class AddEditInventoryItemForm
 
                 XtraMessageBox.Show("Unable to add inventory item at this time")
                 Me.DialogResult = DialogResult.None
+                Exit Sub
             End If
 
             ' The returned ID becomes this form's item ID, so the asset links and later updates go
