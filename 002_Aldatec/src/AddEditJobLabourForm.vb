@@ -289,7 +289,7 @@ Public Class AddEditJobLabourForm
 
     Private Sub CalculateEstimatedFinishedDateTime()
         ' Comparing a Date with Nothing compares it with Date.MinValue.
-        If Me.dateDueStart.DateTime <> Nothing OrElse Me.dateDueFinish.DateTime < Me.dateDueStart.DateTime Then
+        If Me.dateDueStart.DateTime <> Nothing AndAlso Me.dateDueFinish.DateTime < Me.dateDueStart.DateTime Then
             Me.dateDueFinish.DateTime = Me.dateDueStart.DateTime
         End If
 
