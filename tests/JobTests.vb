@@ -126,6 +126,28 @@ Public Class JobTabTests
     End Sub
 
     <Fact>
+    Public Sub LabourDueFinishPastMidnightIsOnTheNextDay()
+        Dim jobId = CInt(NewJob(2, Today))
+        Dim typeId = CInt(LabourType.save(New LabourType With {.Code = "FIT", .Description = Unique("Fitter"), .HourlyRate = 80}, GlobalApp.UsUserID))
+        Dim labourerId = Labourer.Save(0, 0, typeId, Unique("Sam"), "", "", GlobalApp.UsUserID)
+        Using ctr As New ctrJobLabour()
+            ctr.InitMe(jobId, False)
+            OnDialog(Of AddEditJobLabourForm)(Sub(f)
+                                                  Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLabourType").EditValue = typeId
+                                                  Ctl(Of DevExpress.XtraEditors.LookUpEdit)(f, "cboLabourer").EditValue = labourerId
+                                                  Ctl(Of DevExpress.XtraEditors.DateEdit)(f, "dateDueStart").DateTime = Today
+                                                  Ctl(Of DevExpress.XtraEditors.TimeEdit)(f, "timeDueStart").Time = Today.AddHours(22)
+                                                  Ctl(Of DevExpress.XtraEditors.SpinEdit)(f, "txtEstimatedDuration").EditValue = 3D
+                                                  Press(f, "btnAddEdit")
+                                              End Sub)
+            Press(ctr, "bbiAddJobLabour")
+        End Using
+        Dim saved = JobLabour.getByJobID(jobId).Single()
+        Assert.Equal(Today.AddDays(1), saved.DateDueFinish.Value.Date)
+        Assert.Equal(New TimeSpan(1, 0, 0), saved.TimeDueFinish.Value.TimeOfDay)
+    End Sub
+
+    <Fact>
     Public Sub LabourTypeAddedWithPlusIsChosenOnTheLine()
         Dim name = Unique("Welder")
         Dim chosen As Object = Nothing, rate As Decimal

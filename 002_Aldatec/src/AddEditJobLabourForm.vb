@@ -300,9 +300,10 @@ Public Class AddEditJobLabourForm
             ' Rebuilt from date parts without milliseconds. For example, a 08:00 start plus 2.5
             ' hours gives 10:30.
             Dim sdt As New DateTime(Me.dateDueStart.DateTime.Year, Me.dateDueStart.DateTime.Month, Me.dateDueStart.DateTime.Day, Me.timeDueStart.Time.Hour, Me.timeDueStart.Time.Minute, Me.timeDueStart.Time.Second)
-            ' Only the time of day reaches timeDueFinish. For example, 22:00 plus 3 hours shows
-            ' 01:00 while dateDueFinish keeps its date.
+            ' Only the time of day reaches timeDueFinish. A finish past midnight moves an earlier
+            ' dateDueFinish on to its day. For example, 22:00 plus 3 hours shows 01:00 next day.
             timeDueFinish.Time = sdt.AddHours(dur)
+            If Me.dateDueStart.DateTime <> Nothing AndAlso Me.dateDueFinish.DateTime < sdt.AddHours(dur).Date Then Me.dateDueFinish.DateTime = sdt.AddHours(dur).Date
         End If
     End Sub
 
