@@ -215,6 +215,27 @@ Public Class OperatorPortfolioTests
     End Sub
 
     <Fact>
+    Public Sub PortfolioItemAddedForAnAssetOrACustomerIsSavedWithItsOwner()
+        LoginAsAdministrator()
+        Dim assetID = NewAsset()
+        For Each owner In {New With {.Source = PortfolioSource.Asset, .Column = "IDAsset", .ID = assetID},
+                           New With {.Source = PortfolioSource.Customer, .Column = "CustomerId", .ID = 41}}
+            Dim type = Unique("Licence")
+            PortfolioType.InsertPortfolioType(type, GlobalApp.UsUserID, Now, {}, 0, False, False, owner.Source = PortfolioSource.Asset, 0, False, True, False, "", owner.Source = PortfolioSource.Customer)
+            Using item As New Aldatec.PortfolioForm(0, 0, 0, If(owner.Source = PortfolioSource.Asset, assetID, 0), owner.Source, If(owner.Source = PortfolioSource.Customer, owner.ID, 0))
+                Dim shown = Answer(DialogResult.OK)
+                item.Show()
+                Dim types = Ctl(Of DevExpress.XtraEditors.ComboBoxEdit)(item, "cboPortfolioType")
+                types.SelectedItem = types.Properties.Items.Cast(Of Object)().Single(Function(i) i.ToString() = type)
+                Ctl(Of DevExpress.XtraEditors.TextEdit)(item, "txtName").Text = type
+                Press(item, "cmdSave")
+                Assert.Contains("saved successfully", shown.Single())
+            End Using
+            Assert.Equal(1L, CLng(Scalar("select count(*) from OperatorPortfolio where Name=@p0 and " & owner.Column & "=@p1", type, owner.ID)))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub WindowClosesAfterAClickInThePortfolioList()
         LoginAsAdministrator()
         Dim list As New Aldatec.ManageOperatorForm()

@@ -383,6 +383,8 @@ Public Class PortfolioForm
                 portfolioList = Aldatec.Library.DAL.PortfolioType.SelectAllAsListPortfolioType_Asset()
             ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Supplier Then
                 portfolioList = Aldatec.Library.DAL.PortfolioType.SelectAllAsListPortfolioType_Supplier()
+            ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Customer Then
+                portfolioList = Aldatec.Library.DAL.PortfolioType.SelectAllAsListPortfolioType_Customer()
             End If
 
             'Load only active
@@ -812,7 +814,8 @@ Public Class PortfolioForm
 #End Region
 
     ''' <summary>
-    ''' Only the labourer source fills the owner list. Any other source throws here.
+    ''' The owner box of each source gets its owner: the labourer from its supplier's contacts, the
+    ''' asset and the customer as given. A supplier has no owner box.
     ''' </summary>
     Private Sub loadComboxBox()
 
@@ -826,6 +829,19 @@ Public Class PortfolioForm
             If m_LabourerID > 0 Then
                 cboOperator.EditValue = CInt(m_LabourerID)
             End If
+            layoutMachine.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
+        ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Asset Then
+            If m_IDAsset > 0 Then
+                cboMachine.EditValue = m_IDAsset
+            End If
+            layoutOperator.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
+        ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Customer Then
+            If m_CustomerID > 0 Then
+                cboOperator.EditValue = m_CustomerID
+            End If
+            layoutMachine.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
+        ElseIf mPortfolioSource = Aldatec.Library.DAL.PortfolioSource.Supplier Then
+            layoutOperator.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             layoutMachine.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         Else
             Throw New Exception("Invalid Portfolio Type")
