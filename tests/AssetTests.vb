@@ -271,6 +271,15 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub AssetWithoutJobsCanBeDeletedAndOneInAJobCannot()
+        LoginAsAdministrator()
+        Dim assetID = NewAsset()
+        Assert.True(Asset.canDelete(assetID))
+        NewJob(2, Today, assetID)
+        Assert.ThrowsAny(Of Exception)(Function() Asset.canDelete(assetID))
+    End Sub
+
+    <Fact>
     Public Sub PortfolioControlListsTheItemsOfItsOwner()
         LoginAsAdministrator()
         Dim labourerID = NewID("insert into Labourer (Name) values ('Pat')")

@@ -110,7 +110,9 @@ Public Class Asset
         prms(1).Direction = Data.ParameterDirection.Input
         prms(1).Value = Id
 
+        ' The procedure raises an error for an asset used in jobs, so getting here means it can go.
         SqlHelper.ExecuteNonQuery(Utils.ConnectionString, CommandType.StoredProcedure, "spAssets", prms)
+        Return True
 
     End Function
 
