@@ -496,4 +496,25 @@ Public Class LabourTests
         Assert.Equal(1L, CLng(Scalar("select count(*) from Labourer where LabourerID=@p0", labourerID)))
     End Sub
 
+    <Fact>
+    Public Sub LabourerListAddAndDeleteFollowTheLabourerRights()
+        LoginAsAdministrator()
+        Dim labourerID = Labourer.Save(0, 0, 0, Unique("Rigger"), "0411", "", GlobalApp.UsUserID)
+        ' A user with every right on labourers and none on the fuel log.
+        Dim uid = NewID("insert into [User] (UserName, Password, FullName, AccountLocked, IsAdministrator) values (@p0, '', @p0, 0, 0)", Unique("u")), gid = 0
+        Library.NewSecurity.Security.SaveGroup(gid, Unique("group"), 1, 1)
+        Scalar("insert into Sec_UserGroup (GroupID, UserID) values (@p0, @p1)", gid, uid)
+        Scalar("insert into Sec_GroupPermission (GroupID, FunctionID, PermissionBitWise) select @p0, id, 15 from Sec_FunctionAreas where Name='Labourer'", gid)
+        GlobalApp.UsUserID = uid
+        GlobalApp.isAdministrator = False
+        Using list As New Aldatec.frmManageLabourer()
+            list.Show()
+            Dim view = Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(list, "gvView")
+            view.FocusedRowHandle = view.LocateByValue("LabourerID", labourerID)
+            view.ClearSelection() : view.SelectRow(view.FocusedRowHandle)
+            Assert.True(Ctl(Of DevExpress.XtraBars.BarItem)(list, "bbiAdd").Enabled)
+            Assert.True(Ctl(Of DevExpress.XtraBars.BarItem)(list, "bbiDelete").Enabled)
+        End Using
+    End Sub
+
 End Class

@@ -11,8 +11,8 @@ Public Class frmManageLabourer
     ''' These fields are set once when the form is built, so permission changes take effect only
     ''' when the form is opened again.
     ''' </summary>
-    Dim m_HasAdd As Boolean = Security.HasAddPermission("FuelLog", 0)
-    Dim m_HasDelete As Boolean = Security.HasDeletePermission("FuelLog", 0)
+    Dim m_HasAdd As Boolean = Security.HasAddPermission("Labourer", 0)
+    Dim m_HasDelete As Boolean = Security.HasDeletePermission("Labourer", 0)
 
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
 
