@@ -179,6 +179,20 @@ Public Class SiteAddressTests
         Assert.Equal(1L, CLng(Scalar("select count(*) from SiteAddress where SiteAddressID=@s", p())))
     End Sub
 
+    <Fact>
+    Public Sub NewSiteAddressIsAvailableEveryDayByDefault()
+        LoginAsAdministrator()
+        Dim siteID As Integer
+        Using dlg As New Aldatec.AddEditSiteAddress()
+            dlg.Show()
+            Ctl(Of DevExpress.XtraEditors.TextEdit)(dlg, "txtSiteName").Text = Unique("Yard")
+            Press(dlg, "btnAddEdit")
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+            siteID = dlg.CurrentSiteID
+        End Using
+        Assert.Equal(127L, CLng(Scalar("select WorkingDays from SiteAddress where SiteAddressID=@p0", siteID)))
+    End Sub
+
 End Class
 
 Public Class OperatorPortfolioTests

@@ -379,11 +379,11 @@ Partial Public Class AddEditSiteAddress
     End Sub
 
     ''' <summary>
-    ''' Decodes an availability mask with the same day bits used when saving. Because the mask here
-    ''' is 0, every day box comes out unchecked.
+    ''' Decodes an availability mask with the same day bits used when saving. The mask here is 127,
+    ''' so every day box comes out checked.
     ''' </summary>
     Private Sub defaultAvailability()
-        Dim availability As Integer = 0
+        Dim availability As Integer = 127
         chkMonday.Checked = (availability And 1) = 1
         chkTues.Checked = (availability And 2) = 2
         chkWed.Checked = (availability And 4) = 4
