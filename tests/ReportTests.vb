@@ -202,12 +202,23 @@ Public Class ReportTests
                               part("openSaveButton").PerformClick()
                           End Sub)
         Press(f, "bbiExportToXML")
-        Assert.Contains("<DESCRIPTION>Analysed job</DESCRIPTION>", File.ReadAllText(xml))
+        Assert.Contains("<Description>Analysed job</Description>", File.ReadAllText(xml))
 
         memo.Text = "select nothing from NoSuchTable"
         Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
         Assert.Contains("System error running SQL Command!", result.Text)
         Assert.Contains("nosuchtable", result.Text.ToLower())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub QueryAnalyserRunsTheStatementWithItsTextAsTyped()
+        Dim id = RK.NewJob("Analysed update")
+        Dim f As New Aldatec.QueryAnalyzerForm()
+        Ctl(Of Control)(f, "_memoExecuteScript").Text = $"update Job set Description = 'Pump checked' where JobID = {id}"
+        Run(f, "btnRunCommand_Click", f, EventArgs.Empty)
+        Assert.Contains("Query executed successfully.", Ctl(Of Control)(f, "_memoResult").Text)
+        Assert.Equal("Pump checked", Scalar("select Description from Job where JobID = @p0", id))
         f.Dispose()
     End Sub
 

@@ -175,7 +175,7 @@ Public Class QueryAnalyzerForm
     Private Sub RunScript()
         Try
             'Check if any query is written in the Command Text
-            Dim sql As String = memoExecuteScript.Text.TrimStart.ToUpper()
+            Dim sql As String = memoExecuteScript.Text.TrimStart()
 
             ' TrimStart runs first, so text made only of whitespace counts as empty.
             If (String.IsNullOrEmpty(sql) = True) Then
