@@ -83,6 +83,21 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub SheetWithAColorColumnOtherThanSupplierTypesKeepsItsColorColumn()
+        Dim data As New DataTable("Asset Colours")
+        data.Columns.Add("Name")
+        data.Columns.Add("Color")
+        data.Rows.Add("Loader", "Red")
+        Dim support As New DataTable()
+        support.Columns.Add("id")
+        support.Columns.Add("name")
+        Using sheet As New Aldatec.ctrSheet()
+            sheet.InitMe(data, "Asset Colours", support)
+            Assert.True(Ctl(Of DevExpress.XtraGrid.Views.Grid.GridView)(sheet, "GridView1").Columns("Color").Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImportScreenShowsTheSheetOfTheSelectedTabAfterThePagesAreReordered()
         Dim out = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
         Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook()

@@ -66,9 +66,10 @@ Public Class ctrSheet
         GridControl1.ForceInitialize()
         GridView1.PopulateColumns(mData)
         GridView1.BestFitColumns(True)
-        ' The text Color column is hidden. Mapping helpers are built only for visible columns, so
-        ' it can't be mapped; mycolor is shown in its place with a colour picker.
-        If mData.Columns.Contains("Color") Then
+        ' On a Supplier Types sheet the text Color column is hidden. Mapping helpers are built
+        ' only for visible columns, so it can't be mapped; mycolor is shown in its place with a
+        ' colour picker.
+        If mExcelSheetName = "Supplier Types" AndAlso mData.Columns.Contains("Color") Then
             GridView1.Columns("Color").Visible = False
             GridView1.Columns("Color").OptionsColumn.ShowInCustomizationForm = False
             GridView1.Columns("mycolor").Caption = "Color"
