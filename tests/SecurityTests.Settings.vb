@@ -44,4 +44,23 @@ Partial Public Class SecurityTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GeneralSettingsNotSavedForAMissingPhoneStayEdited()
+        Dim company = Unique("Company")
+        Using dlg As New Aldatec.ViewSystemSettings()
+            dlg.Show()
+            Dim general = Ctl(Of Aldatec.ISetting)(dlg, "ctrSettingGeneral1")
+            Ctl(Of TextEdit)(general, "txtCompanyName").Text = company
+            Ctl(Of TextEdit)(general, "txtPhone").Text = ""
+            general.save()
+            Assert.True(general.isDirty)
+            Assert.NotEqual(company, SystemSetting.getFirstSetting().CompanyName)
+            Ctl(Of TextEdit)(general, "txtPhone").Text = "02 1234"
+            Ctl(Of TextEdit)(general, "txtFax").Text = "02 5678"
+            general.save()
+            Assert.False(general.isDirty)
+            Assert.Equal(company, SystemSetting.getFirstSetting().CompanyName)
+        End Using
+    End Sub
+
 End Class

@@ -47,7 +47,6 @@ Public Class ctrSettingGeneral
         If Not mIsDirty Then Exit Sub
 
         UpdateSystemSettings()
-        mIsDirty = False
     End Sub
 
     Private Sub LoadSystemSettings()
@@ -165,6 +164,7 @@ Public Class ctrSettingGeneral
 
             ' Only ABN and ACN are trimmed; the other fields are saved as typed.
             DAL.SystemSetting.save_Setting_General(txtCompanyName.Text, txtAddress1.Text, txtAddress2.Text, txtPhone.Text, txtFax.Text, txtEmail.Text, txtABN.Text.Trim(), txtURL.Text, txtAttachmentLocation.Text, imgData, cboFileLocationTypes.SelectedIndex, txtACN.Text.Trim())
+            mIsDirty = False
 
         Catch ex As Exception
             LogError.Write("System error saving system settings.", "Saving system settings - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Button1)
