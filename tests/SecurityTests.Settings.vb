@@ -63,4 +63,30 @@ Partial Public Class SecurityTests
         End Using
     End Sub
 
+    ''' <summary>Picks a file as the logo on the General page, through Mono's own open dialog; answers the message boxes that follow.</summary>
+    Private Shared Function PickLogo(general As Object, file As String, ParamArray answers() As DialogResult) As List(Of String)
+        Dim shown As New List(Of String)
+        OnDialog(Of Form)(Sub(d)
+                              Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Ctl(Of Object)(d, "owner"))
+                              part("fileNameComboBox").Text = file
+                              If answers.Length > 0 Then shown = Answer(answers)
+                              part("openSaveButton").PerformClick()
+                          End Sub)
+        Run(general, "btnBrowseLogo_Click", general, EventArgs.Empty)
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub LogoThatIsNoImageIsReportedAndNotTaken()
+        Dim notImage = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(notImage, "not an image")
+        Using dlg As New Aldatec.ViewSystemSettings()
+            dlg.Show()
+            Dim general = Ctl(Of Object)(dlg, "ctrSettingGeneral1")
+            Dim shown = PickLogo(general, notImage, DialogResult.OK)
+            Assert.Contains("reading the logo", String.Join(" ", shown))
+            Assert.Equal("", Ctl(Of TextEdit)(general, "txtFilename").Text)
+        End Using
+    End Sub
+
 End Class

@@ -179,11 +179,16 @@ Public Class ctrSettingGeneral
         dlg.Filter = "Image|*.gif;*.jpeg;*.jpg;*.bmp;*.tiff|All Files|*.*"
 
         If dlg.ShowDialog = DialogResult.OK Then
+            ' A file that can't be read as an image is reported and not taken as the logo.
+            Try
+                Using ifile As New FileStream(dlg.FileName, FileMode.Open, FileAccess.Read)
+                    picLogo.Image = Image.FromStream(ifile)
+                End Using
+            Catch ex As Exception
+                LogError.Write("System error reading the logo selected.", "Reading the logo selected - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Button1)
+                Exit Sub
+            End Try
             txtFilename.Text = dlg.FileName
-
-            Dim ifile As New FileStream(txtFilename.Text, FileMode.Open, FileAccess.Read)
-            picLogo.Image = Image.FromStream(ifile)
-            ifile.Close()
 
             mIsDirty = True
         End If
