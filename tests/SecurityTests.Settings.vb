@@ -89,4 +89,36 @@ Partial Public Class SecurityTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LogoOpenElsewhereForReadingIsSaved()
+        Dim logo = IO.Path.GetTempFileName()
+        Using bmp As New Bitmap(4, 4)
+            bmp.Save(logo, Imaging.ImageFormat.Png)
+        End Using
+        Dim before = SystemSetting.getFirstSetting()
+        Try
+            Using dlg As New Aldatec.ViewSystemSettings()
+                dlg.Show()
+                Dim general = Ctl(Of Aldatec.ISetting)(dlg, "ctrSettingGeneral1")
+                Ctl(Of TextEdit)(general, "txtPhone").Text = "02 1234"
+                Ctl(Of TextEdit)(general, "txtFax").Text = "02 5678"
+                PickLogo(general, logo)
+                Dim shown As New List(Of String)
+                ' The file is held open for reading, as by a viewer.
+                Using viewer As New IO.FileStream(logo, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read),
+                      watch = OnDialog(Of Form)(Sub(box)
+                                                    shown.Add(BoxText(box))
+                                                    box.DialogResult = DialogResult.OK
+                                                End Sub)
+                    general.save()
+                End Using
+                Assert.Empty(shown)
+                Assert.False(general.isDirty)
+            End Using
+            Assert.Equal(IO.File.ReadAllBytes(logo), SystemSetting.getFirstSetting().Logo)
+        Finally
+            Scalar("update SystemSetting set Logo = @p0", If(CObj(before.Logo), DBNull.Value))
+        End Try
+    End Sub
+
 End Class

@@ -146,7 +146,7 @@ Public Class ctrSettingGeneral
             ' stored bytes are kept, which may be Nothing.
             If txtFilename.Text.Length > 0 AndAlso System.IO.File.Exists(txtFilename.Text) Then
                 Try
-                    Dim fs As New FileStream(txtFilename.Text, FileMode.Open)
+                    Dim fs As New FileStream(txtFilename.Text, FileMode.Open, FileAccess.Read)
                     ' The upper bound is Length - 1, so a 2048-byte file gives imgData(0 To 2047),
                     ' exactly 2048 bytes.
                     ReDim imgData(fs.Length - 1)
