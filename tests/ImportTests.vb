@@ -83,6 +83,21 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub GenericImportGivesAnUnknownColourNameBlack()
+        Dim name = "Imported type " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim out = Sheet("Supplier Types", {"Type Name", "Color"}, {name, "Light Red"})
+        Dim f As New Aldatec.frmImport()
+        f.Show()
+        Run(f, "importExcel", out)
+        Dim shown = Answer(DialogResult.Yes, DialogResult.Yes)
+        Run(f, "cmdImport_Click", f, EventArgs.Empty)
+        Assert.Contains("DONE !", String.Join(" ", shown))
+        Dim id = Scalar("SELECT SupplierTypeID FROM SupplierType WHERE TypeName = @p0", name)
+        Assert.Contains($"<SupplierType ID=""{id}""><Color>{Color.Black.ToArgb()}</Color>", CStr(Scalar("SELECT SystemColors FROM SystemSetting LIMIT 1")))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub SheetWithAColorColumnOtherThanSupplierTypesKeepsItsColorColumn()
         Dim data As New DataTable("Asset Colours")
         data.Columns.Add("Name")

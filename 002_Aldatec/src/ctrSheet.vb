@@ -97,9 +97,10 @@ Public Class ctrSheet
             If [cstr].Length > 0 Then
                 Try
                     ' A named colour is stored as its ARGB integer. For example, "Red" gives
-                    ' &HFFFF0000, which is -65536. Rows with empty text keep mycolor as DBNull.
+                    ' &HFFFF0000, which is -65536; a name that is no known colour gives black. Rows
+                    ' with empty text keep mycolor as DBNull.
                     Dim c = System.Drawing.Color.FromName([cstr])
-                    If c.IsEmpty Then
+                    If Not c.IsKnownColor Then
                         c = System.Drawing.Color.Black
                     End If
                     r("mycolor") = c.ToArgb
