@@ -302,8 +302,9 @@ Public Class AddEditJobLabourForm
             Dim sdt As New DateTime(Me.dateDueStart.DateTime.Year, Me.dateDueStart.DateTime.Month, Me.dateDueStart.DateTime.Day, Me.timeDueStart.Time.Hour, Me.timeDueStart.Time.Minute, Me.timeDueStart.Time.Second)
             ' Only the time of day reaches timeDueFinish. A finish past midnight moves an earlier
             ' dateDueFinish on to its day. For example, 22:00 plus 3 hours shows 01:00 next day.
-            timeDueFinish.Time = sdt.AddHours(dur)
-            If Me.dateDueStart.DateTime <> Nothing AndAlso Me.dateDueFinish.DateTime < sdt.AddHours(dur).Date Then Me.dateDueFinish.DateTime = sdt.AddHours(dur).Date
+            Dim finish As DateTime = sdt.AddHours(dur)
+            timeDueFinish.Time = finish
+            If Me.dateDueStart.DateTime <> Nothing AndAlso Me.dateDueFinish.DateTime < finish.Date Then Me.dateDueFinish.DateTime = finish.Date
         End If
     End Sub
 
