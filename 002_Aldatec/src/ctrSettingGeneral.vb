@@ -181,9 +181,9 @@ Public Class ctrSettingGeneral
         If dlg.ShowDialog = DialogResult.OK Then
             ' A file that can't be read as an image is reported and not taken as the logo.
             Try
-                Using ifile As New FileStream(dlg.FileName, FileMode.Open, FileAccess.Read)
+                Using ifile As New FileStream(dlg.FileName, FileMode.Open, FileAccess.Read), picked As Image = Image.FromStream(ifile)
                     ' A copy: an image read from a stream needs that stream open while it is drawn.
-                    picLogo.Image = New Bitmap(Image.FromStream(ifile))
+                    picLogo.Image = New Bitmap(picked)
                 End Using
             Catch ex As Exception
                 LogError.Write("System error reading the logo selected.", "Reading the logo selected - operation was interrupted due to a system error.", "Please check the error below and try again.", ex, MessageBoxButtons.OK, MessageBoxIcon.Error, HandledExceptionManager.UserErrorDefaultButton.Button1)
